@@ -1,0 +1,54 @@
+Partial Class ComprasCarga
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents ComboMes As System.Windows.Forms.ComboBox
+    Public WithEvents LbABM As System.Windows.Forms.Label
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents LbTP As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents LbEdicion As System.Windows.Forms.Label
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents LbObs As System.Windows.Forms.Label
+    Public WithEvents MaskVtoCAI As System.Windows.Forms.MaskedTextBox
+    Public WithEvents MaskFecha As System.Windows.Forms.MaskedTextBox
+    Public WithEvents MaskCuit As System.Windows.Forms.MaskedTextBox
+    Public WithEvents MaskNumero As System.Windows.Forms.MaskedTextBox
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents OptionCC As System.Windows.Forms.RadioButton
+    Public WithEvents OptionOP As System.Windows.Forms.RadioButton
+    Public WithEvents Image2 As System.Windows.Forms.PictureBox
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents TextNeto_4 As System.Windows.Forms.TextBox
+    Public WithEvents TextNeto_3 As System.Windows.Forms.TextBox
+    Public WithEvents TextNeto_2 As System.Windows.Forms.TextBox
+    Public WithEvents TextNeto_1 As System.Windows.Forms.TextBox
+    Public WithEvents TextNeto_0 As System.Windows.Forms.TextBox
+    Public WithEvents TextProveedor As System.Windows.Forms.TextBox
+    Public WithEvents TextBarras As System.Windows.Forms.TextBox
+    Public WithEvents TxCambio As System.Windows.Forms.TextBox
+    Public WithEvents Registra As System.Windows.Forms.Button
+    Public WithEvents Cancela As System.Windows.Forms.Button
+    Public WithEvents CbTC As System.Windows.Forms.ComboBox
+    Public WithEvents CbImp As System.Windows.Forms.ComboBox
+    Public WithEvents CbSuc As System.Windows.Forms.ComboBox
+    Public WithEvents Command2 As System.Windows.Forms.Button
+    Public WithEvents CmStock As System.Windows.Forms.Button
+    Public WithEvents MaskCAI As System.Windows.Forms.MaskedTextBox
+    Public WithEvents ComboMoneda As System.Windows.Forms.ComboBox
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+End Class

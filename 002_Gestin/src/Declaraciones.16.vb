@@ -1,0 +1,305 @@
+Partial Module Declaraciones
+    Public SeguridadR(,) As String
+    Public Super As Boolean
+    Public SoloUnUser As Boolean
+
+    Public Function VerificoPermiso(ByVal MiModulo As String, TipoOperación As String, TipoRespuesta As String, MiTooltip As ToolTip, MiSender As Object, Optional ByVal Parámetros As String = "") As Boolean
+        ' These users pass every check and never see a warning.
+        If Super Or SoloUnUser Then Return True
+        ' MiModulo must be listed in SeguridadT. Otherwise Indice is -1 and SeguridadR raises an
+        ' index error.
+        Dim Indice As Integer = Array.IndexOf(SeguridadT, MiModulo) : Dim RetVal As Boolean
+        Select Case SeguridadR(Indice, 1)
+            Case "Todo"
+                If InStr(SeguridadR(Indice, 3), Parámetros) > 0 Or SeguridadR(Indice, 3) = "" Then RetVal = True Else RetVal = False
+            Case "Nada"
+                RetVal = False
+            Case Else
+                ' Operations are matched as substrings of column 1, so a short code matches
+                ' anywhere inside the stored list.
+                If InStr(SeguridadR(Indice, 1), TipoOperación) > 0 Then
+                    ' Tested before the substring match so that "DENIEGA" is refused whenever
+                    ' column 3 holds any restriction, even if the text contains that word.
+                    If SeguridadR(Indice, 3) <> "" And Parámetros = "DENIEGA" Then
+                        RetVal = False
+                    ElseIf InStr(SeguridadR(Indice, 3), Parámetros) > 0 Or SeguridadR(Indice, 3) = "" Then
+                        RetVal = True
+                    Else
+                        RetVal = False
+                    End If
+                Else
+                    RetVal = False
+                End If
+        End Select
+        If RetVal = False Then
+            Beep()
+            Select Case TipoRespuesta
+                Case "T"
+                    MiTooltip.ToolTipIcon = ToolTipIcon.Error
+                    MiTooltip.ToolTipTitle = "RESTRICCIÓN DE SEGURIDAD:"
+                    MiTooltip.SetToolTip(Principal.Label2, "El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.")
+                    MiTooltip.Show("El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.", DirectCast(MiSender, IWin32Window), 4000)
+                Case "M"
+                    MsgBox("El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.", vbExclamation)
+                Case "B"
+                    ' Only the exact type names match; derived controls take the plain branch.
+                    ' Cell tooltips are switched off so they do not cover the warning.
+                    If MiSender.GetType().Name = "DataGridView" Then
+                        MiSender.ShowCellToolTips = False
+                        MiTooltip.Show("El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.", DirectCast(MiSender, IWin32Window), New Point(0, 0), 4000)
+                    ElseIf MiSender.GetType().Name = "TabControl" Then
+                        MiTooltip.Show("El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.", DirectCast(MiSender, IWin32Window), New Point(0, 20), 4000)
+                    Else
+                        MiTooltip.Show("El usuario '" + SeguridadR(Indice, 0) + "' no tiene permisos para acceder a la función solicitada.", DirectCast(MiSender, IWin32Window), 4000)
+                    End If
+            End Select
+        End If
+        Return RetVal
+    End Function
+
+    Public Sub DefinirRutas(DatoRuta As String)
+        MiRuta = DatoRuta
+        ' Keeps the folder part of the path. For "C:\Datos\Externa.mdb", InStr finds "EXTERNA." at
+        ' 10, so Left takes 8 characters, "C:\Datos", without the final backslash. The path must
+        ' contain "externa." in any case, or Left gets a negative length and raises an error.
+        MiRutaS = Left(MiRuta, InStr(MiRuta.ToUpper, "EXTERNA.") - 2)
+        StrConexion = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + MiRuta
+        Dim wsEmp As DAO.Recordset, DBCarga As DAO.Database
+        DBCarga = ConectarBD(MiRuta)
+        wsEmp = DBCarga.OpenRecordset("FEmpres")
+        ' An empty local FEmpres selects the "dbo_" table prefix. Every later check on MNube,
+        ' including the two table copy routines and the date format, depends on this test.
+        If wsEmp.EOF Then MNube = "dbo_" Else MNube = ""
+        wsEmp.Close() : DBCarga.Close()
+    End Sub
+
+    Public Sub ExpandeGrids(MiForm As Form, MiGrid As DataGridView, MiControl As ToolStripDropDownButton)
+        ' An empty Tag means collapsed. The Tag then keeps the width to restore, and the else
+        ' branch puts that width back and clears the Tag.
+        If MiControl.Tag = "" Then
+            MiControl.Tag = CStr(MiForm.Width)
+            MiControl.Image = My.Resources.BPrimero
+            ' Half of the outer width minus client width. For example, a form 816 wide with an 800
+            ' client area gives 8.
+            Dim BordeAProp As Integer = (MiForm.Width - MiForm.ClientRectangle.Width) / 2
+            Dim AnchoGrid As Long = MiGrid.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) + IIf(MiGrid.RowHeadersVisible, MiGrid.RowHeadersWidth, 0)
+
+            ' The vertical scrollbar is found among the grid's child controls, and its width is
+            ' added only while it is visible.
+            For Each ctr As Control In MiGrid.Controls
+                If ctr.[GetType]() Is GetType(VScrollBar) Then
+                    Dim scroll As VScrollBar = CType(ctr, VScrollBar)
+                    If scroll.Visible Then AnchoGrid += SystemInformation.VerticalScrollBarWidth
+                End If
+            Next
+
+            If Not IsNothing(MiForm.MdiParent) Then
+                ' Saved so the collapse branch can restore the main window's width.
+                AnchoPrincipal = Principal.Width
+                If Principal.WindowState = FormWindowState.Maximized Then
+                    If MiForm.Left + AnchoGrid + BordeAProp * 2 > Screen.PrimaryScreen.Bounds.Width Then
+                        MiForm.Width = Principal.Width - MiForm.Left - BordeAProp * 2 - 4
+                    Else
+                        MiForm.Width = AnchoGrid + BordeAProp * 2
+                    End If
+                Else
+                    If Principal.Left + AnchoGrid + BordeAProp * 2 > Screen.PrimaryScreen.Bounds.Width Then
+                        Principal.Width = Screen.PrimaryScreen.Bounds.Width - Principal.Left + BordeAProp
+                        MiForm.Width = Principal.Width - MiForm.Left - MiForm.Width + MiForm.ClientRectangle.Width - BordeAProp / 2
+                    Else
+                        MiForm.Width = AnchoGrid + BordeAProp * 2
+                        Principal.Width = MiForm.Left + MiForm.Width + BordeAProp * 2 + 4
+                    End If
+                End If
+            Else
+                If MiForm.Left + AnchoGrid + BordeAProp * 2 > Screen.PrimaryScreen.Bounds.Width Then
+                    MiForm.Width = Screen.PrimaryScreen.Bounds.Width - MiForm.Left + BordeAProp
+                Else
+                    MiForm.Width = AnchoGrid + BordeAProp * 2
+                End If
+            End If
+        Else
+            If Not IsNothing(MiForm.MdiParent) Then
+                If Principal.WindowState = FormWindowState.Maximized Then
+                    MiForm.Width = MiControl.Tag
+                Else
+                    MiForm.Width = MiControl.Tag
+                    Principal.Width = AnchoPrincipal
+                End If
+            Else
+                MiForm.Width = MiControl.Tag
+            End If
+
+            MiControl.Tag = ""
+            MiControl.Image = My.Resources.BÚltimo
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Server queries take "yyyy-MM-dd" and Access takes month-first "MM/dd/yyyy". Any value CDate
+    ''' cannot convert returns "".
+    ''' </summary>
+    Public Function AFechaServer(MiFecha As Object) As String
+        Try
+            If MNube = "dbo_" Then
+                AFechaServer = Format(CDate(MiFecha), "yyyy-MM-dd")
+            Else
+                AFechaServer = Format(CDate(MiFecha), "MM/dd/yyyy")
+            End If
+        Catch
+            AFechaServer = ""
+        End Try
+    End Function
+
+    Public Sub ActualizoTablasAccess()
+        If MNube = "" Then Exit Sub
+        Dim DBDefault As DAO.Database
+        DBDefault = ConectarBD(MiRuta)
+        ' Each table is emptied before it is refilled, so the local copy holds only the server
+        ' rows. Select * requires matching column layouts.
+        DBDefault.Execute("Delete * from CCuenta")
+        DBDefault.Execute("Insert into CCuenta Select * from " + MNube + "CCuenta")
+        DBDefault.Execute("Delete * from FImppag")
+        DBDefault.Execute("Insert into FImppag Select * from " + MNube + "FImppag")
+        DBDefault.Execute("Delete * from FSucurs")
+        DBDefault.Execute("Insert into FSucurs Select * from " + MNube + "FSucurs")
+        DBDefault.Execute("Delete * from VCobra")
+        DBDefault.Execute("Insert into VCobra Select * from " + MNube + "VCobra")
+        DBDefault.Execute("Delete * from VCuenta")
+        DBDefault.Execute("Insert into VCuenta Select * from " + MNube + "VCuenta")
+        DBDefault.Execute("Delete * from VMonedas")
+        DBDefault.Execute("Insert into VMonedas Select * from " + MNube + "VMonedas")
+        DBDefault.Execute("Delete * from VPVtas")
+        DBDefault.Execute("Insert into VPVtas Select * from " + MNube + "VPVtas")
+        DBDefault.Execute("Delete * from VVende")
+        DBDefault.Execute("Insert into VVende Select * from " + MNube + "VVende")
+        DBDefault.Close()
+    End Sub
+
+    Public Sub BackupDatosNube(RutaBase As String)
+        If MNube = "" Then Exit Sub
+        Dim DBDefault As DAO.Database
+        DBDefault = ConectarBD(RutaBase)
+        ' SELECT INTO creates each bak_ table, so the call raises an error if that table already
+        ' exists in RutaBase.
+        DBDefault.Execute("Select * into bak_Aduana from dbo_Aduana")
+        DBDefault.Execute("Select * into bak_CCuenta from dbo_CCuenta")
+        DBDefault.Execute("Select * into bak_FImppag from dbo_FImppag")
+        DBDefault.Execute("Select * into bak_FSucurs from dbo_FSucurs")
+        DBDefault.Execute("Select * into bak_VCobra from dbo_VCobra")
+        DBDefault.Execute("Select * into bak_VCuenta from dbo_VCuenta")
+        DBDefault.Execute("Select * into bak_VGrupos from dbo_VGrupos")
+        DBDefault.Execute("Select * into bak_VMonedas from dbo_VMonedas")
+        DBDefault.Execute("Select * into bak_VPVtas from dbo_VPVtas")
+        DBDefault.Execute("Select * into bak_VVende from dbo_VVende")
+        DBDefault.Execute("Select * into bak_ZPC from dbo_ZPC")
+        DBDefault.Execute("Select * into bak_CCompras from dbo_CCompras")
+        DBDefault.Execute("Select * into bak_CCuit from dbo_CCuit")
+        DBDefault.Execute("Select * into bak_CDetall from dbo_CDetall")
+        DBDefault.Execute("Select * into bak_CPagos from dbo_CPagos")
+        DBDefault.Execute("Select * into bak_CPercIIBB from dbo_CPercIIBB")
+        DBDefault.Execute("Select * into bak_CValore from dbo_CValore")
+        DBDefault.Execute("Select * into bak_CValore2 from dbo_CValore2")
+        DBDefault.Execute("Select * into bak_FEmpres from dbo_FEmpres")
+        DBDefault.Execute("Select * into bak_FExtractos from dbo_FExtractos")
+        DBDefault.Execute("Select * into bak_FIngegr from dbo_FIngegr")
+        DBDefault.Execute("Select * into bak_FPendientes from dbo_FPendientes")
+        DBDefault.Execute("Select * into bak_SLegajos from dbo_SLegajos")
+        DBDefault.Execute("Select * into bak_SNovedades from dbo_SNovedades")
+        DBDefault.Execute("Select * into bak_SStock from dbo_SStock")
+        DBDefault.Execute("Select * into bak_VCobros from dbo_VCobros")
+        DBDefault.Execute("Select * into bak_VCodigo from dbo_VCodigo")
+        DBDefault.Execute("Select * into bak_VCuit from dbo_VCuit")
+        DBDefault.Execute("Select * into bak_VDetall from dbo_VDetall")
+        DBDefault.Execute("Select * into bak_VLista from dbo_VLista")
+        DBDefault.Execute("Select * into bak_VMasiva from dbo_VMasiva")
+        DBDefault.Execute("Select * into bak_VMasivaDet from dbo_VMasivaDet")
+        DBDefault.Execute("Select * into bak_VPresup from dbo_VPresup")
+        DBDefault.Execute("Select * into bak_VPresupDet from dbo_VPresupDet")
+        DBDefault.Execute("Select * into bak_VRetIIBB from dbo_VRetIIBB")
+        DBDefault.Execute("Select * into bak_VValore from dbo_VValore")
+        DBDefault.Execute("Select * into bak_VVentas from dbo_VVentas")
+        DBDefault.Execute("Select * into bak_ZPermisos from dbo_ZPermisos")
+        DBDefault.Execute("Select * into bak_ZUsuarios from dbo_ZUsuarios")
+        DBDefault.Close()
+    End Sub
+
+    Public Sub MueveForms(MiForm As Form, Tipo As Byte)
+        If IsNothing(FName) Then Exit Sub
+        Dim IndiceM As Integer = Array.IndexOf(FName, MiForm.Name)
+
+        If MiForm.CanFocus = False Then
+            If MiForm.Name <> "" Then
+                If IndiceM = -1 Then
+                    ' Takes the first free slot. If FName has no Nothing entry, IndexOf gives -1
+                    ' and the assignment fails.
+                    IndiceM = Array.IndexOf(FName, Nothing)
+                    FName(IndiceM) = MiForm.Name
+                End If
+                ' The position is recorded only while the stored one, plus the form's size, still
+                ' fits on the primary screen.
+                If FPos(IndiceM).X >= 0 And FPos(IndiceM).X + MiForm.Width < Screen.PrimaryScreen.Bounds.Width Then FPos(IndiceM).X = MiForm.Location.X
+                If FPos(IndiceM).Y >= 0 And FPos(IndiceM).Y + MiForm.Height < Screen.PrimaryScreen.Bounds.Height Then FPos(IndiceM).Y = MiForm.Location.Y
+            End If
+        End If
+
+        If MiForm.CanFocus = True And MiForm.WindowState = FormWindowState.Normal And MMoviendo = False Then
+
+            ' A resize cursor means the form is being resized, not dragged, so the other forms
+            ' stay where they are.
+            If Cursor.Current <> Cursors.SizeNS And Cursor.Current <> Cursors.SizeWE And Cursor.Current <> Cursors.SizeNESW And Cursor.Current <> Cursors.SizeNWSE Then
+                ' Tipo 1 moves the group unless Ctrl is held; Tipo 0 moves it only while Ctrl is
+                ' held.
+                If (Tipo = 1 And Not My.Computer.Keyboard.CtrlKeyDown) Or (Tipo = 0 And My.Computer.Keyboard.CtrlKeyDown) Then
+                    If Not IsNothing(MiForm.Owner) Then
+                        ' While set, nested calls skip the whole move block, so moving the owner
+                        ' and its other owned forms does not cascade.
+                        MMoviendo = True
+                        Dim IndiceP As Integer = Array.IndexOf(FName, MiForm.Owner.Name)
+
+                        ' Moves the owner by the same distance this form moved since its last
+                        ' stored position. For example, stored X 100 and current Left 130 shift
+                        ' the owner's X by +30.
+                        FPos(IndiceP) = New Point(FPos(IndiceP).X + MiForm.Left - FPos(IndiceM).X, FPos(IndiceP).Y + MiForm.Top - FPos(IndiceM).Y)
+                        Dim BordeAProp As Integer = (MiForm.Owner.Width - MiForm.Owner.ClientRectangle.Width) / 2
+                        ' Clamps the owner to the primary screen. Only X may go left, and only by
+                        ' its border width, so the border can hide off-screen; Y stays between 0
+                        ' and the screen height.
+                        MiForm.Owner.Location = New Point(IIf(FPos(IndiceP).X < -BordeAProp, -BordeAProp, IIf(FPos(IndiceP).X + MiForm.Owner.Width - BordeAProp > Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Width - MiForm.Owner.Width + BordeAProp, FPos(IndiceP).X)), IIf(FPos(IndiceP).Y < 0, 0, IIf(FPos(IndiceP).Y + MiForm.Owner.Height > Screen.PrimaryScreen.Bounds.Height, Screen.PrimaryScreen.Bounds.Height - MiForm.Owner.Height, FPos(IndiceP).Y)))
+
+                        For i As Integer = 0 To MiForm.Owner.OwnedForms.Length - 1
+                            If MiForm.Owner.OwnedForms(i).Name <> MiForm.Name Then
+                                Dim IndiceF As Integer = Array.IndexOf(FName, MiForm.Owner.OwnedForms(i).Name)
+                                FPos(IndiceF) = New Point(FPos(IndiceF).X + MiForm.Location.X - FPos(IndiceM).X, FPos(IndiceF).Y + MiForm.Location.Y - FPos(IndiceM).Y)
+                                BordeAProp = (MiForm.Owner.OwnedForms(i).Width - MiForm.Owner.OwnedForms(i).ClientRectangle.Width) / 2
+                                MiForm.Owner.OwnedForms(i).Location = New Point(IIf(FPos(IndiceF).X < -BordeAProp, -BordeAProp, IIf(FPos(IndiceF).X + MiForm.Owner.OwnedForms(i).Width - BordeAProp > Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Width - MiForm.Owner.OwnedForms(i).Width + BordeAProp, FPos(IndiceF).X)), IIf(FPos(IndiceF).Y < 0, 0, IIf(FPos(IndiceF).Y + MiForm.Owner.OwnedForms(i).Height > Screen.PrimaryScreen.Bounds.Height, Screen.PrimaryScreen.Bounds.Height - MiForm.Owner.OwnedForms(i).Height, FPos(IndiceF).Y)))
+                            End If
+                        Next
+                        MMoviendo = False
+                    Else
+                        For i As Integer = 0 To MiForm.OwnedForms.Length - 1
+                            MiForm.OwnedForms(i).Location = New Point(MiForm.OwnedForms(i).Location.X + MiForm.Location.X - FPos(IndiceM).X, MiForm.OwnedForms(i).Location.Y + MiForm.Location.Y - FPos(IndiceM).Y)
+                        Next
+                    End If
+                End If
+            End If
+            ' Stored after the moves, so the next call measures its offset from this position.
+            FPos(IndiceM) = MiForm.Location
+
+        End If
+
+    End Sub
+
+    Public Sub CartelLoading(MiPic As PictureBox, MiDgv As DataGridView)
+        MiPic.Size = My.Resources.Loading.Size
+        ' The picture is doubled in the height term, so its bottom edge sits on the grid's middle.
+        ' For example, a grid at 50 that is 400 high with a 64-high picture gives Top 186 and
+        ' bottom 250.
+        MiPic.Location = New Point(MiDgv.Left + (MiDgv.Width - MiPic.Width) / 2, MiDgv.Top + (MiDgv.Height - (MiPic.Height * 2)) / 2)
+        MiPic.Image = My.Resources.Loading
+        MiPic.BackColor = MiDgv.BackgroundColor
+        MiPic.Visible = True
+    End Sub
+
+End Module

@@ -1,0 +1,50 @@
+Partial Class Inventario
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Tlb As ToolStrip
+    Public WithEvents _Tlb_Filtro As ToolStripButton
+    Public WithEvents _Tlb_Button6 As ToolStripSeparator
+    Public WithEvents _Tlb_Button10 As ToolStripSeparator
+    Friend WithEvents SSValores As Dotnetrix.Controls.TabControl
+    Public WithEvents _SSValores_TabPage0 As TabPage
+    Public WithEvents Lbcuenta As Label
+    Public WithEvents Lb1 As TextBox
+    Public WithEvents _SSValores_TabPage1 As TabPage
+    Public WithEvents Lb2_2 As TextBox
+    Public WithEvents Lb2_1 As TextBox
+    Public WithEvents Lb2_0 As TextBox
+    Public WithEvents Lbcuenta2 As Label
+    Friend WithEvents DbCuentas As ToolStripComboBox
+    Friend WithEvents DGV89 As DataGridView
+    Public WithEvents StB As StatusStrip
+    Public WithEvents _StB_Panel1 As ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As ToolStripStatusLabel
+    Friend WithEvents DGV90 As DataGridView
+    Friend WithEvents DGV88 As DataGridView
+    Friend WithEvents DGVResC As DataGridView
+    Friend WithEvents DGVResCfecha As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCmodulo As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCvalor As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCDetalle As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCobs As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCdebe As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResChaber As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCsaldo As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCSubdiario As DataGridViewTextBoxColumn
+    Friend WithEvents DGVResCOP As DataGridViewTextBoxColumn
+    Friend WithEvents _Tlb_Info As ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As ToolStripMenuItem
+    Public WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+End Class

@@ -1,0 +1,8 @@
+Namespace My
+
+    Partial Friend NotInheritable Class MySettings
+
+        Public Sub New()
+        End Sub
+    End Class
+End Namespace

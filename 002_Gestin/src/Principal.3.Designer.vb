@@ -1,0 +1,57 @@
+Partial Class Principal
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _StatusBar1_Panel2 As ToolStripStatusLabel
+    Public WithEvents _StatusBar1_Panel3 As ToolStripStatusLabel
+    Public WithEvents _StatusBar1_Panel4 As ToolStripStatusLabel
+    Public WithEvents StatusBar1_AE As StatusStrip
+    Friend WithEvents TsButtonNoBorrar As ToolStripButton
+    Public WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents TsmChRech As ToolStripMenuItem
+    Friend WithEvents TsmITCPagoACuentaIVA As ToolStripMenuItem
+    Public WithEvents PrintForm1 As Microsoft.VisualBasic.PowerPacks.Printing.PrintForm
+    Public WithEvents CtaSucursales As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Public WithEvents MSucursales As ToolStripMenuItem
+    Friend WithEvents MAcercaDe As ToolStripMenuItem
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TsmFondo As ToolStripDropDownButton
+    Friend WithEvents TsmClaro As ToolStripMenuItem
+    Friend WithEvents TsmOscuro As ToolStripMenuItem
+    Friend WithEvents TsmZoom As ToolStripDropDownButton
+    Friend WithEvents Tsm80 As ToolStripMenuItem
+    Friend WithEvents Tsm100 As ToolStripMenuItem
+    Friend WithEvents Tsm110 As ToolStripMenuItem
+    Friend WithEvents Tsm120 As ToolStripMenuItem
+    Public WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents TsmWindows As ToolStripMenuItem
+    Friend WithEvents Tsm130 As ToolStripMenuItem
+    Friend WithEvents Tls1 As ToolStripSeparator
+    Friend WithEvents TSBComprasCarga As ToolStripButton
+    Friend WithEvents TSBIvaC As ToolStripButton
+    Friend WithEvents TSBOP As ToolStripButton
+    Friend WithEvents TSBSubP As ToolStripButton
+    Friend WithEvents Tls2 As ToolStripSeparator
+    Friend WithEvents TlbPresupAltas As ToolStripButton
+    Friend WithEvents Tls3 As ToolStripSeparator
+    Friend WithEvents TSBVentasCarga As ToolStripButton
+    Friend WithEvents TSBIvaV As ToolStripButton
+    Friend WithEvents TSBOC As ToolStripButton
+    Friend WithEvents TSBSubC As ToolStripButton
+    Friend WithEvents Tls4 As ToolStripSeparator
+    Friend WithEvents TSBTransf As ToolStripButton
+    Friend WithEvents TSBAsientos As ToolStripButton
+    Friend WithEvents TSBPresup As ToolStripButton
+    Friend WithEvents Tls5 As ToolStripSeparator
+    Friend WithEvents Tls6 As ToolStripSeparator
+    Friend WithEvents ToolBar10 As ToolStrip
+    Friend WithEvents TSBRA As ToolStripButton
+    Friend WithEvents TSBInvStock As ToolStripButton
+    Friend WithEvents Tls11 As ToolStripSeparator
+    Friend WithEvents TSBRP As ToolStripButton
+    Friend WithEvents TSBCxP As ToolStripButton
+    Friend WithEvents TSBCronPagos As ToolStripButton
+    Friend WithEvents TSBResCompras As ToolStripButton
+    Friend WithEvents Tls12 As ToolStripSeparator
+    Friend WithEvents TlbPresupConsulta As ToolStripButton
+End Class

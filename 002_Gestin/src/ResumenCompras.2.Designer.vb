@@ -1,0 +1,57 @@
+Partial Class ResumenCompras
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents StB As System.Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_Button6 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_Button10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SSTab1 As Dotnetrix.Controls.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_1 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_0 As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents DGVP As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_2 As TextBox
+    Public WithEvents Lb1_3 As TextBox
+    Friend WithEvents DGVImputacion As DataGridViewTextBoxColumn
+    Friend WithEvents DGVNombreimp As DataGridViewTextBoxColumn
+    Friend WithEvents DGVSucursal As DataGridViewTextBoxColumn
+    Friend WithEvents DGVNombresuc As DataGridViewTextBoxColumn
+    Friend WithEvents DGVNeto As DataGridViewTextBoxColumn
+    Friend WithEvents DGVTotal As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPImputacion As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNombreimp As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNeto As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPTotal As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPSucursal As DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNombresuc As DataGridViewTextBoxColumn
+    Public WithEvents ToolTip1 As ToolTip
+    Friend WithEvents TabPage3 As TabPage
+    Public WithEvents Lb1_5 As TextBox
+    Public WithEvents Lb1_4 As TextBox
+    Friend WithEvents DGVComp As DataGridView
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents DGVPerc As DataGridView
+    Public WithEvents Lb1_9 As TextBox
+    Friend WithEvents _Tlb_Info As ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As ToolStripMenuItem
+    Public WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion3 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion4 As ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class SueldosNovedades
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DGV As DataGridView
+    Public WithEvents Check2 As CheckBox
+    Public WithEvents Combo3 As ComboBox
+    Public WithEvents _Option3_1 As RadioButton
+    Public WithEvents _Option3_0 As RadioButton
+    Public WithEvents _TxVac_0 As TextBox
+    Public WithEvents _TxVac_1 As TextBox
+    Public WithEvents Combo2 As ComboBox
+    Public WithEvents MaskBaja As MaskedTextBox
+    Public WithEvents MaskPreaviso As MaskedTextBox
+    Public WithEvents MaskTelegrama As MaskedTextBox
+    Public WithEvents Label15 As Label
+    Public WithEvents Label13 As Label
+    Public WithEvents _LbAño_1 As Label
+    Public WithEvents _LbAño_0 As Label
+    Public WithEvents Label11 As Label
+    Public WithEvents Label10 As Label
+    Public WithEvents Label18 As Label
+    Public WithEvents Label16 As Label
+    Public WithEvents Label14 As Label
+    Friend WithEvents DGVN As DataGridView
+    Public WithEvents Combo4 As ComboBox
+    Public WithEvents TxDomicilio As TextBox
+    Public WithEvents TxSueldo As TextBox
+    Public WithEvents TxCategoria As TextBox
+    Public WithEvents Frame3 As Panel
+    Public WithEvents TxLT As TextBox
+    Public WithEvents _Option2_0 As RadioButton
+    Public WithEvents _Option2_1 As RadioButton
+    Public WithEvents Combo1 As ComboBox
+    Public WithEvents Frame2 As Panel
+    Public WithEvents TextOS As TextBox
+    Public WithEvents _Option1_1 As RadioButton
+    Public WithEvents _Option1_0 As RadioButton
+    Public WithEvents _Option1_2 As RadioButton
+    Public WithEvents TextNombre As TextBox
+    Public WithEvents MaskFecha As MaskedTextBox
+    Public WithEvents MaskCuit As MaskedTextBox
+    Public WithEvents MaskNacimiento As MaskedTextBox
+    Public WithEvents Label17 As Label
+    Public WithEvents Label12 As Label
+    Public WithEvents Label9 As Label
+    Public WithEvents Label8 As Label
+    Public WithEvents Label6 As Label
+    Public WithEvents Label5 As Label
+    Public WithEvents Label4 As Label
+    Public WithEvents Label3 As Label
+    Public WithEvents Label2 As Label
+    Public WithEvents Label1 As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class TareasAsientos
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_A As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_M As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_B As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Button4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_Filtro As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Button10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Public WithEvents Frame1 As System.Windows.Forms.Panel
+    Public WithEvents CommandAnterior As System.Windows.Forms.Button
+    Public WithEvents CommandSiguiente As System.Windows.Forms.Button
+    Public WithEvents CommandUltimo As System.Windows.Forms.Button
+    Public WithEvents CommandPrimero As System.Windows.Forms.Button
+    Public WithEvents LbDif As Windows.Forms.TextBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents LbAsiento As System.Windows.Forms.Label
+    Friend WithEvents _Tlb_Info As Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion3 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion4 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion5 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopiarTSM As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CortarTSM As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarTSM As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents EliminarFilaTSM As Windows.Forms.ToolStripMenuItem
+    Public WithEvents CmCuadrar As System.Windows.Forms.Button
+    Public WithEvents StB As Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TsbExpande As Windows.Forms.ToolStripDropDownButton
+    Public WithEvents ToolStripSeparator2 As Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,379 @@
+Imports DAO
+
+Partial Friend Class TareasAsientos
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Toolbar handler for the info buttons. The action is chosen by the clicked item's position in
+    ''' its owner's item list, so reordering the toolbar items changes which branch runs.
+    ''' </summary>
+    Private Sub Tlb_Info(sender As Object, e As EventArgs) Handles _Tlb_Info0.Click, _Tlb_Info1.Click
+        Dim tsb As ToolStripItem
+        Dim Opcion As Integer
+
+        Cursor.Current = Cursors.WaitCursor
+        tsb = CType(sender, ToolStripItem)
+        Opcion = tsb.Owner.Items.IndexOf(tsb)
+        Select Case Opcion
+            Case 0
+                Dim Db As Database = Declaraciones.ConectarBD(MiRuta)
+                ' The account is looked up by the first two characters of the current line's
+                ' DGVCuenta value, with single quotes doubled for the SQL literal. The name is
+                ' padded with spaces and cut to 50 or 100 characters so the code and name part has
+                ' a fixed width before tipo. Each of the first three fields is built in the text
+                ' format used by one target view's DbCuentas.
+                Dim Rs As Recordset = Db.OpenRecordset("Select codigo+'- '+left(nombre+'                                                                                                    ',50)+tipo, codigo+'- '+left(nombre+'                                                                                                                                                                                                        ',100)+tipo+cstr(ME), codigo+'- '+left(nombre+'                                                                                                                                                                                                        ',100)+tipo, tipo from FImppag where codigo='" & Replace(Microsoft.VisualBasic.Left(DGV.Item("DGVCuenta", DGV.CurrentRow.Index).Value, 2), "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
+
+                ' Field 3 is tipo. 0 and 1 open Caja, 3, 4, 7 and 8 open Conciliación, and 5, 6
+                ' and 9 open Inventario. Any other value opens nothing.
+                Select Case Rs.Fields.Item(3).Value
+                    Case 0, 1
+                        MuestraForm(Caja)
+                        Caja.DbCuentas.Text = Rs.Fields.Item(0).Value
+                        EsperaCarga(Caja)
+                        Ubicarse(Caja.DGVResC.Columns("DGVResCModulo").Index, -1, True, Caja.DGVResC, DGV.Item("DGVRegistro", DGV.CurrentRow.Index).Value, 0, "", 0, "", 0, "")
+                        Caja.DGVResC.Focus()
+                        Caja.BringToFront()
+
+                    Case 3, 4, 7, 8
+                        MuestraForm(Conciliación)
+                        Conciliación.DbCuentas.Text = Rs.Fields.Item(1).Value
+                        Conciliación.ChTodos.Checked = ChTodos.Checked
+                        EsperaCarga(Conciliación)
+                        Ubicarse(Conciliación.DGVResC.Columns("DGVResCModulo").Index, -1, True, Conciliación.DGVResC, DGV.Item("DGVRegistro", DGV.CurrentRow.Index).Value, Conciliación.DGVResC.Columns("DGVCDebe").Index, DGV.Item("DGVDebe", DGV.CurrentRow.Index).FormattedValue, Conciliación.DGVResC.Columns("DGVCHaber").Index, DGV.Item("DGVHaber", DGV.CurrentRow.Index).FormattedValue, 0, "")
+                        Conciliación.DGVResC.Focus()
+                        Conciliación.BringToFront()
+                    Case 5, 6, 9
+                        MuestraForm(Inventario)
+                        Inventario.DbCuentas.Text = Rs.Fields.Item(2).Value
+                        Inventario.ChTodos.Checked = ChTodos.Checked
+                        Inventario.SSValores.SelectedIndex = 1
+
+                        ' The line is first searched for in the module column, then in the OP
+                        ' column if that fails. Both searches match the register and the DGVValor
+                        ' text.
+                        If Ubicarse(Inventario.DGVResC.Columns("DGVResCmodulo").Index, -1, True, Inventario.DGVResC, DGV.Item("DGVRegistro", DGV.CurrentRow.Index).Value, Inventario.DGVResC.Columns("DGVResCvalor").Index, DGV.Item("DGVValor", DGV.CurrentRow.Index).Value.ToString, 0, "", 0, "") = False Then
+                            Ubicarse(Inventario.DGVResC.Columns("DGVResCOP").Index, -1, True, Inventario.DGVResC, DGV.Item("DGVRegistro", DGV.CurrentRow.Index).Value, Inventario.DGVResC.Columns("DGVResCvalor").Index, DGV.Item("DGVValor", DGV.CurrentRow.Index).Value.ToString, 0, "", 0, "")
+                        End If
+                        Inventario.DGVResC.Focus()
+                        Inventario.BringToFront()
+                End Select
+                ' The recordset and database are only opened and closed in option 0.
+                Rs.Close()
+                Db.Close()
+            Case 1
+        End Select
+    End Sub
+    Sub GetData()
+        Dim filaCer As Integer, ColumnaCer As Integer, Filaact As Integer, Columnaact As Integer
+        Cursor.Current = Cursors.WaitCursor
+        ' The scroll position and current cell are saved before the reload and restored after it.
+        ' If the grid has no current or first displayed cell, all saved indices stay 0.
+        If Not DGV.CurrentCell Is Nothing And Not DGV.FirstDisplayedCell Is Nothing Then
+            filaCer = DGV.FirstDisplayedCell.ColumnIndex
+            ColumnaCer = DGV.FirstDisplayedCell.RowIndex
+
+            Columnaact = DGV.CurrentCell.ColumnIndex
+            Filaact = DGV.CurrentCell.RowIndex
+        End If
+
+        ' "1=1" lets the filter's Resultado be appended as it is. An empty filter loads every row
+        ' of the user's Asientos table.
+        LlenaDGV(StrConexion, "Select * from " & UID & "Asientos where 1=1 " & MiFiltroN.Resultado(), DGV, False)
+        ' The total boxes are realigned after each reload, because they follow the positions of
+        ' the Debe and Haber columns.
+        AjustaTx()
+        ' DGV.Item takes the column first. Restoring fails silently when the reloaded grid no
+        ' longer has the saved row or column.
+        Try
+            DGV.FirstDisplayedCell = DGV.Item(filaCer, ColumnaCer)
+            DGV.CurrentCell = DGV.Item(Columnaact, Filaact)
+        Catch
+        End Try
+        TotalizaColumnas()
+        StB.Items.Item(2).Text = "Total: " & DGV.RowCount & " registros"
+    End Sub
+    ''' <summary>
+    ''' Sets which cells of the grid can be edited for the line type in DGVTipo. It only acts while
+    ''' Cancela is visible. A null type falls into Case Else.
+    ''' </summary>
+    Private Sub PreparaGrid(ByVal Fila As Integer)
+        If Cancela.Visible = True Then
+            Select Case NulltoNada(DGV.Item("DGVTipo", Fila).Value)
+                Case "Debe"
+                    CmValores.Enabled = False
+                    ' In Modifica mode, a Debe line whose DGVOp is filled is locked. The whole
+                    ' grid becomes read-only and row deletion is off.
+                    If LbTipoAsiento.Text = "Modifica" And DGV.Item("DGVOp", Fila).Value.ToString <> "" Then
+                        Label7.Visible = True
+                        Label7.Text = "Imposible modificar este valor. Se encuentra utilizado en " + DGV.Item("DGVOp", Fila).Value + "."
+                        DGV.ReadOnly = True
+                        DGV.AllowUserToDeleteRows = False
+                    Else
+                        Label7.Visible = False
+                        DGV.ReadOnly = False
+                        DGV.AllowUserToDeleteRows = True
+                        DGV.Columns("DGVDebe").ReadOnly = False
+                        DGV.Columns("DGVHaber").ReadOnly = True
+                        DGV.Columns("DGVVto").ReadOnly = False
+                        DGV.Columns("DGVPlaza").ReadOnly = False
+                        DGV.Columns("DGVTitular").ReadOnly = False
+                        DGV.Columns("DGVEndosante").ReadOnly = False
+                        DGV.Columns("DGVEndosable").ReadOnly = False
+                        DGV.Columns("DGVBanco").ReadOnly = True
+                        DGV.Columns("DGVGarante").ReadOnly = True
+                        DGV.Columns("DGVTC").ReadOnly = True
+                    End If
+                ' Haber88 lines follow the same DGVOp lock. When unlocked, only Haber, Vto and
+                ' Garante are editable among the listed columns.
+                Case "Haber88"
+                    If LbTipoAsiento.Text = "Modifica" And DGV.Item("DGVOp", Fila).Value.ToString <> "" Then
+                        Label7.Visible = True
+                        Label7.Text = "Imposible modificar este valor. Se encuentra utilizado en " + DGV.Item("DGVOp", Fila).Value + "."
+                        DGV.ReadOnly = True
+                        DGV.AllowUserToDeleteRows = False
+                    Else
+                        Label7.Visible = False
+                        DGV.ReadOnly = False
+                        DGV.AllowUserToDeleteRows = True
+                        CmValores.Enabled = False
+                        DGV.Columns("DGVDebe").ReadOnly = True
+                        DGV.Columns("DGVHaber").ReadOnly = False
+                        DGV.Columns("DGVVto").ReadOnly = False
+                        DGV.Columns("DGVPlaza").ReadOnly = True
+                        DGV.Columns("DGVTitular").ReadOnly = True
+                        DGV.Columns("DGVEndosante").ReadOnly = True
+                        DGV.Columns("DGVEndosable").ReadOnly = True
+                        DGV.Columns("DGVBanco").ReadOnly = True
+                        DGV.Columns("DGVGarante").ReadOnly = False
+                        DGV.Columns("DGVTC").ReadOnly = True
+                    End If
+                ' Haber89 lines have no DGVOp lock. Haber, Vto and Banco are editable.
+                Case "Haber89"
+                    Label7.Visible = False
+                    DGV.ReadOnly = False
+                    DGV.AllowUserToDeleteRows = True
+                    CmValores.Enabled = False
+                    DGV.Columns("DGVDebe").ReadOnly = True
+                    DGV.Columns("DGVHaber").ReadOnly = False
+                    DGV.Columns("DGVVto").ReadOnly = False
+                    DGV.Columns("DGVPlaza").ReadOnly = True
+                    DGV.Columns("DGVTitular").ReadOnly = True
+                    DGV.Columns("DGVEndosante").ReadOnly = True
+                    DGV.Columns("DGVEndosable").ReadOnly = True
+                    DGV.Columns("DGVBanco").ReadOnly = False
+                    DGV.Columns("DGVGarante").ReadOnly = True
+                    DGV.Columns("DGVTC").ReadOnly = True
+                ' Plain Haber lines can never be edited here. CmValores is enabled so the line can
+                ' be changed through the values list.
+                Case "Haber"
+                    Label7.Visible = True
+                    Label7.Text = "Imposible editar manualmente esta línea. Elimine el asiento o ingrese nuevamente a la lista de valores para poder efectuar modificaciones."
+                    CmValores.Enabled = True
+                    DGV.ReadOnly = True
+                    DGV.AllowUserToDeleteRows = False
+                Case "NormalME"
+                    Label7.Visible = False
+                    DGV.ReadOnly = False
+                    DGV.AllowUserToDeleteRows = True
+                    DGV.Columns("DGVDebe").ReadOnly = False
+                    DGV.Columns("DGVHaber").ReadOnly = False
+                    DGV.Columns("DGVVto").ReadOnly = True
+                    DGV.Columns("DGVPlaza").ReadOnly = True
+                    DGV.Columns("DGVTitular").ReadOnly = True
+                    DGV.Columns("DGVEndosante").ReadOnly = True
+                    DGV.Columns("DGVEndosable").ReadOnly = True
+                    DGV.Columns("DGVBanco").ReadOnly = True
+                    DGV.Columns("DGVGarante").ReadOnly = True
+                    ' CmValores is only available while the line has no account.
+                    If NulltoNada(DGV.Item("DGVCuenta", Fila).Value) = "" Then
+                        CmValores.Enabled = True
+                    Else
+                        CmValores.Enabled = False
+                    End If
+                    DGV.Columns("DGVTC").ReadOnly = False
+                Case Else
+                    Label7.Visible = False
+                    DGV.ReadOnly = False
+                    DGV.AllowUserToDeleteRows = True
+                    DGV.Columns("DGVDebe").ReadOnly = False
+                    DGV.Columns("DGVHaber").ReadOnly = False
+                    DGV.Columns("DGVVto").ReadOnly = True
+                    DGV.Columns("DGVPlaza").ReadOnly = True
+                    DGV.Columns("DGVTitular").ReadOnly = True
+                    DGV.Columns("DGVEndosante").ReadOnly = True
+                    DGV.Columns("DGVEndosable").ReadOnly = True
+                    DGV.Columns("DGVBanco").ReadOnly = True
+                    DGV.Columns("DGVGarante").ReadOnly = True
+                    If NulltoNada(DGV.Item("DGVCuenta", Fila).Value) = "" Then
+                        CmValores.Enabled = True
+                    Else
+                        CmValores.Enabled = False
+                    End If
+                    DGV.Columns("DGVTC").ReadOnly = True
+                    ' Accounts starting with "10" get a fixed detail text, and their detail and
+                    ' value columns are locked. Only this branch sets DGVDetalle and DGVValor
+                    ' read-only state; other line types keep whatever state was last set.
+                    If Microsoft.VisualBasic.Left(NulltoNada(DGV.Item("DGVCuenta", Fila).Value), 2) = "10" Then
+                        DGV.Item("DGVDetalle", Fila).Value = "Contrapartida automática"
+                        DGV.Columns("DGVDetalle").ReadOnly = True
+                        DGV.Columns("DGVValor").ReadOnly = True
+                    Else
+                        DGV.Columns("DGVDetalle").ReadOnly = False
+                        DGV.Columns("DGVValor").ReadOnly = False
+                    End If
+            End Select
+        End If
+    End Sub
+    ''' <summary>
+    ''' Totals are formatted as "Fixed" (two decimals), and the difference is taken from those
+    ''' rounded texts. For example, Debe 100.004 and Haber 100 both show "100.00", so the difference
+    ''' is 0 and CmCuadrar is disabled.
+    ''' </summary>
+    Private Sub TotalizaColumnas()
+        LbDebe.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns("DGVDebe").Index), "Fixed")
+        LbHaber.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns("DGVHaber").Index), "Fixed")
+        LbDif.Text = Format(CDbl(LbDebe.Text) - CDbl(LbHaber.Text), "Fixed")
+        If CDbl(LbDif.Text) = 0 Then
+            CmCuadrar.Enabled = False
+        Else
+            CmCuadrar.Enabled = True
+        End If
+    End Sub
+    ''' <summary>
+    ''' Replaces the whole user Asientos table with the grid contents. It deletes every row, then
+    ''' adds one record per grid row. Columns map to fields by DataPropertyName, so each column's
+    ''' DataPropertyName must name a field of the table.
+    ''' </summary>
+    Private Sub LlenaMdb()
+        Dim Fila As Integer, Columna As Integer
+        Dim Db As Database = ConectarBD(MiRuta)
+
+        Db.Execute("Delete from " & UID & "Asientos", RecordsetOptionEnum.dbSeeChanges)
+        Dim Rs As Recordset = Db.OpenRecordset("Select * from " & UID & "Asientos", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+        ' The last grid row is never written.
+        While Fila < DGV.Rows.Count - 1
+            Columna = 0
+            Rs.AddNew()
+            While Columna < DGV.ColumnCount
+                Rs.Fields(DGV.Columns.Item(Columna).DataPropertyName).Value = DGV.Item(Columna, Fila).Value
+                Columna += 1
+            End While
+            Fila += 1
+            Rs.Update(, False)
+        End While
+        Rs.Close()
+        Db.Close()
+
+    End Sub
+    Private Sub CopiarTSM_Click(sender As Object, e As EventArgs) Handles CopiarTSM.Click
+        CopiaCeldasDGV(Me.ActiveControl)
+    End Sub
+    ''' <summary>
+    ''' The cells are copied before they are cleared, so the cut data is on the clipboard.
+    ''' </summary>
+    Private Sub CortarTSM_Click(sender As Object, e As EventArgs) Handles CortarTSM.Click
+        CopiaCeldasDGV(Me.ActiveControl)
+        BorraCeldasDGV(Me.ActiveControl)
+    End Sub
+    Private Sub PegarTSM_Click(sender As Object, e As EventArgs) Handles PegarTSM.Click
+        PegaExcelaDGV(Me.ActiveControl)
+    End Sub
+
+    Private Sub TsbExpande_Click(sender As Object, e As EventArgs) Handles TsbExpande.Click
+        ExpandeGrids(Me, DGV, TsbExpande)
+    End Sub
+    Private Sub CmCuadrar_Click(sender As Object, e As EventArgs) Handles CmCuadrar.Click
+        DGV.Focus()
+        ' The difference with the current line's own amounts removed gives the balance of all
+        ' other lines. For example, totals of Debe 500 and Haber 300 give a difference of 200. If
+        ' the current line has Haber 50, cuadra is 200 - 0 + 50 = 250. Setting Haber to 250 makes
+        ' both totals 500. A zero or negative result goes to Debe.
+        Dim cuadra As Double = Nulo(LbDif.Text, 0) - Nulo(DGV.Item("DGVDebe", DGV.CurrentRow.Index).Value, 0) + Nulo(DGV.Item("DGVHaber", DGV.CurrentRow.Index).Value, 0)
+        If cuadra > 0 Then
+            DGV.Item("DGVHaber", DGV.CurrentRow.Index).Value = cuadra
+            DGV.Item("DGVDebe", DGV.CurrentRow.Index).Value = DBNull.Value
+        Else
+            DGV.Item("DGVDebe", DGV.CurrentRow.Index).Value = -cuadra
+            DGV.Item("DGVHaber", DGV.CurrentRow.Index).Value = DBNull.Value
+        End If
+        TotalizaColumnas()
+    End Sub
+    ''' <summary>
+    ''' ChTodos and ChTodosAct exclude each other. Checking one while the other is checked unchecks
+    ''' the other with ControlOption False. The nested event then skips this check and runs Procesa
+    ''' once with the final state. The outer call exits.
+    ''' </summary>
+    Private Sub ChTodos_CheckedChanged(sender As Object, e As EventArgs) Handles ChTodos.CheckedChanged, ChTodosAct.CheckedChanged
+        ' Nothing runs while the form cannot take focus.
+        If Me.CanFocus = True Then
+            If ControlOption = True Then
+                If sender.name = "ChTodos" Then
+                    If ChTodos.Checked = True And ChTodosAct.Checked = True Then
+                        ControlOption = False
+                        ChTodosAct.Checked = False
+                        Exit Sub
+                    End If
+                Else
+                    If ChTodosAct.Checked = True And ChTodos.Checked = True Then
+                        ControlOption = False
+                        ChTodos.Checked = False
+                        Exit Sub
+                    End If
+                End If
+            End If
+            ControlOption = True
+            Procesa()
+            HabilitaControles()
+            ' With either option checked, the single-entry header fields and totals are hidden,
+            ' and the Dia and Registro columns are shown instead.
+            If ChTodos.Checked = True Or ChTodosAct.Checked = True Then
+                MaskRg.Visible = False
+                Maskdia.Visible = False
+                Lblcontroli.Visible = False
+                LbDiaSemana.Visible = False
+                Frame1.Visible = False
+                Label2.Visible = False
+                Label5.Visible = False
+                LbAsiento.Visible = False
+                LbDebe.Visible = False
+                LbHaber.Visible = False
+                DGV.Columns("DGVDia").Visible = True
+                DGV.Columns("DGVRegistro").Visible = True
+            Else
+                MaskRg.Visible = True
+                Maskdia.Visible = True
+                Lblcontroli.Visible = True
+                LbDiaSemana.Visible = True
+                Frame1.Visible = True
+                Label2.Visible = True
+                Label5.Visible = True
+                LbAsiento.Visible = True
+                LbDebe.Visible = True
+                LbHaber.Visible = True
+                DGV.Columns("DGVDia").Visible = False
+                DGV.Columns("DGVRegistro").Visible = False
+            End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' Puts the Debe and Haber total boxes under their grid columns. The difference box sits under
+    ''' Haber, with its label just to the left.
+    ''' </summary>
+    Private Sub AjustaTx()
+
+        UbicaTx(DGV, "DGVHaber", LbHaber)
+        UbicaTx(DGV, "DGVDebe", LbDebe)
+        LbDif.Width = LbHaber.Width
+        LbDif.Left = LbHaber.Left
+        Label4.Left = LbDif.Left - Label4.Width
+    End Sub
+    Private Sub EliminarFilaTSM_Click(sender As Object, e As EventArgs) Handles EliminarFilaTSM.Click
+        ' The active control must be a DataGridView. Deletion goes through DGV_KeyDown as a
+        ' simulated Delete key, so it follows the same path as the keyboard. The selection mode
+        ' stays FullRowSelect afterwards.
+        Dim y As DataGridView = Me.ActiveControl
+        y.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        DGV_KeyDown(y, New KeyEventArgs(Keys.Delete))
+    End Sub
+End Class

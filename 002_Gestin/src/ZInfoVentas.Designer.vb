@@ -1,0 +1,65 @@
+Partial Class ZInfoVentas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SSResumen As Dotnetrix.Controls.TabControl
+    Public WithEvents _SSResumen_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents _SSResumen_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents _SSResumen_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents LbMoneda As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents _SSResumen_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents CommandAnticipos As System.Windows.Forms.Button
+    Public WithEvents _SSResumen_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents Info As System.Windows.Forms.Button
+    Friend WithEvents DGVR2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVR1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVIva As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVC2 As System.Windows.Forms.DataGridView
+    Public WithEvents Command2 As System.Windows.Forms.Button
+    Public WithEvents CmEstadística As System.Windows.Forms.Button
+    Friend WithEvents DGVPagos As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVP2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVP2Dia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVP2Tipocompr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVP2Numero As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVP2Pagos As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVP2CUIT As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVP2Proveedor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVPr2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVPr1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVPr2Cantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Codigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Nombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Importe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2IvaPorc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Neto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2IvaMonto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Montototal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPr2Fecha As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90modulo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90dia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv90vto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90valor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90detalle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90plaza As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90endosante As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90titular As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV90endosable As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class ZIvaventas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_A As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_M As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Anula As System.Windows.Forms.ToolStripButton
+    Public WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_SendFact As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Public WithEvents StB As System.Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _Tlb_B As System.Windows.Forms.ToolStripButton
+    Public WithEvents Lb1_4 As System.Windows.Forms.TextBox
+    Public WithEvents _Tlb_AfipFact As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _Tlb_Info As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopiarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CortarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EliminarFilaTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TsbExpande As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PicLoading As System.Windows.Forms.PictureBox
+    Public WithEvents Lb1_6 As System.Windows.Forms.TextBox
+    Friend WithEvents _Tlb_Filtro As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents CbImp As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbSuc As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbVen As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbPV As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbMon As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents _Tlb_Herramientas As System.Windows.Forms.ToolStripDropDownButton
+End Class

@@ -1,0 +1,53 @@
+Partial Class ZListas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents StB As System.Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents SSTab1 As Dotnetrix.Controls.TabControl
+    Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Friend WithEvents DGVL As System.Windows.Forms.DataGridView
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents DGVG As System.Windows.Forms.DataGridView
+    Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents DGVA As System.Windows.Forms.DataGridView
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents _Tlb_A As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_M As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_B As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Button4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_Filtro As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Button8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_ListaR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _Tlb_Lista As System.Windows.Forms.ToolStripButton
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_Selecciona As System.Windows.Forms.ToolStripButton
+    Public WithEvents LbNavega As System.Windows.Forms.Label
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents DGVA2 As System.Windows.Forms.DataGridView
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DGVLCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVLNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVLFormula As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVLUsa As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DGVGCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVGNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class ZResumenVentas
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_Button6 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_Button10 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents StB As System.Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents SSTab1 As Dotnetrix.Controls.TabControl
+    Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents Lb1_1 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_0 As System.Windows.Forms.TextBox
+    Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents Lb1_5 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_4 As System.Windows.Forms.TextBox
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents Option7_1 As System.Windows.Forms.RadioButton
+    Public WithEvents Option7_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Option1 As System.Windows.Forms.RadioButton
+    Public WithEvents Option3 As System.Windows.Forms.RadioButton
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents Check1 As System.Windows.Forms.CheckBox
+    Public WithEvents CbGru As System.Windows.Forms.ComboBox
+    Friend WithEvents DGVP As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_7 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_6 As System.Windows.Forms.TextBox
+    Friend WithEvents DGVA As System.Windows.Forms.DataGridView
+    Friend WithEvents DGVPImputacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNombreimp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNeto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPTotal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPSucursal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPNombresuc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents DGVComp As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_9 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_8 As System.Windows.Forms.TextBox
+    Friend WithEvents DGVPerc As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_10 As System.Windows.Forms.TextBox
+    Friend WithEvents DGVPercOP As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPercDia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPercProveedor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPercSucursal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVPercTotal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents TabPage1 As TabPage
+    Public WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents _Tlb_Info As ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As ToolStripMenuItem
+    Public WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class ZVentascarga
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SSTab1 As Dotnetrix.Controls.TabControl
+    Friend WithEvents DGV As DataGridView
+    Public WithEvents Label23 As Label
+    Public WithEvents Label6 As Label
+    Public WithEvents Label31 As Label
+    Public WithEvents Label3 As Label
+    Public WithEvents Label4 As Label
+    Public WithEvents Label2 As Label
+    Public WithEvents Label32 As Label
+    Public WithEvents LabelTotal As TextBox
+    Public WithEvents LbTotalIva As TextBox
+    Public WithEvents LbTotalDetalle As TextBox
+    Public WithEvents List1 As ListBox
+    Public WithEvents Label34 As Label
+    Public WithEvents Command4 As Button
+    Public WithEvents Button1 As Button
+    Public WithEvents Label29 As Label
+    Public WithEvents TextGcPerc As TextBox
+    Public WithEvents BtPercIB As Button
+    Public WithEvents LbPercIB As Label
+    Public WithEvents LbCiclo As Label
+    Public WithEvents RegistraE As Button
+    Public WithEvents Framevtos As GroupBox
+    Public WithEvents Command2 As Button
+    Public WithEvents MaskLapso As MaskedTextBox
+    Public WithEvents MaskGracia As MaskedTextBox
+    Public WithEvents MaskCuotas As MaskedTextBox
+    Public WithEvents Label16 As Label
+    Public WithEvents MaskVto As MaskedTextBox
+    Public WithEvents Label21 As Label
+    Public WithEvents Label13 As Label
+    Public WithEvents Label14 As Label
+    Public WithEvents Label15 As Label
+    Public WithEvents CbDepósito As ComboBox
+    Public WithEvents Label35 As Label
+    Friend WithEvents FrameDesc As Panel
+    Public WithEvents Label36 As Label
+    Friend WithEvents ChDesc As CheckBox
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents CopiarTSM As ToolStripMenuItem
+    Friend WithEvents CortarTSM As ToolStripMenuItem
+    Friend WithEvents PegarTSM As ToolStripMenuItem
+    Friend WithEvents EliminarFilaTSM As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Public WithEvents Label18 As Label
+    Public WithEvents TxTotal As TextBox
+    Public WithEvents TextOtrosPerc As TextBox
+    Public WithEvents Label37 As Label
+    Public WithEvents CmPxUSS As Button
+    Public WithEvents Button8 As Button
+    Public WithEvents Button2 As Button
+    Friend WithEvents DGVCantidad As DataGridViewTextBoxColumn
+    Friend WithEvents DGVLista As DataGridViewButtonColumn
+End Class

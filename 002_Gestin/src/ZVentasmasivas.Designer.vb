@@ -1,0 +1,1028 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ZVentasmasivas
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(Disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    Public WithEvents Lb1_0 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_1 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_2 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_3 As System.Windows.Forms.TextBox
+    Public WithEvents Lb1_4 As System.Windows.Forms.TextBox
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Lb1_0 = New System.Windows.Forms.TextBox()
+        Me.Lb1_1 = New System.Windows.Forms.TextBox()
+        Me.Lb1_2 = New System.Windows.Forms.TextBox()
+        Me.Lb1_3 = New System.Windows.Forms.TextBox()
+        Me.Lb1_4 = New System.Windows.Forms.TextBox()
+        Me.Command1 = New System.Windows.Forms.Button()
+        Me.Tlb = New System.Windows.Forms.ToolStrip()
+        Me._Tlb_A = New System.Windows.Forms.ToolStripButton()
+        Me._Tlb_M = New System.Windows.Forms.ToolStripButton()
+        Me._Tlb_B = New System.Windows.Forms.ToolStripButton()
+        Me._Tlb_Button4 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Info = New System.Windows.Forms.ToolStripSplitButton()
+        Me._Tlb_Info0 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Info1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Filtro = New System.Windows.Forms.ToolStripSplitButton()
+        Me.CbImp = New System.Windows.Forms.ToolStripComboBox()
+        Me.CbSuc = New System.Windows.Forms.ToolStripComboBox()
+        Me.CbVen = New System.Windows.Forms.ToolStripComboBox()
+        Me.CbPV = New System.Windows.Forms.ToolStripComboBox()
+        Me.CbMon = New System.Windows.Forms.ToolStripComboBox()
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me._Tlb_Busqueda = New System.Windows.Forms.ToolStripSplitButton()
+        Me._Tlb_Busqueda0 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Busqueda1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Busqueda2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Button10 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Impresion = New System.Windows.Forms.ToolStripSplitButton()
+        Me._Tlb_Impresion0 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Impresion1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Impresion2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Impresion3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Impresion4 = New System.Windows.Forms.ToolStripMenuItem()
+        Me._Tlb_Impresion5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.Tlb_AjustaValores = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me._Tlb_Emite = New System.Windows.Forms.ToolStripButton()
+        Me._Tlb_Borra = New System.Windows.Forms.ToolStripButton()
+        Me.StB = New System.Windows.Forms.StatusStrip()
+        Me._StB_Panel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me._StB_Panel3 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me._StB_Panel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TsbExpande = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.DGV = New System.Windows.Forms.DataGridView()
+        Me.DGVCuit = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVProveedor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVTipoCompr = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVNumero = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVImputacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVSucursal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVVende = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVNeto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVIvaRI = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVIvaPerc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVIBPerc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVGcPerc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVOtrosPerc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVBruto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVCuotas = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVGracia = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVLapso = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVMoneda = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGVCiclo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.CopiarTSM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CortarTSM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PegarTSM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.EliminarFilaTSM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Lb1_5 = New System.Windows.Forms.TextBox()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Lb1_6 = New System.Windows.Forms.TextBox()
+        Me._Tlb_C = New System.Windows.Forms.ToolStripButton()
+        Me.Tlb.SuspendLayout()
+        Me.StB.SuspendLayout()
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ContextMenuStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Lb1_0
+        '
+        Me.Lb1_0.AcceptsReturn = True
+        Me.Lb1_0.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_0.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_0.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_0.Location = New System.Drawing.Point(313, 402)
+        Me.Lb1_0.MaxLength = 0
+        Me.Lb1_0.Name = "Lb1_0"
+        Me.Lb1_0.ReadOnly = True
+        Me.Lb1_0.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_0.TabIndex = 8
+        Me.Lb1_0.TabStop = False
+        Me.Lb1_0.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Lb1_1
+        '
+        Me.Lb1_1.AcceptsReturn = True
+        Me.Lb1_1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_1.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_1.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_1.Location = New System.Drawing.Point(375, 402)
+        Me.Lb1_1.MaxLength = 0
+        Me.Lb1_1.Name = "Lb1_1"
+        Me.Lb1_1.ReadOnly = True
+        Me.Lb1_1.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_1.TabIndex = 7
+        Me.Lb1_1.TabStop = False
+        Me.Lb1_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Lb1_2
+        '
+        Me.Lb1_2.AcceptsReturn = True
+        Me.Lb1_2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_2.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_2.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_2.Location = New System.Drawing.Point(437, 402)
+        Me.Lb1_2.MaxLength = 0
+        Me.Lb1_2.Name = "Lb1_2"
+        Me.Lb1_2.ReadOnly = True
+        Me.Lb1_2.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_2.TabIndex = 6
+        Me.Lb1_2.TabStop = False
+        Me.Lb1_2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Lb1_3
+        '
+        Me.Lb1_3.AcceptsReturn = True
+        Me.Lb1_3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_3.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_3.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_3.Location = New System.Drawing.Point(499, 402)
+        Me.Lb1_3.MaxLength = 0
+        Me.Lb1_3.Name = "Lb1_3"
+        Me.Lb1_3.ReadOnly = True
+        Me.Lb1_3.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_3.TabIndex = 5
+        Me.Lb1_3.TabStop = False
+        Me.Lb1_3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Lb1_4
+        '
+        Me.Lb1_4.AcceptsReturn = True
+        Me.Lb1_4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_4.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_4.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_4.Location = New System.Drawing.Point(561, 402)
+        Me.Lb1_4.MaxLength = 0
+        Me.Lb1_4.Name = "Lb1_4"
+        Me.Lb1_4.ReadOnly = True
+        Me.Lb1_4.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_4.TabIndex = 4
+        Me.Lb1_4.TabStop = False
+        Me.Lb1_4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Command1
+        '
+        Me.Command1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Command1.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Command1.Location = New System.Drawing.Point(120, 252)
+        Me.Command1.Name = "Command1"
+        Me.Command1.Size = New System.Drawing.Size(29, 17)
+        Me.Command1.TabIndex = 1
+        Me.Command1.TabStop = False
+        Me.Command1.Text = "Command1"
+        Me.Command1.UseVisualStyleBackColor = False
+        '
+        'Tlb
+        '
+        Me.Tlb.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.Tlb.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._Tlb_A, Me._Tlb_C, Me._Tlb_M, Me._Tlb_B, Me._Tlb_Button4, Me._Tlb_Info, Me.ToolStripSeparator2, Me._Tlb_Filtro, Me.ToolStripButton1, Me._Tlb_Busqueda, Me._Tlb_Button10, Me._Tlb_Impresion, Me.ToolStripSeparator3, Me.Tlb_AjustaValores, Me.ToolStripSeparator1, Me._Tlb_Emite, Me._Tlb_Borra})
+        Me.Tlb.Location = New System.Drawing.Point(0, 0)
+        Me.Tlb.Name = "Tlb"
+        Me.Tlb.Size = New System.Drawing.Size(757, 25)
+        Me.Tlb.TabIndex = 15
+        '
+        '_Tlb_A
+        '
+        Me._Tlb_A.AutoSize = False
+        Me._Tlb_A.Image = My.Resources.Resources.Add
+        Me._Tlb_A.Name = "_Tlb_A"
+        Me._Tlb_A.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_A.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me._Tlb_A.ToolTipText = "Incorpora un registro"
+        '
+        '_Tlb_M
+        '
+        Me._Tlb_M.AutoSize = False
+        Me._Tlb_M.Image = My.Resources.Resources.Modificar
+        Me._Tlb_M.Name = "_Tlb_M"
+        Me._Tlb_M.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_M.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me._Tlb_M.ToolTipText = "Modifica un registro"
+        '
+        '_Tlb_B
+        '
+        Me._Tlb_B.AutoSize = False
+        Me._Tlb_B.Image = My.Resources.Resources.Eliminar
+        Me._Tlb_B.Name = "_Tlb_B"
+        Me._Tlb_B.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_B.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me._Tlb_B.ToolTipText = "Elimina un registro"
+        '
+        '_Tlb_Button4
+        '
+        Me._Tlb_Button4.AutoSize = False
+        Me._Tlb_Button4.Name = "_Tlb_Button4"
+        Me._Tlb_Button4.Size = New System.Drawing.Size(6, 25)
+        '
+        '_Tlb_Info
+        '
+        Me._Tlb_Info.AutoSize = False
+        Me._Tlb_Info.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Info.DropDownButtonWidth = 13
+        Me._Tlb_Info.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._Tlb_Info0, Me._Tlb_Info1})
+        Me._Tlb_Info.Image = My.Resources.Resources.Info
+        Me._Tlb_Info.Name = "_Tlb_Info"
+        Me._Tlb_Info.Size = New System.Drawing.Size(34, 22)
+        Me._Tlb_Info.Text = "ToolStripSplitButton1"
+        Me._Tlb_Info.ToolTipText = "Información del movimiento seleccionado"
+        '
+        '_Tlb_Info0
+        '
+        Me._Tlb_Info0.Image = My.Resources.Resources.Info
+        Me._Tlb_Info0.Name = "_Tlb_Info0"
+        Me._Tlb_Info0.Size = New System.Drawing.Size(226, 22)
+        Me._Tlb_Info0.Text = "Información del movimiento"
+        Me._Tlb_Info0.ToolTipText = "Información del movimiento seleccionado"
+        '
+        '_Tlb_Info1
+        '
+        Me._Tlb_Info1.Enabled = False
+        Me._Tlb_Info1.Image = My.Resources.Resources.Info2
+        Me._Tlb_Info1.Name = "_Tlb_Info1"
+        Me._Tlb_Info1.Size = New System.Drawing.Size(226, 22)
+        Me._Tlb_Info1.Text = "Otra información vinculada"
+        Me._Tlb_Info1.ToolTipText = "Información complementaria del movimiento seleccionado"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.AutoSize = False
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        '_Tlb_Filtro
+        '
+        Me._Tlb_Filtro.AutoSize = False
+        Me._Tlb_Filtro.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Filtro.DropDownButtonWidth = 13
+        Me._Tlb_Filtro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CbImp, Me.CbSuc, Me.CbVen, Me.CbPV, Me.CbMon})
+        Me._Tlb_Filtro.Image = My.Resources.Resources.Filtrar
+        Me._Tlb_Filtro.Name = "_Tlb_Filtro"
+        Me._Tlb_Filtro.Size = New System.Drawing.Size(34, 22)
+        Me._Tlb_Filtro.ToolTipText = "Filtro de datos"
+        '
+        'CbImp
+        '
+        Me.CbImp.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.CbImp.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CbImp.AutoSize = False
+        Me.CbImp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CbImp.DropDownWidth = 200
+        Me.CbImp.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CbImp.Name = "CbImp"
+        Me.CbImp.Size = New System.Drawing.Size(185, 20)
+        '
+        'CbSuc
+        '
+        Me.CbSuc.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.CbSuc.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CbSuc.AutoSize = False
+        Me.CbSuc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CbSuc.DropDownWidth = 200
+        Me.CbSuc.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CbSuc.Name = "CbSuc"
+        Me.CbSuc.Size = New System.Drawing.Size(185, 20)
+        '
+        'CbVen
+        '
+        Me.CbVen.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.CbVen.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CbVen.AutoSize = False
+        Me.CbVen.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CbVen.DropDownWidth = 200
+        Me.CbVen.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CbVen.Name = "CbVen"
+        Me.CbVen.Size = New System.Drawing.Size(185, 20)
+        '
+        'CbPV
+        '
+        Me.CbPV.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.CbPV.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CbPV.AutoSize = False
+        Me.CbPV.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CbPV.DropDownWidth = 200
+        Me.CbPV.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CbPV.Name = "CbPV"
+        Me.CbPV.Size = New System.Drawing.Size(185, 20)
+        '
+        'CbMon
+        '
+        Me.CbMon.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.CbMon.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.CbMon.AutoSize = False
+        Me.CbMon.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CbMon.DropDownWidth = 220
+        Me.CbMon.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CbMon.Name = "CbMon"
+        Me.CbMon.Size = New System.Drawing.Size(185, 20)
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.AutoSize = False
+        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton1.Enabled = False
+        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Size = New System.Drawing.Size(6, 22)
+        '
+        '_Tlb_Busqueda
+        '
+        Me._Tlb_Busqueda.AutoSize = False
+        Me._Tlb_Busqueda.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Busqueda.DropDownButtonWidth = 13
+        Me._Tlb_Busqueda.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._Tlb_Busqueda0, Me._Tlb_Busqueda1, Me.ToolStripMenuItem4, Me._Tlb_Busqueda2})
+        Me._Tlb_Busqueda.Image = My.Resources.Resources.Buscar
+        Me._Tlb_Busqueda.Name = "_Tlb_Busqueda"
+        Me._Tlb_Busqueda.Size = New System.Drawing.Size(34, 22)
+        Me._Tlb_Busqueda.ToolTipText = "Búsqueda de registros (Ctrl+F)"
+        '
+        '_Tlb_Busqueda0
+        '
+        Me._Tlb_Busqueda0.Image = My.Resources.Resources.Buscar
+        Me._Tlb_Busqueda0.Name = "_Tlb_Busqueda0"
+        Me._Tlb_Busqueda0.Size = New System.Drawing.Size(203, 22)
+        Me._Tlb_Busqueda0.Text = "Búsqueda de datos"
+        Me._Tlb_Busqueda0.ToolTipText = "Búsqueda de registros (Ctrl+F)"
+        '
+        '_Tlb_Busqueda1
+        '
+        Me._Tlb_Busqueda1.Enabled = False
+        Me._Tlb_Busqueda1.Image = My.Resources.Resources.Buscar2
+        Me._Tlb_Busqueda1.Name = "_Tlb_Busqueda1"
+        Me._Tlb_Busqueda1.Size = New System.Drawing.Size(203, 22)
+        Me._Tlb_Busqueda1.Text = "Repetir última búsqueda"
+        Me._Tlb_Busqueda1.ToolTipText = "Repite la última búsqueda (Ctrl+G)"
+        '
+        'ToolStripMenuItem4
+        '
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(200, 6)
+        Me.ToolStripMenuItem4.Visible = False
+        '
+        '_Tlb_Busqueda2
+        '
+        Me._Tlb_Busqueda2.Enabled = False
+        Me._Tlb_Busqueda2.Name = "_Tlb_Busqueda2"
+        Me._Tlb_Busqueda2.Size = New System.Drawing.Size(203, 22)
+        Me._Tlb_Busqueda2.Text = "Busqueda activa"
+        Me._Tlb_Busqueda2.Visible = False
+        '
+        '_Tlb_Button10
+        '
+        Me._Tlb_Button10.AutoSize = False
+        Me._Tlb_Button10.Name = "_Tlb_Button10"
+        Me._Tlb_Button10.Size = New System.Drawing.Size(6, 25)
+        '
+        '_Tlb_Impresion
+        '
+        Me._Tlb_Impresion.AutoSize = False
+        Me._Tlb_Impresion.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Impresion.DropDownButtonWidth = 13
+        Me._Tlb_Impresion.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._Tlb_Impresion0, Me._Tlb_Impresion1, Me._Tlb_Impresion2, Me.ToolStripMenuItem2, Me._Tlb_Impresion3, Me.ToolStripMenuItem3, Me._Tlb_Impresion4, Me._Tlb_Impresion5})
+        Me._Tlb_Impresion.Image = My.Resources.Resources.Vista_previa
+        Me._Tlb_Impresion.Name = "_Tlb_Impresion"
+        Me._Tlb_Impresion.Size = New System.Drawing.Size(34, 22)
+        Me._Tlb_Impresion.ToolTipText = "Vista previa del reporte"
+        '
+        '_Tlb_Impresion0
+        '
+        Me._Tlb_Impresion0.Image = My.Resources.Resources.Vista_previa
+        Me._Tlb_Impresion0.Name = "_Tlb_Impresion0"
+        Me._Tlb_Impresion0.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion0.Text = "Reporte a vista preliminar"
+        Me._Tlb_Impresion0.ToolTipText = "Vista previa del reporte"
+        '
+        '_Tlb_Impresion1
+        '
+        Me._Tlb_Impresion1.Image = My.Resources.Resources.Imprimir
+        Me._Tlb_Impresion1.Name = "_Tlb_Impresion1"
+        Me._Tlb_Impresion1.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion1.Text = "Reporte a impresora"
+        Me._Tlb_Impresion1.ToolTipText = "Impresión directa en impresora predeterminada"
+        '
+        '_Tlb_Impresion2
+        '
+        Me._Tlb_Impresion2.Image = My.Resources.Resources.Acrobat
+        Me._Tlb_Impresion2.Name = "_Tlb_Impresion2"
+        Me._Tlb_Impresion2.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion2.Text = "Reporte a escritorio (PDF)"
+        Me._Tlb_Impresion2.ToolTipText = "Exporta el reporte al escritorio (formato PDF)"
+        '
+        'ToolStripMenuItem2
+        '
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(205, 6)
+        '
+        '_Tlb_Impresion3
+        '
+        Me._Tlb_Impresion3.Image = My.Resources.Resources.Excel
+        Me._Tlb_Impresion3.Name = "_Tlb_Impresion3"
+        Me._Tlb_Impresion3.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion3.Text = "Grilla a Excel"
+        Me._Tlb_Impresion3.ToolTipText = "Exporta la grilla al portapapeles (formato Excel)"
+        '
+        'ToolStripMenuItem3
+        '
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(205, 6)
+        '
+        '_Tlb_Impresion4
+        '
+        Me._Tlb_Impresion4.Image = My.Resources.Resources.Camera
+        Me._Tlb_Impresion4.Name = "_Tlb_Impresion4"
+        Me._Tlb_Impresion4.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion4.Text = "Pantalla a portapapeles"
+        Me._Tlb_Impresion4.ToolTipText = "Copia la pantalla en el portapapeles"
+        '
+        '_Tlb_Impresion5
+        '
+        Me._Tlb_Impresion5.Image = My.Resources.Resources.Edita_Factura
+        Me._Tlb_Impresion5.Name = "_Tlb_Impresion5"
+        Me._Tlb_Impresion5.Size = New System.Drawing.Size(208, 22)
+        Me._Tlb_Impresion5.Text = "Pantalla a impresora"
+        Me._Tlb_Impresion5.ToolTipText = "Imprime la pantalla"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.AutoSize = False
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'Tlb_AjustaValores
+        '
+        Me.Tlb_AjustaValores.AutoSize = False
+        Me.Tlb_AjustaValores.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Tlb_AjustaValores.Image = My.Resources.Resources.Agregar
+        Me.Tlb_AjustaValores.Name = "Tlb_AjustaValores"
+        Me.Tlb_AjustaValores.Size = New System.Drawing.Size(23, 22)
+        Me.Tlb_AjustaValores.ToolTipText = "Actualiza los registros mostrados en función de un parámetro de ajuste."
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.AutoSize = False
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        '_Tlb_Emite
+        '
+        Me._Tlb_Emite.AutoSize = False
+        Me._Tlb_Emite.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Emite.Image = My.Resources.Resources.Acepta
+        Me._Tlb_Emite.Name = "_Tlb_Emite"
+        Me._Tlb_Emite.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_Emite.ToolTipText = "Procesa la emisión masiva"
+        '
+        '_Tlb_Borra
+        '
+        Me._Tlb_Borra.AutoSize = False
+        Me._Tlb_Borra.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me._Tlb_Borra.Image = My.Resources.Resources.Cancela
+        Me._Tlb_Borra.Name = "_Tlb_Borra"
+        Me._Tlb_Borra.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_Borra.ToolTipText = "Elimina la emisión masiva"
+        '
+        'StB
+        '
+        Me.StB.AutoSize = False
+        Me.StB.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StB.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._StB_Panel1, Me._StB_Panel3, Me._StB_Panel2, Me.TsbExpande})
+        Me.StB.Location = New System.Drawing.Point(0, 422)
+        Me.StB.Name = "StB"
+        Me.StB.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
+        Me.StB.ShowItemToolTips = True
+        Me.StB.Size = New System.Drawing.Size(757, 17)
+        Me.StB.TabIndex = 37
+        '
+        '_StB_Panel1
+        '
+        Me._StB_Panel1.AutoSize = False
+        Me._StB_Panel1.BorderSides = CType((((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Top) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Bottom), System.Windows.Forms.ToolStripStatusLabelBorderSides)
+        Me._StB_Panel1.BorderStyle = System.Windows.Forms.Border3DStyle.SunkenOuter
+        Me._StB_Panel1.Margin = New System.Windows.Forms.Padding(0)
+        Me._StB_Panel1.Name = "_StB_Panel1"
+        Me._StB_Panel1.Size = New System.Drawing.Size(558, 17)
+        Me._StB_Panel1.Spring = True
+        Me._StB_Panel1.Text = "Filtro: Todos los registros"
+        Me._StB_Panel1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        '_StB_Panel3
+        '
+        Me._StB_Panel3.BorderSides = CType((((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Top) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Bottom), System.Windows.Forms.ToolStripStatusLabelBorderSides)
+        Me._StB_Panel3.BorderStyle = System.Windows.Forms.Border3DStyle.SunkenOuter
+        Me._StB_Panel3.Margin = New System.Windows.Forms.Padding(0)
+        Me._StB_Panel3.Name = "_StB_Panel3"
+        Me._StB_Panel3.Size = New System.Drawing.Size(4, 17)
+        '
+        '_StB_Panel2
+        '
+        Me._StB_Panel2.BorderSides = CType((((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Top) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right) _
+            Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Bottom), System.Windows.Forms.ToolStripStatusLabelBorderSides)
+        Me._StB_Panel2.BorderStyle = System.Windows.Forms.Border3DStyle.SunkenOuter
+        Me._StB_Panel2.Margin = New System.Windows.Forms.Padding(0)
+        Me._StB_Panel2.Name = "_StB_Panel2"
+        Me._StB_Panel2.Size = New System.Drawing.Size(160, 17)
+        Me._StB_Panel2.Text = "Orden: Periodo - Plan (desdendente)"
+        '
+        'TsbExpande
+        '
+        Me.TsbExpande.AutoToolTip = False
+        Me.TsbExpande.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.TsbExpande.Image = My.Resources.Resources.BÚltimo
+        Me.TsbExpande.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.TsbExpande.Margin = New System.Windows.Forms.Padding(0, 1, 0, 0)
+        Me.TsbExpande.Name = "TsbExpande"
+        Me.TsbExpande.ShowDropDownArrow = False
+        Me.TsbExpande.Size = New System.Drawing.Size(20, 16)
+        Me.TsbExpande.Text = "ToolStripDropDownButton1"
+        Me.TsbExpande.ToolTipText = "Si el tamaño de pantalla lo permite, expande el formulario para mostrar todas la" & _
+            "s columnas de la grilla"
+        '
+        'DGV
+        '
+        Me.DGV.AllowUserToAddRows = False
+        Me.DGV.AllowUserToDeleteRows = False
+        Me.DGV.AllowUserToOrderColumns = True
+        Me.DGV.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.DGV.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.DGV.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGV.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.DGV.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleVertical
+        Me.DGV.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DGV.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.DGV.ColumnHeadersHeight = 19
+        Me.DGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DGV.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DGVCuit, Me.DGVProveedor, Me.DGVTipoCompr, Me.DGVNumero, Me.DGVImputacion, Me.DGVSucursal, Me.DGVVende, Me.DGVNeto, Me.DGVIvaRI, Me.DGVIvaPerc, Me.DGVIBPerc, Me.DGVGcPerc, Me.DGVOtrosPerc, Me.DGVBruto, Me.DGVCuotas, Me.DGVGracia, Me.DGVLapso, Me.DGVMoneda, Me.DGVCiclo})
+        Me.DGV.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.DGV.Location = New System.Drawing.Point(0, 28)
+        Me.DGV.Name = "DGV"
+        Me.DGV.ReadOnly = True
+        Me.DGV.RowHeadersVisible = False
+        Me.DGV.RowHeadersWidth = 25
+        Me.DGV.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DGV.RowTemplate.Height = 14
+        Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
+        Me.DGV.Size = New System.Drawing.Size(757, 374)
+        Me.DGV.StandardTab = True
+        Me.DGV.TabIndex = 38
+        '
+        'DGVCuit
+        '
+        Me.DGVCuit.DataPropertyName = "CUIT"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVCuit.DefaultCellStyle = DataGridViewCellStyle3
+        Me.DGVCuit.HeaderText = "C.U.I.T."
+        Me.DGVCuit.Name = "DGVCuit"
+        Me.DGVCuit.ReadOnly = True
+        Me.DGVCuit.Width = 67
+        '
+        'DGVProveedor
+        '
+        Me.DGVProveedor.DataPropertyName = "proveedor"
+        Me.DGVProveedor.HeaderText = "Nombre o razón social"
+        Me.DGVProveedor.Name = "DGVProveedor"
+        Me.DGVProveedor.ReadOnly = True
+        Me.DGVProveedor.Width = 152
+        '
+        'DGVTipoCompr
+        '
+        Me.DGVTipoCompr.DataPropertyName = "tipo_compr"
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVTipoCompr.DefaultCellStyle = DataGridViewCellStyle4
+        Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
+        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.ReadOnly = True
+        Me.DGVTipoCompr.Width = 21
+        '
+        'DGVNumero
+        '
+        Me.DGVNumero.DataPropertyName = "numero"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVNumero.DefaultCellStyle = DataGridViewCellStyle5
+        Me.DGVNumero.HeaderText = "P.Vta."
+        Me.DGVNumero.Name = "DGVNumero"
+        Me.DGVNumero.ReadOnly = True
+        Me.DGVNumero.Width = 37
+        '
+        'DGVImputacion
+        '
+        Me.DGVImputacion.DataPropertyName = "imputacion"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVImputacion.DefaultCellStyle = DataGridViewCellStyle6
+        Me.DGVImputacion.HeaderText = "iº (imputación)"
+        Me.DGVImputacion.Name = "DGVImputacion"
+        Me.DGVImputacion.ReadOnly = True
+        Me.DGVImputacion.Width = 17
+        '
+        'DGVSucursal
+        '
+        Me.DGVSucursal.DataPropertyName = "sucursal"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVSucursal.DefaultCellStyle = DataGridViewCellStyle7
+        Me.DGVSucursal.HeaderText = "sº (sucursal)"
+        Me.DGVSucursal.Name = "DGVSucursal"
+        Me.DGVSucursal.ReadOnly = True
+        Me.DGVSucursal.Width = 17
+        '
+        'DGVVende
+        '
+        Me.DGVVende.DataPropertyName = "vende"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVVende.DefaultCellStyle = DataGridViewCellStyle8
+        Me.DGVVende.HeaderText = "vº (vendedor)"
+        Me.DGVVende.Name = "DGVVende"
+        Me.DGVVende.ReadOnly = True
+        Me.DGVVende.Width = 17
+        '
+        'DGVNeto
+        '
+        Me.DGVNeto.DataPropertyName = "neto"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle9.Format = "F2"
+        Me.DGVNeto.DefaultCellStyle = DataGridViewCellStyle9
+        Me.DGVNeto.HeaderText = "Neto"
+        Me.DGVNeto.Name = "DGVNeto"
+        Me.DGVNeto.ReadOnly = True
+        Me.DGVNeto.Width = 58
+        '
+        'DGVIvaRI
+        '
+        Me.DGVIvaRI.DataPropertyName = "iva_ri"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle10.Format = "F2"
+        Me.DGVIvaRI.DefaultCellStyle = DataGridViewCellStyle10
+        Me.DGVIvaRI.HeaderText = "IVA"
+        Me.DGVIvaRI.Name = "DGVIvaRI"
+        Me.DGVIvaRI.ReadOnly = True
+        Me.DGVIvaRI.Width = 58
+        '
+        'DGVIvaPerc
+        '
+        Me.DGVIvaPerc.DataPropertyName = "iva_perc"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle11.Format = "F2"
+        Me.DGVIvaPerc.DefaultCellStyle = DataGridViewCellStyle11
+        Me.DGVIvaPerc.HeaderText = "Perc. IVA"
+        Me.DGVIvaPerc.Name = "DGVIvaPerc"
+        Me.DGVIvaPerc.ReadOnly = True
+        Me.DGVIvaPerc.Width = 58
+        '
+        'DGVIBPerc
+        '
+        Me.DGVIBPerc.DataPropertyName = "ib_perc"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle12.Format = "F2"
+        Me.DGVIBPerc.DefaultCellStyle = DataGridViewCellStyle12
+        Me.DGVIBPerc.HeaderText = "Perc. IIBB"
+        Me.DGVIBPerc.Name = "DGVIBPerc"
+        Me.DGVIBPerc.ReadOnly = True
+        Me.DGVIBPerc.Width = 58
+        '
+        'DGVGcPerc
+        '
+        Me.DGVGcPerc.DataPropertyName = "GCIA_PERC"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle13.Format = "F2"
+        Me.DGVGcPerc.DefaultCellStyle = DataGridViewCellStyle13
+        Me.DGVGcPerc.HeaderText = "Perc.Gcias."
+        Me.DGVGcPerc.Name = "DGVGcPerc"
+        Me.DGVGcPerc.ReadOnly = True
+        Me.DGVGcPerc.Width = 58
+        '
+        'DGVOtrosPerc
+        '
+        Me.DGVOtrosPerc.DataPropertyName = "OTROS_PERC"
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle14.Format = "F2"
+        Me.DGVOtrosPerc.DefaultCellStyle = DataGridViewCellStyle14
+        Me.DGVOtrosPerc.HeaderText = "Perc.Otros"
+        Me.DGVOtrosPerc.Name = "DGVOtrosPerc"
+        Me.DGVOtrosPerc.ReadOnly = True
+        Me.DGVOtrosPerc.Width = 58
+        '
+        'DGVBruto
+        '
+        Me.DGVBruto.DataPropertyName = "bruto"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle15.Format = "F2"
+        Me.DGVBruto.DefaultCellStyle = DataGridViewCellStyle15
+        Me.DGVBruto.HeaderText = "Total"
+        Me.DGVBruto.Name = "DGVBruto"
+        Me.DGVBruto.ReadOnly = True
+        Me.DGVBruto.Width = 58
+        '
+        'DGVCuotas
+        '
+        Me.DGVCuotas.DataPropertyName = "cuotas"
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVCuotas.DefaultCellStyle = DataGridViewCellStyle16
+        Me.DGVCuotas.HeaderText = "cº (cantidad de cuotas)"
+        Me.DGVCuotas.Name = "DGVCuotas"
+        Me.DGVCuotas.ReadOnly = True
+        Me.DGVCuotas.Width = 17
+        '
+        'DGVGracia
+        '
+        Me.DGVGracia.DataPropertyName = "gracia"
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVGracia.DefaultCellStyle = DataGridViewCellStyle17
+        Me.DGVGracia.HeaderText = "gº (días de gracia)"
+        Me.DGVGracia.Name = "DGVGracia"
+        Me.DGVGracia.ReadOnly = True
+        Me.DGVGracia.Width = 21
+        '
+        'DGVLapso
+        '
+        Me.DGVLapso.DataPropertyName = "lapso"
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVLapso.DefaultCellStyle = DataGridViewCellStyle18
+        Me.DGVLapso.HeaderText = "lº (lapso en días entre cuotas)"
+        Me.DGVLapso.Name = "DGVLapso"
+        Me.DGVLapso.ReadOnly = True
+        Me.DGVLapso.Width = 17
+        '
+        'DGVMoneda
+        '
+        Me.DGVMoneda.DataPropertyName = "moneda"
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVMoneda.DefaultCellStyle = DataGridViewCellStyle19
+        Me.DGVMoneda.HeaderText = "mº (moneda)"
+        Me.DGVMoneda.Name = "DGVMoneda"
+        Me.DGVMoneda.ReadOnly = True
+        Me.DGVMoneda.Width = 17
+        '
+        'DGVCiclo
+        '
+        Me.DGVCiclo.DataPropertyName = "Ciclo"
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DGVCiclo.DefaultCellStyle = DataGridViewCellStyle20
+        Me.DGVCiclo.HeaderText = "oº (orden)"
+        Me.DGVCiclo.Name = "DGVCiclo"
+        Me.DGVCiclo.ReadOnly = True
+        Me.DGVCiclo.Width = 17
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopiarTSM, Me.CortarTSM, Me.PegarTSM, Me.ToolStripMenuItem1, Me.EliminarFilaTSM})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(137, 98)
+        '
+        'CopiarTSM
+        '
+        Me.CopiarTSM.Image = My.Resources.Resources.Copiar
+        Me.CopiarTSM.Name = "CopiarTSM"
+        Me.CopiarTSM.Size = New System.Drawing.Size(136, 22)
+        Me.CopiarTSM.Text = "Copiar"
+        '
+        'CortarTSM
+        '
+        Me.CortarTSM.Image = My.Resources.Resources.Cut
+        Me.CortarTSM.Name = "CortarTSM"
+        Me.CortarTSM.Size = New System.Drawing.Size(136, 22)
+        Me.CortarTSM.Text = "Cortar"
+        '
+        'PegarTSM
+        '
+        Me.PegarTSM.Image = My.Resources.Resources.Paste
+        Me.PegarTSM.Name = "PegarTSM"
+        Me.PegarTSM.Size = New System.Drawing.Size(136, 22)
+        Me.PegarTSM.Text = "Pegar"
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(133, 6)
+        '
+        'EliminarFilaTSM
+        '
+        Me.EliminarFilaTSM.Image = My.Resources.Resources.Row_
+        Me.EliminarFilaTSM.Name = "EliminarFilaTSM"
+        Me.EliminarFilaTSM.Size = New System.Drawing.Size(136, 22)
+        Me.EliminarFilaTSM.Text = "Eliminar fila"
+        '
+        'Lb1_5
+        '
+        Me.Lb1_5.AcceptsReturn = True
+        Me.Lb1_5.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_5.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_5.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_5.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_5.Location = New System.Drawing.Point(623, 402)
+        Me.Lb1_5.MaxLength = 0
+        Me.Lb1_5.Name = "Lb1_5"
+        Me.Lb1_5.ReadOnly = True
+        Me.Lb1_5.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_5.TabIndex = 39
+        Me.Lb1_5.TabStop = False
+        Me.Lb1_5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'ToolTip1
+        '
+        Me.ToolTip1.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
+        '
+        'Lb1_6
+        '
+        Me.Lb1_6.AcceptsReturn = True
+        Me.Lb1_6.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Lb1_6.BackColor = System.Drawing.SystemColors.Control
+        Me.Lb1_6.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Lb1_6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lb1_6.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lb1_6.Location = New System.Drawing.Point(685, 402)
+        Me.Lb1_6.MaxLength = 0
+        Me.Lb1_6.Name = "Lb1_6"
+        Me.Lb1_6.ReadOnly = True
+        Me.Lb1_6.Size = New System.Drawing.Size(63, 18)
+        Me.Lb1_6.TabIndex = 40
+        Me.Lb1_6.TabStop = False
+        Me.Lb1_6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        '_Tlb_C
+        '
+        Me._Tlb_C.AutoSize = False
+        Me._Tlb_C.Image = My.Resources.Resources.Copiar
+        Me._Tlb_C.Name = "_Tlb_C"
+        Me._Tlb_C.Size = New System.Drawing.Size(23, 22)
+        Me._Tlb_C.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me._Tlb_C.ToolTipText = "Copia un registro"
+        '
+        'ZVentasmasivas
+        '
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelButton = Me.Command1
+        Me.ClientSize = New System.Drawing.Size(757, 439)
+        Me.Controls.Add(Me.Lb1_6)
+        Me.Controls.Add(Me.DGV)
+        Me.Controls.Add(Me.Lb1_5)
+        Me.Controls.Add(Me.StB)
+        Me.Controls.Add(Me.Tlb)
+        Me.Controls.Add(Me.Lb1_0)
+        Me.Controls.Add(Me.Lb1_1)
+        Me.Controls.Add(Me.Lb1_2)
+        Me.Controls.Add(Me.Lb1_3)
+        Me.Controls.Add(Me.Lb1_4)
+        Me.Controls.Add(Me.Command1)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.DoubleBuffered = True
+        Me.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.KeyPreview = True
+        Me.Location = New System.Drawing.Point(3, 19)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.MinimumSize = New System.Drawing.Size(765, 260)
+        Me.Name = "ZVentasmasivas"
+        Me.Opacity = 0.99R
+        Me.ShowInTaskbar = False
+        Me.Text = "Emisión automática de comprobantes"
+        Me.Tlb.ResumeLayout(False)
+        Me.Tlb.PerformLayout()
+        Me.StB.ResumeLayout(False)
+        Me.StB.PerformLayout()
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents Tlb As System.Windows.Forms.ToolStrip
+    Public WithEvents _Tlb_A As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_M As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_B As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_Button4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _Tlb_Button10 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Emite As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _Tlb_Borra As System.Windows.Forms.ToolStripButton
+    Public WithEvents StB As System.Windows.Forms.StatusStrip
+    Public WithEvents _StB_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents _StB_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Public WithEvents Lb1_5 As System.Windows.Forms.TextBox
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents _Tlb_Info As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Info0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Info1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Busqueda0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Busqueda1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Busqueda2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _Tlb_Impresion0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _Tlb_Impresion4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _Tlb_Impresion5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopiarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CortarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EliminarFilaTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TsbExpande As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents DGVCuit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVProveedor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVTipoCompr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVNumero As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVImputacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVSucursal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVVende As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVNeto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVIvaRI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVIvaPerc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVIBPerc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVGcPerc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVOtrosPerc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVBruto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVCuotas As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVGracia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVLapso As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVMoneda As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVCiclo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents Lb1_6 As System.Windows.Forms.TextBox
+    Friend WithEvents _Tlb_Filtro As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents CbImp As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbSuc As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbVen As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbPV As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CbMon As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Public WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tlb_AjustaValores As System.Windows.Forms.ToolStripButton
+    Public WithEvents _Tlb_C As System.Windows.Forms.ToolStripButton
+End Class
