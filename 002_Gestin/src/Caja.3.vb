@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Imports System.Resources
 Imports ICSharpCode.SharpZipLib
 Imports Dotnetrix.Controls
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Data.Common
 
 Partial Friend Class Caja

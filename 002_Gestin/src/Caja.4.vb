@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Partial Friend Class Caja
     Inherits System.Windows.Forms.Form
@@ -160,14 +160,14 @@ Partial Friend Class Caja
 
 #Region "BOTONES"
 
-    Private Sub Tlb_ButtonClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Tlb_Todas.Click, Tlb_Filtro.Click, Tlb_Info.ButtonClick, Tlb_Busqueda.ButtonClick, Tlb_Impresion.ButtonClick
+    Private Sub Tlb_ButtonClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _Tlb_Todas.Click, _Tlb_Filtro.Click, _Tlb_Info.ButtonClick, _Tlb_Busqueda.ButtonClick, _Tlb_Impresion.ButtonClick
         Cursor.Current = Cursors.WaitCursor
         Dim Btn As ToolStripItem = Sender
         If SSResumen.SelectedIndex = 0 Then DGVResC.Focus() Else If DGV.Enabled Then DGV.Focus()
         ' The action depends on the button's position in its toolstrip, so reordering items
         ' changes behaviour.
         Select Case Btn.Owner.Items.IndexOf(Btn)
-            Case 0 : Tlb_Info0.PerformClick()
+            Case 0 : _Tlb_Info0.PerformClick()
             Case 2
                 If SSResumen.SelectedIndex = 0 Then
                     If FiltradoN(DGVResC, StB.Items(0), 1, MiBusca, MiFiltroN) Then
@@ -183,9 +183,9 @@ Partial Friend Class Caja
                     End If
                 End If
             Case 3
-                If Tlb_Busqueda.Tag = "Repite" Then Tlb_Busqueda1.PerformClick() Else Tlb_Busqueda0.PerformClick()
-            Case 5 : Tlb_Impresion0.PerformClick()
-            Case 7
+                If _Tlb_Busqueda.Tag = "Repite" Then _Tlb_Busqueda1.PerformClick() Else _Tlb_Busqueda0.PerformClick()
+            Case 5 : _Tlb_Impresion0.PerformClick()
+            Case 9
                 ' Chr(13) splits the confirmation text onto two lines.
                 If MsgBox("Este proceso imprimirá la totalidad de las planillas de caja" & Chr(13) &
                           "del período " & Controlt & ".", MsgBoxStyle.OkCancel + MsgBoxStyle.Information) = MsgBoxResult.Ok Then
@@ -196,9 +196,9 @@ Partial Friend Class Caja
 
                     For i = 0 To CbDia.Items.Count - 1
                         CbDia.SelectedIndex = i
-                        ' Recursive call with Tlb_Todas as sender, dispatched by that button's
-                        ' position. Days whose sheet has no rows are skipped.
-                        If DGV.Rows.Count > 0 Then Tlb_ButtonClick(Tlb_Todas, New System.EventArgs)
+                        ' Each day's sheet goes to the printer. Days whose sheet has no rows
+                        ' are skipped.
+                        If DGV.Rows.Count > 0 Then Tlb_Impresion(_Tlb_Impresion1, New System.EventArgs)
                         ' Lets the day change and printing finish processing before the next day
                         ' is selected.
                         Application.DoEvents()
@@ -208,7 +208,7 @@ Partial Friend Class Caja
         End Select
     End Sub
 
-    Private Sub Tlb_Impresion(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Tlb_Impresion0.Click, Tlb_Impresion1.Click, Tlb_Impresion2.Click, Tlb_Impresion3.Click, Tlb_Impresion4.Click, Tlb_Impresion5.Click
+    Private Sub Tlb_Impresion(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _Tlb_Impresion0.Click, _Tlb_Impresion1.Click, _Tlb_Impresion2.Click, _Tlb_Impresion3.Click, _Tlb_Impresion4.Click, _Tlb_Impresion5.Click
         Cursor.Current = Cursors.WaitCursor
         Dim Btn As ToolStripItem = Sender
         Select Case Btn.Owner.Items.IndexOf(Btn)
@@ -235,15 +235,15 @@ Partial Friend Class Caja
         End Select
     End Sub
 
-    Private Sub Tlb_Busqueda(sender As Object, e As EventArgs) Handles Tlb_Busqueda0.Click, Tlb_Busqueda1.Click
+    Private Sub Tlb_Busqueda(sender As Object, e As EventArgs) Handles _Tlb_Busqueda0.Click, _Tlb_Busqueda1.Click
         Cursor.Current = Cursors.WaitCursor
         Dim Btn As ToolStripItem = sender
         Select Case Btn.Owner.Items.IndexOf(Btn)
-            Case 0, 1 : If SSResumen.SelectedIndex = 0 Then MiBusca = Buscado(DGVResC, IIf(Btn.Owner.Items.IndexOf(Btn) = 0, True, False), Tlb_Busqueda, ToolTip1) Else MiBusca1 = Buscado(DGV, IIf(Btn.Owner.Items.IndexOf(Btn) = 0, True, False), Tlb_Busqueda, ToolTip1)
+            Case 0, 1 : If SSResumen.SelectedIndex = 0 Then MiBusca = Buscado(DGVResC, IIf(Btn.Owner.Items.IndexOf(Btn) = 0, True, False), _Tlb_Busqueda, ToolTip1) Else MiBusca1 = Buscado(DGV, IIf(Btn.Owner.Items.IndexOf(Btn) = 0, True, False), _Tlb_Busqueda, ToolTip1)
         End Select
     End Sub
 
-    Private Sub Tlb_Info(sender As Object, e As EventArgs) Handles Tlb_Info0.Click, Tlb_Info1.Click
+    Private Sub Tlb_Info(sender As Object, e As EventArgs) Handles _Tlb_Info0.Click, _Tlb_Info1.Click
         Dim Btn As ToolStripItem = sender
         Dim MiMod As String, MiDia As String, MiDet As String, X As DataGridViewCell, Y As DataGridViewCell
         Select Case Btn.Owner.Items.IndexOf(Btn)
@@ -309,25 +309,162 @@ Partial Friend Class Caja
 
 #Region "PROCEDIMIENTOS"
 
+    Private Sub SSResumen_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles SSResumen.SelectedIndexChanged
+        Cursor.Current = Cursors.WaitCursor
+        CuentaPago = Microsoft.VisualBasic.Left(DbCuentas.Text, 2)
+        TipoCta = Val(Mid(DbCuentas.Text, 55, 1))
+        Lbcuenta_0.Text = RTrim(Microsoft.VisualBasic.Left(DbCuentas.Text, 54)) : Lbcuenta_1.Text = Lbcuenta_0.Text
+        ' Value accounts picked in List1 count as cash, so their values are not taken out.
+        FiltroValores = ""
+        For Each Item As Object In List1.SelectedItems
+            FiltroValores = FiltroValores & ",'" & Replace(Microsoft.VisualBasic.Left(Item.ToString, 2), "'", "''") & "'"
+        Next
+        If FiltroValores <> "" Then FiltroValores = " and imputacion not in (" & Mid(FiltroValores, 2) & ")"
+        Dim Midb As DAO.Database = ConectarBD(MiRuta), Mirs1 As DAO.Recordset, Mirs3 As DAO.Recordset
+        SaldoInicial = 0 : Ingresos = 0 : Egresos = 0
+        If SSResumen.SelectedIndex = 0 Then
+            Try
+                Midb.Execute("Drop table " & UID & "Caja1")
+            Catch
+            End Try
+            CrearTabla(Midb, UID & "Caja1")
+            If Not ChTodos.Checked Then
+                If TipoCta = 0 Then CalculaSaldo2(Controldi, Midb) Else CalculaSaldo(Controldi, Midb)
+            End If
+            For Each Fuente As String In Movimientos(IIf(ChTodos.Checked, "1=1", "month(@)=p2 and year(@)=p3"))
+                Consulta(Midb, "Insert into [" & UID & "Caja1] " & Replace(Mid(Fuente, InStr(Fuente, "Select")), "@I", IIf(Microsoft.VisualBasic.Left(Fuente, 1) = "i", " as debe", " as haber")), CuentaPago, 0, Controlm, Controla).Execute()
+            Next
+            If Not ChTodos.Checked Then
+                Mirs3 = Midb.OpenRecordset(UID & "Caja1", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+                Mirs3.AddNew()
+                Mirs3.Fields("detalle").Value = "Saldo inicial" : Mirs3.Fields("saldo").Value = SaldoInicial
+                Mirs3.Update()
+                Mirs3.Close()
+            End If
+            Midb.Execute("Update " & UID & "Caja1 set subdiario=val(cstr(year(fecha))+right('00'+cstr(month(fecha)),2))")
+            ArmaSaldos("Caja1", Not ChTodos.Checked, SaldoInicial)
+            Mirs1 = Midb.OpenRecordset("Select sum(debe), sum(haber) from " & UID & "Caja1 where 1=1 " & MiFiltroN.Resultado, DAO.RecordsetTypeEnum.dbOpenSnapshot)
+            LbT_0.Text = Format(Nulo(Mirs1.Fields(0).Value, 1), "Fixed") : LbT_1.Text = Format(Nulo(Mirs1.Fields(1).Value, 1), "Fixed") : LbT_2.Text = Format(SaldoInicial, "Fixed")
+            Mirs1.Close()
+            Midb.Close()
+            StB.Items(0).Text = MiFiltroN.TextoFiltro
+            GetData()
+        Else
+            FechaPlanilla = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+            FechaTrabajo = FechaPlanilla
+            Try
+                Midb.Execute("Drop table " & UID & "Caja")
+            Catch
+            End Try
+            Dim Tabla As DAO.TableDef = Midb.CreateTableDef(UID & "Caja")
+            For Each Campo As String In New String() {"idetalle", "ivalor", "imodulo", "ingreso", "edetalle", "evalor", "emodulo", "egreso", "tipo", "ID"}
+                Tabla.Fields.Append(Tabla.CreateField(Campo, If(Campo.EndsWith("greso"), DAO.DataTypeEnum.dbDouble, If(Campo = "tipo" Or Campo = "ID", DAO.DataTypeEnum.dbLong, DAO.DataTypeEnum.dbText))))
+            Next
+            Midb.TableDefs.Append(Tabla)
+            CalculaSaldo(FechaPlanilla, Midb)
+            Mirs3 = Midb.OpenRecordset(UID & "Caja", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            Dim Lado As String = "i"
+            For Each Fuente As String In Movimientos("format(@,'yyyyMMdd')=p1")
+                Dim Tipo As String = Microsoft.VisualBasic.Left(Fuente, 1)
+                ' Income fills the left half from the top; expenses then start again at the first
+                ' row, beside it, on the sheet opened anew.
+                If Tipo <> Lado Then
+                    Lado = Tipo
+                    Mirs3.Close()
+                    Mirs3 = Midb.OpenRecordset(UID & "Caja", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+                End If
+                Mirs1 = Consulta(Midb, Replace(Mid(Fuente, InStr(Fuente, "Select")), "@I", " as ingreso"), CuentaPago, Format(FechaPlanilla, "yyyyMMdd")).OpenRecordset(DAO.RecordsetTypeEnum.dbOpenSnapshot)
+                If Not Mirs1.EOF Then
+                    Parcial = 0
+                    Titulo(Mid(Fuente, 3, InStr(3, Fuente, "|") - 3), Tipo, Mirs3)
+                    PasaMov(Tipo, Mirs1, Mirs3)
+                    If Tipo = "i" Then LineaIngresos(Mirs3) Else LineaEgresos(Mirs3)
+                End If
+                Mirs1.Close()
+            Next
+            Mirs3.AddNew()
+            Mirs3.Fields("idetalle").Value = "Saldo anterior" : Mirs3.Fields("ingreso").Value = SaldoInicial
+            Mirs3.Fields("edetalle").Value = "Total egresos" : Mirs3.Fields("egreso").Value = Egresos : Mirs3.Fields("tipo").Value = 1
+            Mirs3.Update(, False)
+            Mirs3.AddNew()
+            Mirs3.Fields("idetalle").Value = "Total ingresos" : Mirs3.Fields("ingreso").Value = Ingresos
+            Mirs3.Fields("edetalle").Value = "Saldo final" : Mirs3.Fields("egreso").Value = Math.Round(SaldoInicial + Ingresos - Egresos, 2) : Mirs3.Fields("tipo").Value = 1
+            Mirs3.Update(, False)
+            ' Rows are numbered in the order written, which is the order the sheet shows them in.
+            Mirs3.Close()
+            Mirs3 = Midb.OpenRecordset(UID & "Caja", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            i = 0
+            Do While Not Mirs3.EOF
+                Mirs3.Edit() : Mirs3.Fields("ID").Value = i : Mirs3.Update(, False) : i += 1 : Mirs3.MoveNext()
+            Loop
+            Mirs3.Close()
+            Midb.Close()
+            StB.Items(0).Text = MiFiltroN1.TextoFiltro
+            GetData()
+            Ajusta()
+        End If
+        HabilitaControles()
+        If SSResumen.SelectedIndex = 0 Then DGVResC.Focus() Else DGV.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Movements of the account as "side|title|Select ...", income ("i") before expenses ("e"); @ in
+    ''' Cond stands for each source's date field and @I for the alias of the amount. The values go as
+    ''' parameters: p0 the account, p1 the day as yyyyMMdd, p2 and p3 month and year. Type 1 (main
+    ''' cash) takes what CalculaSaldo counts, type 0 only its own movements, as CalculaSaldo2.
+    ''' </summary>
+    Private Function Movimientos(ByVal Cond As String) As String()
+        Dim Pagos As String = "right('    '+str(num_op),4) as modulo, cheque as valor, min(proveedor) as detalle, sum(pagos-iva-gcias-ibrutos-sijp)@I, cuit from "
+        Dim Fondos As String = "modulo, valor, detalle, ingreso@I from " & MNube & "FIngegr where " & Replace(Cond, "@", "dia")
+        If TipoCta = 0 Then
+            Return New String() {
+                "i|Cobranzas|Select fecha_pago as fecha, 'OC'+" & Pagos & MNube & "VCobros where imputac=p0 and " & Replace(Cond, "@", "fecha_pago") & " group by fecha_pago, num_op, cheque, cuit",
+                "i|Ingresos|Select dia as fecha, " & Fondos & " and imputacion=p0 and zona=4",
+                "e|Pagos|Select fecha_pago as fecha, 'OP'+" & Pagos & MNube & "CPagos where imputac=p0 and " & Replace(Cond, "@", "fecha_pago") & " group by fecha_pago, num_op, cheque, cuit",
+                "e|Egresos|Select dia as fecha, " & Fondos & " and imputacion=p0 and zona=2"}
+        End If
+        Return New String() {
+            "i|Cobranzas|Select fecha_pago as fecha, 'OC'+" & Pagos & MNube & "VCobros, FImppag where codigo=imputac and (imputac=p0 or tipo='6') and " & Replace(Cond, "@", "fecha_pago") & " group by fecha_pago, num_op, cheque, cuit",
+            "i|Movimientos de fondos|Select dia as fecha, " & Fondos & " and zona=2",
+            "i|Cheques emitidos|Select dia as fecha, modulo, valor, detalle, ingreso@I from " & MNube & "CValore where " & Replace(Cond, "@", "dia"),
+            "i|Gastos|Select dia as fecha, modulo, valor, detalle, ingreso@I from " & MNube & "CValore2 where " & Replace(Cond, "@", "dia"),
+            "i|Valores entregados|Select baja as fecha, op as modulo, valor, detalle, ingreso@I from " & MNube & "VValore where " & Replace(Cond, "@", "baja") & FiltroValores,
+            "e|Pagos|Select fecha_pago as fecha, 'OP'+" & Pagos & MNube & "CPagos, FImppag where imputac=codigo and (imputac=p0 or tipo IN ('5','6','9')) and " & Replace(Cond, "@", "fecha_pago") & " group by fecha_pago, num_op, cheque, cuit",
+            "e|Movimientos de fondos|Select dia as fecha, " & Fondos & " and zona<>2",
+            "e|Valores recibidos|Select dia as fecha, modulo, valor, detalle, ingreso@I from " & MNube & "VValore where " & Replace(Cond, "@", "dia") & FiltroValores,
+            "e|Gastos pagados|Select baja as fecha, op as modulo, valor, detalle, ingreso@I from " & MNube & "CValore2 where " & Replace(Cond, "@", "baja")}
+    End Function
+
+    ''' <summary>
+    ''' Temporary querydef whose values go as parameters p0, p1... in the order given.
+    ''' </summary>
+    Private Function Consulta(ByVal Db As DAO.Database, ByVal Sql As String, ByVal ParamArray Valores() As Object) As DAO.QueryDef
+        Dim Decl As String = ""
+        For N As Integer = 0 To Valores.Length - 1 : Decl &= If(N = 0, "", ", ") & "p" & N & If(TypeOf Valores(N) Is String, " Text(255)", " Double") : Next
+        Dim Qd As DAO.QueryDef = Db.CreateQueryDef("", "PARAMETERS " & Decl & "; " & Sql)
+        For N As Integer = 0 To Valores.Length - 1 : Qd.Parameters("p" & N).Value = Valores(N) : Next
+        Return Qd
+    End Function
+
     Private Sub HabilitaControles()
         If SSResumen.SelectedIndex = 0 Then
-            Tlb_Todas.Enabled = False : Tlb_Herramientas.Enabled = True
+            _Tlb_Todas.Enabled = False : _Tlb_Herramientas.Enabled = True
             ' On the summary tab a single row is treated as empty.
             If DGVResC.Rows.Count <= 1 Then
                 ' Filter stays enabled while a filter is applied, so an empty filtered result can
                 ' still be changed or cleared.
-                If MiFiltroN.Resultado = "" Then Tlb_Filtro.Enabled = False
-                Tlb_Busqueda.Enabled = False : Tlb_Impresion3.Enabled = False
+                If MiFiltroN.Resultado = "" Then _Tlb_Filtro.Enabled = False
+                _Tlb_Busqueda.Enabled = False : _Tlb_Impresion3.Enabled = False
             Else
-                Tlb_Filtro.Enabled = True : Tlb_Busqueda.Enabled = True : Tlb_Impresion3.Enabled = Liberado
+                _Tlb_Filtro.Enabled = True : _Tlb_Busqueda.Enabled = True : _Tlb_Impresion3.Enabled = Liberado
             End If
         Else
-            Tlb_Info.Enabled = False : Tlb_Herramientas.Enabled = False
+            _Tlb_Info.Enabled = False : _Tlb_Herramientas.Enabled = False
             If DGV.Rows.Count = 0 Then
-                If MiFiltroN1.Resultado = "" Then Tlb_Filtro.Enabled = False
-                Tlb_Busqueda.Enabled = False : Tlb_Impresion3.Enabled = False : Tlb_Todas.Enabled = False
+                If MiFiltroN1.Resultado = "" Then _Tlb_Filtro.Enabled = False
+                _Tlb_Busqueda.Enabled = False : _Tlb_Impresion3.Enabled = False : _Tlb_Todas.Enabled = False
             Else
-                Tlb_Filtro.Enabled = True : Tlb_Busqueda.Enabled = True : Tlb_Impresion3.Enabled = Liberado : Tlb_Todas.Enabled = Liberado
+                _Tlb_Filtro.Enabled = True : _Tlb_Busqueda.Enabled = True : _Tlb_Impresion3.Enabled = Liberado : _Tlb_Todas.Enabled = Liberado
             End If
         End If
     End Sub

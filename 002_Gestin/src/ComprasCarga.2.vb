@@ -5,6 +5,7 @@ Partial Friend Class ComprasCarga
     Inherits System.Windows.Forms.Form
 
     Public ToolTip1 As System.Windows.Forms.ToolTip
+    Private AutoCompleteDetalle As New AutoCompleteStringCollection
 
     Private Sub CbTC_SelectedIndexChanged(Sender As System.Object, e As System.EventArgs) Handles CbTC.SelectedIndexChanged
         Dim Rc As DAO.Recordset
@@ -261,7 +262,7 @@ Partial Friend Class ComprasCarga
         SSTab1.SelectedIndex = 0
     End Sub
 
-    Private Sub ComprasCarga_KeyDown(Sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComprasCarga_KeyDown(Sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = System.Windows.Forms.Keys.F4 Then
             ' F4 opens the Windows calculator and F1 opens help topic 2990.

@@ -6,7 +6,7 @@ Imports DAO
 Partial Friend Class ComprasCarga
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComprasCarga_LocationChanged(sender As Object, e As EventArgs)
+    Private Sub ComprasCarga_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
         MueveForms(Me, 1)
     End Sub
 
@@ -14,11 +14,11 @@ Partial Friend Class ComprasCarga
         TooltipOnDisabled(sender, e, ToolTip1, Me)
     End Sub
 
-    Private Sub ComprasCarga_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComprasCarga_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         MaskFecha.Focus()
     End Sub
 
-    Private Sub ComprasCarga_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ComprasCarga_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Cursor.Current = Cursors.WaitCursor
         ' The mask text "  -        - " means the CUIT is blank, so only a new voucher with a CUIT
         ' already typed asks before closing; an edit instead reloads Ivacompras.
@@ -44,7 +44,7 @@ Partial Friend Class ComprasCarga
         End If
     End Sub
 
-    Private Sub ComprasCarga_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub ComprasCarga_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         SaleForm(Me, True)
         Comprascarga_Neto.Dispose() : Comprascarga_IIBB.Dispose()
     End Sub

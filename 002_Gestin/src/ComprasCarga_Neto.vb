@@ -65,7 +65,7 @@ Friend Class Comprascarga_Neto
             Loop
             ' The first three characters of CbTC's text are looked up in this quoted code list; a
             ' match makes the tax total negative.
-            If InStr("'003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'", Left(ComprasCarga.CbTC.Text, 3)) > 0 Then
+            If InStr("'003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'", Strings.Left(ComprasCarga.CbTC.Text, 3)) > 0 Then
                 ComprasCarga.TextNeto_1.Text = Microsoft.VisualBasic.Strings.Format((-Neto), "Fixed")
             Else
                 ComprasCarga.TextNeto_1.Text = Microsoft.VisualBasic.Strings.Format((Neto), "Fixed")

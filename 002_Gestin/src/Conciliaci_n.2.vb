@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Partial Class Conciliación
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,6 @@
 Imports DAO
 Imports Gestión.Modulo
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend Class Conciliación

@@ -534,7 +534,7 @@ Friend Class Cuentascompras
     ''' </summary>
     Private Sub Tlb_Impresion(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _Tlb_Impresion0.Click,
                                      _Tlb_Impresion1.Click, _Tlb_Impresion2.Click, _Tlb_Impresion3.Click, _Tlb_Impresion4.Click, _Tlb_Impresion5.Click
-        Dim MiTabla As New DataSet, MiCBD As System.Data.OleDb.OleDbDataAdapter
+        Dim MiTabla As New DataSet, MiCBD As DAO.OleDb.OleDbDataAdapter
         Cursor.Current = Cursors.WaitCursor
         With CType(Sender, ToolStripItem)
             Select Case .Owner.Items.IndexOf(Sender) 'Divide por los ToolStripButtons (independientemente de que tengan o no Menú)
@@ -550,7 +550,7 @@ Friend Class Cuentascompras
                     ' MiSql is the query of the last GetData, so the report shows the same
                     ' filtered rows as the grid. The order is passed separately from the grid's
                     ' sorted column.
-                    MiCBD = New System.Data.OleDb.OleDbDataAdapter(MiSql, StrConexion)
+                    MiCBD = New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion)
                     MiCBD.Fill(MiTabla, "Clientes")
                     ' The VAT list is titled "Tasa" and every other list "Cuenta".
                     ImprimeRep(Me.Text, "ReportCuentas.rdlc", MiTabla, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV.SortedColumn.DataPropertyName, DGV.SortOrder, GoPr, Me,

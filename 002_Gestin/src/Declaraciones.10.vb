@@ -1,5 +1,4 @@
 Partial Module Declaraciones
-    Public MiCommand As String
 
     Public Sub MandaMailconPDF(MiCuit As String, TítuloPDF As String, NombreTabla As String)
         Dim MBD As DAO.Database, rMD As DAO.Recordset, MBD2 As DAO.Database, rTD As DAO.Recordset, SaleMail As String = ""

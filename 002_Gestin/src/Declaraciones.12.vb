@@ -147,6 +147,46 @@ Partial Module Declaraciones
     ''' <summary>
     ''' Only these three numeric entities are decoded. Any other entity is left as it is.
     ''' </summary>
+    ''' <summary>
+    ''' Asks AFIP for the taxpayer's constancia de inscripción. The supplier and customer forms get
+    ''' the name, address and categories; from the other forms the constancia is shown. A VtoCI not
+    ''' yet due skips the query.
+    ''' </summary>
+    Public Sub ProcesarConstancia(ByVal IdPersona As String, ByVal MiForm As String, ByVal VtoCI As String)
+        If IsDate(VtoCI) AndAlso CDate(VtoCI) >= Today Then Exit Sub
+        Cursor.Current = Cursors.WaitCursor
+        Dim AFIPWS As New AFIPWSClient.AFIPWSClient.Servicio
+        Dim Persona As AFIPWSClient.WsConstancia.personaReturn = AFIPWS.ObtenerConstancia(MiRutaS & "\ECProducción.crt", MiRutaS & "\ECPrivada.key", Val(Replace(Cuit, "-", "")), Val(Replace(IdPersona, "-", "")), MiRutaS)
+        If IsNothing(Persona.datosGenerales) Then
+            MsgBox("No se pudo obtener la constancia de inscripción del CUIT " & IdPersona & ".", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        ' One line per tax and per activity, as WSCategoríaIVA and WSCategoríaRetenciones read them.
+        Dim Impuestos As String = "", Actividades As String = ""
+        For Each Impuesto In If(Persona.datosRegimenGeneral?.impuesto, {}).Concat(If(Persona.datosMonotributo?.impuesto, {}))
+            Impuestos &= Impuesto.descripcionImpuesto & vbCrLf
+        Next
+        For Each Actividad In If(Persona.datosRegimenGeneral?.actividad, {}).Concat(If(Persona.datosMonotributo?.actividad, {}))
+            Actividades &= Actividad.descripcionActividad & vbCrLf
+        Next
+        If Impuestos = "" Then Impuestos = "NINGUNO" & vbCrLf
+        Dim Nombre As String, Domicilio As String = "", Localidad As String = ""
+        With Persona.datosGenerales
+            Nombre = DecodificarHTML(If(.razonSocial, Trim(.apellido & " " & .nombre)))
+            If Not IsNothing(.domicilioFiscal) Then Domicilio = DecodificarHTML(.domicilioFiscal.direccion) : Localidad = DecodificarHTML(.domicilioFiscal.localidad & " (" & .domicilioFiscal.codPostal & ") " & .domicilioFiscal.descripcionProvincia)
+        End With
+        Select Case MiForm
+            Case "Proveedoresaltas"
+                Proveedoresaltas.TxNombre.Text = Nombre : Proveedoresaltas.TxDomicilio.Text = Domicilio : Proveedoresaltas.TxLocalidad.Text = Localidad
+                Proveedoresaltas.CbIVA.Text = WSCategoríaIVA(Impuestos, Proveedoresaltas.CbIVA.Text)
+                Proveedoresaltas.Combotipoprove.Text = WSCategoríaRetenciones(Impuestos, Actividades, Proveedoresaltas.Combotipoprove.Text)
+            Case "ZClientesaltas"
+                ZClientesaltas.TxNombre.Text = Nombre : ZClientesaltas.TxDomicilio.Text = Domicilio : ZClientesaltas.TxLocalidad.Text = Localidad
+                ZClientesaltas.Combotipoprove.Text = WSCategoríaIVA(Impuestos, ZClientesaltas.Combotipoprove.Text)
+            Case Else
+                MsgBox(Nombre & vbCrLf & Domicilio & vbCrLf & Localidad & vbCrLf & vbCrLf & Impuestos & vbCrLf & Actividades, MsgBoxStyle.Information, "Constancia de inscripción " & IdPersona)
+        End Select
+    End Sub
     Private Function DecodificarHTML(Texto As String) As String
         Texto = Replace(Texto, "&#209;", "Ñ")
         Texto = Replace(Texto, "&#186;", "º")

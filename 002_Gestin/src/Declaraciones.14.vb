@@ -1,7 +1,6 @@
 Imports DAO
 
 Partial Module Declaraciones
-    Public Par1Automatismo As String
 
     Public Sub DepuroRespuestasSCR(ByRef MiTexto As String)
         If InStr(MiTexto, "Certificado expirado") > 0 Then MiTexto &= vbCrLf & vbCrLf & "Los certificados necesarios para acceder al web service de AFIP tienen una duración limitada. Solicite a " & NombreE & " los nuevos archivos 'ECPrivada.key' y 'ECProducción.crt', que deben ser copiados en la siguiente carpeta: '" & MiRutaS & "'."

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.IO
 Imports System.Math
 Imports System.Reflection

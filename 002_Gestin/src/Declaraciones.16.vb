@@ -1,7 +1,4 @@
 Partial Module Declaraciones
-    Public SeguridadR(,) As String
-    Public Super As Boolean
-    Public SoloUnUser As Boolean
 
     Public Function VerificoPermiso(ByVal MiModulo As String, TipoOperación As String, TipoRespuesta As String, MiTooltip As ToolTip, MiSender As Object, Optional ByVal Parámetros As String = "") As Boolean
         ' These users pass every check and never see a warning.
@@ -151,6 +148,13 @@ Partial Module Declaraciones
             AFechaServer = ""
         End Try
     End Function
+
+    ''' <summary>
+    ''' Runs before the login: in cloud mode the local copies of the shared lists are refreshed.
+    ''' </summary>
+    Public Sub AjusteBasesPrevioInicio()
+        ActualizoTablasAccess()
+    End Sub
 
     Public Sub ActualizoTablasAccess()
         If MNube = "" Then Exit Sub

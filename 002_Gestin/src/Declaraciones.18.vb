@@ -241,6 +241,15 @@ Partial Module Declaraciones
         elthread.SetApartmentState(Threading.ApartmentState.STA)
         elthread.Start()
     End Sub
+    ''' <summary>
+    ''' Carries LinkBancos' arguments to the thread that runs HiloClaveBancos.
+    ''' </summary>
+    Private Class HiloClaves
+        Public TX0, TX1, TX2, TX3 As String
+        Public Sub HiloClave()
+            HiloClaveBancos(TX0, TX1, TX2, TX3)
+        End Sub
+    End Class
     Private Sub HiloClaveBancos(ByVal Tipo As String, Clave1 As String, Clave2 As String, Clave3 As String)
         If Not ExisteDllChrome() Then Exit Sub
         Dim MiService = ChromeDriverService.CreateDefaultService()

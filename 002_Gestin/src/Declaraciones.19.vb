@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Math
 Imports System.Runtime.InteropServices
 Imports System.Threading

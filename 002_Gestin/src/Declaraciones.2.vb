@@ -1,4 +1,3 @@
-Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Net.Mail
 Partial Module Declaraciones
 

@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Imports DAO.DataTypeEnum
 Imports DAO.RecordsetTypeEnum
 
-Module Declaraciones
+Partial Module Declaraciones
 
 
 
@@ -17,7 +17,7 @@ Module Declaraciones
     ''' <summary>
     ''' Prefix placed before every table name in the queries below.
     ''' </summary>
-    Public MNube As String
+    Public MNube As String = ""
     ''' <summary>
     ''' Returns True when the text is not a valid date, so callers treat True as the error case;
     ''' False means the date was accepted.

@@ -1,8 +1,6 @@
-Module Declaraciones
+Partial Module Declaraciones
 
-    Public MiRuta As String
     Public Vencidos As Long
-    Public MNube As String
     Public Liberado As Boolean
     Public Limite As Integer
     Public Caducadi As Date

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Drawing.Printing
 Imports System.Net.Mail
 Imports System.Data.Odbc

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Net.NetworkInformation
 Imports System.Text.RegularExpressions
 Imports VB = Microsoft.VisualBasic

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.IO
 Imports System.IO.Path
 Imports Microsoft.Reporting.WinForms
@@ -65,7 +65,7 @@ Partial Module Declaraciones
     Public MiPDF As String
     Public v_tiempo As Date, v_texto As String, MMoviendo As Boolean
     Public FPos(100) As Point, FName(100) As String
-    Public SqlServer, SqlDatabase, SqlUsuario, SqlPassword As String, MNube As String = ""
+    Public SqlServer, SqlDatabase, SqlUsuario, SqlPassword As String
     Public Caduca As Integer
     Public Controli As Integer
     Public CierreIVA As Integer
@@ -94,7 +94,7 @@ Partial Module Declaraciones
     Public MiContraAcceso As String, Cierre, ReCierre As Boolean
     Public ColFiltro As Short
     Public Def, Def2, Def3, Def4, Op1, Op2, Op3, Op4, Col1, Col2, Col3, Col4 As String, YO2, YO3, YO4 As Boolean
-    Public PunteProve, PunteCliente, PunteStock As Short, FechaTrabajo As Date, PunteFondos As String = ""
+    Public PunteStock As Short, FechaTrabajo As Date, PunteFondos As String = ""
 
     Public Marcador As String
 

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports DAO
 Friend Class ITC
     Private MiFiltroN As New DatosFiltrado

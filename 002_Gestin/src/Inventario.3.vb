@@ -1,5 +1,5 @@
 Imports DAO
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports Microsoft.VisualBasic.Compatibility
 Imports Microsoft.Office.Interop
 Imports System.Runtime.InteropServices.Marshal

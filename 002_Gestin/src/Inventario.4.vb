@@ -4,7 +4,7 @@ Imports Gestión.Declaraciones
 Imports DataTable = System.Data.DataTable
 Imports System.Net.Mail
 Imports System.ComponentModel
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports AFIPWSClient
 Imports DGVPrinterHelper
 Imports System.Drawing.Printing
@@ -114,15 +114,15 @@ Partial Friend Class Inventario
                             ' The report gets the grid's current sort column and order. Only the
                             ' heading of the extra column ("Banco girado", "Plaza - Recibido de -
                             ' Titular", "Garante") differs between security types.
-                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV89.SortedColumn.DataPropertyName, CType(DGV89.SortOrder, System.Byte), GoPr, Me, Left(DbCuentas.Text, 50), Controlt, "Banco girado", "", Usuario, "", True, "")
+                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV89.SortedColumn.DataPropertyName, CType(DGV89.SortOrder, System.Byte), GoPr, Me, Strings.Left(DbCuentas.Text, 50), Controlt, "Banco girado", "", Usuario, "", True, "")
                         Case "6"
-                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV90.SortedColumn.DataPropertyName, CType(DGV90.SortOrder, System.Byte), GoPr, Me, Left(DbCuentas.Text, 50), Controlt, "Plaza - Recibido de - Titular", "", Usuario, "", True, "")
+                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV90.SortedColumn.DataPropertyName, CType(DGV90.SortOrder, System.Byte), GoPr, Me, Strings.Left(DbCuentas.Text, 50), Controlt, "Plaza - Recibido de - Titular", "", Usuario, "", True, "")
                         Case "9"
-                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV88.SortedColumn.DataPropertyName, CType(DGV88.SortOrder, System.Byte), GoPr, Me, Left(DbCuentas.Text, 50), Controlt, "Garante", "", Usuario, "", True, "")
+                            ImprimeRep("Inventario de valores " + Controlt + " (" + Usuario + ")", "ReportValores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV88.SortedColumn.DataPropertyName, CType(DGV88.SortOrder, System.Byte), GoPr, Me, Strings.Left(DbCuentas.Text, 50), Controlt, "Garante", "", Usuario, "", True, "")
                     End Select
                 Else
                     ' With ChTodos checked, the account name is left out of the statement title.
-                    ImprimeRep("Resumen de cuenta" & IIf(ChTodos.Checked, "", " " & Controlt) & " (" & Usuario & ")", "ReportBancos.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGVResC.SortedColumn.DataPropertyName, DGVResC.SortOrder, GoPr, Me, Left(DbCuentas.Text, 50), Controlt, 0, "", Usuario, "", True, "")
+                    ImprimeRep("Resumen de cuenta" & IIf(ChTodos.Checked, "", " " & Controlt) & " (" & Usuario & ")", "ReportBancos.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGVResC.SortedColumn.DataPropertyName, DGVResC.SortOrder, GoPr, Me, Strings.Left(DbCuentas.Text, 50), Controlt, 0, "", Usuario, "", True, "")
                 End If
             Case 4
                 ExpExcel(vdv, ToolTip1)
@@ -187,9 +187,9 @@ Partial Friend Class Inventario
                             ' For promissory notes, the module prefix selects the target. "OP"
                             ' opens the originating entry from its first six characters, "Rg"
                             ' opens TareasAsientos, and any other prefix does nothing.
-                            If Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "OP" Then
-                                LlamaInfo(Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 6), DGV89.Item("DGV89Dia", DGV89.CurrentRow.Index).Value, "", 1, 5)
-                            ElseIf Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "Rg" Then
+                            If Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "OP" Then
+                                LlamaInfo(Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 6), DGV89.Item("DGV89Dia", DGV89.CurrentRow.Index).Value, "", 1, 5)
+                            ElseIf Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "Rg" Then
                                 ' Principal.Tag is set to module plus day before the form is
                                 ' shown.
                                 Principal.Tag = DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value + DGV89.Item("DGV89Dia", DGV89.CurrentRow.Index).Value
@@ -205,14 +205,14 @@ Partial Friend Class Inventario
                 Case "6"
                     Select Case i.Owner.Items.IndexOf(i)
                         Case 0 'info
-                            LlamaInfo(Left(DGV90.Item("DGV90Modulo", DGV90.CurrentRow.Index).Value, 6), DGV90.Item("DGV90Dia", DGV90.CurrentRow.Index).Value, "", 1, 6)
+                            LlamaInfo(Strings.Left(DGV90.Item("DGV90Modulo", DGV90.CurrentRow.Index).Value, 6), DGV90.Item("DGV90Dia", DGV90.CurrentRow.Index).Value, "", 1, 6)
                         Case 1 'info cta.cte.
                             'Sin info cta.cte. para cheques de terceros
                     End Select
                 Case "9"
                     Select Case i.Owner.Items.IndexOf(i)
                         Case 0 'info
-                            LlamaInfo(Left(DGV88.Item("DGV88Modulo", DGV88.CurrentRow.Index).Value, 6), DGV88.Item("DGV88Dia", DGV88.CurrentRow.Index).Value, "", 1, 9)
+                            LlamaInfo(Strings.Left(DGV88.Item("DGV88Modulo", DGV88.CurrentRow.Index).Value, 6), DGV88.Item("DGV88Dia", DGV88.CurrentRow.Index).Value, "", 1, 9)
                         Case 1 'info cta.cte.
                             'Sin info cta.cte. para documentos garantía
                     End Select
@@ -222,9 +222,9 @@ Partial Friend Class Inventario
                 Case 0 'Info recibe el formulario de Resumen de cuenta
                     ' Item 0 takes the first six characters of the module and item 1 the last six.
                     ' The type code character is passed as the last argument.
-                    LlamaInfo(Left(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
+                    LlamaInfo(Strings.Left(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
                 Case 1 'info cta. cte. Recibe el formulario Principal
-                    LlamaInfo(Right(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
+                    LlamaInfo(Strings.Right(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
             End Select
         End If
     End Sub

@@ -57,7 +57,7 @@ Friend Class MesActivoApertura
         If e.KeyCode = F4 Then
             System.Diagnostics.Process.Start("Calc.exe")
         ElseIf e.KeyCode = F1 Then
-            Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3000")
+            System.Windows.Forms.Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3000")
         End If
     End Sub
 

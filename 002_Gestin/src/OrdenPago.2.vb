@@ -85,7 +85,7 @@ Partial Class OrdenPago
         Comboimppag_SelectedIndexChanged(Nothing, New System.EventArgs)
     End Sub
     Private Sub CmFiltro_Click(sender As Object, e As EventArgs) Handles CmFiltro.Click
-        If FiltradoN(DGV90, , 1, "", MiFiltroN) Then
+        If FiltradoN(DGV90, Nothing, 1, "", MiFiltroN) Then
             Comboimppag_SelectedIndexChanged(sender, New System.EventArgs)
             If Not IsNothing(DGV90.CurrentRow) Then DGV90.CurrentCell = DGV90(CInt(ColFiltro), 0)
         End If

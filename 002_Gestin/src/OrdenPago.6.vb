@@ -192,6 +192,161 @@ Partial Friend Class OrdenPago
         Next
         LbTotal88.Text = Format(Sumador, "Fixed")
     End Sub
+    ''' <summary>
+    ''' Values go as parameters p0, p1... in the order given; dates as Date.
+    ''' </summary>
+    Private Function Consulta(ByVal Db As Database, ByVal Sql As String, ByVal ParamArray Valores() As Object) As QueryDef
+        Dim Decl As String = ""
+        For N As Integer = 0 To Valores.Length - 1
+            Decl &= If(N = 0, "", ", ") & "p" & N & " Text(255)"
+        Next
+        Consulta = Db.CreateQueryDef("", "PARAMETERS " & Decl & "; " & Sql)
+        For N As Integer = 0 To Valores.Length - 1
+            Consulta.Parameters("p" & N).Value = Valores(N)
+        Next
+    End Function
+    Private Sub Ejecuta(ByVal Db As Database, ByVal Sql As String, ByVal ParamArray Valores() As Object)
+        Dim Qd As QueryDef = Consulta(Db, Sql, Valores)
+        Qd.Execute(RecordsetOptionEnum.dbSeeChanges) : Qd.Close()
+    End Sub
+
+    ''' <summary>
+    ''' One CPagos line of this order. The withholdings and the observations go on its first line.
+    ''' </summary>
+    Private Sub LineaPago(ByVal Pagos As Recordset, ByRef Primero As Boolean, ByVal Dia As Object, ByVal Proveedor As Object, ByVal Tipo As Object, ByVal Numero As Object, ByVal Importe As Double, ByVal Neto As Double)
+        Pagos.AddNew()
+        Pagos.Fields("dia").Value = Dia
+        Pagos.Fields("cuit").Value = LbCuit.Text
+        Pagos.Fields("proveedor").Value = Proveedor
+        Pagos.Fields("tipo_compr").Value = Tipo
+        Pagos.Fields("numero").Value = Numero
+        Pagos.Fields("pagos").Value = Importe
+        Pagos.Fields("neto").Value = Neto
+        Pagos.Fields("fecha_pago").Value = MaskFecha.Text
+        Pagos.Fields("num_op").Value = Puntero
+        Pagos.Fields("iva").Value = IIf(Primero, CDbl(LbIVA.Text), 0)
+        Pagos.Fields("gcias").Value = IIf(Primero, CDbl(Lbgcias.Text), 0)
+        Pagos.Fields("ibrutos").Value = IIf(Primero, CDbl(LbIB.Text), 0)
+        Pagos.Fields("sijp").Value = IIf(Primero, CDbl(LbSUSS.Text), 0)
+        Pagos.Fields("imputac").Value = Strings.Left(CbImppag.Text, 2)
+        Pagos.Fields("cheque").Value = IIf(Trim(MaskValor.Text) = "", DBNull.Value, Val(MaskValor.Text))
+        If TxCambio.Visible Then Pagos.Fields("ME").Value = TxCambio.Text
+        If Primero And FrameObs.Enabled And Trim(Text1.Text) <> "" Then Pagos.Fields("ObsPago").Value = Text1.Text
+        Pagos.Update(1, False)
+        Primero = False
+    End Sub
+
+    ''' <summary>
+    ''' Saves the order: its CPagos lines (the vouchers chosen in OPCarga, the advance or adjustment,
+    ''' or the purchase just registered), the values given and the next order number; a change from
+    ''' SubdiarioPagos rewrites the order in place. The order is printed when OPago asks for copies.
+    ''' </summary>
+    Private Sub Registra_Click(Sender As Object, e As EventArgs) Handles Registra.Click
+        If Not ValidateChildren() Then Exit Sub
+        If Not VerificoPermiso("ComprasPago", IIf(Principal.Tag = "x SubdiarioPagos", "M", "A"), "B", ToolTip1, Sender, Strings.Left(CbImppag.Text, 2)) Then Exit Sub
+        If ControlesPrevios(Sender) Then Exit Sub
+        Cursor.Current = Cursors.WaitCursor
+        Dim Db As Database = ConectarBD(MiRuta), Rs As Recordset, Qd As QueryDef, Primero As Boolean = True, Proveedor As String
+        If Principal.Tag = "x SubdiarioPagos" Then
+            With SubdiarioPagos
+                Dim FechaAnt As Date = CDate(.DGV("DGVFecha_pago", .DGV.CurrentRow.Index).Value), Modulo As String = "OP" & Strings.Right("    " & Str(Puntero), 4)
+                Proveedor = .DGV("DGVProvee", .DGV.CurrentRow.Index).Value.ToString
+                Qd = Consulta(Db, "Select * from " & MNube & "CPagos where num_op=val([p0]) and fecha_pago=[p1] and imputac=[p2]", Puntero, FechaAnt, .DGV("DGVImputac", .DGV.CurrentRow.Index).Value.ToString)
+                Rs = Qd.OpenRecordset(RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+                Do Until Rs.EOF
+                    Rs.Edit()
+                    If Strings.Left(Rs.Fields("numero").Value.ToString, 8) = "Anticipo" Or Strings.Left(Rs.Fields("numero").Value.ToString, 8) = "Ajuste  " Then Rs.Fields("dia").Value = MaskFecha.Text
+                    Rs.Fields("fecha_pago").Value = MaskFecha.Text
+                    Rs.Fields("imputac").Value = Strings.Left(CbImppag.Text, 2)
+                    Rs.Fields("cheque").Value = IIf(Trim(MaskValor.Text) = "", DBNull.Value, Val(MaskValor.Text))
+                    Rs.Fields("ME").Value = IIf(TxCambio.Visible, TxCambio.Text, DBNull.Value)
+                    If Primero Then Rs.Fields("ObsPago").Value = IIf(Trim(Text1.Text) = "", DBNull.Value, Text1.Text)
+                    Rs.Update(1, False)
+                    Primero = False
+                    Rs.MoveNext()
+                Loop
+                Rs.Close() : Qd.Close()
+                ' The values of the order are written again with the grids as they are now.
+                Ejecuta(Db, "Delete from " & MNube & "CValore where modulo=[p0] and dia=[p1]", Modulo, FechaAnt)
+                Ejecuta(Db, "Delete from " & MNube & "CValore2 where modulo=[p0] and dia=[p1]", Modulo, FechaAnt)
+                Ejecuta(Db, "Update " & MNube & "VValore set baja=[p0] where op=[p1] and baja=[p2]", CDate(MaskFecha.Text), Modulo, FechaAnt)
+            End With
+        Else
+            Rs = Db.OpenRecordset("Select top 1 num_op from " & MNube & "FEmpres", RecordsetTypeEnum.dbOpenSnapshot)
+            Puntero = IIf(Rs.Fields(0).Value = 9999, 1, Rs.Fields(0).Value + 1)
+            Rs.Close()
+            Rs = Db.OpenRecordset("Select * from " & MNube & "CPagos where 1=2", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+            If Principal.Tag = "x OPCarga" Then
+                Proveedor = RTrim(Strings.Left(OPCarga.LbProveedor.Text, 60))
+                If OPCarga.lbTipoPago.Text = "Facturas" Then
+                    Qd = Consulta(Db, "Select * from " & UID & "OP where pago<>0 and cuit=[p0] order by dia, tipo_compr, numero", LbCuit.Text)
+                    Dim Ordenes As Recordset = Qd.OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
+                    Do Until Ordenes.EOF
+                        ' The net paid is the voucher's net in the proportion paid, as the withholdings take it.
+                        LineaPago(Rs, Primero, Ordenes.Fields("dia").Value, Ordenes.Fields("proveedor").Value, Ordenes.Fields("tipo_compr").Value, Ordenes.Fields("numero").Value, Ordenes.Fields("pago").Value,
+                                  IIf(Nulo(Ordenes.Fields("total").Value, 0) = 0 Or Nulo(Ordenes.Fields("bruto").Value, 0) = 0, Ordenes.Fields("pago").Value, Nulo(Ordenes.Fields("neto").Value, 0) / Nulo(Ordenes.Fields("bruto").Value, 0) * Ordenes.Fields("pago").Value))
+                        Ordenes.MoveNext()
+                    Loop
+                    Ordenes.Close() : Qd.Close()
+                Else
+                    LineaPago(Rs, Primero, MaskFecha.Text, Proveedor, DBNull.Value, OPCarga.lbTipoPago.Text & " " & Strings.Right("    " & Str(Puntero), 4), CDbl(OPCarga.TextAnticipo.Text), CDbl(OPCarga.TextAnticipo.Text))
+                    ' An adjustment against a supplier who is also a customer is met by a collection of the same amount.
+                    If OPCarga.lbTipoPago.Text = "Ajuste  " Then
+                        Dim Rc As Recordset = Db.OpenRecordset("Select top 1 num_oc from " & MNube & "FEmpres", RecordsetTypeEnum.dbOpenSnapshot)
+                        Dim NumOC As Integer = IIf(Rc.Fields(0).Value = 9999, 1, Rc.Fields(0).Value + 1)
+                        Rc.Close()
+                        Rc = Db.OpenRecordset("Select * from " & MNube & "VCobros where 1=2", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+                        Rc.AddNew()
+                        Rc.Fields("dia").Value = MaskFecha.Text
+                        Rc.Fields("cuit").Value = LbCuit.Text
+                        Rc.Fields("proveedor").Value = Proveedor
+                        Rc.Fields("numero").Value = OPCarga.lbTipoPago.Text & " " & Strings.Right("    " & Str(NumOC), 4)
+                        Rc.Fields("pagos").Value = CDbl(OPCarga.TextAnticipo.Text)
+                        Rc.Fields("fecha_pago").Value = MaskFecha.Text
+                        Rc.Fields("num_op").Value = NumOC
+                        Rc.Fields("iva").Value = 0 : Rc.Fields("gcias").Value = 0 : Rc.Fields("ibrutos").Value = 0 : Rc.Fields("sijp").Value = 0
+                        Rc.Fields("imputac").Value = Strings.Left(CbImppag.Text, 2)
+                        Rc.Fields("cheque").Value = Puntero
+                        If Trim(Text1.Text) <> "" Then Rc.Fields("ObsPago").Value = Text1.Text
+                        Rc.Update(1, False)
+                        Rc.Close()
+                        Ejecuta(Db, "Update " & MNube & "FEmpres set num_oc=val([p0])", NumOC)
+                    End If
+                End If
+            Else
+                Proveedor = ComprasCarga.TextProveedor.Text
+                LineaPago(Rs, Primero, ComprasCarga.MaskFecha.Text, Proveedor, Strings.Left(ComprasCarga.CbTC.Text, 3), ComprasCarga.MaskNumero.Text, CDbl(TxTotal.Text), CDbl(ComprasCarga.TxNeto.Text))
+            End If
+            Rs.Close()
+            ' Values taken from the portfolio leave it with this order.
+            If Strings.Right(CbImppag.Text, 1) = "6" Then Ejecuta(Db, "Update " & MNube & "VValore set baja=[p0], op=[p1] where op=[p2] and isnull(baja)", CDate(MaskFecha.Text), "OP" & Strings.Right("    " & Str(Puntero), 4), Marcador)
+            ' A split order keeps its number until its last part.
+            If Not ContinúaOP Then Ejecuta(Db, "Update " & MNube & "FEmpres set num_op=val([p0])", Puntero)
+        End If
+        Db.Close()
+        Select Case Strings.Right(CbImppag.Text, 1)
+            Case "5" : Actualiza89("Orden de pago " & Puntero & " - " & Proveedor)
+            Case "9" : Actualiza88("Orden de pago " & Puntero & " - " & Proveedor)
+        End Select
+        If OPago >= 1 And Not ContinúaOP And Principal.Tag <> "x SubdiarioPagos" Then ImprimeOP(CDate(MaskFecha.Text), Puntero, OPago)
+        Registra.Tag = "Salir sin controlar"
+        Me.Close()
+        Select Case Principal.Tag
+            Case "x OPCarga"
+                OPCarga.CbProv.Enabled = True
+                OPCarga.CbAnt.Enabled = True
+                OPCarga.CbAj.Enabled = True
+                If OPCarga.lbTipoPago.Text = "Facturas" Then
+                    If MNube <> "" Then OPCarga.CargaDatos()
+                    OPCarga.CbProv_SelectedIndexChanged(Nothing, New EventArgs())
+                Else
+                    OPCarga.TextAnticipo.Text = Format(0, "Fixed")
+                End If
+            Case "x SubdiarioPagos"
+                SubdiarioPagos.GetData()
+        End Select
+    End Sub
+
     Private Sub Actualiza89(ByVal Detalle As String)
         Dim DB As Database = ConectarBD(MiRuta)
         Dim TablaValore As Recordset = DB.OpenRecordset("Select * from " & MNube & "CValore", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)  ' Tabla de valores (Cartera)

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Friend Class PlanillaHoraria
 	Inherits System.Windows.Forms.Form

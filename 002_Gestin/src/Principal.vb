@@ -159,7 +159,7 @@ Partial Class Principal
 		End If
 	End Sub
 
-	Sub Datosclientes_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles DatosClientes.Click
+	Sub Datosclientes_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles DatosClientes.Click, TlbClientes.Click
 		If VerificoPermiso("VentasConfigura", "C", "T", Me.ToolTip1, Me.Label2, "") Then
 			MuestraForm(ZClientes)
 		End If

@@ -179,14 +179,14 @@ Friend Class Proveedoresaltas
             NoLiberado(CmAFIP, Me, ToolTip1)
         End If
         Owner = Principal
-        AjustaFondo(Me, LetraGrande)
-        LlenaCombo(StrConexion, "Select codigo+'- '+nombre from CCuenta where usa=1 order by codigo", CbImp)
-        LlenaCombo(StrConexion, "Select tipo+'- '+concepto from CGcias group by tipo, concepto order by tipo", Combotipoprove)
+        AjustaFondo(Me, LetraGrande, True)
+        LlenaCombo(StrConexion, "Select codigo+'- '+nombre from CCuenta where usa=1 order by codigo", CbImp, 0)
+        LlenaCombo(StrConexion, "Select tipo+'- '+concepto from CGcias group by tipo, concepto order by tipo", Combotipoprove, 0)
         ' Assumes CGcias yields at least six type rows. The sixth one is the default for a new
         ' supplier.
         Combotipoprove.SelectedIndex = 5
         CbIVA.Items.Add("")
-        LlenaCombo(StrConexion, "Select tipo+'- '+concepto from VTipocl", CbIVA)
+        LlenaCombo(StrConexion, "Select tipo+'- '+concepto from VTipocl", CbIVA, 0)
         ' Without RG1361 the CAI and expiry columns are display-only.
         If RG1361 = 0 Then
             DGVT.Columns("DGVTCAI").ReadOnly = True
@@ -372,11 +372,11 @@ Friend Class Proveedoresaltas
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        CopiaPantalla(Me, ToolTip1)
+        CopiaPantalla(Me, ToolTip1, Nothing)
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
-        ImprimePantalla(Me)
+        ImprimePantalla(Me, True, True)
     End Sub
 
     Private Sub GetData()

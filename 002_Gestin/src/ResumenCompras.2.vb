@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports Dotnetrix.Controls
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing

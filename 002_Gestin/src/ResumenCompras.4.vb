@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Partial Friend Class ResumenCompras
     Inherits System.Windows.Forms.Form
 
@@ -80,7 +80,7 @@ Partial Friend Class ResumenCompras
         MidAO.Execute("Drop table " & UID & "ResC1")
         On Error GoTo 0
         MidAO.Close()
-        SaleForm(Me)
+        SaleForm(Me, True)
 
     End Sub
 

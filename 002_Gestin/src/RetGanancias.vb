@@ -455,6 +455,14 @@ Friend Class RetGanancias
         End If
     End Sub
 
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        CopiaPantalla(Me, ToolTip1, Nothing)
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        ImprimePantalla(Me, True, True)
+    End Sub
+
     Private Sub CmATM_Click(sender As Object, e As EventArgs) Handles CmATM.Click
         Dim Resultado As DatosATM = ProcesarConstanciaATM(OrdenPago.LbCuit.Text, Nothing)
         MsgBox(Resultado.ResumenATM, MsgBoxStyle.Information)

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Friend Class RetSUSS
     Inherits Form

@@ -1,5 +1,5 @@
 Imports DAO
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Friend Class SResumenArticulos
 #Region "Variables propias de la ventana"

@@ -105,7 +105,7 @@ Friend Class StockCarga
             For i As Integer = 0 To DGV.Rows.Count - 2
                 DGV.Item("DGVValuación", i).Value = DGV.Item("DGVCantidad", i).Value * AveriguaCosto(DGV.Item("DGVCodigo", i).Value)
             Next
-            Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
+            Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
         ElseIf CbTipo.SelectedIndex = 1 Then
             Label3.Text = "Ingreso de artículos al stock por remitos de compra"
             MaskCuit.Visible = True
@@ -176,7 +176,7 @@ Friend Class StockCarga
     Private Sub DGV_CellValidated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellValidated
         Dim Costo As Double, Rs As Recordset, Mdb As Database
         If sender.IsCurrentCellInEditMode Then
-            If e.ColumnIndex = DGV.Columns("DGVCantidad").Index Then Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
+            If e.ColumnIndex = DGV.Columns("DGVCantidad").Index Then Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
             If NulltoNada(DGV.Item("DGVCodigo", e.RowIndex).Value) <> "" Then
                 ' Commits the edit so the lookups below read the typed value.
                 DGV.EndEdit()
@@ -209,7 +209,7 @@ Friend Class StockCarga
                 ' Line total is quantity × price, e.g. 3 × 2.5 = 7.5.
                 DGV.Item("DGVTotal", DGV.CurrentRow.Index).Value = Nulo(DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value, 1) * Nulo(DGV.Item("DGVImporte", DGV.CurrentRow.Index).Value, 1)
                 If e.ColumnIndex = DGV.Columns.Item("DGVImporte").Index Or e.ColumnIndex = DGV.Columns.Item("DGVCantidad").Index Then
-                    Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
+                    Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
                     If NulltoNada(DGV.Item("DGVCodigo", e.RowIndex).Value) <> "9999999999" Then
                         Costo = AveriguaCosto(DGV.Item("DGVCodigo", e.RowIndex).Value)
                         ' Valuation uses the higher of catalogue cost and typed price. With
@@ -220,7 +220,7 @@ Friend Class StockCarga
                             DGV.Item("DGVValuación", DGV.CurrentRow.Index).Value = Nulo(DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value, 1) * Costo
                         End If
                     End If
-                    Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
+                    Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
                 End If
             End If
         End If
@@ -364,16 +364,16 @@ Friend Class StockCarga
                             Exit Sub
                         Else
                             DGV.Rows.RemoveAt(i)
-                            Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
-                            Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
-                            Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
+                            Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
+                            Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
+                            Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
                         End If
                     Else
                         If NulltoFecha(DGV.Item("DGVFecha", DGV.CurrentRow.Index).Value, 1) > Limited Then
                             DGV.Rows.RemoveAt(i)
-                            Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
-                            Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
-                            Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
+                            Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
+                            Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
+                            Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
                         Else
                             MuestraTooltip("Imposible eliminar un movimiento de stock registrado en un período cerrado.", sender, 1)
                             Exit Sub
@@ -496,9 +496,9 @@ Friend Class StockCarga
             CtaMerca = Rs.Fields(0).Value
         End If
         Rs.Close()
-        Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
-        Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
-        Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
+        Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
+        Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
+        Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
         'Si solo tilda en la configuración "Movimiento de artículos remitidos" y no tilda "Ajuste manual de stocks"
         If CatStock = 0 And Remitos > 0 Then CbTipo.SelectedIndex = 2
         If Me.Text = "Modificación de movimientos de stock" Or LbABM.Text = "Copia" Then
@@ -524,8 +524,8 @@ Friend Class StockCarga
                     If Microsoft.VisualBasic.Left(CbHastaDep.Items(i), 2) = Microsoft.VisualBasic.Right(StockCargaConsulta.DGV.Item("DGVProveedor", StockCargaConsulta.DGV.CurrentRow.Index).Value, 2) Then CbHastaDep.SelectedIndex = i
                 Next
             End If
-            Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
-            Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "#,###0.000")
+            Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
+            Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "#,###0.000")
             ' A movement tied to a purchase voucher keeps its header locked. LbFact "Si" makes
             ' saving delete and rewrite it by the voucher keys.
             If NulltoNada(StockCargaConsulta.DGV.Item("DGVTipo_compr", StockCargaConsulta.DGV.CurrentRow.Index).Value) <> "" Then
@@ -661,9 +661,9 @@ Friend Class StockCarga
         End If
         Mdb.Close()
         LLenaDGV(StrConexion, "Select * from " & UID & "St", DGV, True)
-        Lb1_1.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
-        Lb1_0.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
-        Lb1_2.Text = Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
+        Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
+        Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "F2")
+        Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
     End Sub
     Private Sub MaskCuit_TextChanged(ByVal Sender As Object, ByVal e As EventArgs) Handles MaskCuit.TextChanged
         MaskCuit.BackColor = IIf(MaskCuit.Text = "  -        - ", Color.LightCoral, SystemColors.Window)
@@ -882,9 +882,9 @@ Friend Class StockCarga
                         MaskNumero.Text = "    -        "
                         LbProveedor.Text = ""
                         If CbTipo.SelectedIndex = 0 Then MaskCuit.BackColor = SystemColors.Window
-                        Lb1_0.Text = Format(0, "Fixed")
-                        Lb1_1.Text = Format(0, "F3")
-                        Lb1_2.Text = Format(0, "Fixed")
+                        Lb1_0.Text = Strings.Format(0, "Fixed")
+                        Lb1_1.Text = Strings.Format(0, "F3")
+                        Lb1_2.Text = Strings.Format(0, "Fixed")
                         Mdb.Execute("Delete from " & UID & "St", dbFailOnError)
                         Mdb.Close()
                         LLenaDGV(StrConexion, "Select * from " & UID & "St", DGV, True)

@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports DAO
 Imports System.EventArgs
 Imports System.Windows.Forms.Form
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports Microsoft.Reporting.WinForms
 Friend Class StockMargenes
     Private MiFiltroN As New DatosFiltrado

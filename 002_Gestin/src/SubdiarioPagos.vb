@@ -503,7 +503,7 @@ Friend Class SubdiarioPagos
 
     Private Sub BGWData_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim Tds As New DataSet
-        Dim AdapterT As New System.Data.OleDb.OleDbDataAdapter(MiSql, StrConexion)
+        Dim AdapterT As New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion)
         Tds.Tables.Add("table1") : AddHandler Tds.Tables("table1").RowChanged, AddressOf Data_rowchanged
         ' Any fill failure, cancellation included, produces an empty dataset and clears the flag.
         Try : AdapterT.Fill(Tds, "table1") : Catch : Tds.Clear() : Cancelled = False : End Try

@@ -4,7 +4,7 @@ Imports Microsoft.Reporting.WinForms
 Imports Dotnetrix.Controls
 Imports System.ComponentModel
 Imports System.Drawing.Printing
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Partial Friend Class SueldosNovedades
     Inherits System.Windows.Forms.Form

@@ -162,7 +162,7 @@ Partial Friend Class SueldosNovedades
         End If
         ' Rows starting before the period lock the start date, name and novedad; only the end,
         ' days or amount stay editable.
-        If NulltoFecha(DGVN.Item("DGVNDesde", e.RowIndex).Value) < Controldi Then
+        If NulltoFecha(DGVN.Item("DGVNDesde", e.RowIndex).Value, 1) < Controldi Then
             If DGVN.Columns("DGVNDesde").ReadOnly = False Then DGVN.Columns("DGVNDesde").ReadOnly = True
             If DGVN.Columns("DGVNNombre").ReadOnly = False Then DGVN.Columns("DGVNNombre").ReadOnly = True
             If DGVN.Columns("DGVNNovedad").ReadOnly = False Then DGVN.Columns("DGVNNovedad").ReadOnly = True

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Data.SqlClient
 Imports System.Drawing.Drawing2D
 Imports System.Xml.Serialization

@@ -1,3 +1,5 @@
+Imports DAO
+
 Partial Class SueldosNovedades
     Inherits System.Windows.Forms.Form
 

@@ -79,7 +79,7 @@ Partial Friend Class TareasAsientos
 
         ' "1=1" lets the filter's Resultado be appended as it is. An empty filter loads every row
         ' of the user's Asientos table.
-        LlenaDGV(StrConexion, "Select * from " & UID & "Asientos where 1=1 " & MiFiltroN.Resultado(), DGV, False)
+        LlenaDGV(StrConexion, "Select * from " & UID & "Asientos where 1=1 " & MiFiltroN.Resultado, DGV, False)
         ' The total boxes are realigned after each reload, because they follow the positions of
         ' the Debe and Haber columns.
         AjustaTx()
@@ -376,4 +376,165 @@ Partial Friend Class TareasAsientos
         y.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DGV_KeyDown(y, New KeyEventArgs(Keys.Delete))
     End Sub
+    ''' <summary>
+    ''' The entry Procesa loads: the register number held in A.
+    ''' </summary>
+    Private Property RegistroActual As String
+        Get
+            Return A
+        End Get
+        Set(value As String)
+            A = value
+        End Set
+    End Property
+    Private Sub Tlb_ButtonClick(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _Tlb_A.Click, _Tlb_C.Click, _Tlb_M.Click, _Tlb_B.Click, _Tlb_Button4.Click, _Tlb_Info.ButtonClick, _Tlb_Filtro.Click, _Tlb_Busqueda.ButtonClick, _Tlb_Button10.Click, _Tlb_Impresion.ButtonClick
+        Cursor.Current = Cursors.WaitCursor
+        Dim Btn As ToolStripItem = Sender
+        DGV.Focus()
+        ' The cases follow the item order in Tlb: 0 add, 1 copy, 2 modify, 3 delete, 5 info, 7
+        ' filter, 8 search, 10 print.
+        Select Case Btn.Owner.Items.IndexOf(Btn)
+            Case 0, 1 'Añade o copia
+                If VerificoPermiso("FondosCarga", "A", "B", ToolTip1, DGV, "") Then
+                    Dim MBase As Database = ConectarBD(MiRuta)
+                    Dim Rs As Recordset = MBase.OpenRecordset("Select top 1 num_fo from " & MNube & "FEmpres", RecordsetTypeEnum.dbOpenSnapshot)
+                    ' After 9999 the numbering wraps to 1.
+                    Puntero = IIf(Nulo(Rs.Fields(0).Value, 1) = 9999, 1, Nulo(Rs.Fields(0).Value, 1) + 1)
+                    Rs.Close()
+                    ' A copy keeps the lines but not the values given out, which belong to the old entry.
+                    If Btn Is _Tlb_A Then
+                        MBase.Execute("Delete from " & UID & "Asientos")
+                    Else
+                        MBase.Execute("Delete from " & UID & "Asientos where tipo='Haber'")
+                        MBase.Execute("Update " & UID & "Asientos set op=Null, baja=Null")
+                    End If
+                    MBase.Close()
+                    OldNroRg = NroRg
+                    NroRg = "Rg" & Strings.Right("    " & Puntero, 4)
+                    Marcador = NroRg
+                    MaskRg.Text = LTrim(Strings.Right(NroRg, 4))
+                    Lblcontroli.Text = "/ " & Controlt
+                    If Month(FechaTrabajo) = Controlm And Year(FechaTrabajo) = Controla Then Maskdia.Text = Format(FechaTrabajo, "dd") Else Maskdia.Text = Format(Controldi, "dd")
+                    LbTipoAsiento.Text = "Alta"
+                    GetData()
+                    ModificaDBGrid(True)
+                    Maskdia.Focus()
+                End If
+            Case 2 'Modifica
+                If VerificoPermiso("FondosCarga", "M", "B", ToolTip1, DGV, "") Then
+                    ' The values this entry gave out stay marked with its own number.
+                    Marcador = NroRg
+                    LbTipoAsiento.Text = "Modifica"
+                    ModificaDBGrid(True)
+                    DGV.Focus()
+                End If
+            Case 3 'Elimina
+                If VerificoPermiso("FondosCarga", "M", "B", ToolTip1, DGV, "") Then
+                    If MsgBox("¿Desea eliminar el registro " & MaskRg.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        Dim MBase As Database = ConectarBD(MiRuta)
+                        ' The values go as parameters: p0 the register, p1 and p2 its month and year.
+                        For Each Sql As String In New String() {"Delete from " & MNube & "FIngegr where modulo=p0 and month(dia)=p1 and year(dia)=p2",
+                                "Delete from " & MNube & "VValore where modulo=p0 and month(dia)=p1 and year(dia)=p2",
+                                "Update " & MNube & "VValore set baja=Null, op=Null where op=p0 and month(baja)=p1 and year(baja)=p2",
+                                "Delete from " & MNube & "CValore where modulo=p0 and month(dia)=p1 and year(dia)=p2",
+                                "Delete from " & MNube & "CValore2 where modulo=p0 and month(dia)=p1 and year(dia)=p2",
+                                "Update " & MNube & "CValore2 set baja=Null, op=Null where op=p0 and month(baja)=p1 and year(baja)=p2"}
+                            Consulta(MBase, Sql, NroRg, Val(Mid(Lblcontroli.Text, 3, 2)), Val(Strings.Right(Lblcontroli.Text, 4))).Execute(RecordsetOptionEnum.dbSeeChanges)
+                        Next
+                        MBase.Close()
+                        CommandAnterior_Click(CommandAnterior, New System.EventArgs)
+                    End If
+                End If
+            Case 5 : _Tlb_Info0.PerformClick()
+            Case 7
+                If FiltradoN(DGV, StB.Items(0), 1, MiBusca, MiFiltroN) Then
+                    GetData()
+                    If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV.Item(ColFiltro, 0)
+                End If
+            Case 8
+                If _Tlb_Busqueda.Tag = "Repite" Then _Tlb_Busqueda1.PerformClick() Else _Tlb_Busqueda0.PerformClick()
+            Case 10 : _Tlb_Impresion0.PerformClick()
+        End Select
+        HabilitaControles()
+    End Sub
+    Private Sub Tlb_Impresion(ByVal Sender As Object, ByVal e As System.EventArgs) Handles _Tlb_Impresion0.Click, _Tlb_Impresion1.Click, _Tlb_Impresion2.Click, _Tlb_Impresion3.Click, _Tlb_Impresion4.Click, _Tlb_Impresion5.Click
+        Cursor.Current = Cursors.WaitCursor
+        Dim Btn As ToolStripItem = Sender
+        Select Case Btn.Owner.Items.IndexOf(Btn)
+            Case 0, 1, 2
+                If Btn.Owner.Items.IndexOf(Btn) = 1 Then GoPr = 1
+                If Btn.Owner.Items.IndexOf(Btn) = 2 Then GoPr = -1
+                Dim Ds As New DataSet
+                Dim Da As New OleDb.OleDbDataAdapter("Select dia as fecha, vto, modulo, valor, cuenta+' - '+detalle as detalle, '' as obs, debe, haber, Registro from " & UID & "Asientos where 1=1 " & MiFiltroN.Resultado, StrConexion)
+                Da.Fill(Ds, "Clientes")
+                ImprimeRep("Registro de asientos " & IIf(ChTodos.Checked Or ChTodosAct.Checked, "", NroRg & " ") & "(" & Usuario & ")", "ReportBancos.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, If(DGV.SortedColumn Is Nothing, "", DGV.SortedColumn.DataPropertyName), DGV.SortOrder, GoPr, Me, Strings.Right(Lblcontroli.Text, 7), "", "", "", Usuario, "", True, "")
+            Case 4 : ExpExcel(DGV, ToolTip1)
+            Case 6 : CopiaPantalla(Me, ToolTip1, Tlb)
+            Case 7 : ImprimePantalla(Me, True, True)
+        End Select
+    End Sub
+    Private Sub Tlb_Busqueda(sender As Object, e As EventArgs) Handles _Tlb_Busqueda0.Click, _Tlb_Busqueda1.Click
+        Cursor.Current = Cursors.WaitCursor
+        Dim Btn As ToolStripItem = sender
+        MiBusca = Buscado(DGV, Btn.Owner.Items.IndexOf(Btn) = 0, _Tlb_Busqueda, ToolTip1)
+    End Sub
+    ''' <summary>
+    ''' Toolbar and navigation follow the entry shown and the user's rights. MaskRg is disabled while
+    ''' an entry is edited and when a single given entry is shown, and then nothing new is offered.
+    ''' </summary>
+    Private Sub HabilitaControles()
+        Dim Hay As Boolean = DGV.Rows.Count > 0
+        Dim Libre As Boolean = MaskRg.Enabled And Not ChTodos.Checked And Not ChTodosAct.Checked
+        _Tlb_A.Enabled = MaskRg.Enabled And Cierre
+        _Tlb_C.Enabled = Libre And Hay And Cierre
+        _Tlb_M.Enabled = Libre And Hay And Cierre
+        _Tlb_B.Enabled = Libre And Hay And Cierre
+        _Tlb_Info.Enabled = Hay And Liberado
+        _Tlb_Filtro.Enabled = Hay Or MiFiltroN.Resultado <> ""
+        _Tlb_Busqueda.Enabled = Hay
+        _Tlb_Impresion3.Enabled = Hay And Liberado
+        If Hay And Not DGV.CurrentRow Is Nothing Then PreparaGrid(DGV.CurrentRow.Index)
+    End Sub
+    ''' <summary>
+    ''' Switches between browsing and editing an entry: the grid, the day and the Registra/Cancela
+    ''' frame open for editing, while the navigation buttons and the toolbar close.
+    ''' </summary>
+    Private Sub ModificaDBGrid(ByVal Edita As Boolean)
+        Frame2.Visible = Edita
+        Frame1.Visible = Not Edita
+        Tlb.Enabled = Not Edita
+        Maskdia.Enabled = Edita
+        MaskRg.Enabled = Not Edita
+        ComboMes.Text = Strings.Right(Lblcontroli.Text, 7)
+        DGV.ReadOnly = Not Edita
+        DGV.AllowUserToAddRows = Edita
+        DGV.AllowUserToDeleteRows = Edita
+        DGV.RowHeadersVisible = Edita
+        LbDif.Visible = Edita
+        Label4.Visible = Edita
+        TotalizaColumnas()
+        If Edita And Not DGV.CurrentRow Is Nothing Then PreparaGrid(DGV.CurrentRow.Index)
+    End Sub
+    ''' <summary>
+    ''' Shows where the entry stands among the period's entries, as the navigation buttons go
+    ''' through them. Nro is the register ("Rg  12") or its number alone ("12").
+    ''' </summary>
+    Private Sub TotalAsientos(ByVal Nro As String)
+        Dim MBase As Database = ConectarBD(MiRuta)
+        Dim Rs As Recordset = Consulta(MBase, "Select count(*), sum(iif(modulo<=p0,1,0)) from (Select modulo from " & MNube & "FIngegr where modulo<>'Fondos' and month(dia)=p1 and year(dia)=p2 union Select modulo from " & MNube & "VValore where left(modulo,2)='Rg' and month(dia)=p1 and year(dia)=p2 union Select op as modulo from " & MNube & "VValore where left(op,2)='Rg' and month(baja)=p1 and year(baja)=p2)",
+                                       "Rg" & Strings.Right("    " & Trim(Strings.Right(Nro, 4)), 4), Controlm, Controla).OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
+        LbAsiento.Text = "Registro " & Nulo(Rs.Fields(1).Value, 0) & " de " & Nulo(Rs.Fields(0).Value, 0)
+        Rs.Close()
+        MBase.Close()
+    End Sub
+    ''' <summary>
+    ''' Temporary querydef whose values go as parameters p0, p1... in the order given.
+    ''' </summary>
+    Private Function Consulta(ByVal Db As Database, ByVal Sql As String, ByVal ParamArray Valores() As Object) As QueryDef
+        Dim Decl As String = ""
+        For N As Integer = 0 To Valores.Length - 1 : Decl &= If(N = 0, "", ", ") & "p" & N & If(TypeOf Valores(N) Is String, " Text(255)", " Double") : Next
+        Dim Qd As QueryDef = Db.CreateQueryDef("", "PARAMETERS " & Decl & "; " & Sql)
+        For N As Integer = 0 To Valores.Length - 1 : Qd.Parameters("p" & N).Value = Valores(N) : Next
+        Return Qd
+    End Function
 End Class

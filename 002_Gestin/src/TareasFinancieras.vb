@@ -181,6 +181,9 @@ L0:
     Private Sub Command8_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
         ImprimePantalla(Me, False, True)
     End Sub
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        CopiaPantalla(Me, ToolTip1, Nothing)
+    End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
         Dim X As DataGridView = ActiveControl
         ManejarContextMenu(ContextMenuStrip1, X)

@@ -19,6 +19,8 @@ Friend Class UpdateSV
   Private ReadOnly Mdb As New DBEngine
   Private WhereToSave, FileToDownload, FileToReplace As String
   Private CancelAll As Boolean
+  'Servidor de actualizaciones; la configuración permite usar otro.
+  Private ReadOnly Servidor As String = GetSetting("EC Gestión", "Settings", "ServidorActualizaciones", "https://www.updates.example")
 
   Private Sub Command1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
     'Cancelar descarga de un solo archivo
@@ -55,7 +57,7 @@ Friend Class UpdateSV
     i = 1
     Do
       Try
-        Dim uri As New Uri("https://www.updates.example/UpdateFull.asp?IdRed=" + Mid(UID, 3) + "&IdPc=" + IdBloqueoPuro + "&Cuit=" + Cuit + "&CuitE=" + CuitE + "&Tipo=Actualización&Terminales=" + cuits)
+        Dim uri As New Uri(Servidor & "/UpdateFull.asp?IdRed=" + Mid(UID, 3) + "&IdPc=" + IdBloqueoPuro + "&Cuit=" + Cuit + "&CuitE=" + CuitE + "&Tipo=Actualización&Terminales=" + cuits)
         Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(uri)
         Dim response As System.Net.WebResponse = request.GetResponse()
         Dim reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
@@ -130,68 +132,68 @@ Friend Class UpdateSV
 
       If CancelAll = False Then
         Label1.Text += "Base de datos webservice... "
-        DownloadFile("https://www.updates.example/ECSistemas/DBAfipWS.zip", MiRutaS & "\DBAfipWS.zip", MiRutaS & "\DBAfipWS.mdb", True)
+        DownloadFile(Servidor & "/ECSistemas/DBAfipWS.zip", MiRutaS & "\DBAfipWS.zip", MiRutaS & "\DBAfipWS.mdb", True)
       End If
       If CancelAll = False Then
         Label1.Text += "Archivo de configuraciones... "
-        DownloadFile("https://www.updates.example/ECSistemas/GestiónExeConfig.zip", My.Application.Info.DirectoryPath & "\GestiónExeConfig.zip", My.Application.Info.DirectoryPath & "\Gestión.exe.config")
+        DownloadFile(Servidor & "/ECSistemas/GestiónExeConfig.zip", My.Application.Info.DirectoryPath & "\GestiónExeConfig.zip", My.Application.Info.DirectoryPath & "\Gestión.exe.config")
       End If
       If CancelAll = False Then
         Label1.Text += "Archivo de ayuda... "
-        DownloadFile("https://www.updates.example/ECSistemas/HelpG.chm", My.Application.Info.DirectoryPath & "\HelpG.chm", My.Application.Info.DirectoryPath & "\HelpG.chm")
+        DownloadFile(Servidor & "/ECSistemas/HelpG.chm", My.Application.Info.DirectoryPath & "\HelpG.chm", My.Application.Info.DirectoryPath & "\HelpG.chm")
       End If
       If CancelAll = False Then
         Label1.Text += "Chromedriver... "
-        DownloadFile("https://www.updates.example/ECSistemas/Chromedriver.zip", My.Application.Info.DirectoryPath & "\Chromedriver.zip", My.Application.Info.DirectoryPath & "\Chromedriver.exe")
+        DownloadFile(Servidor & "/ECSistemas/Chromedriver.zip", My.Application.Info.DirectoryPath & "\Chromedriver.zip", My.Application.Info.DirectoryPath & "\Chromedriver.exe")
       End If
       If CancelAll = False Then
         Label1.Text += "Webdriver... "
-        DownloadFile("https://www.updates.example/ECSistemas/Webdriver.zip", My.Application.Info.DirectoryPath & "\Webdriver.zip", My.Application.Info.DirectoryPath & "\Webdriver.dll")
+        DownloadFile(Servidor & "/ECSistemas/Webdriver.zip", My.Application.Info.DirectoryPath & "\Webdriver.zip", My.Application.Info.DirectoryPath & "\Webdriver.dll")
       End If
       If CancelAll = False Then
         Label1.Text += "RV-Common... "
-        DownloadFile("https://www.updates.example/ECSistemas/RVCommon.zip", My.Application.Info.DirectoryPath & "\RVCommon.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.Common.dll")
+        DownloadFile(Servidor & "/ECSistemas/RVCommon.zip", My.Application.Info.DirectoryPath & "\RVCommon.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.Common.dll")
       End If
       If CancelAll = False Then
         Label1.Text += "RV-DV... "
-        DownloadFile("https://www.updates.example/ECSistemas/RVDV.zip", My.Application.Info.DirectoryPath & "\RVDV.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.DataVisualization.dll")
+        DownloadFile(Servidor & "/ECSistemas/RVDV.zip", My.Application.Info.DirectoryPath & "\RVDV.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.DataVisualization.dll")
       End If
       If CancelAll = False Then
         Label1.Text += "RV-POM... "
-        DownloadFile("https://www.updates.example/ECSistemas/RVPOM.zip", My.Application.Info.DirectoryPath & "\RVPOM.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.ProcessingObjectModel.dll")
+        DownloadFile(Servidor & "/ECSistemas/RVPOM.zip", My.Application.Info.DirectoryPath & "\RVPOM.zip", My.Application.Info.DirectoryPath & "\Microsoft.ReportViewer.ProcessingObjectModel.dll")
       End If
       If CancelAll = False Then
         Label1.Text += "RV-Sql... "
-        DownloadFile("https://www.updates.example/ECSistemas/RVSql.zip", My.Application.Info.DirectoryPath & "\RVSql.zip", My.Application.Info.DirectoryPath & "\Microsoft.SqlServer.Types.dll")
+        DownloadFile(Servidor & "/ECSistemas/RVSql.zip", My.Application.Info.DirectoryPath & "\RVSql.zip", My.Application.Info.DirectoryPath & "\Microsoft.SqlServer.Types.dll")
       End If
 
       If CancelAll = False Then
         Label1.Text += "ShowMyPC... "
-        DownloadFile("https://www.updates.example/ECSistemas/SMPC.exe", My.Application.Info.DirectoryPath & "\SMPC.exe", My.Application.Info.DirectoryPath & "\SMPC.exe")
+        DownloadFile(Servidor & "/ECSistemas/SMPC.exe", My.Application.Info.DirectoryPath & "\SMPC.exe", My.Application.Info.DirectoryPath & "\SMPC.exe")
       End If
 
       If CancelAll = False Then
         Label1.Text += "ATM Simplificados... "
-        DownloadFile("https://www.updates.example/ECSistemas/mum.zip", My.Application.Info.DirectoryPath & "\mum.zip", My.Application.Info.DirectoryPath & "\mum.txt")
+        DownloadFile(Servidor & "/ECSistemas/mum.zip", My.Application.Info.DirectoryPath & "\mum.zip", My.Application.Info.DirectoryPath & "\mum.txt")
       End If
       If CancelAll = False Then
         Label1.Text += "ATM Inscriptos... "
-        DownloadFile("https://www.updates.example/ECSistemas/ib.zip", My.Application.Info.DirectoryPath & "\ib.zip", My.Application.Info.DirectoryPath & "\ib.txt")
+        DownloadFile(Servidor & "/ECSistemas/ib.zip", My.Application.Info.DirectoryPath & "\ib.zip", My.Application.Info.DirectoryPath & "\ib.txt")
       End If
       If CancelAll = False Then
         Label1.Text += "ATM Alícuotas... "
-        DownloadFile("https://www.updates.example/ECSistemas/RetIIBB.zip", My.Application.Info.DirectoryPath & "\RetIIBB.zip", My.Application.Info.DirectoryPath & "\RetIIBB.mdb")
+        DownloadFile(Servidor & "/ECSistemas/RetIIBB.zip", My.Application.Info.DirectoryPath & "\RetIIBB.zip", My.Application.Info.DirectoryPath & "\RetIIBB.mdb")
       End If
 
       If CancelAll = False Then
         Label1.Text += "Fuente Code25... "
-        DownloadFile("https://www.updates.example/ECSistemas/code25I.zip", My.Application.Info.DirectoryPath & "\code25I.zip", My.Application.Info.DirectoryPath & "\Code25I.ttf")
+        DownloadFile(Servidor & "/ECSistemas/code25I.zip", My.Application.Info.DirectoryPath & "\code25I.zip", My.Application.Info.DirectoryPath & "\Code25I.ttf")
       End If
 
       If CancelAll = False Then
         Label1.Text += "EC-Gestión... "
         If Dir(My.Application.Info.DirectoryPath + "\Gestión.rar") <> "" Then Kill(My.Application.Info.DirectoryPath + "\Gestión.rar")
-        DownloadFile("https://www.updates.example/ECSistemas/Gestión.rar", My.Application.Info.DirectoryPath & "\Gestión.rar", My.Application.Info.DirectoryPath & "\Gestión.exe")
+        DownloadFile(Servidor & "/ECSistemas/Gestión.rar", My.Application.Info.DirectoryPath & "\Gestión.rar", My.Application.Info.DirectoryPath & "\Gestión.exe")
         If File.Exists(My.Application.Info.DirectoryPath + "\Gestión.rar") Then
           Label1.Text += "EC-Gestión actualizado !"
         Else
@@ -461,6 +463,22 @@ Friend Class UpdateSV
     Barra(percent)
   End Sub
 
+  'Agrega a la base de la empresa los campos que usan las funciones más nuevas, si su base aún no los tiene.
+  Private Sub IntroduceAjustesMdb()
+    Label1.Text += "Estructura de la base de datos... "
+    Dim Base As Database = ConectarBD(MiRuta)
+    For Each Campo As String In {"NoImportaCuits memo", "SiImportaCuits memo", "NoImportaCF integer", "ExcDet1 memo", "ExcDet2 memo", "ExcDet3 memo", "ExcCta1 text(2)", "ExcCta2 text(2)",
+                                 "ExcCta3 text(2)", "ExcDetSuc1 memo", "ExcDetSuc2 memo", "ExcDetSuc3 memo", "ExcSuc1 text(2)", "ExcSuc2 text(2)", "ExcSuc3 text(2)"}
+      Try
+        Base.OpenRecordset("Select top 1 " & Split(Campo)(0) & " from " & MNube & "FEmpres", RecordsetTypeEnum.dbOpenSnapshot).Close()
+      Catch
+        Base.Execute("ALTER TABLE " & MNube & "FEmpres ADD COLUMN " & Campo)
+      End Try
+    Next
+    Base.Close()
+    Label1.Text += "Ok." + ChrW(13) + ChrW(10)
+  End Sub
+
   Private Sub ControlArchivosCliente()
     'Exploramos los archivos de la carpeta del cliente en el servidor y los descargamos
     If CuitE <> "30-00000000-0" Then Exit Sub
@@ -476,7 +494,7 @@ Friend Class UpdateSV
           Dim x As String = reader.ReadLine()
           If x.ToUpper <> "AJUSTADO.TXT" And x.ToUpper <> "AJUSTAR.TXT" Then
             Label1.Text += Replace(x, ".zip", "") + "... "
-            DownloadFile("https://www.updates.example/ECSistemas/" + NroEmpresa + "/" + x, MiRutaS + "\" + x, MiRutaS + "\" + Replace(x, ".zip", ""))
+            DownloadFile(Servidor & "/ECSistemas/" + NroEmpresa + "/" + x, MiRutaS + "\" + x, MiRutaS + "\" + Replace(x, ".zip", ""))
           End If
         Loop
       End Using

@@ -231,7 +231,7 @@ Friend Class ZClientes
                 Dim dts As New DataSet
                 ' The report reloads MiSql, so it follows the active filters. The grid's sort
                 ' column and direction are passed separately.
-                Dim odaGeneric As New System.Data.OleDb.OleDbDataAdapter(MiSql, StrConexion) : odaGeneric.Fill(dts, "Clientes")
+                Dim odaGeneric As New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion) : odaGeneric.Fill(dts, "Clientes")
                 ImprimeRep("Datos de clientes (" & Usuario & ")", "ReportProveedores.rdlc", dts, True, True, StB.Items(0).Text, StB.Items(1).Text,
                            DGV.SortedColumn.DataPropertyName, DGV.SortOrder, GoPr, Me, "", "", "", "", Usuario, "", True, "")
 

@@ -1,5 +1,5 @@
 #Region "Imports"
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Imports System.Reflection
 Imports System.ComponentModel
 Imports Microsoft.Reporting.WinForms

@@ -254,4 +254,166 @@ Partial Class ZInfoVentas
         End If
     End Sub
 
+    Private MiCuit As String = ""
+
+    ''' <summary>
+    ''' Fills an unbound grid from a query whose values go as parameters p0, p1... in the order given.
+    ''' </summary>
+    Private Sub Carga(ByVal Grilla As DataGridView, ByVal SQL As String, ByVal ParamArray Valores() As Object)
+        Dim Decl As String = "", MiBD As Database = ConectarBD(MiRuta)
+        For N As Integer = 0 To Valores.Length - 1
+            Decl &= If(N = 0, "", ", ") & "p" & N & " Text(255)"
+        Next
+        Dim Qd As QueryDef = MiBD.CreateQueryDef("", If(Decl = "", "", "PARAMETERS " & Decl & "; ") & SQL)
+        For N As Integer = 0 To Valores.Length - 1
+            Qd.Parameters("p" & N).Value = Valores(N)
+        Next
+        Dim Rs As Recordset = Qd.OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
+        Grilla.Rows.Clear()
+        LlenaDGVUnbound(Rs, Grilla)
+        Rs.Close() : Qd.Close() : MiBD.Close()
+    End Sub
+
+    ' Name of a code from a table, empty when the code is not there.
+    Private Shared Function Nombre(Tabla As String, Campo As String) As String
+        Return "iif(isnull((select nombre from " & Tabla & " where codigo=" & Campo & ")),'',(select nombre from " & Tabla & " where codigo=" & Campo & "))"
+    End Function
+
+    ''' <summary>
+    ''' Principal.Tag carries the key: "Co"/"Vr" a sales voucher (date, CUIT at 13, type and number),
+    ''' "Pr" a quote (date, CUIT, "00", number), "Rv" a delivery note (CUIT, number, date), "OC"/"VV" a
+    ''' receipt (number, then the 10-character date) shown with its vouchers or its values.
+    ''' </summary>
+    Private Sub ZInfoVentas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cursor.Current = Cursors.WaitCursor
+        Owner = Principal
+        AjustaFondo(Me, LetraGrande, True)
+        Dim Clave As String = Principal.Tag.ToString, Tipo As String = Strings.Left(Clave, 2)
+        Select Case Tipo
+            Case "Co", "Vr"
+                MiCuit = Mid(Clave, 13, 13)
+                CargaComprobante(Mid(Clave, 26, 3), Mid(Clave, 29, 13))
+                SSResumen.SelectedIndex = 2
+            Case "Pr"
+                MiCuit = Mid(Clave, 13, 13)
+                CargaPresup("numero=[p0]", Mid(Clave, 28, 8))
+                SSResumen.SelectedIndex = 0
+            Case "Rv"
+                MiCuit = Mid(Clave, 3, 13)
+                Carga(DGVR1, "Select numero, fecha, count(*) as arts, cuit, tipo_compr, nrofact, fechafact, '' as proveedor from " & MNube & "SStock where cuit=[p0] and numero=[p1] and tipo=2 group by numero, fecha, cuit, tipo_compr, nrofact, fechafact", MiCuit, Mid(Clave, 16, 13))
+                SSResumen.SelectedIndex = 1
+            Case "OC", "VV"
+                CargaCobros("num_op=val([p0]) and format(fecha_pago,'dd/MM/yyyy')=[p1]", Mid(Clave, 3, Len(Clave) - 12), Strings.Right(Clave, 10))
+                SSResumen.SelectedIndex = IIf(Tipo = "OC", 3, 4)
+        End Select
+    End Sub
+
+    Private Sub CargaPresup(ByVal Condicion As String, ByVal ParamArray Valores() As Object)
+        Carga(DGVPr1, "Select dia, proveedor, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuit, status, " & Nombre("VCuenta", "imputacion") & ", " &
+              Nombre("FSucurs", "sucursal") & ", " & Nombre("VVende", "vende") & ", " & Nombre("VMonedas", "moneda") & " from " & MNube & "VPresup where " & Condicion, Valores)
+        If DGVPr1.Rows.Count > 0 Then DGVPr1.CurrentCell = DGVPr1(0, 0) : ProcesaPr()
+    End Sub
+
+    ''' <summary>
+    ''' Shows a sales voucher with its detail, and the quote, delivery notes and receipts tied to it.
+    ''' </summary>
+    Private Sub CargaComprobante(ByVal Tc As String, ByVal Nro As String)
+        Carga(DGVIva, "Select dia, proveedor, tipo_compr, numero, neto, iva_ri, bruto, cuit, " & Nombre("VCuenta", "imputacion") & ", " & Nombre("FSucurs", "sucursal") & ", " & Nombre("VVende", "vende") & ", " &
+              Nombre("VMonedas", "moneda") & " from " & MNube & "VVentas where tipo_compr=[p0] and numero=[p1]", Tc, Nro)
+        If DGVIva.Rows.Count = 0 Then Exit Sub
+        DGVIva.CurrentCell = DGVIva(0, 0) : ProcesaCo()
+        SSResumen.TabPages(0).Enabled = HayPresup(Tc & " " & Nro)
+        If SSResumen.TabPages(0).Enabled Then CargaPresup("factura=[p0]", Tc & " " & Nro)
+        SSResumen.TabPages(1).Enabled = HayRemito(Tc, Nro)
+        Carga(DGVR1, "Select numero, fecha, count(*) as arts, cuit, tipo_compr, nrofact, fechafact, '' as proveedor from " & MNube & "SStock where tipo_compr=[p0] and nrofact=[p1] and tipo=2 group by numero, fecha, cuit, tipo_compr, nrofact, fechafact", Tc, Nro)
+        SSResumen.TabPages(3).Enabled = HayCobro(Tc, Nro)
+        CargaCobros("tipo_compr=[p0] and numero=[p1]", Tc, Nro)
+    End Sub
+
+    Private Sub CargaCobros(ByVal Condicion As String, ByVal ParamArray Valores() As Object)
+        Carga(DGVPagos, "Select num_op, fecha_pago, proveedor, " & Nombre("FImppag", "imputac") & ", cheque, cobra, pagos-iva-gcias-ibrutos-sijp, iva, gcias, ibrutos, sijp, pagos, tipo_compr, numero, cuit, ME, ObsPago from " &
+              MNube & "VCobros where " & Condicion & " order by fecha_pago, num_op", Valores)
+        If DGVPagos.Rows.Count > 0 Then DGVPagos_RowEnter(DGVPagos, New DataGridViewCellEventArgs(0, 0))
+    End Sub
+
+    Private Sub SSResumen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles SSResumen.SelectedIndexChanged
+        ' The values tab names no customer.
+        BtProveedor.Enabled = SSResumen.SelectedIndex < 4
+        Info.Enabled = SSResumen.SelectedIndex < 4 And MiCuit <> ""
+    End Sub
+
+    Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV90.CellFormatting, DGVC2.CellFormatting, DGVIva.CellFormatting, DGVP2.CellFormatting, DGVPagos.CellFormatting, DGVPr1.CellFormatting, DGVPr2.CellFormatting, DGVR1.CellFormatting, DGVR2.CellFormatting
+        PintaDGV(sender, e, True)
+    End Sub
+
+    ''' <summary>
+    ''' Sums the selected cells; moving on the voucher or quote grid shows its detail.
+    ''' </summary>
+    Private Sub DGV_SelectionChanged(sender As Object, e As EventArgs) Handles DGV90.SelectionChanged, DGVC2.SelectionChanged, DGVIva.SelectionChanged, DGVP2.SelectionChanged, DGVPagos.SelectionChanged, DGVPr1.SelectionChanged, DGVPr2.SelectionChanged, DGVR1.SelectionChanged, DGVR2.SelectionChanged
+        SumaCeldas(sender, ToolTip1)
+        If Not CanFocus Or sender.CurrentRow Is Nothing Then Exit Sub
+        If sender Is DGVIva Then ProcesaCo()
+        If sender Is DGVPr1 Then ProcesaPr()
+    End Sub
+
+    Private Sub DGVR1_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVR1.RowEnter
+        Carga(DGVR2, "Select cantidad, codigo, detalle, importe, cantidad*importe as total, depósito from " & MNube & "SStock where cuit=[p0] and numero=[p1] and tipo=2", DGVR1("DGVR1CUIT", e.RowIndex).Value.ToString, DGVR1("DGVR1Numero", e.RowIndex).Value.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the vouchers, observations and values of the receipt of the row.
+    ''' </summary>
+    Private Sub DGVPagos_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVPagos.RowEnter
+        Dim Oc As String = DGVPagos("DGVPagosNum_op", e.RowIndex).Value.ToString
+        If MiCuit = "" Then MiCuit = DGVPagos("DGVPagosCUIT", e.RowIndex).Value.ToString
+        TxObsPago.Text = DGVPagos("DGVPagosObsPago", e.RowIndex).Value.ToString
+        Carga(DGVP2, "Select dia, tipo_compr, numero, pagos, cuit, proveedor from " & MNube & "VCobros where num_op=val([p0]) and format(fecha_pago,'dd/MM/yyyy')=[p1]", Oc, Format(DGVPagos("DGVPagosFecha_pago", e.RowIndex).Value, "dd/MM/yyyy"))
+        Carga(DGV90, "Select modulo, dia, vto, valor, detalle, plaza, endosante, titular, endosable, ingreso, baja, op, '' as obs1 from " & MNube & "VValore where modulo=[p0]", "OC" & Strings.Right("    " & Str(Val(Oc)), 4))
+    End Sub
+
+    ''' <summary>
+    ''' A voucher collected by the receipt is shown in the voucher tab.
+    ''' </summary>
+    Private Sub DGVP2_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVP2.RowEnter
+        If Not CanFocus Or DGVP2("DGVP2Tipocompr", e.RowIndex).Value.ToString = "" Then Exit Sub
+        MiCuit = DGVP2("DGVP2CUIT", e.RowIndex).Value.ToString
+        Carga(DGVIva, "Select dia, proveedor, tipo_compr, numero, neto, iva_ri, bruto, cuit, " & Nombre("VCuenta", "imputacion") & ", " & Nombre("FSucurs", "sucursal") & ", " & Nombre("VVende", "vende") & ", " &
+              Nombre("VMonedas", "moneda") & " from " & MNube & "VVentas where tipo_compr=[p0] and numero=[p1]", DGVP2("DGVP2Tipocompr", e.RowIndex).Value.ToString, DGVP2("DGVP2Numero", e.RowIndex).Value.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the customer's advance receipts in the receipt's voucher grid.
+    ''' </summary>
+    Private Sub CommandAnticipos_Click(sender As Object, e As EventArgs) Handles CommandAnticipos.Click
+        Carga(DGVP2, "Select dia, tipo_compr, numero, pagos, cuit, proveedor from " & MNube & "VCobros where cuit=[p0] and left(numero,8)='Anticipo' order by fecha_pago", MiCuit)
+    End Sub
+
+    Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
+        ManejarContextMenu(ContextMenuStrip1, CType(ActiveControl, DataGridView))
+    End Sub
+
+    ''' <summary>
+    ''' Opens the customer's account statement at the shown voucher or receipt.
+    ''' </summary>
+    Private Sub Info_Click(sender As Object, e As EventArgs) Handles Info.Click
+        If SSResumen.SelectedIndex = 3 And DGVPagos.CurrentRow IsNot Nothing Then
+            LlamaInfoProv("OC", MiCuit, DGVPagos("DGVPagosFecha_pago", DGVPagos.CurrentRow.Index).Value.ToString, DGVPagos("DGVPagosTotal", DGVPagos.CurrentRow.Index).FormattedValue, 1)
+        ElseIf DGVIva.CurrentRow IsNot Nothing Then
+            LlamaInfoProv("OC", MiCuit, DGVIva("DGVIvaDia", DGVIva.CurrentRow.Index).Value.ToString, DGVIva("DGVIvaBruto", DGVIva.CurrentRow.Index).FormattedValue, 0)
+        End If
+        Close()
+    End Sub
+
+    Private Sub CmEstadística_Click(sender As Object, e As EventArgs) Handles CmEstadística.Click
+        Principal.MEstadísticas_Click(Principal.MEstadísticas, e)
+    End Sub
+
+    Private Sub Command2_Click(sender As Object, e As EventArgs) Handles Command2.Click
+        Close()
+    End Sub
+
+    Private Sub ZInfoVentas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        SaleForm(Me, False)
+    End Sub
+
 End Class

@@ -109,7 +109,7 @@ Partial Friend Class ZIvaventas
                                             ' Removing the order also needs modify permission on
                                             ' collections, on top of the sales permission already
                                             ' checked.
-                                            If VerificoPermiso("VentasCobro", "M", "M") Then
+                                            If VerificoPermiso("VentasCobro", "M", "M", ToolTip1, DGV) Then
                                                 If MsgBox("¿Desea eliminar este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo + vbCritical) = vbYes Then
                                                     ' Values are removed only when tipo is "6". Their
                                                     ' key is "OC" plus num_op right-aligned to four
@@ -119,7 +119,7 @@ Partial Friend Class ZIvaventas
                                                     If RsCent.Fields("tipo").Value = "6" Then
                                                         ' VValore rows are dated by the payment date
                                                         ' (fecha_pago), not by the document date.
-                                                        DbCent.Execute("Delete from " & MNube & "VValore where dia=#" & AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "'", RecordsetOptionEnum.dbSeeChanges)
+                                                        DbCent.Execute("Delete from " & MNube & "VValore where dia=#" & AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "'", RecordsetOptionEnum.dbSeeChanges)
                                                     End If
                                                     ' Order matters. Values go first, then the
                                                     ' collection rows for this document, then the
@@ -184,7 +184,7 @@ Partial Friend Class ZIvaventas
                                 ' Looks for values of this order that carry a payment order (op).
                                 ' It uses the same OC key and the payment date.
                                 RsAuxi = DbCent.OpenRecordset("Select op from " & MNube & "VValore where dia=#" &
-                                                   AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and op<>Null")
+                                                   AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and op<>Null")
                                 If RsAuxi.RecordCount > 1 Then
                                     RsCent.Close()
                                     RsAuxi.Close()
@@ -192,10 +192,10 @@ Partial Friend Class ZIvaventas
                                     MsgBox("El sistema no puede anular un comprobante que ha sido cancelado" & Chr(13) & "con una Orden de cobro que contiene valores entregados" & Chr(13) & "en ordenes de pago." & Chr(13) & Chr(13) & "Verifique la Orden de pago " & RsAuxi.Fields("op").Value & " antes de proceder.", vbCritical)
                                 Else
                                     RsAuxi.Close()
-                                    If VerificoPermiso("VentasCobro", "M", "M") Then
+                                    If VerificoPermiso("VentasCobro", "M", "M", ToolTip1, DGV) Then
                                         If MsgBox("¿Desea anular este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo + vbCritical) = vbYes Then
                                             If RsCent.Fields("tipo").Value = "6" Then
-                                                DbCent.Execute("Delete from " & MNube & "VValore where dia=#" & AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "'", RecordsetOptionEnum.dbSeeChanges)
+                                                DbCent.Execute("Delete from " & MNube & "VValore where dia=#" & AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "'", RecordsetOptionEnum.dbSeeChanges)
                                             End If
                                             ' The joined recordset is closed and VCobros is
                                             ' reopened alone as a dynaset, so that its row can be

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Partial Friend Class ZIvaventas
     Inherits System.Windows.Forms.Form
 
@@ -101,7 +101,7 @@ Partial Friend Class ZIvaventas
                 ' Each item and the whole list are wrapped in vbNullChar, so only an exact match
                 ' on the first four characters of the number counts. With items "0001" and "0003",
                 ' a number starting "0003" matches, and "000" or "00031" cannot match by accident.
-                If InStr(1, vbNullChar & Join(MiMatrizRECE, vbNullChar) & vbNullChar, vbNullChar & Left(NulltoNada(DGV("DGVNumero", Fila).Value), 4) & vbNullChar) > 0 Then
+                If InStr(1, vbNullChar & Join(MiMatrizRECE, vbNullChar) & vbNullChar, vbNullChar & Strings.Left(NulltoNada(DGV("DGVNumero", Fila).Value), 4) & vbNullChar) > 0 Then
                     _Tlb_M.Enabled = True
                     ' An empty CAE lets anyone delete. Once a CAE is stored, only Super can.
                     If NulltoNada(DGV("DGVCAE", Fila).Value) = "" Then      'CUANDO ESTA CONFIRMADO LO GRABO si es "" = CONFIRMADO Y NO GRABADO

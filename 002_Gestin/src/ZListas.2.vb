@@ -4,9 +4,6 @@ Partial Friend Class ZListas
     Public WithEvents Label4 As System.Windows.Forms.Label
     Public WithEvents ToolStripSeparator4 As ToolStripSeparator
 
-    Dim DireccionL As Byte        'esta variable se utiliza para el Order By
-    Dim DireccionG As Byte        'esta variable se utiliza para el Order By
-
     Protected Overrides Sub WndProc(ByRef m As Message)
         ' The base handler runs first, so the normal processing of the message is already done
         ' when the click is passed on.

@@ -3,8 +3,6 @@ Imports DAO
 Partial Friend Class ZListas
     Inherits System.Windows.Forms.Form
 
-    Dim DireccionA As Byte
-
     ''' <summary>
     ''' Doubles every single quote so a value can sit inside a quoted SQL literal, for example
     ''' O'Neil becomes O''Neil. A Nothing value gives an empty string.

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Partial Friend Class ZListas
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports DAO
 Imports System.ComponentModel
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Partial Friend Class ZOrdencobro
     Inherits System.Windows.Forms.Form
@@ -12,11 +12,11 @@ Partial Friend Class ZOrdencobro
             NoLiberado(Text1, Me, ToolTip1)
         End If
         Me.Owner = Principal
-        AjustaFondo(Me, LetraGrande)
+        AjustaFondo(Me, LetraGrande, True)
         ' Sets the client area height to Frame90.Top, e.g. Height 600, client 561, Frame90.Top 400
         ' gives 439.
         Me.Height = Frame90.Top + Me.Height - Me.ClientRectangle.Height 'Es para que ajuste al alto del grid
-        LlenaCombo(StrConexion, "Select codigo+'- '+nombre from VCobra where usa=1 order by codigo", CbCobrador)
+        LlenaCombo(StrConexion, "Select codigo+'- '+nombre from VCobra where usa=1 order by codigo", CbCobrador, 0)
         Dim Base As Database
         Dim Reg As DAO.Recordset
         Base = ConectarBD(MiRuta)
@@ -98,8 +98,8 @@ Partial Friend Class ZOrdencobro
             ' so the key is "OC  12".
             LlenaDGV(StrConexion, "Select vto, valor, detalle, plaza, endosante, titular, endosable, ingreso, imputacion from " & MNube & "VValore where modulo='OC" & Strings.Right("    " & Str(Puntero), 4) & "' and dia=#" & AFechaServer(MaskFecha.Text) & "# order by vto", DGV90)
         Else ' ahora si, Desde Cargar O.C. Desde Cargar Venta si llego a hacerlo
-            LlenaCombo(StrConexion, "Select codigo+'- '+nombre+'                                                                                                    '+cstr(me)+tipo from FImppag where usa=1 and val(tipo)<=6 and tipo<>'5' order by codigo", CbImppag, Orden:=2)
-            LlenaCombo(StrConexion, "Select codigo+'- '+nombre from FImppag where usa=1 and tipo='0' or tipo='1' order by codigo", CbImppagEf)
+            LlenaCombo(StrConexion, "Select codigo+'- '+nombre+'                                                                                                    '+cstr(me)+tipo from FImppag where usa=1 and val(tipo)<=6 and tipo<>'5' order by codigo", CbImppag, 2)
+            LlenaCombo(StrConexion, "Select codigo+'- '+nombre from FImppag where usa=1 and tipo='0' or tipo='1' order by codigo", CbImppagEf, 0)
             AjustaFondo(Comprascarga_IIBB, LetraGrande, False)
             LlenaDGV(StrConexion, "Select mid(detalle, 16) as nombre, iif(codigo='   ','913',codigo) as tasa, cdbl(0) as importe from DGR where instr(detalle,'Convenio Mult.')>0 order by codigo", Comprascarga_IIBB.DGV)
             ' Next order number is num_oc + 1 and wraps from 9999 back to 1, e.g. 41 gives 42. It

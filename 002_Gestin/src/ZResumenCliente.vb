@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports DAO.OleDb
 Friend Class ZResumenCliente
     Inherits System.Windows.Forms.Form
     Private ReadOnly Mdb As DAO.DBEngine = New DAO.DBEngine

@@ -34,7 +34,7 @@ Partial Friend Class ZResumenVentas
     ''' A single As clause at the end of the list applies to every name in it, so all five fields
     ''' are DatosFiltrado.
     ''' </summary>
-    Private MiFiltroN, MiFiltroN1, MiFiltroN2, MiFiltroN3, MiFiltroN4 As DatosFiltrado
+    Private MiFiltroN, MiFiltroN1, MiFiltroN2, MiFiltroN3, MiFiltroN4 As New DatosFiltrado
     ''' <summary>
     ''' All five are String, through the shared As clause. Each starts as Nothing, so calling a
     ''' member such as Length on one before it is assigned throws NullReferenceException.

@@ -87,8 +87,8 @@ Partial Friend Class ZVentascarga
                             MyDyn3.Edit()
                             MyDyn3.Fields.Item("dia").Value = MaskFecha.Text
                             MyDyn3.Fields.Item("proveedor").Value = TextProveedor.Text
-                            MyDyn3.Fields.Item("tipo_compr").Value = Left(CbTC.Text, 3)
-                            MyDyn3.Fields.Item("numero").Value = Left(CbPV.Text, 4) & "-" & MaskNumero.Text
+                            MyDyn3.Fields.Item("tipo_compr").Value = Strings.Left(CbTC.Text, 3)
+                            MyDyn3.Fields.Item("numero").Value = Strings.Left(CbPV.Text, 4) & "-" & MaskNumero.Text
                             MyDyn3.Update()
                             MyDyn3.MoveNext()
                         Loop
@@ -96,7 +96,7 @@ Partial Friend Class ZVentascarga
                         MyDyn3.Close()
                         MyDyn3 = Datab3.OpenRecordset("Select factura from " & MNube & "VPresup where factura='" & Replace(NulltoNada(ZIvaventas.DGV.Item("DGVTipoCompr", ZIvaventas.DGV.CurrentRow.Index).Value) & " " & NulltoNada(ZIvaventas.DGV.Item("DGVNumero", ZIvaventas.DGV.CurrentRow.Index).Value), "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
                         If Not MyDyn3.EOF Then
-                            Datab3.Execute("Update " & MNube & "VPresup set factura='" & Replace(Left(CbTC.Text, 3) & " " & Left(CbPV.Text, 4) & "-" & MaskNumero.Text, "'", "''") & "' where factura='" & Replace(MyDyn3.Fields.Item(0).Value, "'", "''") & "'")
+                            Datab3.Execute("Update " & MNube & "VPresup set factura='" & Replace(Strings.Left(CbTC.Text, 3) & " " & Strings.Left(CbPV.Text, 4) & "-" & MaskNumero.Text, "'", "''") & "' where factura='" & Replace(MyDyn3.Fields.Item(0).Value, "'", "''") & "'")
                         End If
                     End If
                     MyDyn3.Close()
@@ -166,15 +166,15 @@ Partial Friend Class ZVentascarga
         If TextProveedor.Text = "" Then
             MuestraTooltip("No se puede registrar. Faltan datos de la denominación del cliente.", sender, 1)
         Else
-            If (Check1.CheckState = CheckState.Unchecked And (MaskCuit.Text = "  -        - " Or CbTC.Text = "" Or CbPV.Text = "" Or MaskNumero.Text = "        " Or CbImp.Text = "" Or CbSuc.Text = "" Or CbVen.Text = "" Or TxTotal.Text = 0 And Left(CbTC.Text, 3) <> "080")) Or (Check1.CheckState = CheckState.Checked And (CbTC.Text = "" Or CbPV.Text = "" Or MaskNumero.Text = "        " Or CbSuc.Text = "")) Then
+            If (Check1.CheckState = CheckState.Unchecked And (MaskCuit.Text = "  -        - " Or CbTC.Text = "" Or CbPV.Text = "" Or MaskNumero.Text = "        " Or CbImp.Text = "" Or CbSuc.Text = "" Or CbVen.Text = "" Or TxTotal.Text = 0 And Strings.Left(CbTC.Text, 3) <> "080")) Or (Check1.CheckState = CheckState.Checked And (CbTC.Text = "" Or CbPV.Text = "" Or MaskNumero.Text = "        " Or CbSuc.Text = "")) Then
                 MuestraTooltip("Faltan completar datos necesarios para registrar este comprobante.", sender, 1)
             Else
                 If TxTotal.Text > TopeCF And MaskCuit.Text = "00-00000000-0" And CatIva = 1 Then
                     MuestraTooltip("Las ventas a 'Consumidor Final' por un importe superior a $ " & Format(TopeCF, "Fixed") & " deben ser registradas con el número de documento del cliente (ejemplo: '  -12345678- ').", sender, 1)
                 Else
                     Dim Resultado As String = ""
-                    Dim Numero As String = Left(CbPV.Text, 4) & "-" & MaskNumero.Text
-                    Dim TipoCompr As String = Left(CbTC.Text, 3)
+                    Dim Numero As String = Strings.Left(CbPV.Text, 4) & "-" & MaskNumero.Text
+                    Dim TipoCompr As String = Strings.Left(CbTC.Text, 3)
                     Registra.PerformClick()
                     Resultado = Resultado & ProcesarCAE(Numero, TipoCompr, "")
                     MsgBox(Resultado, MsgBoxStyle.Information, "Resultado de la solicitud de autorización...")

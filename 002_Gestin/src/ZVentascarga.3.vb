@@ -3,6 +3,8 @@ Partial Class ZVentascarga
 
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Private AutoCompleteArticulo As AutoCompleteStringCollection
+    Private AutoCompleteDetalle As AutoCompleteStringCollection
+    Private DescuentoOp As Double, DescuentoCl As Double, UltCUIT As String = ""
 
     Private Sub DGV_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGV.CurrentCellChanged
         If Not IsNothing(DGV.CurrentRow) Then

@@ -42,7 +42,7 @@ Partial Friend Class ZVentascarga
         TooltipOnDisabled(sender, e, ToolTip1, Me)
     End Sub
 
-    Private Sub LbDesc_Change()
+    Private Sub LbDesc_Change() Handles LbDescCl.TextChanged
         If LbDescCl.Text < 0 Then
             LbDescCl.ForeColor = Color.Green
         Else

@@ -12,7 +12,7 @@ Partial Friend Class ZVentascarga
             If LbABM.Text = "Modifica" Then
                 Base.Execute("Update " & MNube & "SStock set tipo_compr=Null, nrofact=Null, fechafact=Null where nrofact='" & Replace(ZIvaventas.DGV.Item("DGVNumero", ZIvaventas.DGV.CurrentRow.Index).Value.ToString, "'", "''") & "' and tipo_compr='" & Replace(ZIvaventas.DGV.Item("DGVTipoCompr", ZIvaventas.DGV.CurrentRow.Index).Value.ToString, "'", "''") & "' and fechafact=" & Controli & " and tipo=2")
             End If
-            RsRemito = Base.OpenRecordset("Select remito from " & UID & " where remito<>null group by remito", 8)
+            RsRemito = Base.OpenRecordset("Select remito from " & UID & " where not isnull(remito) group by remito", 8)
             Do While RsRemito.EOF = False
                 ' The invoice number stored is the first 4 characters of the point of sale, then
                 ' "-", then the number, e.g. "0001-00000123". fechafact takes the last 6
@@ -93,7 +93,7 @@ Partial Friend Class ZVentascarga
         PreviousTab = SSTab1.SelectedIndex
     End Sub
     Private Sub TextBarras_TextChanged(ByVal Sender As System.Object, ByVal e As EventArgs) Handles TextBarras.TextChanged
-        Dim Cantidad$, Barras$, Importe$, Base As DAO.Database, Rs As DAO.Recordset
+        Dim Cantidad$, Barras$, Importe$ : Dim Base As DAO.Database, Rs As DAO.Recordset
         ' Only a full 10-character entry is processed. Clearing the box at the end raises this
         ' event again, and it exits here.
         If Len(Trim$(TextBarras.Text)) <> 10 Then Exit Sub

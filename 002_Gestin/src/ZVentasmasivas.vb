@@ -1,5 +1,5 @@
 Imports DAO
-Imports System.Data.OleDb
+Imports DAO.OleDb
 
 Friend Class ZVentasmasivas
     Private ReadOnly Mdb As DBEngine = New DBEngine
@@ -154,15 +154,15 @@ Friend Class ZVentasmasivas
             Select Case .Owner.Items.IndexOf(CType(Sender, ToolStripItem))
                 Case 0   'Agregar
                     If VerificoPermiso("VentasVenta", "A", "B", ToolTip1, DGV, "") Then
-                        ZVentascarga.Text = "Carga de comprobantes de emisión masiva" : ZVentascarga.ShowDialog()
+                        ZVentascarga.Text = "Carga de comprobantes de emisión masiva" : PreparaPantalla()
                     End If
                 Case 1   'Copiar
                     If VerificoPermiso("VentasVenta", "A", "B", ToolTip1, DGV, "") Then
-                        ZVentascarga.Text = "Modificación de comprobantes de emisión masiva" : ZVentascarga.LbABM.Text = "Copia" : ZVentascarga.ShowDialog()
+                        ZVentascarga.Text = "Modificación de comprobantes de emisión masiva" : ZVentascarga.LbABM.Text = "Copia" : PreparaPantalla()
                     End If
                 Case 2   'Modificar
                     If VerificoPermiso("VentasVenta", "M", "B", ToolTip1, DGV, "") Then
-                        ZVentascarga.Text = "Modificación de comprobantes de emisión masiva" : ZVentascarga.LbABM.Text = "Modifica" : ZVentascarga.ShowDialog()
+                        ZVentascarga.Text = "Modificación de comprobantes de emisión masiva" : ZVentascarga.LbABM.Text = "Modifica" : PreparaPantalla()
                         CalculaTotales()
                     End If
                 Case 3   'Borrar

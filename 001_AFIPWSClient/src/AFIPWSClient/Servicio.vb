@@ -137,11 +137,11 @@ Namespace AFIPWSClient
                         "  - Fecha: " & Microsoft.VisualBasic.Right(retGet.ResultGet.CbtesAsoc(0).CbteFch, 2) & "/" & Mid(retGet.ResultGet.CbtesAsoc(0).CbteFch, 5, 2) & "/" & Microsoft.VisualBasic.Left(retGet.ResultGet.CbtesAsoc(0).CbteFch, 4) & vbCrLf & _
                         "  - Tº: " & Format(retGet.ResultGet.CbtesAsoc(0).Tipo, "000") & vbCrLf & _
                         "  - Nº: " & Format(retGet.ResultGet.CbtesAsoc(0).PtoVta, "0000") & "-" & Format(retGet.ResultGet.CbtesAsoc(0).Nro, "00000000")
-                        ' Opcionales(1) is read whenever Opcionales is present, so at least two
-                        ' entries are assumed. Only the last two characters of the CBU are shown.
+                        ' The mode is read from the last entry, so a single entry does not fail.
+                        ' Only the last two characters of the CBU are shown.
                         If Not IsNothing(retGet.ResultGet.Opcionales) Then msg = msg & vbCrLf & "Datos opcionales:" & vbCrLf & _
                         "  - CBU: " & Microsoft.VisualBasic.Right(retGet.ResultGet.Opcionales(0).Valor, 2) & vbCrLf & _
-                        "  - Modo: " & IIf(retGet.ResultGet.Opcionales(1).Valor = "SCA", "Sistema de circulación abierta", IIf(retGet.ResultGet.Opcionales(1).Valor = "ADC", "Agente de depósito colectivo", "-"))
+                        "  - Modo: " & IIf(retGet.ResultGet.Opcionales.Last().Valor = "SCA", "Sistema de circulación abierta", IIf(retGet.ResultGet.Opcionales.Last().Valor = "ADC", "Agente de depósito colectivo", "-"))
                         Persistencia.EscribirLog("Autorizado previamente", msg) 'Grabamos el error
                         ' Code 100 means the CAE already existed; CAE and fechaVtoCAE were filled
                         ' from the lookup above.
@@ -259,7 +259,7 @@ Namespace AFIPWSClient
                         "  - Nº: " & Format(retGet.FEXResultGet.Cmps_asoc(0).Cbte_punto_vta, "0000") & "-" & Format(retGet.FEXResultGet.Cmps_asoc(0).Cbte_nro, "00000000")
                         msg = msg & vbCrLf & "Items: "
                         For z As Integer = 0 To retGet.FEXResultGet.Items.Count - 1
-                            msg = msg & vbCrLf & "  - " & retGet.FEXResultGet.Items(z).Pro_qty & " " & retGet.FEXResultGet.Items(z).Pro_umed & " " & retGet.FEXResultGet.Items(z).Pro_ds & " " & retGet.FEXResultGet.Imp_total
+                            msg = msg & vbCrLf & "  - " & retGet.FEXResultGet.Items(z).Pro_qty & " " & retGet.FEXResultGet.Items(z).Pro_umed & " " & retGet.FEXResultGet.Items(z).Pro_ds & " " & retGet.FEXResultGet.Items(z).Pro_total_item
                         Next
                         ' This logs a successful earlier authorization, not an error, under the
                         ' "Autorizado previamente" title.

@@ -14,10 +14,11 @@ Namespace AFIPWSClient
         Public observaciones As String()
 
         ''' <summary>
-        ''' Reads only the first detail entry, FeDetResp(0). An empty or missing detail array throws
-        ''' here.
+        ''' Reads only the first detail entry, FeDetResp(0). A reply without details (errors only)
+        ''' is read as one empty entry, so its errors still reach the caller.
         ''' </summary>
         Friend Sub SetSolicitarCAEResponse(ByVal caeRes As Wsfev1.FECAEResponse)
+            If caeRes.FeDetResp Is Nothing Then caeRes.FeDetResp = {New Wsfev1.FECAEDetResponse}
             CAE = caeRes.FeDetResp(0).CAE
             fechaVtoCAE = caeRes.FeDetResp(0).CAEFchVto
             If Not caeRes.Errors Is Nothing Then

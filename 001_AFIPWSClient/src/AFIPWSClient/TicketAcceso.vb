@@ -132,7 +132,7 @@ Namespace AFIPWSClient
                 ' decoding then throws.
                 Dim privateKeyBites = Util.ObtenerBytesDesdePEM(pemPrivateKey, "RSA PRIVATE KEY")
                 Dim rsaPrivateKey As RSACryptoServiceProvider = Util.DecodeRSAPrivateKey(privateKeyBites)
-                certFirmante.PrivateKey = rsaPrivateKey
+                certFirmante = certFirmante.CopyWithPrivateKey(rsaPrivateKey)
 
                 ' Firmar mensaje
                 Dim bytesFirmadosPkcs7 As Byte() = CertificadosX509Lib.FirmaBytesMensaje(Encoding.UTF8.GetBytes(Me.XmlLoginTicketRequest.OuterXml), certFirmante)

@@ -26,7 +26,7 @@ Namespace AFIPWSClient
             ntpData(0) = &H1B 'LeapIndicator = 0 (no warning), VersionNum = 3 (IPv4 only), Mode = 3 (Client Mode)
             ' The socket is IPv4 only, so the first address returned must be IPv4 for Connect to
             ' succeed.
-            Dim addresses = System.Net.Dns.GetHostEntry("time.afip.gov.ar").AddressList
+            Dim addresses = System.Net.Dns.GetHostEntry(If(System.Configuration.ConfigurationManager.AppSettings("ServidorHoraAFIP"), "time.afip.gov.ar")).AddressList
 
             'The UDP port number assigned to NTP is 123
             Dim ipEndPoint = New System.Net.IPEndPoint(addresses(0), 123)

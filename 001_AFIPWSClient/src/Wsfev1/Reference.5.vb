@@ -135,7 +135,7 @@ Namespace Wsfev1
      System.Runtime.Serialization.DataContractAttribute(Name:="FECAEASinMovResponse", [Namespace]:="http://ar.gov.afip.dif.FEV1/"),  _
      System.SerializableAttribute()>  _
     Public Class FECAEASinMovResponse
-        Inherits AFIPWSClient.Wsfev1.FECAEASinMov
+        Inherits Global.AFIPWSClient.Wsfev1.FECAEASinMov
         
         <System.Runtime.Serialization.OptionalFieldAttribute()>  _
         Private ResultadoField As String

@@ -434,8 +434,8 @@ Namespace Wsfexv1
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute()>  _
     Public Class ServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of AFIPWSClient.Wsfexv1.ServiceSoap)
-        Implements AFIPWSClient.Wsfexv1.ServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of Global.AFIPWSClient.Wsfexv1.ServiceSoap)
+        Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap
         
         ''' <summary>
         ''' Reads the one client endpoint configured for this contract. ClientBase throws
@@ -474,7 +474,7 @@ Namespace Wsfexv1
             MyBase.New(binding, remoteAddress)
         End Sub
         
-        Public Function FEXAuthorize(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As AFIPWSClient.Wsfexv1.ClsFEXRequest) As AFIPWSClient.Wsfexv1.FEXResponseAuthorize Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXAuthorize
+        Public Function FEXAuthorize(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As Global.AFIPWSClient.Wsfexv1.ClsFEXRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponseAuthorize Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXAuthorize
             ' Each call goes through the shared channel, which is opened on first use. After a
             ' communication error or timeout the client is Faulted and cannot be reused, so it
             ' must be aborted and a new one created. A SOAP fault surfaces as FaultException.
@@ -483,18 +483,18 @@ Namespace Wsfexv1
             Return MyBase.Channel.FEXAuthorize(Auth, Cmp)
         End Function
         
-        Public Function FEXAuthorizeAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As AFIPWSClient.Wsfexv1.ClsFEXRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponseAuthorize) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXAuthorizeAsync
+        Public Function FEXAuthorizeAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As Global.AFIPWSClient.Wsfexv1.ClsFEXRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponseAuthorize) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXAuthorizeAsync
             ' The channel's task is returned without awaiting, so transport and SOAP faults appear
             ' only when the task is awaited, not at this call. Closing the client before the task
             ' completes ends the pending call.
             Return MyBase.Channel.FEXAuthorizeAsync(Auth, Cmp)
         End Function
         
-        Public Function FEXGetCMP(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As AFIPWSClient.Wsfexv1.ClsFEXGetCMP) As AFIPWSClient.Wsfexv1.FEXGetCMPResponse Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetCMP
+        Public Function FEXGetCMP(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As Global.AFIPWSClient.Wsfexv1.ClsFEXGetCMP) As Global.AFIPWSClient.Wsfexv1.FEXGetCMPResponse Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetCMP
             Return MyBase.Channel.FEXGetCMP(Auth, Cmp)
         End Function
         
-        Public Function FEXGetCMPAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As AFIPWSClient.Wsfexv1.ClsFEXGetCMP) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXGetCMPResponse) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetCMPAsync
+        Public Function FEXGetCMPAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Cmp As Global.AFIPWSClient.Wsfexv1.ClsFEXGetCMP) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXGetCMPResponse) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetCMPAsync
             Return MyBase.Channel.FEXGetCMPAsync(Auth, Cmp)
         End Function
         
@@ -502,147 +502,147 @@ Namespace Wsfexv1
         ''' Every parameter-table query takes only the credentials. The results reflect the
         ''' service's tables at call time, and nothing is cached here.
         ''' </summary>
-        Public Function FEXGetPARAM_Cbte_Tipo(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Cbte_Tipo Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Cbte_Tipo
+        Public Function FEXGetPARAM_Cbte_Tipo(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Cbte_Tipo Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Cbte_Tipo
             Return MyBase.Channel.FEXGetPARAM_Cbte_Tipo(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Cbte_TipoAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Cbte_Tipo) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Cbte_TipoAsync
+        Public Function FEXGetPARAM_Cbte_TipoAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Cbte_Tipo) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Cbte_TipoAsync
             Return MyBase.Channel.FEXGetPARAM_Cbte_TipoAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Tipo_Expo(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Tex Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Tipo_Expo
+        Public Function FEXGetPARAM_Tipo_Expo(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Tex Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Tipo_Expo
             Return MyBase.Channel.FEXGetPARAM_Tipo_Expo(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Tipo_ExpoAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Tex) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Tipo_ExpoAsync
+        Public Function FEXGetPARAM_Tipo_ExpoAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Tex) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Tipo_ExpoAsync
             Return MyBase.Channel.FEXGetPARAM_Tipo_ExpoAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Incoterms(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Inc Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Incoterms
+        Public Function FEXGetPARAM_Incoterms(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Inc Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Incoterms
             Return MyBase.Channel.FEXGetPARAM_Incoterms(Auth)
         End Function
         
-        Public Function FEXGetPARAM_IncotermsAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Inc) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_IncotermsAsync
+        Public Function FEXGetPARAM_IncotermsAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Inc) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_IncotermsAsync
             Return MyBase.Channel.FEXGetPARAM_IncotermsAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Idiomas(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Idi Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Idiomas
+        Public Function FEXGetPARAM_Idiomas(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Idi Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Idiomas
             Return MyBase.Channel.FEXGetPARAM_Idiomas(Auth)
         End Function
         
-        Public Function FEXGetPARAM_IdiomasAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Idi) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_IdiomasAsync
+        Public Function FEXGetPARAM_IdiomasAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Idi) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_IdiomasAsync
             Return MyBase.Channel.FEXGetPARAM_IdiomasAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_UMed(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Umed Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_UMed
+        Public Function FEXGetPARAM_UMed(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Umed Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_UMed
             Return MyBase.Channel.FEXGetPARAM_UMed(Auth)
         End Function
         
-        Public Function FEXGetPARAM_UMedAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Umed) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_UMedAsync
+        Public Function FEXGetPARAM_UMedAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Umed) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_UMedAsync
             Return MyBase.Channel.FEXGetPARAM_UMedAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_DST_pais(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_DST_pais Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_pais
+        Public Function FEXGetPARAM_DST_pais(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_DST_pais Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_pais
             Return MyBase.Channel.FEXGetPARAM_DST_pais(Auth)
         End Function
         
-        Public Function FEXGetPARAM_DST_paisAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_DST_pais) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_paisAsync
+        Public Function FEXGetPARAM_DST_paisAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_DST_pais) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_paisAsync
             Return MyBase.Channel.FEXGetPARAM_DST_paisAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_DST_CUIT(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_DST_cuit Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_CUIT
+        Public Function FEXGetPARAM_DST_CUIT(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_DST_cuit Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_CUIT
             Return MyBase.Channel.FEXGetPARAM_DST_CUIT(Auth)
         End Function
         
-        Public Function FEXGetPARAM_DST_CUITAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_DST_cuit) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_CUITAsync
+        Public Function FEXGetPARAM_DST_CUITAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_DST_cuit) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_DST_CUITAsync
             Return MyBase.Channel.FEXGetPARAM_DST_CUITAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_MON(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Mon Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON
+        Public Function FEXGetPARAM_MON(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Mon Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON
             Return MyBase.Channel.FEXGetPARAM_MON(Auth)
         End Function
         
-        Public Function FEXGetPARAM_MONAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Mon) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MONAsync
+        Public Function FEXGetPARAM_MONAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Mon) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MONAsync
             Return MyBase.Channel.FEXGetPARAM_MONAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_MON_CON_COTIZACION(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Fecha_CTZ As String) As AFIPWSClient.Wsfexv1.FEXResponse_Mon_CON_COTIZACION Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON_CON_COTIZACION
+        Public Function FEXGetPARAM_MON_CON_COTIZACION(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Fecha_CTZ As String) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Mon_CON_COTIZACION Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON_CON_COTIZACION
             ' Fecha_CTZ is passed as a raw string with no formatting or validation here.
             Return MyBase.Channel.FEXGetPARAM_MON_CON_COTIZACION(Auth, Fecha_CTZ)
         End Function
         
-        Public Function FEXGetPARAM_MON_CON_COTIZACIONAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Fecha_CTZ As String) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Mon_CON_COTIZACION) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON_CON_COTIZACIONAsync
+        Public Function FEXGetPARAM_MON_CON_COTIZACIONAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Fecha_CTZ As String) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Mon_CON_COTIZACION) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_MON_CON_COTIZACIONAsync
             Return MyBase.Channel.FEXGetPARAM_MON_CON_COTIZACIONAsync(Auth, Fecha_CTZ)
         End Function
         
-        Public Function FEXGetLast_CMP(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEX_LastCMP) As AFIPWSClient.Wsfexv1.FEXResponseLast_CMP Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_CMP
+        Public Function FEXGetLast_CMP(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEX_LastCMP) As Global.AFIPWSClient.Wsfexv1.FEXResponseLast_CMP Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_CMP
             ' Unlike the other operations, this one takes a ClsFEX_LastCMP instead of a
             ' ClsFEXAuthRequest.
             Return MyBase.Channel.FEXGetLast_CMP(Auth)
         End Function
         
-        Public Function FEXGetLast_CMPAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEX_LastCMP) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponseLast_CMP) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_CMPAsync
+        Public Function FEXGetLast_CMPAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEX_LastCMP) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponseLast_CMP) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_CMPAsync
             Return MyBase.Channel.FEXGetLast_CMPAsync(Auth)
         End Function
         
-        Public Function FEXDummy() As AFIPWSClient.Wsfexv1.DummyResponse Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXDummy
+        Public Function FEXDummy() As Global.AFIPWSClient.Wsfexv1.DummyResponse Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXDummy
             ' This is the only operation that takes no credentials.
             Return MyBase.Channel.FEXDummy
         End Function
         
-        Public Function FEXDummyAsync() As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.DummyResponse) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXDummyAsync
+        Public Function FEXDummyAsync() As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.DummyResponse) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXDummyAsync
             Return MyBase.Channel.FEXDummyAsync
         End Function
         
-        Public Function FEXGetPARAM_Ctz(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Mon_id As String) As AFIPWSClient.Wsfexv1.FEXResponse_Ctz Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Ctz
+        Public Function FEXGetPARAM_Ctz(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Mon_id As String) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Ctz Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Ctz
             ' Mon_id is passed as a raw string, so its case and padding reach the service
             ' unchanged.
             Return MyBase.Channel.FEXGetPARAM_Ctz(Auth, Mon_id)
         End Function
         
-        Public Function FEXGetPARAM_CtzAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Mon_id As String) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Ctz) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_CtzAsync
+        Public Function FEXGetPARAM_CtzAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal Mon_id As String) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Ctz) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_CtzAsync
             Return MyBase.Channel.FEXGetPARAM_CtzAsync(Auth, Mon_id)
         End Function
         
-        Public Function FEXGetLast_ID(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_LastID Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_ID
+        Public Function FEXGetLast_ID(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_LastID Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_ID
             Return MyBase.Channel.FEXGetLast_ID(Auth)
         End Function
         
-        Public Function FEXGetLast_IDAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_LastID) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_IDAsync
+        Public Function FEXGetLast_IDAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_LastID) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetLast_IDAsync
             Return MyBase.Channel.FEXGetLast_IDAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_PtoVenta(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_PtoVenta Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_PtoVenta
+        Public Function FEXGetPARAM_PtoVenta(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_PtoVenta Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_PtoVenta
             Return MyBase.Channel.FEXGetPARAM_PtoVenta(Auth)
         End Function
         
-        Public Function FEXGetPARAM_PtoVentaAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_PtoVenta) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_PtoVentaAsync
+        Public Function FEXGetPARAM_PtoVentaAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_PtoVenta) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_PtoVentaAsync
             Return MyBase.Channel.FEXGetPARAM_PtoVentaAsync(Auth)
         End Function
         
-        Public Function FEXCheck_Permiso(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal ID_Permiso As String, ByVal Dst_merc As Integer) As AFIPWSClient.Wsfexv1.FEXResponse_CheckPermiso Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXCheck_Permiso
+        Public Function FEXCheck_Permiso(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal ID_Permiso As String, ByVal Dst_merc As Integer) As Global.AFIPWSClient.Wsfexv1.FEXResponse_CheckPermiso Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXCheck_Permiso
             ' Dst_merc is an Integer here, while ClsFEXRequest.Dst_cmp is a Short. A value above
             ' 32767 fits this parameter but cannot be stored in the request.
             Return MyBase.Channel.FEXCheck_Permiso(Auth, ID_Permiso, Dst_merc)
         End Function
         
-        Public Function FEXCheck_PermisoAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal ID_Permiso As String, ByVal Dst_merc As Integer) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_CheckPermiso) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXCheck_PermisoAsync
+        Public Function FEXCheck_PermisoAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest, ByVal ID_Permiso As String, ByVal Dst_merc As Integer) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_CheckPermiso) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXCheck_PermisoAsync
             Return MyBase.Channel.FEXCheck_PermisoAsync(Auth, ID_Permiso, Dst_merc)
         End Function
         
-        Public Function FEXGetPARAM_Opcionales(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Opc Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Opcionales
+        Public Function FEXGetPARAM_Opcionales(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Opc Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Opcionales
             Return MyBase.Channel.FEXGetPARAM_Opcionales(Auth)
         End Function
         
-        Public Function FEXGetPARAM_OpcionalesAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Opc) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_OpcionalesAsync
+        Public Function FEXGetPARAM_OpcionalesAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Opc) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_OpcionalesAsync
             Return MyBase.Channel.FEXGetPARAM_OpcionalesAsync(Auth)
         End Function
         
-        Public Function FEXGetPARAM_Actividades(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As AFIPWSClient.Wsfexv1.FEXResponse_Actividades Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Actividades
+        Public Function FEXGetPARAM_Actividades(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As Global.AFIPWSClient.Wsfexv1.FEXResponse_Actividades Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_Actividades
             Return MyBase.Channel.FEXGetPARAM_Actividades(Auth)
         End Function
         
-        Public Function FEXGetPARAM_ActividadesAsync(ByVal Auth As AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of AFIPWSClient.Wsfexv1.FEXResponse_Actividades) Implements AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_ActividadesAsync
+        Public Function FEXGetPARAM_ActividadesAsync(ByVal Auth As Global.AFIPWSClient.Wsfexv1.ClsFEXAuthRequest) As System.Threading.Tasks.Task(Of Global.AFIPWSClient.Wsfexv1.FEXResponse_Actividades) Implements Global.AFIPWSClient.Wsfexv1.ServiceSoap.FEXGetPARAM_ActividadesAsync
             Return MyBase.Channel.FEXGetPARAM_ActividadesAsync(Auth)
         End Function
     End Class

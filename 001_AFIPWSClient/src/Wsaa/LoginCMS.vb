@@ -13,8 +13,8 @@ Namespace Wsaa
         ''' fault stays untyped.
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
-         System.ServiceModel.FaultContractAttribute(GetType(Gestión.Wsaa.LoginFault), Action:="", Name:="fault")>  _
-        Function loginCms(ByVal request As Gestión.Wsaa.loginCmsRequest) As Gestión.Wsaa.loginCmsResponse
+         System.ServiceModel.FaultContractAttribute(GetType(Global.AFIPWSClient.Wsaa.LoginFault), Action:="", Name:="fault")>  _
+        Function loginCms(ByVal request As Global.AFIPWSClient.Wsaa.loginCmsRequest) As Global.AFIPWSClient.Wsaa.loginCmsResponse
         
     End Interface
     

@@ -19,19 +19,19 @@ Namespace WsConstancia
         ''' SRValidationException detail arrive as a typed FaultException.
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
-         System.ServiceModel.FaultContractAttribute(GetType(Gestión.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
+         System.ServiceModel.FaultContractAttribute(GetType(Global.AFIPWSClient.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function getPersona(ByVal request As Gestión.WsConstancia.getPersona) As <System.ServiceModel.MessageParameterAttribute(Name:="personaReturn")> Gestión.WsConstancia.getPersonaResponse
+        Function getPersona(ByVal request As Global.AFIPWSClient.WsConstancia.getPersona) As <System.ServiceModel.MessageParameterAttribute(Name:="personaReturn")> Global.AFIPWSClient.WsConstancia.getPersonaResponse
         
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
-         System.ServiceModel.FaultContractAttribute(GetType(Gestión.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
+         System.ServiceModel.FaultContractAttribute(GetType(Global.AFIPWSClient.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function getPersonaList(ByVal request As Gestión.WsConstancia.getPersonaList) As <System.ServiceModel.MessageParameterAttribute(Name:="personaListReturn")> Gestión.WsConstancia.getPersonaListResponse
+        Function getPersonaList(ByVal request As Global.AFIPWSClient.WsConstancia.getPersonaList) As <System.ServiceModel.MessageParameterAttribute(Name:="personaListReturn")> Global.AFIPWSClient.WsConstancia.getPersonaListResponse
         
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
-         System.ServiceModel.FaultContractAttribute(GetType(Gestión.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
+         System.ServiceModel.FaultContractAttribute(GetType(Global.AFIPWSClient.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function getPersona_v2(ByVal request As Gestión.WsConstancia.getPersona_v2) As <System.ServiceModel.MessageParameterAttribute(Name:="personaReturn")> Gestión.WsConstancia.getPersona_v2Response
+        Function getPersona_v2(ByVal request As Global.AFIPWSClient.WsConstancia.getPersona_v2) As <System.ServiceModel.MessageParameterAttribute(Name:="personaReturn")> Global.AFIPWSClient.WsConstancia.getPersona_v2Response
         
         ''' <summary>
         ''' dummy declares no fault contract, so an error from it arrives as an untyped
@@ -39,12 +39,12 @@ Namespace WsConstancia
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function dummy(ByVal request As Gestión.WsConstancia.dummy) As <System.ServiceModel.MessageParameterAttribute(Name:="return")> Gestión.WsConstancia.dummyResponse
+        Function dummy(ByVal request As Global.AFIPWSClient.WsConstancia.dummy) As <System.ServiceModel.MessageParameterAttribute(Name:="return")> Global.AFIPWSClient.WsConstancia.dummyResponse
         
         <System.ServiceModel.OperationContractAttribute(Action:="", ReplyAction:="*"),  _
-         System.ServiceModel.FaultContractAttribute(GetType(Gestión.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
+         System.ServiceModel.FaultContractAttribute(GetType(Global.AFIPWSClient.WsConstancia.SRValidationException), Action:="", Name:="SRValidationException"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function getPersonaList_v2(ByVal request As Gestión.WsConstancia.getPersonaList_v2) As <System.ServiceModel.MessageParameterAttribute(Name:="personaListReturn")> Gestión.WsConstancia.getPersonaList_v2Response
+        Function getPersonaList_v2(ByVal request As Global.AFIPWSClient.WsConstancia.getPersonaList_v2) As <System.ServiceModel.MessageParameterAttribute(Name:="personaListReturn")> Global.AFIPWSClient.WsConstancia.getPersonaList_v2Response
         
     End Interface
     

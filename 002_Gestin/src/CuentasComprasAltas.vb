@@ -1,0 +1,77 @@
+Friend Class CuentasComprasAltas
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The list's own column beside code, name, use and memo; VTasiva has no code or memo and is
+    ''' keyed by its rate.
+    ''' </summary>
+    Private Function CampoDato() As String
+        Select Case Principal.Tag
+            Case "VTasiva" : Return "tasa"
+            Case MNube & "VMonedas" : Return "valor"
+            Case MNube & "FSucurs" : Return "Depósito"
+            Case MNube & "VCuenta" : Return "CodAFIP"
+        End Select
+        Return ""
+    End Function
+
+    Private Sub CuentasComprasAltas_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Owner = Principal : AjustaFondo(Me, LetraGrande, True)
+        LbDato.Text = CampoDato() : TxDato.Visible = (CampoDato() <> "")
+        MaskCodigo.Enabled = (Principal.Tag <> "VTasiva") : TxMemo.Enabled = MaskCodigo.Enabled
+        ' The caller sets the title to exactly "Modificación" before showing the form.
+        If Text = "Modificación" Then
+            Text = "Modificación de cuenta"
+            If MaskCodigo.Enabled Then MaskCodigo.Text = Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value.ToString : TxMemo.Text = Cuentascompras.DGV.Item("DGVMemo", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+            TxNombre.Text = Cuentascompras.DGV.Item("DGVNombre", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+            ChUso.CheckState = Nulo(Cuentascompras.DGV.Item("DGVUsa", Cuentascompras.DGV.CurrentRow.Index).Value, 0)
+            Select Case CampoDato()
+                Case "tasa" : TxDato.Text = Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+                Case "valor" : TxDato.Text = Cuentascompras.DGV.Item("DGVValor", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+                Case "Depósito" : TxDato.Text = Cuentascompras.DGV.Item("DGVDepósito", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+                Case "CodAFIP" : TxDato.Text = Cuentascompras.DGV.Item("DGVCodAFIP", Cuentascompras.DGV.CurrentRow.Index).Value.ToString
+            End Select
+        End If
+    End Sub
+
+    Private Sub Acepta_Click(Sender As Object, e As EventArgs) Handles Acepta.Click
+        Dim Bases As DAO.Database, Rs As DAO.Recordset
+        If Len(Replace$(TxNombre.Text, " ", "")) = 0 Or (MaskCodigo.Enabled And Trim(MaskCodigo.Text) = "") Then
+            MuestraTooltip("Faltan completar datos obligatorios.", Sender, 1)
+            Exit Sub
+        End If
+        Bases = ConectarBD(MiRuta)
+        If Microsoft.VisualBasic.Left(Text, 12) = "Modificación" Then
+            If MaskCodigo.Enabled Then
+                Rs = Bases.OpenRecordset("Select * from " & Principal.Tag & " where cstr(codigo)='" & Replace(Convert.ToString(Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value), "'", "''") & "'", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            Else
+                Rs = Bases.OpenRecordset("Select * from VTasiva where iif(isnull(tasa),-1,tasa)=" & Invierte(IIf(IsDBNull(Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value), -1, Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value).ToString), DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            End If
+            Rs.Edit()
+        Else
+            Rs = Bases.OpenRecordset("Select * from " & Principal.Tag, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            Rs.AddNew()
+        End If
+        If MaskCodigo.Enabled Then
+            ' Two-character codes are padded like the funds dialog does, "7" becoming "07".
+            Rs.Fields("codigo").Value = IIf(Principal.Tag = MNube & "VMonedas", Val(MaskCodigo.Text), Format(Val(MaskCodigo.Text), "00"))
+            Rs.Fields("Memo").Value = TxMemo.Text
+        End If
+        Rs.Fields("nombre").Value = TxNombre.Text
+        Rs.Fields("Usa").Value = ChUso.CheckState
+        If CampoDato() <> "" Then Rs.Fields(CampoDato()).Value = IIf(Trim(TxDato.Text) = "", DBNull.Value, Convierte(TxDato.Text, 0))
+        Rs.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
+        Rs.Close()
+        Bases.Close()
+        Cuentascompras.GetData() : Ubicarse(Cuentascompras.Tlb.Tag, -1, True, Cuentascompras.DGV, IIf(MaskCodigo.Enabled, MaskCodigo.Text, TxDato.Text), 0, "", 0, "", 0, "")
+        Me.Close()
+    End Sub
+
+    Private Sub Cancela_Click(Sender As Object, e As EventArgs) Handles Cancela.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CuentasComprasAltas_FormClosed(Sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        SaleForm(Me, False)
+    End Sub
+End Class

@@ -1,0 +1,874 @@
+' Stands in for the Jet engine behind DAO and the Jet OLE DB provider: opens the SQLite file at the
+' .mdb path, translates Jet SQL to SQLite, registers Jet's functions (es-AR forms) and converts values.
+' Dates are stored as text 'yyyy-MM-dd' or 'yyyy-MM-dd HH:mm:ss', so comparing and sorting them works.
+Imports System.Globalization
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace DAO
+
+    Friend Module Jet
+        Friend ReadOnly EsAR As CultureInfo = CrearCultura()
+        Private ReadOnly FechaIso As New Regex("^\d{4}-\d\d-\d\d( \d\d:\d\d:\d\d)?$")
+        Private _registradas As Boolean
+
+        Private Function CrearCultura() As CultureInfo
+            Dim c = CType(New CultureInfo("es-AR").Clone(), CultureInfo)
+            c.NumberFormat.NumberGroupSeparator = "."
+            c.NumberFormat.NumberDecimalSeparator = ","
+            c.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+            c.DateTimeFormat.LongTimePattern = "HH:mm:ss"
+            c.DateTimeFormat.DateSeparator = "/"
+            Return c
+        End Function
+
+        Friend Class Resultado
+            Public Nombres As New List(Of String)
+            Public Declarados As New List(Of String)
+            Public Tipos As New List(Of Type)
+            Public Filas As New List(Of Object())
+            Public RowIds As New List(Of Long)
+            Public Tabla As String
+        End Class
+
+        ' ---------- files and connections ----------
+        Friend Function RutaReal(ByVal ruta As String) As String
+            ruta = ruta.Replace("\"c, "/"c)
+            If IO.File.Exists(ruta) OrElse Not ruta.Contains("/") Then Return ruta
+            ' Windows paths are not case-sensitive: find each part whatever its case.
+            Dim partes = ruta.Split("/"c)
+            Dim actual = If(ruta.StartsWith("/"), "/", IO.Directory.GetCurrentDirectory())
+            For k = 0 To partes.Length - 1
+                If partes(k) = "" OrElse partes(k) = "." Then Continue For
+                Dim hallado = IO.Directory.EnumerateFileSystemEntries(actual).FirstOrDefault(Function(e) String.Equals(IO.Path.GetFileName(e), partes(k), StringComparison.OrdinalIgnoreCase))
+                If hallado Is Nothing Then Return ruta
+                actual = hallado
+            Next
+            Return actual
+        End Function
+
+        Friend Function Abrir(ByVal ruta As String) As SqliteConnection
+            Registrar()
+            Dim real = RutaReal(ruta)
+            If Not IO.File.Exists(real) Then Throw New IO.FileNotFoundException("No se encuentra el archivo '" & ruta & "'.", ruta)
+            Dim c As New SqliteConnection("Data Source=" & real & ";Version=3;Pooling=False")
+            c.Open()
+            Return c
+        End Function
+
+        Private Sub Registrar()
+            If _registradas Then Return
+            For Each t In GetType(Jet).Assembly.GetTypes()
+                If t.GetCustomAttributes(GetType(SqliteFunctionAttribute), False).Length > 0 Then SqliteFunction.RegisterFunction(t)
+            Next
+            _registradas = True
+        End Sub
+
+        Friend Function Cita(ByVal nombre As String) As String
+            Return """" & nombre.Replace("""", """""") & """"
+        End Function
+
+        ' ---------- types ----------
+        Friend Function TipoSql(ByVal tipo As Integer, ByVal tam As Integer) As String
+            Select Case tipo
+                Case 1 : Return "BIT"
+                Case 2 : Return "TINYINT"
+                Case 3 : Return "SMALLINT"
+                Case 4 : Return "INTEGER"
+                Case 5 : Return "CURRENCY"
+                Case 6 : Return "SINGLE"
+                Case 7 : Return "DOUBLE"
+                Case 8 : Return "DATETIME"
+                Case 12 : Return "MEMO COLLATE NOCASE"
+                Case Else : Return "VARCHAR(" & If(tam > 0, tam, 255) & ") COLLATE NOCASE"
+            End Select
+        End Function
+
+        Friend Function TipoNet(ByVal decl As String) As Type
+            If String.IsNullOrEmpty(decl) Then Return Nothing
+            Dim d = decl.ToUpperInvariant()
+            If d.Contains("CHAR") OrElse d.Contains("TEXT") OrElse d.Contains("MEMO") OrElse d.Contains("CLOB") OrElse d.Contains("STRING") Then Return GetType(String)
+            If d.Contains("DATE") OrElse d.Contains("TIME") Then Return GetType(Date)
+            If d.Contains("BIT") OrElse d.Contains("BOOL") OrElse d.Contains("YESNO") Then Return GetType(Boolean)
+            If d.Contains("TINYINT") OrElse d = "BYTE" Then Return GetType(Byte)
+            If d.Contains("SMALLINT") OrElse d = "SHORT" Then Return GetType(Short)
+            If d.Contains("INT") OrElse d.Contains("LONG") OrElse d.Contains("COUNTER") Then Return GetType(Integer)
+            If d.Contains("CURR") OrElse d.Contains("MONEY") OrElse d.Contains("DEC") Then Return GetType(Decimal)
+            If d.Contains("SINGLE") OrElse d = "FLOAT4" Then Return GetType(Single)
+            If d.Contains("REAL") OrElse d.Contains("FLOA") OrElse d.Contains("DOUB") OrElse d.Contains("NUM") Then Return GetType(Double)
+            Return Nothing
+        End Function
+
+        Friend Function TipoDao(ByVal t As Type, ByVal decl As String) As Integer
+            If t Is GetType(Boolean) Then Return 1
+            If t Is GetType(Byte) Then Return 2
+            If t Is GetType(Short) Then Return 3
+            If t Is GetType(Integer) OrElse t Is GetType(Long) Then Return 4
+            If t Is GetType(Decimal) Then Return 5
+            If t Is GetType(Single) Then Return 6
+            If t Is GetType(Double) Then Return 7
+            If t Is GetType(Date) Then Return 8
+            If decl IsNot Nothing AndAlso decl.ToUpperInvariant().Contains("MEMO") Then Return 12
+            Return 10
+        End Function
+
+        Friend Function Tamano(ByVal t As Type, ByVal decl As String) As Integer
+            Select Case TipoDao(t, decl)
+                Case 1, 2 : Return 1
+                Case 3 : Return 2
+                Case 4, 6 : Return 4
+                Case 12 : Return 0
+                Case 10
+                    Dim m = Regex.Match(If(decl, ""), "\((\d+)\)")
+                    Return If(m.Success, CInt(m.Groups(1).Value), 255)
+                Case Else : Return 8
+            End Select
+        End Function
+
+        Friend Function EsFecha(ByVal v As Object) As Boolean
+            Return TypeOf v Is String AndAlso FechaIso.IsMatch(CStr(v))
+        End Function
+
+        Friend Function Fecha(ByVal d As Date) As String
+            Return If(d.TimeOfDay = TimeSpan.Zero, d.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture))
+        End Function
+
+        ''' Text of the program (es-AR forms) or of the file into a date.
+        Friend Function ADate(ByVal v As Object) As Date
+            If TypeOf v Is Date Then Return v
+            If TypeOf v Is String Then
+                Dim s = CStr(v).Trim()
+                If FechaIso.IsMatch(s) Then Return Date.Parse(s, CultureInfo.InvariantCulture)
+                Return Date.Parse(s, EsAR)
+            End If
+            Return Date.FromOADate(Convert.ToDouble(v))
+        End Function
+
+        ''' A value read from the file or given by the program, as the .NET type of the column.
+        Friend Function ComoTipo(ByVal v As Object, ByVal t As Type) As Object
+            If v Is Nothing OrElse v Is DBNull.Value OrElse t Is Nothing Then Return If(v, DBNull.Value)
+            If t Is GetType(String) Then
+                If TypeOf v Is String Then Return v
+                Return ATexto(v)
+            End If
+            If t Is GetType(Date) Then Return ADate(v)
+            If t Is GetType(Boolean) Then
+                If TypeOf v Is String Then Return CBool(v)
+                Return Convert.ToDouble(v) <> 0
+            End If
+            If TypeOf v Is Date Then v = CDate(v).ToOADate()
+            If TypeOf v Is Boolean Then v = If(CBool(v), -1, 0)
+            If TypeOf v Is String Then v = Double.Parse(CStr(v), NumberStyles.Any, EsAR)
+            If t Is GetType(Integer) AndAlso TypeOf v Is Long AndAlso (CLng(v) > Integer.MaxValue OrElse CLng(v) < Integer.MinValue) Then Return v
+            Return Convert.ChangeType(v, t, CultureInfo.InvariantCulture)
+        End Function
+
+        ''' A .NET value as SQLite stores it.
+        Friend Function ParaDb(ByVal v As Object) As Object
+            If v Is Nothing Then Return DBNull.Value
+            If TypeOf v Is Date Then Return Fecha(CDate(v))
+            If TypeOf v Is Boolean Then Return If(CBool(v), -1, 0)
+            If TypeOf v Is Decimal Then Return CDbl(v)
+            Return v
+        End Function
+
+        ''' Jet's implicit text form of a value (es-AR).
+        Friend Function ATexto(ByVal v As Object) As String
+            If EsFecha(v) Then v = ADate(v)
+            If TypeOf v Is Date Then
+                Dim d = CDate(v)
+                If d.TimeOfDay = TimeSpan.Zero Then Return d.ToString("dd/MM/yyyy", EsAR)
+                If d.Date = New Date(1899, 12, 30) Then Return d.ToString("HH:mm:ss", EsAR)
+                Return d.ToString("dd/MM/yyyy HH:mm:ss", EsAR)
+            End If
+            If TypeOf v Is Boolean Then Return If(CBool(v), "Verdadero", "Falso")
+            Return Convert.ToString(v, EsAR)
+        End Function
+
+        ' ---------- running SQL ----------
+        Private Function Comando(ByVal conn As SqliteConnection, ByVal sql As String, ByVal params As Dictionary(Of String, Object)) As SqliteCommand
+            If conn Is Nothing Then Throw New InvalidOperationException("La base de datos está cerrada.")
+            Dim cmd As New SqliteCommand(sql, conn)
+            If params IsNot Nothing Then
+                For Each kv In params
+                    cmd.Parameters.Add(New SqliteParameter("@" & kv.Key, ParaDb(kv.Value)))
+                Next
+            End If
+            Return cmd
+        End Function
+
+        Friend Sub Ejecutar(ByVal conn As SqliteConnection, ByVal jetSql As String, ByVal params As Dictionary(Of String, Object), Optional ByVal ignorar As Boolean = False)
+            Dim s = Traducir(jetSql, ignorar, False)
+            If s.Nada Then Return
+            If s.Externo IsNot Nothing Then Bruto(conn, "ATTACH DATABASE '" & RutaReal(s.Externo).Replace("'", "''") & "' AS ext", Nothing)
+            Try
+                If s.Into IsNot Nothing Then
+                    ' SELECT ... INTO: the new table takes the types of the columns or expressions.
+                    Dim r = Leer(conn, "SELECT * FROM (" & s.Sql & ") LIMIT 50", params, False)
+                    Dim cols As New List(Of String)
+                    For i = 0 To r.Nombres.Count - 1
+                        Dim t = If(r.Declarados(i), "")
+                        If t = "" AndAlso s.Items IsNot Nothing Then
+                            ' the item of this column: the same place, or its alias where "*" stands in the list
+                            Dim n = r.Nombres(i).ToLowerInvariant()
+                            Dim it = If(s.Items.Count = r.Nombres.Count, s.Items(i), s.Items.FirstOrDefault(Function(x) x.Count > 2 AndAlso x(x.Count - 2).N = "as" AndAlso x.Last.N = n))
+                            If it IsNot Nothing Then t = Adivinar(it)
+                        End If
+                        If t = "" AndAlso r.Tipos(i) IsNot Nothing Then t = TipoSql(TipoDao(r.Tipos(i), Nothing), 0)
+                        If TipoNet(t) Is GetType(String) AndAlso Not t.ToUpperInvariant().Contains("COLLATE") Then t &= " COLLATE NOCASE"
+                        cols.Add(Cita(r.Nombres(i)) & " " & t)
+                    Next
+                    Bruto(conn, "CREATE TABLE " & s.Into & " (" & String.Join(", ", cols) & ")", Nothing)
+                    Bruto(conn, "INSERT INTO " & s.Into & " " & s.Sql, params)
+                ElseIf s.InsertarEn IsNot Nothing Then
+                    ' INSERT INTO t SELECT ...: Jet matches the columns by name.
+                    Dim r = Leer(conn, "SELECT * FROM (" & s.Sql & ") LIMIT 0", params, False)
+                    Bruto(conn, s.Prefijo & " INTO " & s.InsertarEn & " (" & String.Join(", ", r.Nombres.Select(AddressOf Cita)) & ") " & s.Sql, params)
+                Else
+                    Bruto(conn, s.Sql, params)
+                End If
+            Finally
+                If s.Externo IsNot Nothing Then Bruto(conn, "DETACH DATABASE ext", Nothing)
+            End Try
+        End Sub
+
+        Friend Sub Bruto(ByVal conn As SqliteConnection, ByVal sql As String, ByVal params As Dictionary(Of String, Object))
+            Using cmd = Comando(conn, sql, params)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        Friend Function EsNombreDeTabla(ByVal origen As String) As Boolean
+            Return Not Regex.IsMatch(origen.Trim(), "\s")
+        End Function
+
+        Friend Function Consultar(ByVal conn As SqliteConnection, ByVal origen As String, ByVal params As Dictionary(Of String, Object), ByVal conRowId As Boolean) As Resultado
+            If EsNombreDeTabla(origen) Then origen = "SELECT * FROM [" & origen.Trim().Trim("["c, "]"c) & "]"
+            Dim s = Traducir(origen, False, conRowId)
+            If s.Tabla IsNot Nothing Then
+                Try
+                    Dim r = Leer(conn, s.Sql, params, True)
+                    r.Tabla = s.Tabla
+                    Return r
+                Catch ex As SqliteException
+                End Try
+                s = Traducir(origen, False, False)
+            End If
+            Return Leer(conn, s.Sql, params, False)
+        End Function
+
+        Private Function Leer(ByVal conn As SqliteConnection, ByVal sql As String, ByVal params As Dictionary(Of String, Object), ByVal conRowId As Boolean) As Resultado
+            Dim r As New Resultado
+            Dim desde = If(conRowId, 1, 0)
+            Using cmd = Comando(conn, sql, params), rd = cmd.ExecuteReader()
+                For i = desde To rd.FieldCount - 1
+                    r.Nombres.Add(rd.GetName(i))
+                    Dim decl As String = Nothing
+                    Try
+                        decl = rd.GetDataTypeName(i)
+                    Catch
+                    End Try
+                    r.Declarados.Add(decl)
+                    r.Tipos.Add(TipoNet(decl))
+                Next
+                While rd.Read()
+                    If conRowId Then r.RowIds.Add(rd.GetInt64(0))
+                    Dim fila(r.Nombres.Count - 1) As Object
+                    For i = desde To rd.FieldCount - 1
+                        fila(i - desde) = Valor(rd, i)
+                    Next
+                    r.Filas.Add(fila)
+                End While
+            End Using
+            ' Columns with no declared type take the type of their values.
+            For i = 0 To r.Nombres.Count - 1
+                If r.Tipos(i) IsNot Nothing Then
+                    For Each f In r.Filas
+                        f(i) = ComoTipo(f(i), r.Tipos(i))
+                    Next
+                    Continue For
+                End If
+                Dim t As Type = Nothing
+                For Each f In r.Filas
+                    Dim v = f(i)
+                    If v Is DBNull.Value Then Continue For
+                    Dim tv = If(EsFecha(v), GetType(Date), If(TypeOf v Is Long, GetType(Integer), v.GetType()))
+                    If tv Is GetType(Integer) AndAlso (CLng(v) > Integer.MaxValue OrElse CLng(v) < Integer.MinValue) Then tv = GetType(Double)
+                    If t Is Nothing OrElse t Is tv Then
+                        t = tv
+                    ElseIf (t Is GetType(Integer) OrElse t Is GetType(Double)) AndAlso (tv Is GetType(Integer) OrElse tv Is GetType(Double)) Then
+                        t = GetType(Double)
+                    Else
+                        t = GetType(String)
+                    End If
+                Next
+                r.Tipos(i) = t
+                If t IsNot Nothing Then
+                    For Each f In r.Filas
+                        f(i) = ComoTipo(f(i), t)
+                    Next
+                End If
+            Next
+            Return r
+        End Function
+
+        Private Function Valor(ByVal rd As SqliteDataReader, ByVal i As Integer) As Object
+            If rd.IsDBNull(i) Then Return DBNull.Value
+            Try
+                Return rd.GetValue(i)
+            Catch ex As FormatException
+                ' A date column holding another form of date: read it as it is stored.
+                Try
+                    Return rd.GetString(i)
+                Catch
+                    Return rd.GetDouble(i)
+                End Try
+            End Try
+        End Function
+
+        Private Function Columnas(ByVal conn As SqliteConnection, ByVal tabla As String) As Dictionary(Of String, String)
+            Dim d As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            Using cmd = Comando(conn, "PRAGMA table_info(" & Cita(tabla) & ")", Nothing), rd = cmd.ExecuteReader()
+                While rd.Read()
+                    d(rd.GetString(1)) = If(rd.IsDBNull(2), "", rd.GetString(2))
+                End While
+            End Using
+            Return d
+        End Function
+
+        Private Function Preparar(ByVal conn As SqliteConnection, ByVal tabla As String, ByVal cols As List(Of String), ByVal vals As List(Of Object), ByVal ps As Dictionary(Of String, Object)) As List(Of String)
+            Dim defs = Columnas(conn, tabla)
+            Dim usadas As New List(Of String)
+            For i = 0 To cols.Count - 1
+                If Not defs.ContainsKey(cols(i)) Then Continue For
+                ps("v" & i) = ComoTipo(vals(i), TipoNet(defs(cols(i))))
+                usadas.Add(Cita(cols(i)) & "|@v" & i)
+            Next
+            Return usadas
+        End Function
+
+        Friend Sub Actualizar(ByVal conn As SqliteConnection, ByVal tabla As String, ByVal cols As List(Of String), ByVal vals As List(Of Object), ByVal rowid As Long)
+            Dim ps As New Dictionary(Of String, Object)
+            Dim u = Preparar(conn, tabla, cols, vals, ps)
+            If u.Count = 0 Then Return
+            Bruto(conn, "UPDATE " & Cita(tabla) & " SET " & String.Join(", ", u.Select(Function(x) x.Replace("|", "="))) & " WHERE rowid=" & rowid, ps)
+        End Sub
+
+        Friend Function Insertar(ByVal conn As SqliteConnection, ByVal tabla As String, ByVal cols As List(Of String), ByVal vals As List(Of Object)) As Long
+            Dim ps As New Dictionary(Of String, Object)
+            Dim u = Preparar(conn, tabla, cols, vals, ps)
+            If u.Count = 0 Then
+                Bruto(conn, "INSERT INTO " & Cita(tabla) & " DEFAULT VALUES", Nothing)
+            Else
+                Bruto(conn, "INSERT INTO " & Cita(tabla) & " (" & String.Join(", ", u.Select(Function(x) x.Split("|"c)(0))) & ") VALUES (" & String.Join(", ", u.Select(Function(x) x.Split("|"c)(1))) & ")", ps)
+            End If
+            Using cmd = Comando(conn, "SELECT last_insert_rowid()", Nothing)
+                Return CLng(cmd.ExecuteScalar())
+            End Using
+        End Function
+
+        ' ---------- Jet SQL to SQLite ----------
+        Friend Class Tok
+            Public K As Char ' i name, s text, d date, n number, p parameter, o operator, ( ) ,
+            Public T As String ' SQLite text
+            Public N As String ' lower-case name (K = i)
+            Sub New(k As Char, t As String, Optional n As String = Nothing)
+                Me.K = k : Me.T = t : Me.N = n
+            End Sub
+        End Class
+
+        Friend Class Sentencia
+            Public Sql As String
+            Public Prefijo As String = "INSERT"
+            Public Into As String
+            Public InsertarEn As String
+            Public Externo As String
+            Public Tabla As String
+            Public Items As List(Of List(Of Tok))
+            Public Nada As Boolean
+        End Class
+
+        Private ReadOnly Claves As New HashSet(Of String)(Split("select from where and or not as on by group order having in between like is case when then else end into values set join left right inner outer union all distinct limit asc desc update delete insert table create drop top exists alter column parameters"))
+        Private ReadOnly Funciones As New HashSet(Of String)(Split("left right mid len trim instr val cstr cdbl str format year month date now datevalue cdate datediff round abs sgn"))
+
+        Private Function Tokens(ByVal sql As String) As List(Of Tok)
+            Dim l As New List(Of Tok)
+            Dim i = 0, n = sql.Length
+            While i < n
+                Dim c = sql(i)
+                If Char.IsWhiteSpace(c) Then
+                    i += 1
+                ElseIf c = "'"c OrElse c = """"c Then
+                    Dim sb As New StringBuilder
+                    i += 1
+                    While i < n
+                        If sql(i) = c Then
+                            If i + 1 < n AndAlso sql(i + 1) = c Then sb.Append(c) : i += 2 : Continue While
+                            Exit While
+                        End If
+                        sb.Append(sql(i)) : i += 1
+                    End While
+                    i += 1
+                    l.Add(New Tok("s"c, "'" & sb.ToString().Replace("'", "''") & "'"))
+                ElseIf c = "#"c Then
+                    Dim j = sql.IndexOf("#"c, i + 1)
+                    l.Add(New Tok("d"c, "'" & Fecha(FechaJet(sql.Substring(i + 1, j - i - 1))) & "'"))
+                    i = j + 1
+                ElseIf Char.IsDigit(c) AndAlso Not EsNombreNumerico(sql, i) Then
+                    Dim m = Regex.Match(sql.Substring(i), "^\d+(\.\d+)?([eE][+-]?\d+)?|^\d+\.")
+                    l.Add(New Tok("n"c, m.Value))
+                    i += m.Length
+                ElseIf Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = "["c Then
+                    Dim partes As New List(Of String), crudo As New List(Of String)
+                    Do
+                        If i < n AndAlso sql(i) = "["c Then
+                            Dim j = sql.IndexOf("]"c, i)
+                            crudo.Add(sql.Substring(i + 1, j - i - 1)) : partes.Add(Cita(crudo.Last))
+                            i = j + 1
+                        ElseIf i < n AndAlso sql(i) = "*"c Then
+                            crudo.Add("*") : partes.Add("*") : i += 1
+                        Else
+                            Dim j = i
+                            While j < n AndAlso (Char.IsLetterOrDigit(sql(j)) OrElse sql(j) = "_"c)
+                                j += 1
+                            End While
+                            Dim p = sql.Substring(i, j - i)
+                            crudo.Add(p) : partes.Add(If(Char.IsDigit(p(0)), Cita(p), p))
+                            i = j
+                        End If
+                        If i + 1 < n AndAlso sql(i) = "."c AndAlso (Char.IsLetterOrDigit(sql(i + 1)) OrElse sql(i + 1) = "_"c OrElse sql(i + 1) = "["c OrElse sql(i + 1) = "*"c) Then
+                            i += 1
+                        Else
+                            Exit Do
+                        End If
+                    Loop
+                    l.Add(New Tok("i"c, String.Join(".", partes), String.Join(".", crudo).ToLowerInvariant()))
+                ElseIf "<>=!".Contains(c) AndAlso i + 1 < n AndAlso "<>=".Contains(sql(i + 1)) Then
+                    l.Add(New Tok("o"c, sql.Substring(i, 2))) : i += 2
+                ElseIf c = "("c OrElse c = ")"c OrElse c = ","c Then
+                    l.Add(New Tok(c, c.ToString())) : i += 1
+                Else
+                    l.Add(New Tok("o"c, c.ToString())) : i += 1
+                End If
+            End While
+            Return l
+        End Function
+
+        Private Function EsNombreNumerico(ByVal sql As String, ByVal i As Integer) As Boolean
+            ' "1.bruto", "1Caja": names of work tables that start with a digit.
+            Dim j = i
+            While j < sql.Length AndAlso Char.IsDigit(sql(j))
+                j += 1
+            End While
+            Dim palabra = Regex.Match(sql.Substring(j), "^\w*").Value.ToLowerInvariant()
+            If palabra <> "" AndAlso Not Claves.Contains(palabra) AndAlso Not Regex.IsMatch(sql.Substring(j), "^[eE][+-]?\d") Then Return True
+            Return j + 1 < sql.Length AndAlso sql(j) = "."c AndAlso (Char.IsLetter(sql(j + 1)) OrElse "_*[".Contains(sql(j + 1)))
+        End Function
+
+        ''' #...# literal: month/day/year as Jet reads it (day/month when the month can't be one), or ISO.
+        Private Function FechaJet(ByVal s As String) As Date
+            s = s.Trim()
+            Dim m = Regex.Match(s, "^(\d{1,2})[/-](\d{1,2})[/-](\d{2,4})(.*)$")
+            If Not m.Success Then Return Date.Parse(s, CultureInfo.InvariantCulture)
+            Dim a = CInt(m.Groups(1).Value), b = CInt(m.Groups(2).Value), y = CInt(m.Groups(3).Value)
+            If y < 100 Then y += If(y < 30, 2000, 1900)
+            Dim d = If(a <= 12, New Date(y, a, b), New Date(y, b, a))
+            If m.Groups(4).Value.Trim() <> "" Then d = d.Add(Date.Parse(m.Groups(4).Value.Trim(), CultureInfo.InvariantCulture).TimeOfDay)
+            Return d
+        End Function
+
+        Friend Function Parametros(ByVal sql As String) As List(Of String)
+            Dim l As New List(Of String)
+            Dim t = Tokens(sql)
+            If t.Count = 0 OrElse t(0).N <> "parameters" Then Return l
+            Dim esperaNombre = True
+            For i = 1 To t.Count - 1
+                If t(i).T = ";" Then Exit For
+                If esperaNombre AndAlso t(i).K = "i"c Then l.Add(t(i).N) : esperaNombre = False
+                If t(i).K = ","c Then esperaNombre = True
+            Next
+            Return l
+        End Function
+
+        Private Function Cierre(ByVal t As List(Of Tok), ByVal i As Integer) As Integer
+            Dim prof = 0
+            For j = i To t.Count - 1
+                If t(j).K = "("c Then prof += 1
+                If t(j).K = ")"c Then prof -= 1 : If prof = 0 Then Return j
+            Next
+            Return t.Count - 1
+        End Function
+
+        Friend Function Traducir(ByVal jetSql As String, ByVal ignorar As Boolean, ByVal conRowId As Boolean) As Sentencia
+            Dim s As New Sentencia
+            Dim t = Tokens(jetSql)
+            Dim pars = Parametros(jetSql)
+            If pars.Count > 0 OrElse (t.Count > 0 AndAlso t(0).N = "parameters") Then t.RemoveRange(0, t.FindIndex(Function(x) x.T = ";") + 1)
+            While t.Count > 0 AndAlso t.Last.T = ";"
+                t.RemoveAt(t.Count - 1)
+            End While
+            If t.Count = 0 Then s.Nada = True : Return s
+            ' names, parameters and functions
+            Dim ultima = ""
+            For i = 0 To t.Count - 1
+                Dim x = t(i)
+                If x.K = "i"c AndAlso Claves.Contains(x.N) Then ultima = x.N
+                ' a work table named by digits alone: "from 1", "into 11", "from CPagos, 1"
+                If x.K = "n"c AndAlso i > 0 AndAlso x.T.All(AddressOf Char.IsDigit) AndAlso ({"from", "into", "table", "join", "update"}.Contains(t(i - 1).N) OrElse (t(i - 1).K = ","c AndAlso ultima = "from")) Then t(i) = New Tok("i"c, Cita(x.T), x.T)
+                If x.K <> "i"c Then Continue For
+                Dim sigue = i + 1 < t.Count AndAlso t(i + 1).K = "("c
+                If pars.Contains(x.N) Then
+                    t(i) = New Tok("p"c, "@" & x.N)
+                ElseIf sigue AndAlso x.N = "isnull" Then
+                    Dim j = Cierre(t, i + 1)
+                    t.Insert(j + 1, New Tok(")"c, ")"))
+                    t.Insert(j + 1, New Tok("i"c, "NULL", "null"))
+                    t.Insert(j + 1, New Tok("i"c, "IS", "is"))
+                    t(i) = New Tok("("c, "(")
+                ElseIf sigue AndAlso Funciones.Contains(x.N) Then
+                    x.T = "jet_" & x.N
+                ElseIf x.N = "like" AndAlso i + 1 < t.Count AndAlso t(i + 1).K = "s"c Then
+                    t(i + 1).T = t(i + 1).T.Replace("*", "%").Replace("?", "_")
+                End If
+            Next
+            Dim k0 = t(0).N
+            If k0 = "alter" AndAlso t.Count > 3 AndAlso t(3).N = "alter" Then s.Nada = True : Return s ' ALTER COLUMN: SQLite columns take any type
+            If k0 = "delete" AndAlso t.Count > 1 AndAlso t(1).T = "*" Then t.RemoveAt(1)
+            If ignorar AndAlso (k0 = "insert" OrElse k0 = "update") Then t(0).T &= " OR IGNORE" : s.Prefijo = t(0).T
+            ' TOP n of the outer SELECT becomes LIMIT n
+            Dim sel = t.FindIndex(Function(x) x.N = "select")
+            If sel >= 0 Then
+                Dim p = sel + 1
+                If p < t.Count AndAlso t(p).N = "distinct" Then p += 1
+                If p + 1 < t.Count AndAlso t(p).N = "top" Then
+                    Dim n = t(p + 1).T
+                    t.RemoveRange(p, 2)
+                    t.Add(New Tok("i"c, "LIMIT " & n, "limit"))
+                End If
+            End If
+            ' INSERT INTO t IN 'file' ...
+            If k0 = "insert" AndAlso t.Count > 4 AndAlso t(3).N = "in" AndAlso t(4).K = "s"c Then
+                s.Externo = t(4).T.Substring(1, t(4).T.Length - 2).Replace("''", "'")
+                t(2).T = "ext." & t(2).T
+                t.RemoveRange(3, 2)
+            End If
+            ExpandirAlias(t)
+            If k0 = "insert" AndAlso t.Count > 3 AndAlso t(3).N = "select" Then
+                s.InsertarEn = t(2).T
+                s.Sql = Emitir(t.GetRange(3, t.Count - 3))
+                Return s
+            End If
+            If k0 = "select" Then
+                ' SELECT ... INTO t FROM ...
+                Dim prof = 0
+                For i = 0 To t.Count - 1
+                    If t(i).K = "("c Then prof += 1
+                    If t(i).K = ")"c Then prof -= 1
+                    If prof = 0 AndAlso t(i).N = "into" Then
+                        s.Into = t(i + 1).T
+                        s.Items = Items(t, 0, i)
+                        t.RemoveRange(i, 2)
+                        Exit For
+                    End If
+                    If prof = 0 AndAlso t(i).N = "from" Then Exit For
+                Next
+                If s.Into Is Nothing AndAlso conRowId Then s.Tabla = Actualizable(t)
+            End If
+            s.Sql = Emitir(t)
+            Return s
+        End Function
+
+        ''' Single table of a plain SELECT, which AddNew/Edit/Delete write back to; the rowid goes first.
+        Private Function Actualizable(ByVal t As List(Of Tok)) As String
+            Dim prof = 0, desde = -1
+            For i = 0 To t.Count - 1
+                If t(i).K = "("c Then prof += 1
+                If t(i).K = ")"c Then prof -= 1
+                If prof > 0 Then Continue For
+                If t(i).N = "distinct" OrElse t(i).N = "group" OrElse t(i).N = "union" OrElse t(i).N = "join" Then Return Nothing
+                If t(i).N = "from" AndAlso desde < 0 Then desde = i
+            Next
+            If desde < 0 OrElse desde + 1 >= t.Count OrElse t(desde + 1).K <> "i"c OrElse t(desde + 1).N.Contains(".") Then Return Nothing
+            Dim fin = desde + 2
+            Dim nombre = t(desde + 1).T
+            If fin < t.Count AndAlso t(fin).K = "i"c AndAlso Not Claves.Contains(t(fin).N) Then nombre = t(fin).T : fin += 1
+            If fin < t.Count AndAlso t(fin).N = "as" Then nombre = t(fin + 1).T : fin += 2
+            If fin < t.Count AndAlso Not {"where", "order", "limit"}.Contains(t(fin).N) Then Return Nothing
+            Dim crudo = t(desde + 1).T
+            t.InsertRange(1, {New Tok("i"c, nombre & ".rowid", "rowid"), New Tok("i"c, "AS", "as"), New Tok("i"c, "__rid__", "__rid__"), New Tok(","c, ",")})
+            If crudo.StartsWith("""") Then crudo = crudo.Substring(1, crudo.Length - 2).Replace("""""", """")
+            Return crudo
+        End Function
+
+        ''' Items of a select list between SELECT (at index a) and index b.
+        Private Function Items(ByVal t As List(Of Tok), ByVal a As Integer, ByVal b As Integer) As List(Of List(Of Tok))
+            Dim l As New List(Of List(Of Tok)) From {New List(Of Tok)}
+            Dim prof = 0
+            For i = a + 1 To b - 1
+                If t(i).K = "("c Then prof += 1
+                If t(i).K = ")"c Then prof -= 1
+                If prof = 0 AndAlso t(i).K = ","c Then l.Add(New List(Of Tok)) Else l.Last.Add(t(i))
+            Next
+            Return l
+        End Function
+
+        ''' Jet lets a select item use the alias of an earlier one; SQLite does not, so put the expression in.
+        Private Sub ExpandirAlias(ByVal t As List(Of Tok))
+            Dim s = -1
+            While True
+                s = t.FindIndex(s + 1, Function(x) x.N = "select")
+                If s < 0 Then Return
+                Dim prof = 0, fin = t.Count
+                For i = s + 1 To t.Count - 1
+                    If t(i).K = "("c Then prof += 1
+                    If t(i).K = ")"c Then prof -= 1
+                    If prof < 0 OrElse (prof = 0 AndAlso (t(i).N = "from" OrElse t(i).N = "into")) Then fin = i : Exit For
+                Next
+                Dim alias_ As New Dictionary(Of String, List(Of Tok))
+                Dim ini = s + 1, j = s + 1
+                prof = 0
+                While j <= fin
+                    If j < fin Then
+                        If t(j).K = "("c Then prof += 1
+                        If t(j).K = ")"c Then prof -= 1
+                        If alias_.Count > 0 AndAlso t(j).K = "i"c AndAlso alias_.ContainsKey(t(j).N) AndAlso Not (j + 1 < fin AndAlso t(j + 1).K = "("c) AndAlso Not (j > 0 AndAlso t(j - 1).N = "as") Then
+                            Dim e = alias_(t(j).N)
+                            t.RemoveAt(j)
+                            t.Insert(j, New Tok(")"c, ")"))
+                            t.InsertRange(j, e.Select(Function(x) New Tok(x.K, x.T, x.N)))
+                            t.Insert(j, New Tok("("c, "("))
+                            fin += e.Count + 1
+                            j += e.Count + 2
+                            Continue While
+                        End If
+                    End If
+                    If j = fin OrElse (prof = 0 AndAlso t(j).K = ","c) Then
+                        If j - ini >= 3 AndAlso t(j - 2).N = "as" AndAlso t(j - 1).K = "i"c Then
+                            Dim e = t.GetRange(ini, j - 2 - ini)
+                            If Not (e.Count = 1 AndAlso e(0).N = t(j - 1).N) Then alias_(t(j - 1).N) = e
+                        End If
+                        ini = j + 1
+                    End If
+                    j += 1
+                End While
+            End While
+        End Sub
+
+        ''' SQLite text, with + and - as Jet's (text joining, dates) and / always giving a fraction.
+        Private Function Emitir(ByVal t As List(Of Tok)) As String
+            Dim i = 0
+            Return Nivel(t, i)
+        End Function
+
+        Private Function Nivel(ByVal t As List(Of Tok), ByRef i As Integer) As String
+            Dim u As New List(Of KeyValuePair(Of String, Char)) ' b breaks, + adds, * multiplies, v value, f function name
+            While i < t.Count AndAlso t(i).K <> ")"c
+                Dim x = t(i)
+                If x.K = "("c Then
+                    i += 1
+                    Dim g = "(" & Nivel(t, i) & ")"
+                    i += 1
+                    If u.Count > 0 AndAlso u.Last.Value = "f"c Then
+                        u(u.Count - 1) = New KeyValuePair(Of String, Char)(u.Last.Key & g, "v"c)
+                    Else
+                        u.Add(New KeyValuePair(Of String, Char)(g, "v"c))
+                    End If
+                    Continue While
+                End If
+                Dim k As Char
+                Select Case x.K
+                    Case "i"c
+                        If x.N = "null" OrElse x.N = "true" OrElse x.N = "false" Then
+                            k = "v"c
+                        ElseIf x.T.StartsWith("jet_") AndAlso i + 1 < t.Count AndAlso t(i + 1).K = "("c Then
+                            k = "f"c
+                        ElseIf Claves.Contains(x.N) OrElse x.N = "limit" Then
+                            k = "b"c
+                        ElseIf i + 1 < t.Count AndAlso t(i + 1).K = "("c Then
+                            k = "f"c
+                        Else
+                            k = "v"c
+                        End If
+                    Case ","c : k = "b"c
+                    Case "o"c
+                        k = If(x.T = "+" OrElse x.T = "-", "+"c, If(x.T = "*" OrElse x.T = "/", "*"c, "b"c))
+                    Case Else : k = "v"c
+                End Select
+                u.Add(New KeyValuePair(Of String, Char)(If(x.T = "/", "*1.0/", x.T), k))
+                i += 1
+            End While
+            Dim sb As New StringBuilder, seg As New List(Of KeyValuePair(Of String, Char))
+            For Each p In u.Concat({New KeyValuePair(Of String, Char)("", "b"c)})
+                If p.Value <> "b"c Then seg.Add(p) : Continue For
+                sb.Append(Suma(seg)).Append(" "c).Append(p.Key).Append(" "c)
+                seg.Clear()
+            Next
+            Return sb.ToString().Trim()
+        End Function
+
+        Private Function Suma(ByVal seg As List(Of KeyValuePair(Of String, Char))) As String
+            Dim acc As String = Nothing, op As String = Nothing
+            Dim cur As New List(Of String)
+            For j = 0 To seg.Count - 1
+                If seg(j).Value = "+"c AndAlso j > 0 AndAlso seg(j - 1).Value = "v"c Then
+                    acc = If(acc Is Nothing, String.Join(" ", cur), If(op = "+", "jet_add(", "jet_sub(") & acc & ", " & String.Join(" ", cur) & ")")
+                    op = seg(j).Key
+                    cur.Clear()
+                Else
+                    cur.Add(seg(j).Key)
+                End If
+            Next
+            If acc Is Nothing Then Return String.Join(" ", cur)
+            Return If(op = "+", "jet_add(", "jet_sub(") & acc & ", " & String.Join(" ", cur) & ")"
+        End Function
+
+        ''' Type of a SELECT INTO column made by an expression, as Jet gives it.
+        Private Function Adivinar(ByVal e As List(Of Tok)) As String
+            If e.Count >= 2 AndAlso e(e.Count - 2).N = "as" Then e = e.GetRange(0, e.Count - 2)
+            If e.Count = 0 Then Return ""
+            Dim x = e(0)
+            If x.K = "o"c AndAlso e.Count > 1 Then x = e(1)
+            If x.K = "s"c Then Return "VARCHAR(255) COLLATE NOCASE"
+            If x.K = "d"c Then Return "DATETIME"
+            If x.K = "n"c Then Return If(x.T.Contains("."), "DOUBLE", "INTEGER")
+            Select Case x.T.ToLowerInvariant()
+                Case "jet_cdbl", "jet_val", "jet_round", "sum", "avg", "jet_abs" : Return "DOUBLE"
+                Case "count", "jet_year", "jet_month", "jet_len", "jet_instr", "jet_sgn", "jet_datediff" : Return "INTEGER"
+                Case "jet_left", "jet_right", "jet_mid", "jet_trim", "jet_cstr", "jet_str", "jet_format" : Return "VARCHAR(255) COLLATE NOCASE"
+                Case "jet_date", "jet_now", "jet_datevalue", "jet_cdate" : Return "DATETIME"
+                Case "iif"
+                    ' the type of the value when true (after the condition)
+                    Dim prof = 0
+                    For j = 1 To e.Count - 1
+                        If e(j).K = "("c Then prof += 1
+                        If e(j).K = ")"c Then prof -= 1
+                        If prof = 1 AndAlso e(j).K = ","c Then
+                            Dim r As New List(Of Tok)
+                            Dim q = 0
+                            For m = j + 1 To e.Count - 1
+                                If e(m).K = "("c Then q += 1
+                                If e(m).K = ")"c Then q -= 1
+                                If q < 0 OrElse (q = 0 AndAlso e(m).K = ","c) Then Exit For
+                                r.Add(e(m))
+                            Next
+                            Return Adivinar(r)
+                        End If
+                    Next
+            End Select
+            Return ""
+        End Function
+
+        ' ---------- Jet's functions ----------
+        Private Function Num(ByVal v As Object) As Double
+            If EsFecha(v) Then Return ADate(v).ToOADate()
+            If TypeOf v Is String Then
+                Dim d As Double
+                If Double.TryParse(CStr(v), NumberStyles.Any, EsAR, d) Then Return d
+                Return Double.Parse(CStr(v), NumberStyles.Any, CultureInfo.InvariantCulture)
+            End If
+            Return Convert.ToDouble(v, CultureInfo.InvariantCulture)
+        End Function
+
+        Private Function Numero(ByVal d As Double) As Object
+            If d = Math.Floor(d) AndAlso Math.Abs(d) < 9.0E+15 Then Return CLng(d)
+            Return d
+        End Function
+
+        Friend Function Llamar(ByVal nombre As String, ByVal a As Object()) As Object
+            For i = 0 To a.Length - 1
+                If a(i) Is Nothing Then a(i) = DBNull.Value
+            Next
+            Select Case nombre
+                Case "date" : Return Fecha(Date.Today)
+                Case "now" : Return Fecha(Date.Now)
+                Case "datediff"
+                    If a(1) Is DBNull.Value OrElse a(2) Is DBNull.Value Then Return DBNull.Value
+                    Return DateAndTime.DateDiff(CStr(a(0)), ADate(a(1)), ADate(a(2)))
+                Case "instr"
+                    Dim ini = 1
+                    If a.Length >= 3 Then ini = CInt(Num(a(0))) : a = {a(1), a(2)}
+                    If a(0) Is DBNull.Value OrElse a(1) Is DBNull.Value Then Return DBNull.Value
+                    Return CLng(Strings.InStr(ini, ATexto(a(0)), ATexto(a(1)), CompareMethod.Text))
+                Case "add", "sub"
+                    If a(0) Is DBNull.Value OrElse a(1) Is DBNull.Value Then Return DBNull.Value
+                    Dim f0 = EsFecha(a(0)), f1 = EsFecha(a(1))
+                    If nombre = "add" AndAlso TypeOf a(0) Is String AndAlso TypeOf a(1) Is String AndAlso Not (f0 Xor f1) Then Return CStr(a(0)) & CStr(a(1))
+                    Dim x, y As Double
+                    Try
+                        x = Num(a(0)) : y = Num(a(1))
+                    Catch ex As FormatException
+                        If nombre = "add" Then Return ATexto(a(0)) & ATexto(a(1))
+                        Throw
+                    End Try
+                    Dim r = If(nombre = "add", x + y, x - y)
+                    If (f0 Xor f1) AndAlso Not (nombre = "sub" AndAlso f1) Then Return Fecha(Date.FromOADate(r))
+                    If TypeOf a(0) Is Long AndAlso TypeOf a(1) Is Long Then Return CLng(r)
+                    Return r
+            End Select
+            Dim v = a(0)
+            If v Is DBNull.Value Then Return DBNull.Value
+            Select Case nombre
+                Case "left" : Return Strings.Left(ATexto(v), CInt(Num(a(1))))
+                Case "right" : Return Strings.Right(ATexto(v), CInt(Num(a(1))))
+                Case "mid" : Return If(a.Length > 2, Strings.Mid(ATexto(v), CInt(Num(a(1))), CInt(Num(a(2)))), Strings.Mid(ATexto(v), CInt(Num(a(1)))))
+                Case "len" : Return CLng(ATexto(v).Length)
+                Case "trim" : Return ATexto(v).Trim(" "c)
+                Case "val" : Return Conversion.Val(ATexto(v))
+                Case "cstr" : Return ATexto(v)
+                Case "cdbl" : Return Num(v)
+                Case "str" : Return Conversion.Str(Num(v))
+                Case "format"
+                    Dim fmt = If(a.Length > 1 AndAlso a(1) IsNot DBNull.Value, CStr(a(1)), "")
+                    Dim o As Object = If(EsFecha(v), CObj(ADate(v)), If(TypeOf v Is String, v, Num(v)))
+                    Dim previa = Threading.Thread.CurrentThread.CurrentCulture
+                    Threading.Thread.CurrentThread.CurrentCulture = EsAR
+                    Try
+                        Return Strings.Format(o, fmt)
+                    Finally
+                        Threading.Thread.CurrentThread.CurrentCulture = previa
+                    End Try
+                Case "year" : Return CLng(ADate(v).Year)
+                Case "month" : Return CLng(ADate(v).Month)
+                Case "datevalue" : Return Fecha(ADate(v).Date)
+                Case "cdate" : Return Fecha(ADate(v))
+                Case "round" : Return Numero(Math.Round(Num(v), If(a.Length > 1, CInt(Num(a(1))), 0), MidpointRounding.ToEven))
+                Case "abs" : Return If(TypeOf v Is Long, CObj(Math.Abs(CLng(v))), Math.Abs(Num(v)))
+                Case "sgn" : Return CLng(Math.Sign(Num(v)))
+            End Select
+            Throw New NotSupportedException(nombre)
+        End Function
+    End Module
+
+    Friend MustInherit Class FuncionJet
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Return Jet.Llamar(Me.GetType().Name.Substring(4), args)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="jet_left", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_left : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_right", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_right : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_mid", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_mid : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_len", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_len : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_trim", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_trim : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_instr", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_instr : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_val", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_val : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_cstr", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_cstr : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_cdbl", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_cdbl : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_str", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_str : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_format", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_format : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_year", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_year : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_month", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_month : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_date", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class jet_date : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_now", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class jet_now : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_datevalue", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_datevalue : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_cdate", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_cdate : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_datediff", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_datediff : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_round", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_round : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_abs", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_abs : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_sgn", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_sgn : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_add", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_add : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_sub", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_sub : Inherits FuncionJet : End Class
+
+End Namespace

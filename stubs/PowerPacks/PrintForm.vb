@@ -1,0 +1,74 @@
+' Stand-in for Microsoft.VisualBasic.PowerPacks.Printing.PrintForm (Visual Basic Power Packs): prints an image
+' of a form as the screen shows it (whole window or client area), through a PrintDocument to the printer, the
+' preview or a file. The image is copied from the screen because Mono's DrawToBitmap leaves out child controls.
+Imports System.ComponentModel
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Windows.Forms
+
+Namespace Microsoft.VisualBasic.PowerPacks.Printing
+    Public Class PrintForm
+        Inherits Component
+
+        Public Enum PrintOption
+            CompatibleModeClientAreaOnly = 1
+            CompatibleModeFullWindow = 2
+            ClientAreaOnly = 3
+            FullWindow = 4
+            Scrollable = 5
+        End Enum
+
+        Private Ajustes As New PrinterSettings
+        Public Property DocumentName As String = "document"
+        Public Property Form As Form
+        Public Property PrintAction As PrintAction = PrintAction.PrintToPrinter
+        Public Property PrintFileName As String
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Property PrinterSettings As PrinterSettings
+            Get
+                Return Ajustes
+            End Get
+            Set(value As PrinterSettings)
+                If value IsNot Nothing Then Ajustes = value
+            End Set
+        End Property
+
+        Public Sub Print(printForm As Form, Optional printFormOption As PrintOption = PrintOption.FullWindow)
+            Dim Cliente As Boolean = printFormOption = PrintOption.ClientAreaOnly OrElse printFormOption = PrintOption.CompatibleModeClientAreaOnly
+            Dim Origen As Point = If(Cliente, printForm.PointToScreen(Point.Empty), If(printForm.Parent Is Nothing, printForm.Location, printForm.Parent.PointToScreen(printForm.Location)))
+            Dim Tamaño As Size = If(Cliente, printForm.ClientSize, printForm.Size)
+            Dim Imagen As New Bitmap(Tamaño.Width, Tamaño.Height)
+            printForm.Refresh()
+            Using g = Graphics.FromImage(Imagen)
+                g.CopyFromScreen(Origen, Point.Empty, Tamaño)
+            End Using
+            Dim Doc As New PrintDocument With {.DocumentName = DocumentName, .PrinterSettings = Ajustes}
+            Doc.DefaultPageSettings.Landscape = Ajustes.DefaultPageSettings.Landscape
+            Doc.DefaultPageSettings.Margins = Ajustes.DefaultPageSettings.Margins
+            AddHandler Doc.PrintPage, Sub(s, e)
+                                          Dim r As Rectangle = e.MarginBounds
+                                          Dim k As Double = Math.Min(r.Width / Imagen.Width, r.Height / Imagen.Height)
+                                          e.Graphics.DrawImage(Imagen, r.X, r.Y, CInt(Imagen.Width * k), CInt(Imagen.Height * k))
+                                      End Sub
+            Select Case PrintAction
+                Case PrintAction.PrintToPreview
+                    Using Vista As New PrintPreviewDialog With {.Document = Doc}
+                        Vista.ShowDialog()
+                    End Using
+                Case PrintAction.PrintToFile
+                    Ajustes.PrintToFile = True
+                    Ajustes.PrintFileName = PrintFileName
+                    Doc.Print()
+                Case Else
+                    Doc.Print()
+            End Select
+        End Sub
+    End Class
+End Namespace
