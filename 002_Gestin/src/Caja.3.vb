@@ -87,15 +87,15 @@ Partial Friend Class Caja
         If Not IsNothing(sender.CurrentRow) Then
             ' Columns 0 to 3 take their module from IModulo, and the rest from EModulo. The Info
             ' button can only be enabled when Liberado is set.
-            If DGV.CurrentCell.ColumnIndex < 4 Then
-                If DGV.Item("IModulo", e.RowIndex).Value.ToString <> "" Then
+            If e.ColumnIndex < 4 Then
+                If Convert.ToString(DGV.Item("IModulo", e.RowIndex).Value) <> "" Then
                     _Tlb_Info.Enabled = Liberado
                     _Tlb_Info1.Enabled = False
                 Else
                     _Tlb_Info.Enabled = False
                 End If
             Else
-                If DGV.Item("EModulo", e.RowIndex).Value.ToString <> "" Then
+                If Convert.ToString(DGV.Item("EModulo", e.RowIndex).Value) <> "" Then
                     _Tlb_Info.Enabled = Liberado
                     _Tlb_Info1.Enabled = False
                 Else
@@ -134,7 +134,7 @@ Partial Friend Class Caja
                 _Tlb_Info.Enabled = Liberado
                 _Tlb_Info1.Enabled = True
             Else
-                If DGVResC.Item("DGVResCmodulo", e.RowIndex).Value.ToString <> "" Then
+                If DGVResC.Item("DGVResCModulo", e.RowIndex).Value.ToString <> "" Then
                     _Tlb_Info.Enabled = Liberado
                     _Tlb_Info1.Enabled = False
                 Else

@@ -188,7 +188,7 @@ Partial Class Conciliación
     Private Sub DGVResC_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVResC.RowEnter
         If Not IsNothing(sender.Item(0, 0).Value) Then
             _Tlb_Info1.Enabled = CType(IIf(DGVResC.Item("DGVResCCuit", e.RowIndex).Value.ToString <> "", True, False), Boolean)
-            _Tlb_Info.Enabled = CType(IIf(DGVResC.Item("DGVResCmodulo", e.RowIndex).Value.ToString <> "", Liberado, False), Boolean)
+            _Tlb_Info.Enabled = CType(IIf(DGVResC.Item("DGVResCModulo", e.RowIndex).Value.ToString <> "", Liberado, False), Boolean)
         End If
     End Sub
 

@@ -460,7 +460,7 @@ Partial Class Conciliación
         '
         'DGVResCSubdiario
         '
-        Me.DGVResCSubdiario.DataPropertyName = "Subdiario"
+        Me.DGVResCSubdiario.DataPropertyName = "subdiario"
         Me.DGVResCSubdiario.HeaderText = "Fecha"
         Me.DGVResCSubdiario.Name = "DGVResCSubdiario"
         Me.DGVResCSubdiario.ReadOnly = True
@@ -468,7 +468,7 @@ Partial Class Conciliación
         '
         'Orden
         '
-        Me.Orden.DataPropertyName = "Orden"
+        Me.Orden.DataPropertyName = "orden"
         Me.Orden.HeaderText = "Orden"
         Me.Orden.Name = "Orden"
         Me.Orden.ReadOnly = True
@@ -476,7 +476,7 @@ Partial Class Conciliación
         '
         'Obs
         '
-        Me.Obs.DataPropertyName = "Obs"
+        Me.Obs.DataPropertyName = "obs"
         Me.Obs.HeaderText = "Obs"
         Me.Obs.Name = "Obs"
         Me.Obs.ReadOnly = True
@@ -484,7 +484,7 @@ Partial Class Conciliación
         '
         'Op
         '
-        Me.Op.DataPropertyName = "Op"
+        Me.Op.DataPropertyName = "op"
         Me.Op.HeaderText = "Op"
         Me.Op.Name = "Op"
         Me.Op.ReadOnly = True

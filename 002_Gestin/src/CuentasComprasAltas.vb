@@ -35,18 +35,22 @@ Friend Class CuentasComprasAltas
     End Sub
 
     Private Sub Acepta_Click(Sender As Object, e As EventArgs) Handles Acepta.Click
-        Dim Bases As DAO.Database, Rs As DAO.Recordset
+        Dim Bases As DAO.Database, Rs As DAO.Recordset, Qd As DAO.QueryDef
         If Len(Replace$(TxNombre.Text, " ", "")) = 0 Or (MaskCodigo.Enabled And Trim(MaskCodigo.Text) = "") Then
             MuestraTooltip("Faltan completar datos obligatorios.", Sender, 1)
             Exit Sub
         End If
         Bases = ConectarBD(MiRuta)
         If Microsoft.VisualBasic.Left(Text, 12) = "Modificación" Then
+            ' The row is found by the key the grid shows, the rate for VTasiva (-1 for its null rate).
             If MaskCodigo.Enabled Then
-                Rs = Bases.OpenRecordset("Select * from " & Principal.Tag & " where cstr(codigo)='" & Replace(Convert.ToString(Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value), "'", "''") & "'", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+                Qd = Bases.CreateQueryDef("", "PARAMETERS p0 Text(255); Select * from " & Principal.Tag & " where cstr(codigo)=[p0]")
+                Qd.Parameters("p0").Value = Convert.ToString(Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value)
             Else
-                Rs = Bases.OpenRecordset("Select * from VTasiva where iif(isnull(tasa),-1,tasa)=" & Invierte(IIf(IsDBNull(Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value), -1, Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value).ToString), DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+                Qd = Bases.CreateQueryDef("", "PARAMETERS p0 Double; Select * from VTasiva where iif(isnull(tasa),-1,tasa)=[p0]")
+                Qd.Parameters("p0").Value = IIf(IsDBNull(Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value), -1, Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value)
             End If
+            Rs = Qd.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
             Rs.Edit()
         Else
             Rs = Bases.OpenRecordset("Select * from " & Principal.Tag, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)

@@ -61,7 +61,7 @@ Partial Friend Class Datosempresa
                     If Not IsNothing(PicDestino.Image) Then PicDestino.Image.Dispose()
                     PicDestino.Image = Nothing
                     File.Copy(CMDOpen.FileName, MiRutaS & "\Logo.jpg", True)
-                    PicDestino.Image = Drawing.Bitmap.FromFile(MiRutaS & "\Logo.jpg")
+                    PicDestino.Image = Drawing.Bitmap.FromFile(IO.Path.Combine(MiRutaS, "Logo.jpg"))
                 End If
             End If
 
@@ -254,7 +254,7 @@ Partial Friend Class Datosempresa
         TxSqlPassword.Text = SqlPassword
         TxCUIT.Text = GetSetting("EC Gestión" & NroEmpresa, "Settings", "CUIT", "")
         TxClave.Text = GetSetting("EC Gestión" & NroEmpresa, "Settings", "ClaveF", "")
-        PicDestino.Image = Drawing.Bitmap.FromFile(MiRutaS & "\Logo.jpg")
+        PicDestino.Image = Drawing.Bitmap.FromFile(IO.Path.Combine(MiRutaS, "Logo.jpg"))
 
         MiRec = Midb.OpenRecordset("Select Usuario, Contraseña, Usuario as ViejoUsuario from " & MNube & "ZUsuarios", DAO.RecordsetTypeEnum.dbOpenForwardOnly)
         LlenaDGVUnbound(MiRec, DGVUsuarios)

@@ -67,7 +67,7 @@
         SSTab1.TabPages.AddRange(New TabPage() {_SSTab1_TabPage0, _SSTab1_TabPage1, TabPage2, TabPage3, TabPage1})
         SSTab1.SetBounds(0, 0, 780, 500)
         Me.Controls.Add(SSTab1) : Ubica(Me, 510, Acepta, Cancela, Button2, Button8)
-        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.Name = "Datosempresa" : Me.Text = "Datos de la empresa"
+        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.Name = "Datosempresa" : Me.Text = "Datos de la empresa"
     End Sub
 
     'Pone los controles en filas de cuatro dentro de Padre, desde Y; devuelve la altura ocupada.

@@ -233,7 +233,8 @@ Partial Module Declaraciones
         If IsNothing(FName) Then Exit Sub
         Dim IndiceM As Integer = Array.IndexOf(FName, MiForm.Name)
 
-        If MiForm.CanFocus = False Then
+        ' A form not yet registered is registered on its first call, even if it can already take the focus.
+        If MiForm.CanFocus = False Or IndiceM = -1 Then
             If MiForm.Name <> "" Then
                 If IndiceM = -1 Then
                     ' Takes the first free slot. If FName has no Nothing entry, IndexOf gives -1

@@ -27,6 +27,14 @@ Partial Class InfoCompras
         Rs.Close() : Qd.Close() : MiBD.Close()
     End Sub
 
+    Private Function Nombre(ByVal Tabla As String, ByVal Codigo As String) As String
+        Dim MiBD As Database = ConectarBD(MiRuta), Qd As QueryDef = MiBD.CreateQueryDef("", "PARAMETERS p0 Text(255); Select nombre from " & Tabla & " where codigo=[p0]")
+        Qd.Parameters("p0").Value = Codigo
+        Dim Rs As Recordset = Qd.OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
+        Nombre = If(Rs.EOF, "", Rs.Fields(0).Value.ToString)
+        Rs.Close() : Qd.Close() : MiBD.Close()
+    End Function
+
     ' Principal.Tag carries the key: "Co"/"Cr" a purchase voucher (cuit at 13, then type and number),
     ' "OP"/"Va"/"V1"/"V2" a payment order (number then the 10-character date), "Rc" a delivery note
     ' (cuit, number, date).
@@ -63,13 +71,8 @@ Partial Class InfoCompras
         Dim Tc As String = DGVIva("DGVIvaTipoCompr", Fila).Value.ToString, Nro As String = DGVIva("DGVIvaNumero", Fila).Value.ToString
         Carga(DGVAlicuotas, "Select alicuota, importe from " & MNube & "CDetall where cuit=[p0] and tipo_compr=[p1] and numero=[p2]", MiCuit, Tc, Nro)
         Carga(DGVC2, "Select cantidad, codigo, detalle, numero, importe, cantidad*importe as montototal, fecha from " & MNube & "SStock where cuit=[p0] and tipo_compr=[p1] and nrofact=[p2] and tipo=1", MiCuit, Tc, Nro)
-        Dim MiBD As Database = ConectarBD(MiRuta), Rs As Recordset
-        Rs = MiBD.OpenRecordset("Select nombre from CCuenta where codigo='" & Replace(DGVIva("DGVIvaImputacion", Fila).Value.ToString, "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
-        If Not Rs.EOF Then Label3.Text = Rs.Fields(0).Value.ToString
-        Rs.Close()
-        Rs = MiBD.OpenRecordset("Select nombre from FSucurs where codigo='" & Replace(DGVIva("DGVIvaSucursal", Fila).Value.ToString, "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
-        If Not Rs.EOF Then Label4.Text = Rs.Fields(0).Value.ToString
-        Rs.Close() : MiBD.Close()
+        Label3.Text = Nombre("CCuenta", DGVIva("DGVIvaImputacion", Fila).Value.ToString)
+        Label4.Text = Nombre("FSucurs", DGVIva("DGVIvaSucursal", Fila).Value.ToString)
         CargaPagos("cuit=[p0] and tipo_compr=[p1] and numero=[p2]", MiCuit, Tc, Nro)
     End Sub
 

@@ -120,7 +120,8 @@ Friend Class Introducción
                     CmVerCarpeta.Enabled = False
                 End If
             End If
-            If (DGV.Rows.Count = 1 AndAlso DGV("DGVNombre", DGV.CurrentRow.Index).Value = "001-Su empresa ") Then Me.Close()
+            ' Closed once the dialog runs: Mono cannot end a modal dialog closed and disposed during its Load.
+            If (DGV.Rows.Count = 1 AndAlso DGV("DGVNombre", DGV.CurrentRow.Index).Value = "001-Su empresa ") Then BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
     End Sub
 

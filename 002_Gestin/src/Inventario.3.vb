@@ -33,11 +33,11 @@ Partial Friend Class Inventario
         ' A digit key (characters 48 to 57) positions on the date column of the focused grid. Any
         ' other key positions on the detail column.
         If ActiveControl.Name = "DGVResC" Then
-            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGVResC.Columns("DGVResCFecha").Index, DGVResC.Columns("DGVResCDetalle").Index), DGVResC, AscW(e.KeyChar))
+            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGVResC.Columns("DGVResCfecha").Index, DGVResC.Columns("DGVResCDetalle").Index), DGVResC, AscW(e.KeyChar))
         ElseIf ActiveControl.Name = "DGV89" Then
             Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV89.Columns("DGV89vto").Index, DGV89.Columns("DGV89detalle").Index), DGV89, AscW(e.KeyChar))
         ElseIf ActiveControl.Name = "DGV90" Then
-            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV90.Columns("DGV90vto").Index, DGV90.Columns("DGV90detalle").Index), DGV90, AscW(e.KeyChar))
+            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV90.Columns("dgv90vto").Index, DGV90.Columns("DGV90detalle").Index), DGV90, AscW(e.KeyChar))
         ElseIf ActiveControl.Name = "DGV88" Then
             Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV88.Columns("DGV88vto").Index, DGV88.Columns("DGV90detalle").Index), DGV88, AscW(e.KeyChar))
         End If

@@ -187,12 +187,12 @@ Partial Friend Class Inventario
                             ' For promissory notes, the module prefix selects the target. "OP"
                             ' opens the originating entry from its first six characters, "Rg"
                             ' opens TareasAsientos, and any other prefix does nothing.
-                            If Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "OP" Then
-                                LlamaInfo(Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 6), DGV89.Item("DGV89Dia", DGV89.CurrentRow.Index).Value, "", 1, 5)
-                            ElseIf Strings.Left(DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value, 2) = "Rg" Then
+                            If Strings.Left(DGV89.Item("DGV89modulo", DGV89.CurrentRow.Index).Value, 2) = "OP" Then
+                                LlamaInfo(Strings.Left(DGV89.Item("DGV89modulo", DGV89.CurrentRow.Index).Value, 6), DGV89.Item("DGV89dia", DGV89.CurrentRow.Index).Value, "", 1, 5)
+                            ElseIf Strings.Left(DGV89.Item("DGV89modulo", DGV89.CurrentRow.Index).Value, 2) = "Rg" Then
                                 ' Principal.Tag is set to module plus day before the form is
                                 ' shown.
-                                Principal.Tag = DGV89.Item("DGV89Modulo", DGV89.CurrentRow.Index).Value + DGV89.Item("DGV89Dia", DGV89.CurrentRow.Index).Value
+                                Principal.Tag = DGV89.Item("DGV89modulo", DGV89.CurrentRow.Index).Value + DGV89.Item("DGV89dia", DGV89.CurrentRow.Index).Value
                                 ' Closing the default instance first means the form is opened
                                 ' again with manual start position instead of reusing an open one.
                                 TareasAsientos.Close()
@@ -205,14 +205,14 @@ Partial Friend Class Inventario
                 Case "6"
                     Select Case i.Owner.Items.IndexOf(i)
                         Case 0 'info
-                            LlamaInfo(Strings.Left(DGV90.Item("DGV90Modulo", DGV90.CurrentRow.Index).Value, 6), DGV90.Item("DGV90Dia", DGV90.CurrentRow.Index).Value, "", 1, 6)
+                            LlamaInfo(Strings.Left(DGV90.Item("DGV90modulo", DGV90.CurrentRow.Index).Value, 6), DGV90.Item("DGV90dia", DGV90.CurrentRow.Index).Value, "", 1, 6)
                         Case 1 'info cta.cte.
                             'Sin info cta.cte. para cheques de terceros
                     End Select
                 Case "9"
                     Select Case i.Owner.Items.IndexOf(i)
                         Case 0 'info
-                            LlamaInfo(Strings.Left(DGV88.Item("DGV88Modulo", DGV88.CurrentRow.Index).Value, 6), DGV88.Item("DGV88Dia", DGV88.CurrentRow.Index).Value, "", 1, 9)
+                            LlamaInfo(Strings.Left(DGV88.Item("DGV88modulo", DGV88.CurrentRow.Index).Value, 6), DGV88.Item("DGV88dia", DGV88.CurrentRow.Index).Value, "", 1, 9)
                         Case 1 'info cta.cte.
                             'Sin info cta.cte. para documentos garantía
                     End Select
@@ -222,9 +222,9 @@ Partial Friend Class Inventario
                 Case 0 'Info recibe el formulario de Resumen de cuenta
                     ' Item 0 takes the first six characters of the module and item 1 the last six.
                     ' The type code character is passed as the last argument.
-                    LlamaInfo(Strings.Left(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
+                    LlamaInfo(Strings.Left(DGVResC.Item("DGVResCmodulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCfecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
                 Case 1 'info cta. cte. Recibe el formulario Principal
-                    LlamaInfo(Strings.Right(DGVResC.Item("DGVResCModulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCFecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
+                    LlamaInfo(Strings.Right(DGVResC.Item("DGVResCmodulo", DGVResC.CurrentRow.Index).Value, 6), DGVResC.Item("DGVResCfecha", DGVResC.CurrentRow.Index).Value, "", 1, Mid(DbCuentas.Text, 105, 1))
             End Select
         End If
     End Sub
@@ -355,19 +355,19 @@ Partial Friend Class Inventario
                         ' MODULO is a computed alias here, and a WHERE clause cannot use an alias.
                         ' The header Tag therefore carries the underlying expression, and the
                         ' other modes, which select plain MODULO, clear it.
-                        DGV90.Columns("DGV90Modulo").HeaderCell.Tag = "vvalore.modulo+iif(isnull(op),'','-'+op)"
+                        DGV90.Columns("DGV90modulo").HeaderCell.Tag = "vvalore.modulo+iif(isnull(op),'','-'+op)"
                     ElseIf ChCortes.Checked Then
                         ' Unlike base mode, securities with no write-off date count as held at the
                         ' cut-off.
                         MiSql = "Select MODULO, DIA, VTO, Valor, DETALLE, PLAZA, ENDOSANTE, TITULAR, ENDOSABLE, Ingreso, BAJA, plaza+' - '+endosante+' - '+titular as OBS1 from " & MNube & "VValore where imputacion='" + Replace(CuentaPago, "'", "''") + "' and dia<=#" + AFechaServer(FechaCorte) + "# and (baja>#" +
                                 AFechaServer(FechaCorte) + "# or isnull(baja))" + MiFiltroN.Resultado
-                        DGV90.Columns("DGV90Modulo").HeaderCell.Tag = ""
+                        DGV90.Columns("DGV90modulo").HeaderCell.Tag = ""
                     Else
                         MiSql = "Select MODULO, DIA, VTO, Valor, DETALLE, PLAZA, ENDOSANTE, TITULAR, ENDOSABLE, Ingreso, BAJA, plaza+' - '+endosante+' - '+titular as OBS1 from " & MNube & "VValore where imputacion='" + Replace(CuentaPago, "'", "''") + "' and isnull(baja)" + MiFiltroN.Resultado
-                        DGV90.Columns("DGV90Modulo").HeaderCell.Tag = ""
+                        DGV90.Columns("DGV90modulo").HeaderCell.Tag = ""
                     End If
                     LlenaDGV(StrConexion, MiSql, DGV90, False)
-                    DGV90.Sort(DGV90.Columns("DGV90vto"), System.ComponentModel.ListSortDirection.Ascending)
+                    DGV90.Sort(DGV90.Columns("dgv90vto"), System.ComponentModel.ListSortDirection.Ascending)
                     StB.Items(2).Text = "Total: " & DGV90.RowCount & " registros"
                     DGV90.Focus()
                     Lb1.Text = Nulo(DGV90.DataSource.Tables("table1").Compute("Sum(Ingreso)", ""), 0)
@@ -390,14 +390,14 @@ Partial Friend Class Inventario
                     DGV88.Visible = True
                     If ChBase.Checked Then
                         MiSql = "Select " & MNube & "CValore2.modulo+iif(isnull(op),'','-'+op) as MODULO, DIA, VTO, Valor, DETALLE, GARANTE, Ingreso, BAJA, garante as OBS1 from " & MNube + "CValore2 where imputacion='" + Replace(CuentaPago, "'", "''") + "'" + MiFiltroN.Resultado
-                        DGV88.Columns("DGV88Modulo").HeaderCell.Tag = "CValore2.modulo+iif(isnull(op),'','-'+op)"
+                        DGV88.Columns("DGV88modulo").HeaderCell.Tag = "CValore2.modulo+iif(isnull(op),'','-'+op)"
                     ElseIf ChCortes.Checked Then
                         MiSql = "Select MODULO, DIA, VTO, Valor, DETALLE, GARANTE, Ingreso, BAJA, garante as OBS1 from " & MNube & "CValore2 where imputacion='" + Replace(CuentaPago, "'", "''") +
                                 "' and dia<=#" + AFechaServer(FechaCorte) + "# and (baja>#" + AFechaServer(FechaCorte) + "# or isnull(baja))" + MiFiltroN.Resultado
-                        DGV88.Columns("DGV88Modulo").HeaderCell.Tag = ""
+                        DGV88.Columns("DGV88modulo").HeaderCell.Tag = ""
                     Else
                         MiSql = "Select MODULO, DIA, VTO, Valor, DETALLE, GARANTE, Ingreso, BAJA, garante as OBS1 from " & MNube & "CValore2 where imputacion='" + Replace(CuentaPago, "'", "''") + "' and isnull(baja) " + MiFiltroN.Resultado
-                        DGV88.Columns("DGV88Modulo").HeaderCell.Tag = ""
+                        DGV88.Columns("DGV88modulo").HeaderCell.Tag = ""
                     End If
                     LlenaDGV(StrConexion, MiSql, DGV88, False)
                     DGV88.Sort(DGV88.Columns("DGV88vto"), System.ComponentModel.ListSortDirection.Ascending)

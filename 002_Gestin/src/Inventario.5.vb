@@ -9,9 +9,9 @@ Partial Friend Class Inventario
         DGVResC.Columns("DGVResCDetalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         DGV88.Columns("DGV88detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGV88.Columns("DGV88detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        DGV89.Columns("DGV89Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        DGV89.Columns("DGV89Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        DGV90.Columns("DGV90Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        DGV90.Columns("DGV90Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        DGV89.Columns("DGV89detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DGV89.Columns("DGV89detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        DGV90.Columns("DGV90detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DGV90.Columns("DGV90detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
     End Sub
 End Class

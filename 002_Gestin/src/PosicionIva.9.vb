@@ -118,7 +118,7 @@ Partial Friend Class PosicionIva
         If fb.ShowDialog() = DialogResult.OK AndAlso Controles(fb.SelectedPath, True) Then
             Cursor.Current = Cursors.WaitCursor
             Dim Db As DAO.Database = ConectarBD(MiRuta)
-            Dim Rs As DAO.Recordset = AbreConParametros(Db, "Select max(" & MNube & "CPagos.cuit)+','+cstr(fecha_pago)+','+min(numero)+','+format(sum(" & MNube & "CPagos.neto),'Fixed')+','+format(sum(ibrutos),'Fixed') as exporta, '' as exporta2 from " & MNube & "CPagos " _
+            Dim Rs As DAO.Recordset = AbreConParametros(Db, "Select max(" & MNube & "CPagos.cuit)+';'+cstr(fecha_pago)+';'+min(numero)+';'+format(sum(" & MNube & "CPagos.neto),'Fixed')+';'+format(sum(ibrutos),'Fixed') as exporta, '' as exporta2 from " & MNube & "CPagos " _
                 & "where month(fecha_pago)=p0 and year(fecha_pago)=p1 group by num_op, fecha_pago having sum(ibrutos)<>0 order by num_op", Controlm, Controla)
             Exporta("ddjjrdet", Rs, fb.SelectedPath, True, False)
             Rs.Close() : Db.Close()

@@ -18,13 +18,16 @@
         _SSTab1_TabPage0 = New TabPage("Posición") : TabPage1 = New TabPage("Exportaciones") : _SSTab1_TabPage2 = New TabPage("AFIP")
         GroupBox1 = New GroupBox With {.Text = "IVA"} : GroupBox2 = New GroupBox With {.Text = "Ingresos brutos"}
         Frame4 = New GroupBox With {.Text = "SICORE, IIBB y compras"} : Frame5 = New GroupBox With {.Text = "SIRCAR"}
-        TextIvaTant = New TextBox : TextIvaDant = New TextBox : TxAlicuotaIB = New TextBox : Label57 = New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical}
+        TextIvaTant = New TextBox With {.Text = Format(0, "Fixed")} : TextIvaDant = New TextBox With {.Text = Format(0, "Fixed")} : TxAlicuotaIB = New TextBox : Label57 = New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical}
         CbSuc = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList} : CbPV = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         LbSaldo = New Label : LbSaldoDisp = New Label : LbRetCob = New Label : LbIvaPerc = New Label : LbIvaCF = New Label : LbSaldoTec = New Label : LbIvaDF = New Label
         LbSaldoIB = New Label : LbIBRet = New Label : LbIBPerc = New Label : LbVentas = New Label : Label13 = New Label : Label33 = New Label : Label60 = New Label : Label62 = New Label : Label64 = New Label
         Label14 = New Label : Label15 = New Label : Label16 = New Label : Label17 = New Label : Label18 = New Label : Label19 = New Label : Label20 = New Label : Label22 = New Label : Label23 = New Label : Label24 = New Label
         Label26 = New Label : Label27 = New Label : Label28 = New Label : Label29 = New Label : Label30 = New Label : Label35 = New Label : Label49 = New Label : Label58 = New Label : Label59 = New Label : Label61 = New Label
         Label63 = New Label : Label65 = New Label
+        For Each Importe As Label In {LbSaldo, LbSaldoDisp, LbRetCob, LbIvaPerc, LbIvaCF, LbSaldoTec, LbIvaDF, LbSaldoIB, LbIBRet, LbIBPerc, LbVentas, Label13, Label33, Label60, Label62, Label64}
+            Importe.Text = Format(0, "Fixed") : Importe.TextAlign = ContentAlignment.MiddleRight
+        Next
         Command1 = New Button With {.Text = "Cerrar"} : Button11 = New Button With {.Text = "Imprimir pantalla"} : Button16 = New Button With {.Text = "Copiar pantalla"}
         BtDetalleIVADF = New Button With {.Text = "Detalle IVA DF"} : BtDetalleIVACF = New Button With {.Text = "Detalle IVA CF"} : Button8 = New Button With {.Text = "IVA compras"} : Button9 = New Button With {.Text = "Subdiario cobros"}
         Button2 = New Button With {.Text = "Ventas por actividad"} : Button10 = New Button With {.Text = "IIBB por actividad"} : Button12 = New Button With {.Text = "Bienes de uso"} : Button13 = New Button With {.Text = "En estudio"}
@@ -46,7 +49,7 @@
         SSTab1.TabPages.AddRange(New TabPage() {_SSTab1_TabPage0, TabPage1, _SSTab1_TabPage2})
         SSTab1.SetBounds(0, 0, 780, 500)
         Me.Controls.Add(SSTab1) : Ubica(Me, 510, Command1, Button11, Button16)
-        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.Name = "PosicionIva" : Me.Text = "Posición de impuestos"
+        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.Name = "PosicionIva" : Me.Text = "Posición de impuestos"
     End Sub
 
     'Pone los controles en filas de cuatro dentro de Padre, desde Y; devuelve la altura ocupada.

@@ -48,7 +48,8 @@ Partial Class Principal
         AjustaOpacidad(Me)
         Refresh()
         If MiCommand = "ArrancaSinControlECSoFaLe" Or MiCommand = "ArrancaSinControlECSoFaLeNoLIB" Then
-        Else
+            ' Mono raises Shown again when ArrancaSistema re-shows this window while the login is still open.
+        ElseIf Not Introducción.Modal Then
             Introducción.ShowDialog()
             ' A non-empty tag on this button opens its screen right after the introduction.
             If TlbAtención.Tag <> "" Then TlbAtención_Click(Nothing, Nothing)

@@ -151,14 +151,14 @@ Partial Class Principal
         MSist.DropDownItems.AddRange(New ToolStripItem() {MUpdate, MVersiónPremium, ToolStripMenuItem4, MBloqueo, M1Ayuda, Salir})
         MainMenu1_AE.Items.AddRange(New ToolStripItem() {ModStock, ModCompras, ModVentas, ModFondos, MenuSdos, Herramientasfondos, MSist})
         TlbClientes = New ToolStripButton With {.Name = "TlbClientes", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Clientes", .Image = My.Resources.Clientes}
-        TlbBotones = New ToolStripSeparator With {.Name = "TlbBotones"}
+        TlbBotones = New SeparadorAncho With {.Name = "TlbBotones", .AutoSize = False}
         TlbPeríodo = New ToolStripButton With {.Name = "TlbPeríodo", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = ""}
-        TlbPeríodoBotones = New ToolStripSeparator With {.Name = "TlbPeríodoBotones"}
+        TlbPeríodoBotones = New SeparadorAncho With {.Name = "TlbPeríodoBotones", .AutoSize = False}
         TlbUpdate = New ToolStripButton With {.Name = "TlbUpdate", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Actualizar sistema", .Image = My.Resources.Conectarse}
         TlbAtención = New ToolStripButton With {.Name = "TlbAtención", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Avisos del sistema", .Image = My.Resources.Nodedad}
         TlbPeríodo.DisplayStyle = ToolStripItemDisplayStyle.Text : TlbPeríodo.Font = New Font("Arial", 24.0!, FontStyle.Bold) : TlbPeríodo.ToolTipText = "Período activo"
-        TlbAtención.Visible = False : TlbBotones.AutoSize = False : TlbPeríodoBotones.AutoSize = False
-        Toolbar1_AE = New ToolStrip With {.Name = "Toolbar1_AE", .GripStyle = ToolStripGripStyle.Hidden, .ImageScalingSize = New Size(24, 24), .Dock = DockStyle.Top}
+        TlbAtención.Visible = False
+        Toolbar1_AE = New ToolStrip With {.Name = "Toolbar1_AE", .GripStyle = ToolStripGripStyle.Hidden, .ImageScalingSize = New Size(24, 24), .Dock = DockStyle.Top, .AutoSize = False, .Height = 50}
         Toolbar1_AE.Items.AddRange(New ToolStripItem() {TlbClientes, TlbBotones, TlbPeríodo, TlbPeríodoBotones, TlbUpdate, TlbAtención})
         TSBRemitosCarga = New ToolStripButton With {.Name = "TSBRemitosCarga", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Carga de movimientos de stock", .Image = My.Resources.Add}
         TSBStockC = New ToolStripButton With {.Name = "TSBStockC", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Consulta de movimientos de stock", .Image = My.Resources.VerGrillaWellow}
@@ -260,4 +260,20 @@ Partial Class Principal
         ResumeLayout(False)
         PerformLayout()
     End Sub
+
+    ''' <summary>
+    ''' A separator that keeps the Width given to it with AutoSize off (AjustesVisuales widens two of
+    ''' them to leave room for the toolbars laid over Toolbar1_AE); Mono's ToolStrip would reset it.
+    ''' </summary>
+    Private Class SeparadorAncho
+        Inherits ToolStripSeparator
+        Private Ancho As Integer
+        Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+            Return If(AutoSize, MyBase.GetPreferredSize(constrainingSize), Size)
+        End Function
+        Protected Overrides Sub OnBoundsChanged()
+            MyBase.OnBoundsChanged()
+            If Not AutoSize AndAlso Owner IsNot Nothing AndAlso Width <> Ancho Then Ancho = Width : Owner.PerformLayout()
+        End Sub
+    End Class
 End Class

@@ -5,6 +5,8 @@ Partial Friend Class Principal
     ''' paths and the saved appearance, which Introducción already uses.
     ''' </summary>
     Private Sub Principal_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Registers the main window, the owner of the other forms, while it is not yet shown.
+        MueveForms(Me, 1)
         MiCommand = Command()
         Sep = Application.CurrentCulture.NumberFormat.NumberDecimalSeparator
         ' Mid(UID, 3) is the machine key; the two-letter prefix keeps the scratch table names valid.
@@ -70,6 +72,10 @@ Partial Friend Class Principal
         Text = "EC-Gestión - " & NroEmpresa & "- " & Usuario
         ' Applies the saved zoom; it also marks the functions of the free version (Liberado False).
         Tsm80_Click({Tsm80, Tsm100, Tsm110, Tsm120, Tsm130}(LetraGrande), Nothing)
+    End Sub
+
+    Private Sub Principal_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
+        MueveForms(Me, 1)
     End Sub
 
     Private Sub MAcercaDe_Click(sender As Object, e As EventArgs) Handles MAcercaDe.Click

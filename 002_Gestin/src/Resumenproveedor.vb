@@ -53,23 +53,35 @@ Friend Class Resumenproveedor
         Lb1_1.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Haber)", ""), 0)
         StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
     End Sub
+    ''' <summary>
+    ''' Values go as parameters p0, p1... in the order given.
+    ''' </summary>
+    Private Function Consulta(ByVal BD As DAO.Database, ByVal SQL As String, ByVal ParamArray Valores() As Object) As DAO.QueryDef
+        Dim Decl As String = ""
+        For N As Integer = 0 To Valores.Length - 1
+            Decl &= If(N = 0, "", ", ") & "p" & N & " Text(255)"
+        Next
+        Consulta = BD.CreateQueryDef("", "PARAMETERS " & Decl & "; " & SQL)
+        For N As Integer = 0 To Valores.Length - 1
+            Consulta.Parameters("p" & N).Value = Valores(N)
+        Next
+    End Function
     Sub CambioPeríodo()
         Cursor.Current = Cursors.WaitCursor
-        Dim Saldo As Double, Cuit As String = Mid(CbProv.Text, 101, 13)
+        ' The period values are 0 when all periods are shown.
+        Dim Saldo As Double, Cuit As String = Mid(CbProv.Text, 101, 13), Mes As Boolean = (ChTodos.CheckState = CheckState.Unchecked)
         Dim NewBD As DAO.Database = ConectarBD(MiRuta)
         Try
             NewBD.Execute("DROP table " & UID & "ResP")
         Catch
         End Try
-        NewBD.Execute("Select subdiario, dia as fecha, tipo_compr, nombre+ ' '+numero as detalle, bruto as haber, cdbl(0) as debe, cdbl(0) as saldo, 0 as orden, '' as modulo into [" & UID & "ResP] from " & MNube & "CCompras, Vtipoco where tipo_compr=codigo and cuit='" & Replace(Cuit, "'", "''") _
-                       & "'" & IIf(ChTodos.CheckState = CheckState.Unchecked, " and subdiario=" & Controli, ""))
+        Consulta(NewBD, "Select subdiario, dia as fecha, tipo_compr, nombre+ ' '+numero as detalle, bruto as haber, cdbl(0) as debe, cdbl(0) as saldo, 0 as orden, '' as modulo into [" & UID & "ResP] from " & MNube & "CCompras, Vtipoco where tipo_compr=codigo and cuit=[p0] and (val([p1])=0 or subdiario=val([p1]))", Cuit, IIf(Mes, Controli, 0)).Execute()
         NewBD.Execute("Update " & UID & "ResP set debe=null where debe=0")
         NewBD.Execute("update " & UID & "ResP set debe=-haber, haber=null where haber<0")
-        NewBD.Execute("Insert into [" & UID & "ResP] Select val((right(cstr(fecha_pago),4)+ mid(cstr(fecha_pago),4,2))) as subdiario, fecha_pago as fecha, 'Orden de pago '+cstr(num_op) as detalle, iif(sum(pagos)>0,sum(pagos),null) as debe, iif(sum(pagos)<0, -sum(pagos),null) as haber, cdbl(0) as saldo, 1 as orden from " & MNube & "CPagos where cuit='" & Replace(Cuit, "'", "''") _
-                       & "'" & IIf(ChTodos.CheckState = CheckState.Unchecked, " and month(fecha_pago)=" & Controlm & " and year(fecha_pago)=" & Controla, "") & " Group by fecha_pago, num_op")
-        If ChTodos.CheckState = CheckState.Unchecked Then
-            Dim MDato As DAO.Recordset = NewBD.OpenRecordset("Select sum(bruto) from " & MNube & "CCompras where subdiario<" & Controli & " and cuit='" & Replace(Cuit, "'", "''") & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
-            Dim MDato1 As DAO.Recordset = NewBD.OpenRecordset("Select sum(pagos) from " & MNube & "CPagos where fecha_pago<#" & AFechaServer(Controldi) & "# and cuit='" & Replace(Cuit, "'", "''") & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        Consulta(NewBD, "Insert into [" & UID & "ResP] Select val((right(cstr(fecha_pago),4)+ mid(cstr(fecha_pago),4,2))) as subdiario, fecha_pago as fecha, 'Orden de pago '+cstr(num_op) as detalle, iif(sum(pagos)>0,sum(pagos),null) as debe, iif(sum(pagos)<0, -sum(pagos),null) as haber, cdbl(0) as saldo, 1 as orden from " & MNube & "CPagos where cuit=[p0] and (val([p1])=0 or (month(fecha_pago)=val([p1]) and year(fecha_pago)=val([p2]))) Group by fecha_pago, num_op", Cuit, IIf(Mes, Controlm, 0), Controla).Execute()
+        If Mes Then
+            Dim MDato As DAO.Recordset = Consulta(NewBD, "Select sum(bruto) from " & MNube & "CCompras where subdiario<val([p0]) and cuit=[p1]", Controli, Cuit).OpenRecordset(DAO.RecordsetTypeEnum.dbOpenSnapshot)
+            Dim MDato1 As DAO.Recordset = Consulta(NewBD, "Select sum(pagos) from " & MNube & "CPagos where fecha_pago<[p0] and cuit=[p1]", Controldi, Cuit).OpenRecordset(DAO.RecordsetTypeEnum.dbOpenSnapshot)
             Saldo = Nulo(MDato1.Fields(0).Value, 0) - Nulo(MDato.Fields(0).Value, 0) : MDato1.Close() : MDato.Close()
             Dim MDat As DAO.Recordset = NewBD.OpenRecordset("Select * from " & UID & "ResP", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
             MDat.AddNew()
@@ -77,7 +89,7 @@ Friend Class Resumenproveedor
             MDat.Fields("saldo").Value = Saldo
             MDat.Update() : MDat.Close()
         End If
-        ArmaSaldos("ResP", IIf(ChTodos.CheckState = CheckState.Unchecked, True, False), Saldo)
+        ArmaSaldos("ResP", Mes, Saldo)
         Lb1_2.Text = Format(Saldo, "Fixed")
         NewBD.Close()
         GetData() : Lbproveedor.Text = RTrim(Strings.Left(CbProv.Text, 60))

@@ -234,7 +234,7 @@ Partial Class SResumenArticulos
         DataGridViewCellStyle3.Format = "d"
         Me.DGVResCfecha.DefaultCellStyle = DataGridViewCellStyle3
         Me.DGVResCfecha.HeaderText = "Fecha"
-        Me.DGVResCfecha.Name = "DGVResCfecha"
+        Me.DGVResCfecha.Name = "DGVResCFecha"
         Me.DGVResCfecha.ReadOnly = True
         Me.DGVResCfecha.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         Me.DGVResCfecha.Width = 52
@@ -256,7 +256,7 @@ Partial Class SResumenArticulos
         DataGridViewCellStyle5.Format = "F3"
         Me.DGVResCdebe.DefaultCellStyle = DataGridViewCellStyle5
         Me.DGVResCdebe.HeaderText = "Debe"
-        Me.DGVResCdebe.Name = "DGVResCdebe"
+        Me.DGVResCdebe.Name = "DGVResCDebe"
         Me.DGVResCdebe.ReadOnly = True
         Me.DGVResCdebe.Width = 72
         '
@@ -267,7 +267,7 @@ Partial Class SResumenArticulos
         DataGridViewCellStyle6.Format = "F3"
         Me.DGVResChaber.DefaultCellStyle = DataGridViewCellStyle6
         Me.DGVResChaber.HeaderText = "Haber"
-        Me.DGVResChaber.Name = "DGVResChaber"
+        Me.DGVResChaber.Name = "DGVResCHaber"
         Me.DGVResChaber.ReadOnly = True
         Me.DGVResChaber.Width = 72
         '
@@ -278,7 +278,7 @@ Partial Class SResumenArticulos
         DataGridViewCellStyle7.Format = "F3"
         Me.DGVResCsaldo.DefaultCellStyle = DataGridViewCellStyle7
         Me.DGVResCsaldo.HeaderText = "Saldo"
-        Me.DGVResCsaldo.Name = "DGVResCsaldo"
+        Me.DGVResCsaldo.Name = "DGVResCSaldo"
         Me.DGVResCsaldo.ReadOnly = True
         Me.DGVResCsaldo.Width = 72
         '

@@ -229,7 +229,7 @@ Friend Class StockCarga
         If CanFocus Then AjustaTx()
     End Sub
     Private Sub DGV_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles DGV.Scroll
-        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then AjustaTx()
+        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll And CanFocus Then AjustaTx()
     End Sub
     Private Sub DGV_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGV.UserAddedRow
         If CanFocus Then

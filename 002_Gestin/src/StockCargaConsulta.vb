@@ -1,3 +1,5 @@
+Imports DAO
+
 Friend Class StockCargaConsulta
 
     Private ReadOnly Mdb As DAO.DBEngine = New DAO.DBEngine

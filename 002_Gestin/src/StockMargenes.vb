@@ -244,7 +244,7 @@ Friend Class StockMargenes
         End Try
     End Sub
     Private Sub AjustaTx()
-        UbicaTx(DGV, "DGVi", Lb1_0)
+        UbicaTx(DGV, "DGVI", Lb1_0)
     End Sub
     ''' <summary>
     ''' This rebuilds all temporary tables for the current period, then reloads the grid.

@@ -161,7 +161,7 @@ Partial Friend Class TareasAsientos
                 .AutoCompleteSource = AutoCompleteSource.CustomSource
                 .AutoCompleteCustomSource = AutoCompleteEndosante
             End With
-        ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVplaza").Index AndAlso TypeOf e.Control Is TextBox Then
+        ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVPlaza").Index AndAlso TypeOf e.Control Is TextBox Then
             With DirectCast(e.Control, TextBox)
                 .AutoCompleteMode = AutoCompleteMode.SuggestAppend
                 .AutoCompleteSource = AutoCompleteSource.CustomSource

@@ -213,7 +213,7 @@ Friend Class ZCronogramaCobros
                 If Microsoft.VisualBasic.Left(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, 8) = "Anticipo" Or Microsoft.VisualBasic.Left(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, 8) = "Ajuste  " Then
                     Principal.Tag = "OC" & Replace(Microsoft.VisualBasic.Right(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, Len(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value) - 9), " ", "") + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value
                 Else
-                    Principal.Tag = "Co" + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value + DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value + DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value + DGV.Item("DGVTotal", DGV.CurrentRow.Index).FormattedValue
+                    Principal.Tag = "Co" + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value + DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value + DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value + DGV.Item("DGVTotal", DGV.CurrentRow.Index).FormattedValue
                 End If
                 ZInfoVentas.ShowDialog()
             Case 1

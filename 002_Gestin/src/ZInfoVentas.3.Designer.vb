@@ -45,7 +45,7 @@ Partial Class ZInfoVentas
         DGVPagos = Grilla("DGVPagos", "Num_op|num_op", "Fecha_pago|fecha_pago", "Provee|proveedor", "Nombre|nombre", "Cheque|cheque", "Cobra|cobra", "Importe|importe", "RetIva|iva", "RetGcias|gcias",
                           "RetIB|ibrutos", "Retsijp|sijp", "Total|pagos", "Tipo|tipo_compr", "Op|numero", "CUIT|cuit", "ME|me", "ObsPago|obspago")
         DGVP2 = Grilla("DGVP2", "Dia|dia", "Tipocompr|tipo_compr", "Numero|numero", "Pagos|pagos", "CUIT|cuit", "Proveedor|proveedor")
-        DGV90 = Grilla("DGV90", "modulo|modulo", "dia|dia", "vto|vto", "valor|valor", "Detalle|detalle", "plaza|plaza", "endosante|endosante", "titular|titular", "endosable|endosable", "ingreso|ingreso", "baja|baja", "OP|op", "OBS1|obs1")
+        DGV90 = Grilla("DGV90", "modulo|modulo", "dia|dia", "vto|vto", "valor|valor", "detalle|detalle", "plaza|plaza", "endosante|endosante", "titular|titular", "endosable|endosable", "ingreso|ingreso", "baja|baja", "OP|op", "OBS1|obs1")
         DGVCobra = DGVPagos.Columns("DGVPagosCobra")
         For Each G As DataGridView In {DGVPr1, DGVPr2, DGVR1, DGVR2, DGVIva, DGVC2, DGVPagos, DGVP2, DGV90}
             For Each C As DataGridViewColumn In G.Columns

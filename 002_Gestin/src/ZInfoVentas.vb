@@ -105,7 +105,7 @@ Partial Class ZInfoVentas
         SSResumen.TabPages(4).Enabled = False
         MaDB = ConectarBD(MiRuta)
         ' max() reduces all VCuit rows for the CUIT to a single tipo_prove value.
-        RsPr = MaDB.OpenRecordset(("Select max(tipo_prove) from " & MNube) & ("VCuit where cuit='" + TextoSql(DGVPr1("DGVPr1CUIT", DGVPr1.CurrentRow.Index).Value) + "'"), RecordsetTypeEnum.dbOpenSnapshot)
+        RsPr = MaDB.OpenRecordset(("Select max(tipo_prove) from " & MNube) & ("VCuit where cuit='" + TextoSql(DGVPr1("DGVPr1Cuit", DGVPr1.CurrentRow.Index).Value) + "'"), RecordsetTypeEnum.dbOpenSnapshot)
         ' For "RI" the amounts are shown as stored, with VAT added on top. Any other value divides
         ' VAT out of unitario and importe.
         Select Case RsPr.Fields(0).Value
@@ -213,8 +213,8 @@ Partial Class ZInfoVentas
         DGVPagos.Columns("DGVPagosProvee").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         DGVP2.Columns("DGVP2Pagos").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVP2.Columns("DGVP2Pagos").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        DGV90.Columns("DGV90Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        DGV90.Columns("DGV90Detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        DGV90.Columns("DGV90detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DGV90.Columns("DGV90detalle").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -39,20 +39,20 @@ Partial Friend Class ZIvaventas
         Else
             ' Detail lines, stock links and quote links are cleared in both delete and void modes.
             ' Only the VVentas row itself differs between the two modes.
-            EjecutaConParametros(D, "PARAMETERS [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VDetall where tipo_compr=[pTipo] and numero=[pNumero]", RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
+            EjecutaConParametros(D, "PARAMETERS [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VDetall where tipo_compr=[pTipo] and numero=[pNumero]", RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
 
             ' Only stock rows with tipo=2 that point to this customer, number and type are
             ' unlinked. Other stock rows for the invoice are left as they are.
-            EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pNumero] Text ( 255 ), [pTipo] Text ( 255 ); Update " & MNube & "SStock set tipo_compr=null, nrofact=null, fechafact=null where cuit=[pCuit] and nrofact=[pNumero] and tipo_compr=[pTipo] and tipo=2", 0, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value)
+            EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pNumero] Text ( 255 ), [pTipo] Text ( 255 ); Update " & MNube & "SStock set tipo_compr=null, nrofact=null, fechafact=null where cuit=[pCuit] and nrofact=[pNumero] and tipo_compr=[pTipo] and tipo=2", 0, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value)
 
             ' The quote link is stored as the type and number joined by one space, so this text
             ' must match that format exactly or linked quotes stay marked as invoiced.
-            EjecutaConParametros(D, "PARAMETERS [pFactura] Text ( 255 ); Update " & MNube & "VPresup set status=0, factura=null where factura=[pFactura]", 0, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value + " " + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
+            EjecutaConParametros(D, "PARAMETERS [pFactura] Text ( 255 ); Update " & MNube & "VPresup set status=0, factura=null where factura=[pFactura]", 0, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value + " " + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
 
             If SoloAnula = 0 Then
                 ' Both sides are rounded to 2 decimals so a stored neto with float drift still
                 ' matches the grid value. For example, 100.004 and 100.00 both compare as 100.
-                EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VVentas where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and tipo_compr=[pTipo] and numero=[pNumero] and round(neto,2)=" & Invierte(Math.Round(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value, 2)), RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
+                EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VVentas where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and tipo_compr=[pTipo] and numero=[pNumero] and round(neto,2)=" & Invierte(Math.Round(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value, 2)), RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
                 D.Close()
 
                 DGV.Rows.Remove(DGV.CurrentRow)
@@ -61,7 +61,7 @@ Partial Friend Class ZIvaventas
             Else
                 ' Voiding keeps the row but zeroes every amount and blanks the customer. The
                 ' number stays in the ledger while totals drop to nothing.
-                EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Update " & MNube & "VVentas set cuit='00-00000000-0', proveedor='*** ANULADO ***', neto=0, iva_ri=0, iva_perc=0, ib_perc=0, GCIA_PERC=0, otros_perc=0, bruto=0, cuotas=1, gracia=0, lapso=0, moneda=0 where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and tipo_compr=[pTipo] and numero=[pNumero] and round(neto,2)=" & Invierte(Math.Round(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value, 2)), 0, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
+                EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Update " & MNube & "VVentas set cuit='00-00000000-0', proveedor='*** ANULADO ***', neto=0, iva_ri=0, iva_perc=0, ib_perc=0, GCIA_PERC=0, otros_perc=0, bruto=0, cuotas=1, gracia=0, lapso=0, moneda=0 where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and tipo_compr=[pTipo] and numero=[pNumero] and round(neto,2)=" & Invierte(Math.Round(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value, 2)), 0, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
                 D.Close()
 
                 ' Keep the row index before GetData rebinds the grid. Afterwards, focus goes back

@@ -71,7 +71,7 @@ Partial Friend Class ZIvaventas
                         ' deleted without looking at collection orders.
                         If DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value <> 0 Then
                             Dim DbCent As Database = ConectarBD(MiRuta)
-                            Dim RsCent As Recordset = ConsultaConParametros(DbCent, ParamComprobante & "Select * from " & MNube & "VCobros, FImppag where imputac=codigo and dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset(RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+                            Dim RsCent As Recordset = ConsultaConParametros(DbCent, ParamComprobante & "Select * from " & MNube & "VCobros, FImppag where imputac=codigo and dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset(RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
                             If Not RsCent.EOF Then
                                 ' A DAO RecordCount counts only the rows visited so far. MoveLast
                                 ' makes it the full count before the test below.
@@ -125,7 +125,7 @@ Partial Friend Class ZIvaventas
                                                     ' collection rows for this document, then the
                                                     ' document itself.
                                                     ConsultaConParametros(DbCent, ParamComprobante & "Delete from " & MNube & "VCobros where dia=#" &
-                                                       AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).Execute(RecordsetOptionEnum.dbSeeChanges)
+                                                       AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).Execute(RecordsetOptionEnum.dbSeeChanges)
                                                     ' Argument 0 is used on every delete path and 1 on
                                                     ' every void path.
                                                     BorraComplementos(0)
@@ -162,7 +162,7 @@ Partial Friend Class ZIvaventas
                 'ANULA		
                 If VerificoPermiso("VentasVenta", "M", "B", ToolTip1, DGV) Then
                     Dim DbCent As Database = ConectarBD(MiRuta)
-                    Dim RsCent As Recordset = ConsultaConParametros(DbCent, ParamComprobante & "Select * from " & MNube & "VCobros, FImppag where imputac=codigo and dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset()
+                    Dim RsCent As Recordset = ConsultaConParametros(DbCent, ParamComprobante & "Select * from " & MNube & "VCobros, FImppag where imputac=codigo and dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset()
                     If Not RsCent.EOF Then
                         RsCent.MoveLast()
                         If RsCent.RecordCount > 1 Then
@@ -203,7 +203,7 @@ Partial Friend Class ZIvaventas
                                             RsCent.Close()
                                             'Anulo la OC
                                             RsCent = ConsultaConParametros(DbCent, ParamComprobante & "Select * from " & MNube & "VCobros where dia=#" &
-                                                       AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset(RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+                                                       AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=pCuit and tipo_compr=pTipo and numero=pNumero", DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value).OpenRecordset(RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
                                             ' Deletes only the current row. The single-row case
                                             ' was enforced by the count check above.
                                             RsCent.Delete()
@@ -328,7 +328,7 @@ Partial Friend Class ZIvaventas
                                 DbCent.Close()
                                 ' E-mail and PDF are enabled only for rows that have a CAE due
                                 ' date.
-                                If DGV.Item("DGVVtoCAE", DGV.SelectedCells(i).RowIndex).Value.ToString <> "" Then
+                                If DGV.Item("DGVVTOCAE", DGV.SelectedCells(i).RowIndex).Value.ToString <> "" Then
                                     ZImprimeFact.CmEMail.Enabled = Liberado
                                     ZImprimeFact.CmPDF.Enabled = Liberado
                                 End If
@@ -381,7 +381,7 @@ Partial Friend Class ZIvaventas
                         ' authorization stored. The match uses only number and type.
                         Dim RsCent As Recordset = ConsultaConParametros(DbCent, "PARAMETERS pNumero Text ( 255 ), pTipo Text ( 255 ); Select * from " & MNube & "VVentas where numero=pNumero and tipo_compr=pTipo", DGV.Item("DGVNumero", DGV.SelectedCells(i).RowIndex).Value, DGV.Item("DGVTipoCompr", DGV.SelectedCells(i).RowIndex).Value).OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
                         DGV.Item("DGVCAE", DGV.SelectedCells(i).RowIndex).Value = RsCent.Fields("cae").Value
-                        DGV.Item("DGVVtoCAE", DGV.SelectedCells(i).RowIndex).Value = RsCent.Fields("Vtocae").Value
+                        DGV.Item("DGVVTOCAE", DGV.SelectedCells(i).RowIndex).Value = RsCent.Fields("Vtocae").Value
                         DGV.Item("DGVImputacion", DGV.SelectedCells(i).RowIndex).Value = RsCent.Fields("Imputacion").Value
                         RsCent.Close()
                         DbCent.Close()

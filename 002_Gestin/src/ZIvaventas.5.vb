@@ -60,9 +60,9 @@ Partial Friend Class ZIvaventas
                     If Me.Tag = "Presup" Then
                         ' The key is the prefix "Pr" or "Co" followed by day, CUIT, type, number
                         ' and formatted bruto, joined with no separator.
-                        Principal.Tag = "Pr" + DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVTipocompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
+                        Principal.Tag = "Pr" + DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVTipoCompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
                     Else
-                        Principal.Tag = "Co" + DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVTipocompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
+                        Principal.Tag = "Co" + DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVTipoCompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
                     End If
                     ZInfoVentas.ShowDialog()
                 End If

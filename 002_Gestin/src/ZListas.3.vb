@@ -186,7 +186,7 @@ Partial Friend Class ZListas
 
     Private Sub DGVA_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGVA.UserAddedRow
         If CanFocus Then
-            DGVA("DGVAIva", DGVA.CurrentRow.Index).Value = Format(TasaIVA, "Fixed")
+            DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value = Format(TasaIVA, "Fixed")
             DGVA("DGVAGrupo", DGVA.CurrentRow.Index).Value = DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value
             DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value = 4
             DGVA("DGVACostoAd", DGVA.CurrentRow.Index).Value = 0
@@ -200,7 +200,7 @@ Partial Friend Class ZListas
             ' written here.
             Dim REG As Recordset = CN.OpenRecordset("Select * from " & MNube & "VCodigo", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
             REG.AddNew()
-            REG!iva = IIf(DGVA("DGVAIva", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIva", DGVA.CurrentRow.Index).Value)
+            REG!iva = IIf(DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value)
             REG!grupo = DGVA("DGVAGrupo", DGVA.CurrentRow.Index).Value
             REG!iibb = IIf(DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value)
             REG!costoad = DGVA("DGVACostoAd", DGVA.CurrentRow.Index).Value

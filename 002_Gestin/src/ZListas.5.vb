@@ -116,11 +116,11 @@ Partial Friend Class ZListas
                             ZVentascarga.DGV("DGVUnitario", ZVentascarga.DGV.CurrentRow.Index).Value = DGVA2("DGVA2Neto", 5).Value
                         End If
                         If Not ZVentascarga.CbTC.Visible Then
-                            ZVentascarga.DGV("DGVIva", ZVentascarga.DGV.CurrentRow.Index).Value = DGVA("DGVAIva", DGVA.CurrentRow.Index).Value
+                            ZVentascarga.DGV("DGVIva", ZVentascarga.DGV.CurrentRow.Index).Value = DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value
                         ElseIf InStr("'019','020','021'", Strings.Left(ZVentascarga.CbTC.Text, 3)) > 0 Then
                             ZVentascarga.DGV("DGVIva", ZVentascarga.DGV.CurrentRow.Index).Value = 0
                         Else
-                            ZVentascarga.DGV("DGVIva", ZVentascarga.DGV.CurrentRow.Index).Value = DGVA("DGVAIva", DGVA.CurrentRow.Index).Value
+                            ZVentascarga.DGV("DGVIva", ZVentascarga.DGV.CurrentRow.Index).Value = DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value
                         End If
                         ZVentascarga.DGV.CurrentCell = ZVentascarga.DGV("DGVDetalle", ZVentascarga.DGV.CurrentRow.Index)
                         'Llana NC ventas - descuenta no stock facturado

@@ -176,7 +176,7 @@ Partial Friend Class ZListas
             For i = 0 To 5
                 ' Each breakdown row's IVA is its Neto times the article's iva rate, and a blank
                 ' rate counts as 0. For example, 85 at 21 gives 17.85 and a total of 102.85.
-                DGVA2("DGVA2Iva", i).Value = DGVA2("DGVA2Neto", i).Value * Nulo(DGVA("DGVAIva", Fila).Value.ToString, 0) / 100
+                DGVA2("DGVA2Iva", i).Value = DGVA2("DGVA2Neto", i).Value * Nulo(DGVA("DGVAIVA", Fila).Value.ToString, 0) / 100
                 DGVA2("DGVA2Total", i).Value = DGVA2("DGVA2Neto", i).Value + Nulo(DGVA2("DGVA2Iva", i).Value.ToString, 0)
             Next
         Else
@@ -262,7 +262,7 @@ Partial Friend Class ZListas
             RSSUBDIAR.Fields("margen").Value = DGVA("DGVAMargen", DGVA.CurrentRow.Index).Value
             RSSUBDIAR.Fields("precio").Value = DGVA("DGVAPrecio", DGVA.CurrentRow.Index).Value
             ' An empty iva or iibb cell is stored as Null, not as an empty string.
-            RSSUBDIAR.Fields("iva").Value = IIf(DGVA("DGVAIva", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIva", DGVA.CurrentRow.Index).Value)
+            RSSUBDIAR.Fields("iva").Value = IIf(DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value)
             RSSUBDIAR.Fields("iibb").Value = IIf(DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value.ToString = "", DBNull.Value, DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value)
             RSSUBDIAR.Fields("costoad").Value = DGVA("DGVACostoAd", DGVA.CurrentRow.Index).Value
             RSSUBDIAR.Fields("costoporc").Value = DGVA("DGVACostoPorc", DGVA.CurrentRow.Index).Value

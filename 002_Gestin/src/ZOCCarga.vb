@@ -182,11 +182,11 @@ Friend Class ZOCCarga
         ' the type and amount columns. The advance and adjustment combos exclude this cuit.
         If Strings.Right(CbProv.Text, 13) = "00-00000000-0" Then
             DGV.Columns("DGVProveedor").Visible = True
-            DGV.Columns("DGVTipocompr").Visible = False
+            DGV.Columns("DGVTipoCompr").Visible = False
             DGV.Columns("DGVTotal").Visible = False
         Else
             DGV.Columns("DGVProveedor").Visible = False
-            DGV.Columns("DGVTipocompr").Visible = True
+            DGV.Columns("DGVTipoCompr").Visible = True
             DGV.Columns("DGVTotal").Visible = True
         End If
         ' Starting unchecked keeps "mark all" from carrying over to the next customer.
@@ -478,7 +478,7 @@ Friend Class ZOCCarga
                     ' from the number before appending the date.
                     Principal.Tag = "OC" & Replace(Strings.Right(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, Len(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value) - 9), " ", "", 1, -1, CompareMethod.Binary) + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value
                 Else
-                    Principal.Tag = "Co" + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value + Strings.Right(CbProv.Text, 13) + DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value + DGV.Item("DGVTotal", DGV.CurrentRow.Index).FormattedValue
+                    Principal.Tag = "Co" + DGV.Item("DGVDia", DGV.CurrentRow.Index).Value + Strings.Right(CbProv.Text, 13) + DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value + DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value + DGV.Item("DGVTotal", DGV.CurrentRow.Index).FormattedValue
                 End If
                 ZInfoVentas.ShowDialog()
         End Select
@@ -599,7 +599,7 @@ Friend Class ZOCCarga
             MiTabla.Fields("cuit").Value = DGV.Item("DGVCuit", x.Index).Value
             MiTabla.Fields("proveedor").Value = DGV.Item("DGVProveedor", x.Index).Value
             MiTabla.Fields("dia").Value = DGV.Item("DGVDia", x.Index).Value
-            MiTabla.Fields("tipo_compr").Value = DGV.Item("DGVTipocompr", x.Index).Value
+            MiTabla.Fields("tipo_compr").Value = DGV.Item("DGVTipoCompr", x.Index).Value
             MiTabla.Fields("numero").Value = DGV.Item("DGVNumero", x.Index).Value
             MiTabla.Fields("bruto").Value = DGV.Item("DGVBruto", x.Index).Value
             MiTabla.Fields("saldo").Value = DGV.Item("DGVSaldo", x.Index).Value

@@ -4,19 +4,19 @@ Partial Friend Class ZOrdencobro
     Private Sub DGV90_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV90.CellValidated
         If sender.IsCurrentCellInEditMode Then
             ' Rows whose Vto cell is empty are treated as not yet started and are left untouched.
-            If NulltoNada(DGV90("DGV90Vto", e.RowIndex).Value) <> "" Then
+            If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Then
                 If e.ColumnIndex = DGV90.Columns("DGV90ingreso").Index Then
                     ' "Fixed" gives two decimals and no thousands separator, so 1234.5 is shown as
                     ' "1234.50".
                     Lbtotal90.Text = Format(TotalizaColumnaGrid(DGV90, DGV90.Columns("DGV90ingreso").Index), "Fixed")
-                ElseIf DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90Endosable").Index Then
+                ElseIf DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90endosable").Index Then
                     ' Any text containing an "n" in any case becomes "No" and anything else
                     ' becomes "Si", so "no" or "N" give "No" and "si", "s" or an empty cell give
                     ' "Si".
-                    If InStr(DGV90("DGV90Endosable", e.RowIndex).Value.ToString, "n", CompareMethod.Text) = 0 Then
-                        DGV90("DGV90Endosable", e.RowIndex).Value = "Si"
+                    If InStr(DGV90("DGV90endosable", e.RowIndex).Value.ToString, "n", CompareMethod.Text) = 0 Then
+                        DGV90("DGV90endosable", e.RowIndex).Value = "Si"
                     Else
-                        DGV90("DGV90Endosable", e.RowIndex).Value = "No"
+                        DGV90("DGV90endosable", e.RowIndex).Value = "No"
                     End If
                 End If
             End If
@@ -25,15 +25,15 @@ Partial Friend Class ZOrdencobro
 
     Private Sub DGV90_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGV90.CellValidating
         If sender.IsCurrentCellInEditMode Then
-            If NulltoNada(DGV90("DGV90Vto", e.RowIndex).Value) <> "" Then
-                If DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90Vto").Index Then
+            If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Then
+                If DGV90.CurrentCell.ColumnIndex = DGV90.Columns("dgv90vto").Index Then
                     If e.FormattedValue <> "" Then
                         ' An empty date is not checked, so the cell can still be cleared. A failed
                         ' check keeps the focus in the cell.
                         e.Cancel = ControlFecha(DGV90, ToolTip1, e.FormattedValue)
                     End If
-                ElseIf DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90Valor").Index Then
-                    DGV90("DGV90Valor", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
+                ElseIf DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90valor").Index Then
+                    DGV90("DGV90valor", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
                 ElseIf DGV90.CurrentCell.ColumnIndex = DGV90.Columns("DGV90ingreso").Index Then
                     DGV90("DGV90ingreso", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
                 End If
@@ -64,7 +64,7 @@ Partial Friend Class ZOrdencobro
         Dim Columna As Integer
         If Me.CanFocus And IsNothing(DGV90.CurrentRow) = False Then
             Columna = DGV90.CurrentRow.Index
-            If Trim(DGV90("DGV90Vto", Columna).Value.ToString) = "" Then SendKeys.Send("{HOME}")
+            If Trim(DGV90("dgv90vto", Columna).Value.ToString) = "" Then SendKeys.Send("{HOME}")
         End If
     End Sub   'DGV90_CurrentCellChanged
 
@@ -125,7 +125,7 @@ Partial Friend Class ZOrdencobro
             ' The index is taken before the current cell moves.
             e.Handled = True : i = DirectCast(sender, DataGridView).CurrentRow.Index
             Try
-                DGV90.CurrentCell = DGV90("DGV90Vto", DGV90.CurrentRow.Index)
+                DGV90.CurrentCell = DGV90("dgv90vto", DGV90.CurrentRow.Index)
                 If DGV90.AllowUserToDeleteRows Then
                     DGV90.Rows.RemoveAt(i)
                     ' The removed row raises no cell validation, so the total is recalculated
@@ -142,12 +142,12 @@ Partial Friend Class ZOrdencobro
 
     Private Sub DGV90_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles DGV90.UserAddedRow
         If Me.CanFocus Then
-            DGV90("DGV90Endosable", DGV90.CurrentRow.Index).Value = "Si"
+            DGV90("DGV90endosable", DGV90.CurrentRow.Index).Value = "Si"
             ' New rows default to the customer name, cut to 23 characters for Titular and 25 for
             ' Endosante. A 30-character name keeps its first 23 or 25.
-            DGV90("DGV90Titular", DGV90.CurrentRow.Index).Value = Strings.Left(LbCliente.Text, 23)
-            DGV90("DGV90Endosante", DGV90.CurrentRow.Index).Value = Strings.Left(LbCliente.Text, 25)
-            DGV90("DGV90Ingreso", DGV90.CurrentRow.Index).Value = 0
+            DGV90("DGV90titular", DGV90.CurrentRow.Index).Value = Strings.Left(LbCliente.Text, 23)
+            DGV90("DGV90endosante", DGV90.CurrentRow.Index).Value = Strings.Left(LbCliente.Text, 25)
+            DGV90("DGV90ingreso", DGV90.CurrentRow.Index).Value = 0
             ' Only the first two characters of the chosen imputation are stored.
             DGV90("DGV90Imputacion", DGV90.CurrentRow.Index).Value = Strings.Left(CbImppag.Text, 2)
         End If
@@ -155,12 +155,12 @@ Partial Friend Class ZOrdencobro
 
     Private Sub DGV90_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGV90.RowValidating
         If Me.CanFocus Then
-            If NulltoNada(DGV90("DGV90Vto", e.RowIndex).Value) <> "" Then
+            If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Then
                 ' A zero amount in ingreso keeps the user on the row.
                 If Nulo(DGV90("DGV90ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True
-                If DGV90("DGV90Valor", e.RowIndex).Value.ToString = "" Or DGV90("DGV90Detalle", e.RowIndex).Value.ToString = "" Or
-                    DGV90("DGV90Plaza", e.RowIndex).Value.ToString = "" Or DGV90("DGV90Titular", e.RowIndex).Value.ToString = "" Or
-                    DGV90("DGV90Endosante", e.RowIndex).Value.ToString = "" Then
+                If DGV90("DGV90valor", e.RowIndex).Value.ToString = "" Or DGV90("DGV90detalle", e.RowIndex).Value.ToString = "" Or
+                    DGV90("DGV90plaza", e.RowIndex).Value.ToString = "" Or DGV90("DGV90titular", e.RowIndex).Value.ToString = "" Or
+                    DGV90("DGV90endosante", e.RowIndex).Value.ToString = "" Then
                     ' Escape is the way out when required fields are missing.
                     e.Cancel = True : MuestraTooltip("Faltan datos necesarios para registrar esta línea. Presione 'Escape' si desea eliminar la línea completa.", sender, 1)
                 End If

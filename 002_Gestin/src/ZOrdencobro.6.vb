@@ -46,20 +46,20 @@ Partial Friend Class ZOrdencobro
         MiTabla90 = MiBase.OpenRecordset("Select * from " & MNube & "VValore", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
         For Each r As DataGridViewRow In DGV90.Rows
             ' Rows whose Nulo-adjusted ingreso is zero are not saved.
-            If Nulo(DGV90("DGV90Ingreso", r.Index).Value, 1) <> 0 Then
+            If Nulo(DGV90("DGV90ingreso", r.Index).Value, 1) <> 0 Then
                 MiTabla90.AddNew()
                 MiTabla90.Fields("dia").Value = MaskFecha.Text
                 ' Str puts a leading space before a positive number, and only the last four
                 ' characters are kept. Example: 25 gives "OC  25", and 12345 would give "OC2345".
                 MiTabla90.Fields("modulo").Value = "OC" & Strings.Right("    " & Str(Puntero), 4)
-                MiTabla90.Fields("vto").Value = DGV90("DGV90Vto", r.Index).Value
-                MiTabla90.Fields("valor").Value = DGV90("DGV90Valor", r.Index).Value
-                MiTabla90.Fields("detalle").Value = DGV90("DGV90Detalle", r.Index).Value
-                MiTabla90.Fields("plaza").Value = DGV90("DGV90Plaza", r.Index).Value
-                MiTabla90.Fields("endosante").Value = DGV90("DGV90Endosante", r.Index).Value
-                MiTabla90.Fields("titular").Value = DGV90("DGV90Titular", r.Index).Value
-                MiTabla90.Fields("endosable").Value = DGV90("DGV90Endosable", r.Index).Value
-                MiTabla90.Fields("ingreso").Value = DGV90("DGV90Ingreso", r.Index).Value
+                MiTabla90.Fields("vto").Value = DGV90("dgv90vto", r.Index).Value
+                MiTabla90.Fields("valor").Value = DGV90("DGV90valor", r.Index).Value
+                MiTabla90.Fields("detalle").Value = DGV90("DGV90detalle", r.Index).Value
+                MiTabla90.Fields("plaza").Value = DGV90("DGV90plaza", r.Index).Value
+                MiTabla90.Fields("endosante").Value = DGV90("DGV90endosante", r.Index).Value
+                MiTabla90.Fields("titular").Value = DGV90("DGV90titular", r.Index).Value
+                MiTabla90.Fields("endosable").Value = DGV90("DGV90endosable", r.Index).Value
+                MiTabla90.Fields("ingreso").Value = DGV90("DGV90ingreso", r.Index).Value
                 MiTabla90.Fields("imputacion").Value = DGV90("DGV90Imputacion", r.Index).Value
                 MiTabla90.Update()
             End If

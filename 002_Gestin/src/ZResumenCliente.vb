@@ -34,7 +34,7 @@ Friend Class ZResumenCliente
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
         ' A small tolerance keeps rounding residue from showing as a negative balance. Null or
         ' non-numeric cells throw, and that error is ignored.
-        If e.ColumnIndex = DGV.Columns("DGVResCSaldo").Index Then
+        If e.ColumnIndex = DGV.Columns("DGVResCsaldo").Index Then
             Try
                 If e.Value < -0.01 Then
                     e.CellStyle.ForeColor = Color.Red
@@ -66,7 +66,7 @@ Friend Class ZResumenCliente
     Private Sub DGV_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.RowEnter
             If Not IsNothing(sender(0, 0).Value) Then 'manejo Tag
                 ' Rows without a date, such as "Saldo inicial", have no movement details to show.
-                If NulltoNada(DGV("DGVResCFecha", e.RowIndex).Value) = "" Then _Tlb_Info.Enabled = False Else _Tlb_Info.Enabled = True
+                If NulltoNada(DGV("DGVResCfecha", e.RowIndex).Value) = "" Then _Tlb_Info.Enabled = False Else _Tlb_Info.Enabled = True
             End If
     End Sub
     Private Sub DGV_Sorted(sender As Object, e As EventArgs) Handles DGV.Sorted
@@ -89,7 +89,7 @@ Friend Class ZResumenCliente
         End If
     End Sub
     Private Sub ZResumenCliente_KeyPress(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If ActiveControl.Name = "DGVResC" Then Declaraciones.Posicionamiento(IIf((e.KeyChar > "/"c And e.KeyChar < ":"c), DGV.Columns("DGVResCFecha").Index, DGV.Columns("DGVResCDetalle").Index), DGV, AscW(e.KeyChar))
+        If ActiveControl.Name = "DGVResC" Then Declaraciones.Posicionamiento(IIf((e.KeyChar > "/"c And e.KeyChar < ":"c), DGV.Columns("DGVResCfecha").Index, DGV.Columns("DGVResCDetalle").Index), DGV, AscW(e.KeyChar))
     End Sub
     Private Sub ZResumenCliente_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Cursor.Current = Cursors.WaitCursor
@@ -220,24 +220,24 @@ Friend Class ZResumenCliente
                 ' 123. Without a receipt, 4 characters are taken.
                 If Strings.Left(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 14) = "Orden de cobro" Then
                     If InStr(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, " - ") Then
-                        Principal.Tag = "OC" & Trim(Mid(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 16, InStr(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, " - ") - 16)) + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value
+                        Principal.Tag = "OC" & Trim(Mid(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 16, InStr(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, " - ") - 16)) + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value
                     Else
-                        Principal.Tag = "OC" & Trim(Mid(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 16, 4)) + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value
+                        Principal.Tag = "OC" & Trim(Mid(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 16, 4)) + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value
                     End If
                 Else
                     ' Sale rows build a key from fecha, cuit, tipo_compr, the last 13 characters
                     ' of detalle and the formatted amount. Credit amounts are prefixed with "-".
-                    If DGV("DGVResCDebe", DGV.CurrentRow.Index).Value.ToString <> "" Then
+                    If DGV("DGVResCdebe", DGV.CurrentRow.Index).Value.ToString <> "" Then
                         If Mid(CbProv.Text, 101, 13) = "00-00000000-0" Then
-                            Principal.Tag = "Co" + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipoCompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCDebe", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCdebe", DGV.CurrentRow.Index).FormattedValue
                         Else
-                            Principal.Tag = "Co" + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipoCompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCDebe", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCdebe", DGV.CurrentRow.Index).FormattedValue
                         End If
                     Else
                         If Mid(CbProv.Text, 101, 13) = "00-00000000-0" Then
-                            Principal.Tag = "Co" + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipoCompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResCHaber", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResChaber", DGV.CurrentRow.Index).FormattedValue
                         Else
-                            Principal.Tag = "Co" + DGV("DGVResCFecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipoCompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResCHaber", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResChaber", DGV.CurrentRow.Index).FormattedValue
                         End If
                     End If
                 End If
@@ -291,9 +291,9 @@ Friend Class ZResumenCliente
         End Try
     End Sub
     Private Sub AjustaTx()
-        UbicaTx(DGV, "DGVResCDebe", Lb1_0)
-        UbicaTx(DGV, "DGVResCHaber", Lb1_1)
-        UbicaTx(DGV, "DGVResCSaldo", Lb1_2)
+        UbicaTx(DGV, "DGVResCdebe", Lb1_0)
+        UbicaTx(DGV, "DGVResChaber", Lb1_1)
+        UbicaTx(DGV, "DGVResCsaldo", Lb1_2)
     End Sub
     Sub CambioPeríodo()
             Cursor.Current = Cursors.WaitCursor

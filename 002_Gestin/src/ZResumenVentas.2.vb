@@ -235,7 +235,7 @@ Partial Friend Class ZResumenVentas
         ' Each header tag holds the SQL expression behind its column.
         DGV.Columns("DGVNombreimp").HeaderCell.Tag = "VCuenta.nombre"
         DGV.Columns("DGVNombresuc").HeaderCell.Tag = "FSucurs.nombre"
-        DGV.Columns("DGVNombreven").HeaderCell.Tag = "VVende.nombre"
+        DGV.Columns("DGVNombreVen").HeaderCell.Tag = "VVende.nombre"
         DGV.Columns("DGVNeto").HeaderCell.Tag = "sum(" & MNube & "vventas.neto)"
         DGV.Columns("DGVTotal").HeaderCell.Tag = "sum(bruto)"
 

@@ -10,8 +10,8 @@ Partial Class ZResumenVentas
             UbicaTx(DGV, "DGVNeto", Lb1_0)
             UbicaTx(DGV, "DGVTotal", Lb1_1)
         ElseIf SSTab1.SelectedIndex = 1 Then 'ALICUOTAS VENTAS
-            UbicaTx(DGVA, "DGVAVcantidad", Lb1_4)
-            UbicaTx(DGVA, "DGVAVimporte", Lb1_5)
+            UbicaTx(DGVA, "DGVAVCantidad", Lb1_4)
+            UbicaTx(DGVA, "DGVAVImporte", Lb1_5)
         ElseIf SSTab1.SelectedIndex = 2 Then 'COMPRAS
             UbicaTx(DGVComp, "DGVCompNeto", Lb1_8)
             UbicaTx(DGVComp, "DGVCompTotal", Lb1_9)
@@ -38,15 +38,15 @@ Partial Class ZResumenVentas
         DGVP.Columns("DGVPNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
 
         ' The width is reset first so the fills below start from the same layout on every resize.
-        DGVComp.Columns("DGVCompNombreimp").Width = 173
+        DGVComp.Columns("DGVCompNombreImp").Width = 173
         ' Order matters here: each Fill takes only the free width left after the columns already
         ' fixed above it.
         DGVComp.Columns("DGVCompNombre").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVComp.Columns("DGVCompNombre").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         DGVComp.Columns("DGVCompProveedor").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVComp.Columns("DGVCompProveedor").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        DGVComp.Columns("DGVCompNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        DGVComp.Columns("DGVCompNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        DGVComp.Columns("DGVCompNombreImp").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DGVComp.Columns("DGVCompNombreImp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
 
         DGVA.Columns("DGVARubro").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVA.Columns("DGVARubro").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet

@@ -40,7 +40,7 @@ Partial Friend Class ZSubdiarioCobros
         DGV = New DataGridView With {.Name = "DGV", .Location = New Point(5, 58), .Size = New Size(890, 420), .ReadOnly = True, .AllowUserToAddRows = False,
             .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
         For Each Col As String In {"Num_op|Número", "Fecha_pago|Fecha", "Provee|Cliente", "Nombre|Forma de cobro", "Cheque|Valor", "Recibo|Recibo", "Importe|Importe",
-                                   "RetIva|Ret. IVA", "RetGcias|Ret. Gcias.", "RetIb|Ret. IB", "RetSIJP|Ret. SIJP", "Total|Total", "Imputac|Imp.", "Cobra|Cobrador", "Cuit|CUIT", "ME|T.C.", "ObsPago|Observaciones"}
+                                   "Retiva|Ret. IVA", "RetGcias|Ret. Gcias.", "RetIb|Ret. IB", "RetSIJP|Ret. SIJP", "Total|Total", "Imputac|Imp.", "Cobra|Cobrador", "Cuit|CUIT", "ME|T.C.", "ObsPago|Observaciones"}
             Dim c As New DataGridViewTextBoxColumn With {.Name = "DGV" & Split(Col, "|")(0), .DataPropertyName = Split(Col, "|")(0), .HeaderText = Split(Col, "|")(1)}
             DGV.Columns.Add(c)
         Next

@@ -182,7 +182,7 @@ Partial Friend Class ZVentascarga
                         Dim MiConex = ConectarBD(MiRuta)
                         Dim OrsVentasAct As Recordset = MiConex.OpenRecordset("Select * from " & MNube & "VVentas where numero='" & Replace(Numero, "'", "''") & "' and tipo_compr='" & Replace(TipoCompr, "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
                         ZIvaventas.DGV.Item("DGVCAE", ZIvaventas.DGV.CurrentRow.Index).Value = OrsVentasAct.Fields("cae").Value
-                        ZIvaventas.DGV.Item("DGVVtoCAE", ZIvaventas.DGV.CurrentRow.Index).Value = OrsVentasAct.Fields("Vtocae").Value
+                        ZIvaventas.DGV.Item("DGVVTOCAE", ZIvaventas.DGV.CurrentRow.Index).Value = OrsVentasAct.Fields("Vtocae").Value
                         OrsVentasAct.Close()
                         MiConex.Close()
                     End If

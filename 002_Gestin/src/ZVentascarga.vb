@@ -130,7 +130,7 @@ Partial Friend Class ZVentascarga
         Dim MiBase As DAO.Database
         MiBase = ConectarBD(MiRuta)
         If LbABM.Text = "Modifica" Then
-            MiBase.Execute("Delete from " & MNube & "VMasivaDet where cuit='" + ZVentasmasivas.DGV.Item("DGVCuit", ZVentasmasivas.DGV.CurrentRow.Index).Value + "' and tipo_compr='" + ZVentasmasivas.DGV.Item("DGVTipocompr", ZVentasmasivas.DGV.CurrentRow.Index).Value + "' and ciclo=" & LbCiclo.Text, DAO.RecordsetOptionEnum.dbSeeChanges)
+            MiBase.Execute("Delete from " & MNube & "VMasivaDet where cuit='" + ZVentasmasivas.DGV.Item("DGVCuit", ZVentasmasivas.DGV.CurrentRow.Index).Value + "' and tipo_compr='" + ZVentasmasivas.DGV.Item("DGVTipoCompr", ZVentasmasivas.DGV.CurrentRow.Index).Value + "' and ciclo=" & LbCiclo.Text, DAO.RecordsetOptionEnum.dbSeeChanges)
             Select Case (LbTP.Text)
                 Case "RI"
                     MiBase.Execute("Insert into " & MNube & "VMasivaDet select '" & MaskCuit.Text & "' as cuit, '" & Microsoft.VisualBasic.Left(CbTC.Text, 3) & "' as tipo_compr, cantidad, detalle, unitario, importe, " & UID & ".codigo as codigo, orden, iva, depósito, " & LbCiclo.Text & " as ciclo from " & UID)

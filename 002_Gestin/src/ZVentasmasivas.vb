@@ -172,8 +172,8 @@ Friend Class ZVentasmasivas
                             ConjuntoMD = ConectarBD(MiRuta)
                             ' Detail rows go before the master row. Both use the key of type, CUIT
                             ' and ciclo taken from the current grid row.
-                            ConjuntoMD.Execute("Delete from " + MNube + "VMasivaDet where tipo_compr='" & SqlTexto(DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
-                            ConjuntoMD.Execute("Delete from " + MNube + "VMasiva where tipo_compr='" & SqlTexto(DGV.Item("DGVTipocompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
+                            ConjuntoMD.Execute("Delete from " + MNube + "VMasivaDet where tipo_compr='" & SqlTexto(DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
+                            ConjuntoMD.Execute("Delete from " + MNube + "VMasiva where tipo_compr='" & SqlTexto(DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
                             ConjuntoMD.Close()
                             DGV.Rows.Remove(DGV.CurrentRow)
                             ' After removing the row, the last row is selected if no cell is

@@ -82,7 +82,7 @@ Friend Class ZVentasmasivasemision
                 Rs1.Fields("neto").Value = ZVentasmasivas.DGV("DGVNeto", ZVentasmasivas.DGV.CurrentRow.Index).Value
                 Rs1.Fields("iva_ri").Value = ZVentasmasivas.DGV("DGVIvaRI", ZVentasmasivas.DGV.CurrentRow.Index).Value
                 Rs1.Fields("iva_perc").Value = ZVentasmasivas.DGV("DGVIvaPerc", ZVentasmasivas.DGV.CurrentRow.Index).Value
-                Rs1.Fields("ib_perc").Value = ZVentasmasivas.DGV("DGVIbPerc", ZVentasmasivas.DGV.CurrentRow.Index).Value
+                Rs1.Fields("ib_perc").Value = ZVentasmasivas.DGV("DGVIBPerc", ZVentasmasivas.DGV.CurrentRow.Index).Value
                 Rs1.Fields("GCIA_PERC").Value = ZVentasmasivas.DGV("DGVGcPerc", ZVentasmasivas.DGV.CurrentRow.Index).Value
                 Rs1.Fields("otros_perc").Value = ZVentasmasivas.DGV("DGVOtrosPerc", ZVentasmasivas.DGV.CurrentRow.Index).Value
                 Rs1.Fields("bruto").Value = ZVentasmasivas.DGV("DGVBruto", ZVentasmasivas.DGV.CurrentRow.Index).Value

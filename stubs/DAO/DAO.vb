@@ -322,6 +322,25 @@ Namespace DAO
         Public Shared Operator &(ByVal a As Field, ByVal b As Field) As Object
             Return CompilerServices.Operators.ConcatenateObject(V(a), V(b))
         End Operator
+        ' With a number, these come before the comparison of two Doubles that the widening to Double offers.
+        Public Shared Operator =(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectEqual(V(a), b, False)
+        End Operator
+        Public Shared Operator <>(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectNotEqual(V(a), b, False)
+        End Operator
+        Public Shared Operator <(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectLess(V(a), b, False)
+        End Operator
+        Public Shared Operator >(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectGreater(V(a), b, False)
+        End Operator
+        Public Shared Operator <=(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectLessEqual(V(a), b, False)
+        End Operator
+        Public Shared Operator >=(ByVal a As Field, ByVal b As Double) As Object
+            Return CompilerServices.Operators.CompareObjectGreaterEqual(V(a), b, False)
+        End Operator
         Public Shared Widening Operator CType(ByVal a As Field) As Double
             Return CDbl(a.Value)
         End Operator

@@ -94,9 +94,9 @@ Namespace DAO
             If d.Contains("TINYINT") OrElse d = "BYTE" Then Return GetType(Byte)
             If d.Contains("SMALLINT") OrElse d = "SHORT" Then Return GetType(Short)
             If d.Contains("INT") OrElse d.Contains("LONG") OrElse d.Contains("COUNTER") Then Return GetType(Integer)
-            If d.Contains("CURR") OrElse d.Contains("MONEY") OrElse d.Contains("DEC") Then Return GetType(Decimal)
             If d.Contains("SINGLE") OrElse d = "FLOAT4" Then Return GetType(Single)
-            If d.Contains("REAL") OrElse d.Contains("FLOA") OrElse d.Contains("DOUB") OrElse d.Contains("NUM") Then Return GetType(Double)
+            ' Jet's Double and Currency
+            If d.Contains("CURR") OrElse d.Contains("MONEY") OrElse d.Contains("DEC") OrElse d.Contains("REAL") OrElse d.Contains("FLOA") OrElse d.Contains("DOUB") OrElse d.Contains("NUM") Then Return GetType(Double)
             Return Nothing
         End Function
 
@@ -166,6 +166,7 @@ Namespace DAO
 
         ''' A .NET value as SQLite stores it.
         Friend Function ParaDb(ByVal v As Object) As Object
+            If TypeOf v Is Field Then v = CType(v, Field).Value ' rs!x given as a value
             If v Is Nothing Then Return DBNull.Value
             If TypeOf v Is Date Then Return Fecha(CDate(v))
             If TypeOf v Is Boolean Then Return If(CBool(v), -1, 0)
@@ -272,11 +273,13 @@ Namespace DAO
                     r.Declarados.Add(decl)
                     r.Tipos.Add(TipoNet(decl))
                 Next
+                Dim stmt = IntPtr.Zero
                 While rd.Read()
-                    If conRowId Then r.RowIds.Add(rd.GetInt64(0))
+                    If stmt = IntPtr.Zero Then stmt = Nativa(rd)
+                    If conRowId Then r.RowIds.Add(If(rd.IsDBNull(0), -1, rd.GetInt64(0)))
                     Dim fila(r.Nombres.Count - 1) As Object
                     For i = desde To rd.FieldCount - 1
-                        fila(i - desde) = Valor(rd, i)
+                        fila(i - desde) = Valor(stmt, i)
                     Next
                     r.Filas.Add(fila)
                 End While
@@ -285,7 +288,11 @@ Namespace DAO
             For i = 0 To r.Nombres.Count - 1
                 If r.Tipos(i) IsNot Nothing Then
                     For Each f In r.Filas
-                        f(i) = ComoTipo(f(i), r.Tipos(i))
+                        Try
+                            f(i) = ComoTipo(f(i), r.Tipos(i))
+                        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+                            f(i) = DBNull.Value ' a value the column's type can't hold ('' in a date): Jet keeps Null there
+                        End Try
                     Next
                     Continue For
                 End If
@@ -313,18 +320,35 @@ Namespace DAO
             Return r
         End Function
 
-        Private Function Valor(ByVal rd As SqliteDataReader, ByVal i As Integer) As Object
-            If rd.IsDBNull(i) Then Return DBNull.Value
-            Try
-                Return rd.GetValue(i)
-            Catch ex As FormatException
-                ' A date column holding another form of date: read it as it is stored.
-                Try
-                    Return rd.GetString(i)
-                Catch
-                    Return rd.GetDouble(i)
-                End Try
-            End Try
+        Private Declare Function sqlite3_column_type Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As Integer
+        Private Declare Function sqlite3_column_int64 Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As Long
+        Private Declare Function sqlite3_column_double Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As Double
+        Private Declare Function sqlite3_column_text Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As IntPtr
+        Private Declare Function sqlite3_column_blob Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As IntPtr
+        Private Declare Function sqlite3_column_bytes Lib "sqlite3" (ByVal stmt As IntPtr, ByVal i As Integer) As Integer
+
+        ''' The native statement of the reader, which Mono.Data.Sqlite keeps private: its values are read by their storage class,
+        ''' as the reader makes a REAL column Single, throws on a Null of an INTEGER one and cuts text at a NUL character.
+        Private Function Nativa(ByVal rd As SqliteDataReader) As IntPtr
+            Const F = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Dim st = GetType(SqliteDataReader).GetField("_activeStatement", F).GetValue(rd)
+            Dim h = st.GetType().GetField("_sqlite_stmt", F).GetValue(st)
+            Return h.GetType().GetMethods().First(Function(m) m.Name = "op_Implicit" AndAlso m.ReturnType Is GetType(IntPtr)).Invoke(Nothing, {h})
+        End Function
+
+        Private Function Valor(ByVal stmt As IntPtr, ByVal i As Integer) As Object
+            Dim clase = sqlite3_column_type(stmt, i)
+            Select Case clase
+                Case 1 : Return sqlite3_column_int64(stmt, i)
+                Case 2 : Return sqlite3_column_double(stmt, i)
+                Case 3, 4
+                    ' the whole length: text the program's Encriptacion makes can hold NUL characters
+                    Dim p = If(clase = 3, sqlite3_column_text(stmt, i), sqlite3_column_blob(stmt, i))
+                    Dim b(sqlite3_column_bytes(stmt, i) - 1) As Byte
+                    If b.Length > 0 Then Runtime.InteropServices.Marshal.Copy(p, b, 0, b.Length)
+                    Return If(clase = 3, CObj(Encoding.UTF8.GetString(b)), b)
+                Case Else : Return DBNull.Value
+            End Select
         End Function
 
         Private Function Columnas(ByVal conn As SqliteConnection, ByVal tabla As String) As Dictionary(Of String, String)
@@ -366,6 +390,18 @@ Namespace DAO
             Using cmd = Comando(conn, "SELECT last_insert_rowid()", Nothing)
                 Return CLng(cmd.ExecuteScalar())
             End Using
+        End Function
+
+        ''' A row just added, read back from its table, with the columns of the recordset.
+        Friend Function Fila(ByVal conn As SqliteConnection, ByVal res As Resultado, ByVal rowid As Long, ByVal buffer As Object()) As Object()
+            Dim r = Leer(conn, "SELECT * FROM " & Cita(res.Tabla) & " WHERE rowid=" & rowid, Nothing, False)
+            Dim f(res.Nombres.Count - 1) As Object
+            For i = 0 To f.Length - 1
+                Dim n = res.Nombres(i)
+                Dim k = r.Nombres.FindIndex(Function(x) String.Equals(x, n, StringComparison.OrdinalIgnoreCase))
+                f(i) = ComoTipo(If(k >= 0 AndAlso r.Filas.Count > 0, r.Filas(0)(k), buffer(i)), res.Tipos(i))
+            Next
+            Return f
         End Function
 
         ' ---------- Jet SQL to SQLite ----------
@@ -410,7 +446,8 @@ Namespace DAO
                         sb.Append(sql(i)) : i += 1
                     End While
                     i += 1
-                    l.Add(New Tok("s"c, "'" & sb.ToString().Replace("'", "''") & "'"))
+                    Dim lit = sb.ToString() ' SQLite's parser ends a text at a NUL character: such a text goes as its bytes
+                    l.Add(New Tok("s"c, If(lit.Contains(ChrW(0)), "CAST(X'" & BitConverter.ToString(Encoding.UTF8.GetBytes(lit)).Replace("-", "") & "' AS TEXT)", "'" & lit.Replace("'", "''") & "'")))
                 ElseIf c = "#"c Then
                     Dim j = sql.IndexOf("#"c, i + 1)
                     l.Add(New Tok("d"c, "'" & Fecha(FechaJet(sql.Substring(i + 1, j - i - 1))) & "'"))
@@ -474,7 +511,8 @@ Namespace DAO
             Dim a = CInt(m.Groups(1).Value), b = CInt(m.Groups(2).Value), y = CInt(m.Groups(3).Value)
             If y < 100 Then y += If(y < 30, 2000, 1900)
             Dim d = If(a <= 12, New Date(y, a, b), New Date(y, b, a))
-            If m.Groups(4).Value.Trim() <> "" Then d = d.Add(Date.Parse(m.Groups(4).Value.Trim(), CultureInfo.InvariantCulture).TimeOfDay)
+            Dim hora = Regex.Replace(m.Groups(4).Value, "([ap])\.?\s*m\.?", "$1M", RegexOptions.IgnoreCase).Trim().ToUpperInvariant() ' "a. m.", "p. m." of the es-AR text
+            If hora <> "" Then d = d.Add(Date.Parse(hora, CultureInfo.InvariantCulture).TimeOfDay)
             Return d
         End Function
 
@@ -511,7 +549,8 @@ Namespace DAO
             If t.Count = 0 Then s.Nada = True : Return s
             ' names, parameters and functions
             Dim ultima = ""
-            For i = 0 To t.Count - 1
+            For i = 0 To Integer.MaxValue - 1 ' isnull() below adds tokens: the count is read on each turn
+                If i >= t.Count Then Exit For
                 Dim x = t(i)
                 If x.K = "i"c AndAlso Claves.Contains(x.N) Then ultima = x.N
                 ' a work table named by digits alone: "from 1", "into 11", "from CPagos, 1"
@@ -554,6 +593,7 @@ Namespace DAO
                 t.RemoveRange(3, 2)
             End If
             ExpandirAlias(t)
+            NombrarExpresiones(t)
             If k0 = "insert" AndAlso t.Count > 3 AndAlso t(3).N = "select" Then
                 s.InsertarEn = t(2).T
                 s.Sql = Emitir(t.GetRange(3, t.Count - 3))
@@ -587,6 +627,7 @@ Namespace DAO
                 If t(i).K = ")"c Then prof -= 1
                 If prof > 0 Then Continue For
                 If t(i).N = "distinct" OrElse t(i).N = "group" OrElse t(i).N = "union" OrElse t(i).N = "join" Then Return Nothing
+                If desde < 0 AndAlso {"sum", "count", "avg", "min", "max"}.Contains(t(i).N) AndAlso i + 1 < t.Count AndAlso t(i + 1).K = "("c Then Return Nothing
                 If t(i).N = "from" AndAlso desde < 0 Then desde = i
             Next
             If desde < 0 OrElse desde + 1 >= t.Count OrElse t(desde + 1).K <> "i"c OrElse t(desde + 1).N.Contains(".") Then Return Nothing
@@ -612,6 +653,32 @@ Namespace DAO
             Next
             Return l
         End Function
+
+        ''' Jet names a select item that is not a column and has no alias Expr1000, Expr1001...: grids bind to those names.
+        Private Sub NombrarExpresiones(ByVal t As List(Of Tok))
+            For s = 0 To Integer.MaxValue - 1
+                If s >= t.Count Then Exit For
+                If t(s).N <> "select" Then Continue For
+                Dim n = 1000, ini = s + 1, prof = 0
+                If ini < t.Count AndAlso t(ini).N = "distinct" Then ini += 1
+                For j = ini To Integer.MaxValue - 1
+                    Dim fin = j >= t.Count OrElse (prof = 0 AndAlso (t(j).K = ")"c OrElse {"from", "into", "where", "union", "order", "group", "limit"}.Contains(t(j).N)))
+                    If fin OrElse (prof = 0 AndAlso t(j).K = ","c) Then
+                        Dim k = j - ini
+                        Dim columna = k = 1 AndAlso ((t(ini).K = "i"c AndAlso Not {"null", "true", "false"}.Contains(t(ini).N)) OrElse t(ini).T = "*")
+                        If k > 0 AndAlso Not columna AndAlso Not (k > 2 AndAlso t(j - 2).N = "as") Then
+                            t.InsertRange(j, {New Tok("i"c, "AS", "as"), New Tok("i"c, "Expr" & n, "expr" & n)})
+                            n += 1
+                            j += 2
+                        End If
+                        If fin Then Exit For
+                        ini = j + 1
+                    End If
+                    If t(j).K = "("c Then prof += 1
+                    If t(j).K = ")"c Then prof -= 1
+                Next
+            Next
+        End Sub
 
         ''' Jet lets a select item use the alias of an earlier one; SQLite does not, so put the expression in.
         Private Sub ExpandirAlias(ByVal t As List(Of Tok))
@@ -708,19 +775,29 @@ Namespace DAO
         End Function
 
         Private Function Suma(ByVal seg As List(Of KeyValuePair(Of String, Char))) As String
-            Dim acc As String = Nothing, op As String = Nothing
+            Dim ops As New List(Of String), terms As New List(Of String)
             Dim cur As New List(Of String)
             For j = 0 To seg.Count - 1
                 If seg(j).Value = "+"c AndAlso j > 0 AndAlso seg(j - 1).Value = "v"c Then
-                    acc = If(acc Is Nothing, String.Join(" ", cur), If(op = "+", "jet_add(", "jet_sub(") & acc & ", " & String.Join(" ", cur) & ")")
-                    op = seg(j).Key
+                    terms.Add(String.Join(" ", cur))
+                    ops.Add(seg(j).Key)
                     cur.Clear()
                 Else
                     cur.Add(seg(j).Key)
                 End If
             Next
-            If acc Is Nothing Then Return String.Join(" ", cur)
-            Return If(op = "+", "jet_add(", "jet_sub(") & acc & ", " & String.Join(" ", cur) & ")"
+            terms.Add(String.Join(" ", cur))
+            ' a run of + is one jet_add of all its terms: a deep nesting overflows SQLite's parser
+            Dim acc = terms(0), k = 0
+            While k < ops.Count
+                Dim n = k
+                While n < ops.Count AndAlso ops(n) = ops(k) AndAlso (ops(k) = "+" OrElse n = k)
+                    n += 1
+                End While
+                acc = If(ops(k) = "+", "jet_add(", "jet_sub(") & acc & ", " & String.Join(", ", terms.GetRange(k + 1, n - k)) & ")"
+                k = n
+            End While
+            Return acc
         End Function
 
         ''' Type of a SELECT INTO column made by an expression, as Jet gives it.
@@ -738,23 +815,15 @@ Namespace DAO
                 Case "jet_left", "jet_right", "jet_mid", "jet_trim", "jet_cstr", "jet_str", "jet_format" : Return "VARCHAR(255) COLLATE NOCASE"
                 Case "jet_date", "jet_now", "jet_datevalue", "jet_cdate" : Return "DATETIME"
                 Case "iif"
-                    ' the type of the value when true (after the condition)
-                    Dim prof = 0
-                    For j = 1 To e.Count - 1
-                        If e(j).K = "("c Then prof += 1
-                        If e(j).K = ")"c Then prof -= 1
-                        If prof = 1 AndAlso e(j).K = ","c Then
-                            Dim r As New List(Of Tok)
-                            Dim q = 0
-                            For m = j + 1 To e.Count - 1
-                                If e(m).K = "("c Then q += 1
-                                If e(m).K = ")"c Then q -= 1
-                                If q < 0 OrElse (q = 0 AndAlso e(m).K = ","c) Then Exit For
-                                r.Add(e(m))
-                            Next
-                            Return Adivinar(r)
-                        End If
-                    Next
+                    ' the type of the two values (after the condition): a number and a Double give a Double
+                    Dim a = Items(e, 1, Cierre(e, 1))
+                    If a.Count < 3 Then Return ""
+                    Dim t1 = Adivinar(a(1)), t2 = Adivinar(a(2))
+                    If t1 = t2 Then Return t1
+                    If (t1 = "INTEGER" AndAlso t2 = "") OrElse (t2 = "INTEGER" AndAlso t1 = "") Then Return "" ' the values decide
+                    If t1 = "" OrElse t2 = "" Then Return t1 & t2
+                    If {t1, t2}.All(Function(y) y = "INTEGER" OrElse y = "DOUBLE") Then Return "DOUBLE"
+                    Return t1
             End Select
             Return ""
         End Function
@@ -791,6 +860,7 @@ Namespace DAO
                     If a(0) Is DBNull.Value OrElse a(1) Is DBNull.Value Then Return DBNull.Value
                     Return CLng(Strings.InStr(ini, ATexto(a(0)), ATexto(a(1)), CompareMethod.Text))
                 Case "add", "sub"
+                    If a.Length > 2 Then Return Llamar(nombre, {Llamar(nombre, a.Take(a.Length - 1).ToArray()), a.Last})
                     If a(0) Is DBNull.Value OrElse a(1) Is DBNull.Value Then Return DBNull.Value
                     Dim f0 = EsFecha(a(0)), f1 = EsFecha(a(1))
                     If nombre = "add" AndAlso TypeOf a(0) Is String AndAlso TypeOf a(1) Is String AndAlso Not (f0 Xor f1) Then Return CStr(a(0)) & CStr(a(1))
@@ -868,7 +938,7 @@ Namespace DAO
     <SqliteFunction(Name:="jet_round", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_round : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_abs", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_abs : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_sgn", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_sgn : Inherits FuncionJet : End Class
-    <SqliteFunction(Name:="jet_add", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_add : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_add", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_add : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_sub", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_sub : Inherits FuncionJet : End Class
 
 End Namespace

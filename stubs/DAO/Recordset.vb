@@ -20,6 +20,8 @@ Namespace DAO
             _conn = conn
             _tabla = Jet.EsNombreDeTabla(origen)
             _tabla = _tabla AndAlso (tipo Is Nothing OrElse TypeOf tipo Is Reflection.Missing)
+            ' Jet builds the whole result before the first row when it must group or sort: RecordCount is then complete.
+            _tabla = _tabla OrElse Text.RegularExpressions.Regex.IsMatch(origen, "\b(group|order)\s+by\b|\b(distinct|union)\b|\b(sum|count|avg|min|max)\s*\(", Text.RegularExpressions.RegexOptions.IgnoreCase)
             _res = Jet.Consultar(conn, origen, params, True)
             _fields = New Fields(Me)
             For i = 0 To _res.Nombres.Count - 1
@@ -172,7 +174,13 @@ Namespace DAO
                     If _cambios(i) Then _res.Filas(_pos)(i) = Jet.ComoTipo(_buffer(i), _res.Tipos(i))
                 Next
             Else
-                Jet.Insertar(_conn, _res.Tabla, cols, vals)
+                ' The new row goes at the end of the set, as in DAO; the current row stays as it was.
+                Dim id = Jet.Insertar(_conn, _res.Tabla, cols, vals)
+                Dim alFinal = EOF
+                _res.Filas.Add(Jet.Fila(_conn, _res, id, _buffer))
+                _res.RowIds.Add(id)
+                _borrado.Add(False)
+                If alFinal Then _pos = _res.Filas.Count
             End If
             _modo = 0
         End Sub

@@ -101,7 +101,7 @@ Namespace Microsoft.Reporting.WinForms
             Dim Cabecera As New List(Of String) From {If(DisplayName, "")}
             For Each p In Parametros
                 Dim v As String = p.Values(0)
-                If v <> "" AndAlso Not v.StartsWith("file:") AndAlso v <> DisplayName Then Cabecera.Add(v.Replace(vbCr, "").Replace(vbLf, " "))
+                If v <> "" AndAlso Not v.StartsWith("file:") AndAlso v <> DisplayName Then Cabecera.AddRange(v.Replace(vbCr, "").Split(CChar(vbLf)))
             Next
             Cabecera.Add("")
             Dim Filas As New List(Of String)
@@ -153,15 +153,17 @@ Namespace Microsoft.Reporting.WinForms
             Dim Todas = Lineas(), Cabecera = Todas(0), Filas = Todas(1)
             Dim Largo As Integer = Cabecera.Concat(Filas).Max(Function(l) l.Length)
             h.Puntos = CSng(Math.Max(4, Math.Min(10, (h.Ancho - h.Margen.Left - h.Margen.Right) * 0.72 / (0.6 * Largo))))
-            Dim PorHoja As Integer = Math.Max(Cabecera.Count + 2, CInt(Math.Floor((h.Alto - h.Margen.Top - h.Margen.Bottom) * 0.72 / (h.Puntos * 1.2))) - 2)
-            Dim Resto As Integer = 0
+            ' Each page holds what fits; pages after the first repeat the column titles when rows go on.
+            Dim PorHoja As Integer = Math.Max(4, CInt(Math.Floor((h.Alto - h.Margen.Top - h.Margen.Bottom) * 0.72 / (h.Puntos * 1.2))) - 2)
+            Dim Lista = Cabecera.Concat(Filas).ToList(), Resto As Integer = 0
             Do
-                Dim Hoja As List(Of String) = If(h.Paginas.Count = 0, Cabecera, Cabecera.Skip(Cabecera.Count - 2)).ToList()
-                Dim n As Integer = Math.Min(Filas.Count - Resto, PorHoja - Hoja.Count)
-                Hoja.AddRange(Filas.GetRange(Resto, n))
+                Dim Hoja As New List(Of String)
+                If h.Paginas.Count > 0 AndAlso Resto >= Cabecera.Count Then Hoja.AddRange(Cabecera.Skip(Cabecera.Count - 2))
+                Dim n As Integer = Math.Min(Lista.Count - Resto, PorHoja - Hoja.Count)
+                Hoja.AddRange(Lista.GetRange(Resto, n))
                 Resto += n
                 h.Paginas.Add(Hoja)
-            Loop While Resto < Filas.Count
+            Loop While Resto < Lista.Count
             For i = 0 To h.Paginas.Count - 1
                 h.Paginas(i).Add("")
                 h.Paginas(i).Add("Página " & (i + 1) & " de " & h.Paginas.Count)
@@ -217,31 +219,31 @@ Namespace Microsoft.Reporting.WinForms
 
         ''' <summary>Page i as an EMF (the text as filled outlines) or, drawn from it, as a bitmap in the given format.</summary>
         Friend Shared Function Imagen(h As Hojas, i As Integer, Salida As String) As Byte()
-            Dim Emf As Byte() = Metarchivo(h, i)
-            If Salida = "EMF" OrElse Salida = "" Then Return Emf
-            Using mf As New Metafile(New MemoryStream(Emf)), b As Bitmap = Mapa(mf, h), ms As New MemoryStream()
+            If Salida = "EMF" OrElse Salida = "" Then Return Metarchivo(h, i)
+            Using b As Bitmap = Mapa(h, i), ms As New MemoryStream()
                 Dim Formato = GetType(ImageFormat).GetProperty(If(Salida = "JPG", "Jpeg", StrConv(Salida, VbStrConv.ProperCase))).GetValue(Nothing)
                 b.Save(ms, CType(Formato, ImageFormat))
                 Return ms.ToArray()
             End Using
         End Function
 
-        Friend Shared Function Mapa(mf As Metafile, h As Hojas) As Bitmap
-            Dim b As New Bitmap(h.Ancho, h.Alto)
-            b.SetResolution(100, 100)
-            Using g = Graphics.FromImage(b)
+        ''' <summary>Page i drawn at Escala x 100 dots per inch.</summary>
+        Friend Shared Function Mapa(h As Hojas, i As Integer, Optional Escala As Integer = 1) As Bitmap
+            Dim b As New Bitmap(h.Ancho * Escala, h.Alto * Escala)
+            b.SetResolution(100 * Escala, 100 * Escala)
+            Using mf As New Metafile(New MemoryStream(Metarchivo(h, i))), g = Graphics.FromImage(b)
                 g.Clear(Color.White)
                 g.SmoothingMode = SmoothingMode.HighQuality
-                g.DrawImage(mf, New Rectangle(0, 0, h.Ancho, h.Alto))
+                g.DrawImage(mf, New Rectangle(0, 0, b.Width, b.Height))
             End Using
             Return b
         End Function
 
-        ''' <summary>An EMF in units of 1/300 inch: the page's lines as one polygon filled black. Each outline is
-        ''' closed and joined to the next by a bridge that is walked back at the end, so holes stay open.</summary>
+        ''' <summary>An EMF in units of 1/300 inch: the outlines of the page's lines filled black, then their holes
+        ''' (the outlines turning the other way) filled white.</summary>
         Private Shared Function Metarchivo(h As Hojas, i As Integer) As Byte()
             Dim An As Integer = h.Ancho * 3, Al As Integer = h.Alto * 3, Em As Single = h.Puntos * 300 / 72
-            Dim Puntos As New List(Of PointF), Inicios As New List(Of PointF)
+            Dim Contornos As New List(Of List(Of PointF))
             Using p As New GraphicsPath()
                 For k = 0 To h.Paginas(i).Count - 1
                     If h.Paginas(i)(k) <> "" Then p.AddString(h.Paginas(i)(k), FontFamily.GenericMonospace, 0, Em, New PointF(h.Margen.Left * 3, h.Margen.Top * 3 + k * Em * 1.2F), StringFormat.GenericTypographic)
@@ -249,24 +251,28 @@ Namespace Microsoft.Reporting.WinForms
                 p.Flatten()
                 Dim pts = If(p.PointCount > 0, p.PathPoints, New PointF() {}), t = If(p.PointCount > 0, p.PathTypes, New Byte() {})
                 For j = 0 To pts.Length - 1
-                    If (t(j) And 7) = 0 Then Inicios.Add(pts(j))
-                    Puntos.Add(pts(j))
-                    If j = pts.Length - 1 OrElse (t(j + 1) And 7) = 0 Then Puntos.Add(Inicios.Last())
+                    If (t(j) And 7) = 0 Then Contornos.Add(New List(Of PointF))
+                    Contornos.Last().Add(pts(j))
                 Next
             End Using
-            Inicios.Reverse()
-            Puntos.AddRange(Inicios)
-            Dim Cuerpo As New MemoryStream(), w As New BinaryWriter(Cuerpo), n As Integer = 0
-            For Each Objeto In {&H80000004, &H80000008} ' black brush, no pen
-                w.Write(37) : w.Write(12) : w.Write(CInt(Objeto)) : n += 1
-            Next
-            If Puntos.Count > 0 Then
-                w.Write(86) : w.Write(28 + 4 * Puntos.Count) : w.Write(0) : w.Write(0) : w.Write(An - 1) : w.Write(Al - 1) : w.Write(Puntos.Count)
-                For Each q In Puntos
+            Dim Area = Function(c As List(Of PointF)) Enumerable.Range(0, c.Count).Sum(Function(k) CDbl(c(k).X) * c((k + 1) Mod c.Count).Y - CDbl(c((k + 1) Mod c.Count).X) * c(k).Y)
+            Dim Signo As Integer = If(Contornos.Count = 0, 0, Math.Sign(Area(Contornos.OrderByDescending(Function(c) Math.Abs(Area(c))).First())))
+            Dim Cuerpo As New MemoryStream(), w As New BinaryWriter(Cuerpo), n As Integer = 1
+            w.Write(37) : w.Write(12) : w.Write(&H80000008) ' no pen
+            For Each Pincel In {&H80000004, &H80000000} ' black, then white
+                Dim Grupo = Contornos.Where(Function(c) (Math.Sign(Area(c)) = Signo) = (Pincel = &H80000004)).ToList()
+                If Grupo.Count = 0 Then Continue For
+                Dim Total As Integer = Grupo.Sum(Function(c) c.Count)
+                w.Write(37) : w.Write(12) : w.Write(Pincel)
+                w.Write(91) : w.Write(32 + 4 * Grupo.Count + 4 * Total) : w.Write(0) : w.Write(0) : w.Write(An - 1) : w.Write(Al - 1) : w.Write(Grupo.Count) : w.Write(Total)
+                For Each c In Grupo
+                    w.Write(c.Count)
+                Next
+                For Each q In Grupo.SelectMany(Function(c) c)
                     w.Write(CShort(Math.Round(q.X))) : w.Write(CShort(Math.Round(q.Y)))
                 Next
-                n += 1
-            End If
+                n += 2
+            Next
             w.Write(14) : w.Write(20) : w.Write(0) : w.Write(16) : w.Write(20)
             Dim Todo As New MemoryStream(), e As New BinaryWriter(Todo)
             For Each v In {1, 88, 0, 0, An - 1, Al - 1, 0, 0, h.Ancho * 254 \ 10, h.Alto * 254 \ 10, &H464D4520, &H10000, 88 + CInt(Cuerpo.Length), n + 2, 1, 0, 0, 0, An, Al, h.Ancho * 254 \ 1000, h.Alto * 254 \ 1000}

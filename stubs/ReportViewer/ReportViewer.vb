@@ -1,7 +1,6 @@
 ' Stand-in for Microsoft.Reporting.WinForms.ReportViewer (Microsoft ReportViewer control): shows the pages that
 ' its LocalReport lays out, one at a time, with buttons to turn pages, print them and export them to PDF.
 Imports System.Drawing
-Imports System.Drawing.Imaging
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Windows.Forms
@@ -75,7 +74,7 @@ Namespace Microsoft.Reporting.WinForms
             If Hojas Is Nothing OrElse i < 0 OrElse i >= Hojas.Paginas.Count Then Return
             Actual = i
             Numero.Text = (i + 1) & " / " & Hojas.Paginas.Count
-            Hoja.Image = New Bitmap(New MemoryStream(LocalReport.Imagen(Hojas, i, "PNG")))
+            Hoja.Image = LocalReport.Mapa(Hojas, i)
             Ajusta()
         End Sub
 
@@ -95,8 +94,8 @@ Namespace Microsoft.Reporting.WinForms
             Doc.DefaultPageSettings.Landscape = Hojas.Ancho > Hojas.Alto
             Dim n As Integer = 0
             AddHandler Doc.PrintPage, Sub(s, ev)
-                                          Using mf As New Metafile(New MemoryStream(LocalReport.Imagen(Hojas, n, "EMF")))
-                                              ev.Graphics.DrawImage(mf, ev.PageBounds)
+                                          Using b = LocalReport.Mapa(Hojas, n, 3)
+                                              ev.Graphics.DrawImage(b, ev.PageBounds)
                                           End Using
                                           n += 1
                                           ev.HasMorePages = n < Hojas.Paginas.Count

@@ -1,0 +1,7 @@
+-- Herramientas.mdb (in MIRutaECE), the accounting studio's client register read by the mail and notice jobs
+-- (Declaraciones.10.vb, .14.vb, .18.vb, Proveedoresaltas.vb, ZClientesaltas.vb). Booleans are Jet Yes/No.
+CREATE TABLE Clientes (numero VARCHAR(10) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, cuit VARCHAR(13) COLLATE NOCASE, RG1345 TEXT COLLATE NOCASE, resp_cyc VARCHAR(10) COLLATE NOCASE);
+CREATE TABLE EMail ("vínculo" VARCHAR(10) COLLATE NOCASE, mail TEXT COLLATE NOCASE, cliente TEXT COLLATE NOCASE, nombrem TEXT COLLATE NOCASE);
+CREATE TABLE EmailTipo (mailv TEXT COLLATE NOCASE, clientev TEXT COLLATE NOCASE, Contable BIT DEFAULT 0, Avisos BIT DEFAULT 0);
+CREATE TABLE RespEstudio (numero VARCHAR(10) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, Maquina TEXT COLLATE NOCASE, Super VARCHAR(10) COLLATE NOCASE, Activo INTEGER DEFAULT 1);
+CREATE TABLE SMS (Fecha DATETIME, MiCelu TEXT COLLATE NOCASE, mitext MEMO COLLATE NOCASE, Enviado DATETIME);

@@ -1,0 +1,2 @@
+-- Legajos.mdb (in MiEscPath), the employees file copied into SLegajos with "Select *" (SueldosNovedades.3.vb): same layout as SLegajos.
+CREATE TABLE Legajos ("ID" INTEGER PRIMARY KEY AUTOINCREMENT, legajo VARCHAR(4) COLLATE NOCASE, nombre TEXT COLLATE NOCASE, cuil VARCHAR(13) COLLATE NOCASE, ingreso DATETIME, egreso DATETIME, domicilio TEXT COLLATE NOCASE, sucursal TEXT COLLATE NOCASE, obs TEXT COLLATE NOCASE);

@@ -1,0 +1,33 @@
+' Start-up jobs (jobs.md §1): I-01 choose the company and log in, I-02 add a company link, I-03 remove one;
+' and the seeded database read through the program's own DAO code (issue 4).
+Public Class Arranque
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+    End Sub
+
+    <Fact> Sub BaseSembradaTieneLaEmpresa()
+        UI(Sub()
+               Llamar("DefinirRutas", Emp.Externa)
+               Dim Db = Llamar("ConectarBD", Emp.Externa)
+               Dim Rs = Db.OpenRecordset("Select top 1 * from " & Glob("MNube") & "FEmpres")
+               Assert.Equal("001-Su empresa ", Rs.Fields("nro").Value & "-" & Rs.Fields("nombre").Value)
+               Rs.Close() : Db.Close()
+               Assert.Equal("", Glob("MNube"))
+               Assert.Equal(Emp.Carpeta, Glob("MiRutaS"))
+           End Sub)
+    End Sub
+
+    <Fact> Sub I01_EligeEmpresaEIngresa()
+        UI(Sub()
+               Dim P = Ingresar()
+               Assert.Equal("EC-Gestión - 001- Su empresa ", P.Text)
+               Assert.Equal("001- Su empresa ", Menu(P, "_StatusBar1_Panel4").Text)
+               Assert.Equal("001", Glob("NroEmpresa"))
+               Assert.True(Menu(P, "ModVentas").Enabled AndAlso Menu(P, "ModCompras").Enabled)
+           End Sub)
+    End Sub
+End Class

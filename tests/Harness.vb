@@ -1,0 +1,209 @@
+' Test harness: runs the program's own start-up and forms on one UI thread, on a fresh company folder.
+'
+'  Public Class MisTests : Implements IClassFixture(Of Empresa)          ' one fresh company folder per class
+'      Sub New(e As Empresa) : Emp = e : End Sub
+'      <Fact> Sub Algo()
+'          UI(Sub()                                                         ' all form work inside UI(...)
+'                 Dim P = Ingresar()                                        ' Principal shown and logged in (admin)
+'                 Responder(Function(f) f.Name = "MiForm", Sub(f) Boton(f, "Aceptar").PerformClick())
+'                 Menu(P, "MiMenu").PerformClick()                          ' opens the form as the program does
+'                 Assert.Contains("texto", Mensajes(0))                     ' texts of the dialogs answered
+'                 Assert.Equal(1L, Emp.Valor("Select count(*) from Tabla")) ' reads the company's database
+'             End Sub)
+'      End Sub
+'  End Class
+'
+'  Forma("Nombre") is the program's default instance (My.Forms); Ctl(Of T)(form, "Nombre") finds a control,
+'  Boton(form, "Nombre") a button; Glob/Llamar reach the module Declaraciones. A modal form (MsgBox too) is
+'  answered by the first Responder whose condition fits it, else closed with Cancel; Mensajes keeps every
+'  modal's title and text in order. Avoid the program's `End` paths (they end the test run).
+Imports System.Reflection
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>A company folder with the database files made by sqlite3 from the program's SQL, registered as the only company.</summary>
+Public Class Empresa
+    Implements IDisposable
+    Public ReadOnly Carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "gestest-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Property Externa As String
+        Get
+            Return IO.Path.Combine(Carpeta, "Externa.mdb")
+        End Get
+    End Property
+
+    Public Sub New()
+        Dim Raiz = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", ".."))
+        IO.Directory.CreateDirectory(Carpeta)
+        For Each Fich In IO.Directory.GetFiles(IO.Path.Combine(Raiz, "002_Gestin", "src"), "*.sql").Concat(IO.Directory.GetFiles(IO.Path.Combine(Raiz, "001_AFIPWSClient", "src"), "*.sql"))
+            Using P = Process.Start(New ProcessStartInfo("sqlite3", """" & IO.Path.Combine(Carpeta, IO.Path.GetFileNameWithoutExtension(Fich) & ".mdb") & """ "".read '" & Fich & "'""") With {.UseShellExecute = False})
+                P.WaitForExit()
+                If P.ExitCode <> 0 Then Throw New Exception("sqlite3 failed on " & Fich)
+            End Using
+        Next
+        Vincular("001-Su empresa ")
+    End Sub
+
+    ''' <summary>Leaves this company as the only link in the program's company list (as its CmAdd saves it).</summary>
+    Public Sub Vincular(Nombre As String)
+        UI(Sub()
+               Try : DeleteSetting("EC Gestión", "Settings") : Catch : End Try
+               SaveSetting("EC Gestión", "Settings", Nombre, Externa)
+           End Sub)
+    End Sub
+
+    ''' <summary>First cell of a query on the company's database, read straight with SQLite.</summary>
+    Public Function Valor(Consulta As String, ParamArray Args() As Object) As Object
+        Using Cn As New SqliteConnection("Data Source=" & Externa), Cmd = Cn.CreateCommand()
+            Cn.Open()
+            Cmd.CommandText = Consulta
+            For i = 0 To Args.Length - 1 : Cmd.Parameters.AddWithValue("@p" & i, Args(i)) : Next
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI(Sub()
+               For Each F In Application.OpenForms.Cast(Of Form).ToList() : F.Dispose() : Next
+           End Sub)
+        Try : IO.Directory.Delete(Carpeta, True) : Catch : End Try
+    End Sub
+End Class
+
+Public Module Harness
+    Private ReadOnly Trabajos As New Concurrent.BlockingCollection(Of Action)
+    Private HiloUI As Thread
+    Private Reloj As Windows.Forms.Timer
+    Private ReadOnly Vistos As New HashSet(Of Form)
+    Private ReadOnly Fallos As New List(Of Exception)
+    Private ReadOnly Respuestas As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    ''' <summary>Title and text of every modal form seen, in order ("Título: texto").</summary>
+    Public ReadOnly Mensajes As New List(Of String)
+    Public ReadOnly Programa As Assembly = Assembly.Load("Gestión")
+
+    ''' <summary>Runs the action on the one UI thread (es-AR) and waits; its exception is thrown here.</summary>
+    Public Sub UI(Accion As Action)
+        If Thread.CurrentThread Is HiloUI Then Accion() : Return
+        SyncLock Trabajos
+            If HiloUI Is Nothing Then
+                HiloUI = New Thread(Sub()
+                                        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-AR")
+                                        Thread.CurrentThread.CurrentUICulture = Thread.CurrentThread.CurrentCulture
+                                        Reloj = New Windows.Forms.Timer With {.Interval = 100}
+                                        AddHandler Reloj.Tick, AddressOf Vigila
+                                        For Each T In Trabajos.GetConsumingEnumerable() : T() : Next
+                                    End Sub) With {.IsBackground = True}
+                HiloUI.SetApartmentState(ApartmentState.STA)
+                HiloUI.Start()
+            End If
+        End SyncLock
+        Dim Fallo As Exception = Nothing, Listo As New ManualResetEventSlim()
+        Trabajos.Add(Sub()
+                         Mensajes.Clear() : Respuestas.Clear() : Vistos.Clear() : Fallos.Clear() : Reloj.Start()
+                         Try
+                             Accion()
+                             If Fallos.Count > 0 Then Throw Fallos(0)
+                         Catch ex As Exception : Fallo = ex
+                         Finally : Reloj.Stop() : Listo.Set() : End Try
+                     End Sub)
+        If Not Listo.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI work did not end (a dialog left open?)")
+        If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
+    End Sub
+
+    ''' <summary>The next modal form that fits Cuando gets Accion (run from the message loop), once.</summary>
+    Public Sub Responder(Cuando As Func(Of Form, Boolean), Accion As Action(Of Form))
+        Respuestas.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Cuando, Accion))
+    End Sub
+
+    ''' <summary>The next message box gets this answer (Yes, No, OK...).</summary>
+    Public Sub Responder(Resultado As DialogResult)
+        Responder(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.DialogResult = Resultado)
+    End Sub
+
+    Private Sub Vigila(sender As Object, e As EventArgs)
+        For Each F In Application.OpenForms.Cast(Of Form).ToList()
+            If F.Modal AndAlso F.Visible AndAlso Vistos.Add(F) Then
+                Dim Texto = TryCast(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(F), String)
+                Mensajes.Add(F.Text & ": " & If(Texto, F.Name))
+                Dim R = Respuestas.FirstOrDefault(Function(x) x.Key(F))
+                Dim Forma = F
+                If R.Key Is Nothing Then
+                    F.BeginInvoke(New Action(Sub() Forma.DialogResult = DialogResult.Cancel))
+                Else
+                    Respuestas.Remove(R)
+                    F.BeginInvoke(New Action(Sub()
+                                                 Try : R.Value.Invoke(Forma) : Catch ex As Exception : Fallos.Add(ex) : End Try
+                                             End Sub))
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Pumps the UI messages until Condicion holds (or fails after Segundos).</summary>
+    Public Sub Esperar(Condicion As Func(Of Boolean), Optional Segundos As Integer = 20)
+        Dim Fin = Now.AddSeconds(Segundos)
+        Do Until Condicion()
+            If Now > Fin Then Throw New TimeoutException("Condition not met; dialogs: " & String.Join(" | ", Mensajes))
+            Application.DoEvents() : Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>The program's default instance of a form (My.Forms.Nombre).</summary>
+    Public Function Forma(Nombre As String) As Form
+        Dim Formas = Programa.GetType("Gestión.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Return Formas.GetType().GetProperty(Nombre).GetValue(Formas)
+    End Function
+
+    Public Function Ctl(Of T As Class)(Padre As Control, Nombre As String) As T
+        Dim C = Padre.Controls.Find(Nombre, True)
+        If C.Length = 0 Then Throw New ArgumentException("No control " & Nombre & " in " & Padre.Name)
+        Return TryCast(C(0), T)
+    End Function
+
+    Public Function Boton(Padre As Control, Nombre As String) As Button
+        Return Ctl(Of Button)(Padre, Nombre)
+    End Function
+
+    ''' <summary>A menu item or toolbar button of a form, by name, searched through every ToolStrip of the form.</summary>
+    Public Function Menu(F As Form, Nombre As String) As ToolStripItem
+        For Each TS In Todos(F).OfType(Of ToolStrip)()
+            Dim I = TS.Items.Find(Nombre, True)
+            If I.Length > 0 Then Return I(0)
+        Next
+        Throw New ArgumentException("No menu item " & Nombre)
+    End Function
+
+    Private Iterator Function Todos(C As Control) As IEnumerable(Of Control)
+        For Each H As Control In C.Controls
+            Yield H
+            For Each N In Todos(H) : Yield N : Next
+        Next
+    End Function
+
+    Private ReadOnly Property Modulo As Type
+        Get
+            Return Programa.GetType("Gestión.Declaraciones")
+        End Get
+    End Property
+
+    ''' <summary>A global of the module Declaraciones (Usuario, MiRuta, NroEmpresa...).</summary>
+    Public Function Glob(Nombre As String) As Object
+        Return Modulo.GetField(Nombre, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
+    ''' <summary>Calls a function of the module Declaraciones (ConectarBD, Encriptacion...).</summary>
+    Public Function Llamar(Nombre As String, ParamArray Args() As Object) As Object
+        Return Modulo.InvokeMember(Nombre, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static, Nothing, Nothing, Args)
+    End Function
+
+    ''' <summary>The program's start, afresh (open forms are disposed first): shows Principal, whose Shown opens Introducción; waits until the login has run
+    ''' ArrancaSistema (the title shows the company). Dialogs on the way are answered as queued with Responder.</summary>
+    Public Function Ingresar() As Form
+        For Each F In Application.OpenForms.Cast(Of Form).ToList() : F.Dispose() : Next
+        Dim P = Forma("Principal")
+        P.Show()
+        Esperar(Function() P.Text.Contains(" - 001- "))
+        Return P
+    End Function
+End Module
