@@ -73,7 +73,7 @@ End Class
 
 Public Module Harness
     Private ReadOnly Trabajos As New Concurrent.BlockingCollection(Of Action)
-    Private HiloUI As Thread
+    Private HiloUI As Thread, Plazo As Date
     Private Reloj As Windows.Forms.Timer
     Private ReadOnly Vistos As New HashSet(Of Form)
     Private ReadOnly Fallos As New List(Of Exception)
@@ -100,16 +100,23 @@ Public Module Harness
         End SyncLock
         Dim Fallo As Exception = Nothing, Listo As New ManualResetEventSlim()
         Trabajos.Add(Sub()
-                         Mensajes.Clear() : Respuestas.Clear() : Vistos.Clear() : Fallos.Clear() : Reloj.Start()
+                         Mensajes.Clear() : Respuestas.Clear() : Vistos.Clear() : Fallos.Clear() : Plazo = Now.AddSeconds(60) : Reloj.Start()
                          Try
                              Accion()
                              If Fallos.Count > 0 Then Throw Fallos(0)
                          Catch ex As Exception : Fallo = ex
                          Finally : Reloj.Stop() : Listo.Set() : End Try
                      End Sub)
-        If Not Listo.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI work did not end (a dialog left open?)")
+        If Not Listo.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end (a dialog left open?)")
         If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
     End Sub
+
+    ''' <summary>UI(...) that returns a value.</summary>
+    Public Function UI(Of T)(Funcion As Func(Of T)) As T
+        Dim R As T
+        UI(Sub() R = Funcion())
+        Return R
+    End Function
 
     ''' <summary>The next modal form that fits Cuando gets Accion (run from the message loop), once.</summary>
     Public Sub Responder(Cuando As Func(Of Form, Boolean), Accion As Action(Of Form))
@@ -122,6 +129,11 @@ Public Module Harness
     End Sub
 
     Private Sub Vigila(sender As Object, e As EventArgs)
+        If Now > Plazo Then ' a modal left open: dispose it so the test ends and fails
+            Plazo = Date.MaxValue
+            Fallos.Add(New TimeoutException("Dialog left open: " & String.Join(" | ", Mensajes)))
+            For Each F In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList() : F.Dispose() : Next
+        End If
         For Each F In Application.OpenForms.Cast(Of Form).ToList()
             If F.Modal AndAlso F.Visible AndAlso Vistos.Add(F) Then
                 Dim Texto = TryCast(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(F), String)
@@ -203,7 +215,7 @@ Public Module Harness
         For Each F In Application.OpenForms.Cast(Of Form).ToList() : F.Dispose() : Next
         Dim P = Forma("Principal")
         P.Show()
-        Esperar(Function() P.Text.Contains(" - 001- "))
+        Esperar(Function() P.Text.StartsWith("EC-Gestión - "))
         Return P
     End Function
 End Module

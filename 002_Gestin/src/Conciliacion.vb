@@ -88,6 +88,8 @@ Partial Friend Class Conciliación
         End If
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
+        ' The statement and reconciliation grids are bound in GetData, once their data is loaded.
+        DGVExt.DataSource = Nothing : DGVConc.DataSource = Nothing
         ' The name is padded to 100 characters so that tipo sits at character 105 and ME at 106,
         ' where SSMovimfondos_SelectedIndexChanged and DbCuentas read them.
         LlenaCombo(StrConexion, "Select codigo+'- '+left(nombre+'                                                                                                    ',100)+tipo+cstr(ME) from FImppag where usa=1 and tipo IN ('3','4','7','8') order by codigo", DbCuentas, 1, False)

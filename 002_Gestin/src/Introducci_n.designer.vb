@@ -341,6 +341,8 @@ Me.Picture1.TabStop = False
 Me.AcceptButton = Me.cmdOK
 Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
 Me.CancelButton = Me.cmdOK
+'Ingresar closes the form itself (CmdOK_Click): with a DialogResult, Mono would close it before the click is handled.
+Me.cmdOK.DialogResult = System.Windows.Forms.DialogResult.None
 Me.ClientSize = New System.Drawing.Size(344, 339)
 Me.Controls.Add(Me.CmAsistencia)
 Me.Controls.Add(Me.Label5)

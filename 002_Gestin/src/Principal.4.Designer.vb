@@ -151,9 +151,9 @@ Partial Class Principal
         MSist.DropDownItems.AddRange(New ToolStripItem() {MUpdate, MVersiónPremium, ToolStripMenuItem4, MBloqueo, M1Ayuda, Salir})
         MainMenu1_AE.Items.AddRange(New ToolStripItem() {ModStock, ModCompras, ModVentas, ModFondos, MenuSdos, Herramientasfondos, MSist})
         TlbClientes = New ToolStripButton With {.Name = "TlbClientes", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Clientes", .Image = My.Resources.Clientes}
-        TlbBotones = New SeparadorAncho With {.Name = "TlbBotones", .AutoSize = False}
+        TlbBotones = New SeparadorAncho With {.Name = "TlbBotones", .AutoSize = False, .Width = 414}
         TlbPeríodo = New ToolStripButton With {.Name = "TlbPeríodo", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = ""}
-        TlbPeríodoBotones = New SeparadorAncho With {.Name = "TlbPeríodoBotones", .AutoSize = False}
+        TlbPeríodoBotones = New SeparadorAncho With {.Name = "TlbPeríodoBotones", .AutoSize = False, .Width = 59}
         TlbUpdate = New ToolStripButton With {.Name = "TlbUpdate", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Actualizar sistema", .Image = My.Resources.Conectarse}
         TlbAtención = New ToolStripButton With {.Name = "TlbAtención", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Avisos del sistema", .Image = My.Resources.Nodedad}
         TlbPeríodo.DisplayStyle = ToolStripItemDisplayStyle.Text : TlbPeríodo.Font = New Font("Arial", 24.0!, FontStyle.Bold) : TlbPeríodo.ToolTipText = "Período activo"
@@ -267,13 +267,8 @@ Partial Class Principal
     ''' </summary>
     Private Class SeparadorAncho
         Inherits ToolStripSeparator
-        Private Ancho As Integer
         Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
             Return If(AutoSize, MyBase.GetPreferredSize(constrainingSize), Size)
         End Function
-        Protected Overrides Sub OnBoundsChanged()
-            MyBase.OnBoundsChanged()
-            If Not AutoSize AndAlso Owner IsNot Nothing AndAlso Width <> Ancho Then Ancho = Width : Owner.PerformLayout()
-        End Sub
     End Class
 End Class

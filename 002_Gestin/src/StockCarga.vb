@@ -232,7 +232,7 @@ Friend Class StockCarga
         If e.ScrollOrientation = ScrollOrientation.HorizontalScroll And CanFocus Then AjustaTx()
     End Sub
     Private Sub DGV_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGV.UserAddedRow
-        If CanFocus Then
+        If CanFocus And DGV.ContainsFocus Then
             DGV.Item("DGVImporte", DGV.CurrentRow.Index).Value = 0
             DGV.Item("DGVTotal", DGV.CurrentRow.Index).Value = 0
             ' Default warehouse for a new line: the single warehouse if locked, the purchase

@@ -1,5 +1,3 @@
-Imports DAO
-
 Friend Class StockCargaConsulta
 
     Private ReadOnly Mdb As DAO.DBEngine = New DAO.DBEngine

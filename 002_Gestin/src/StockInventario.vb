@@ -20,9 +20,9 @@ Friend Class StockInventario
     End Sub
 
     Private Sub CbGrupo_SelectedIndexChanged(Sender As System.Object, e As System.EventArgs) Handles CbGrupo.SelectedIndexChanged, CbDepósito.SelectedIndexChanged, CbTipo.SelectedIndexChanged
-        ' CanFocus is false while the form is loading, so setting CbTipo and filling the combos in
-        ' Load never queries InS before CambioPeríodo builds it.
-        If Not Me.CanFocus Then Exit Sub
+        ' The grid has no data source until CambioPeríodo builds InS (CanFocus alone is already true
+        ' during Load under Mono), so setting CbTipo and filling the combos in Load never queries InS.
+        If Not Me.CanFocus OrElse DGV.DataSource Is Nothing Then Exit Sub
         ' Filtros is rebuilt from all the combos on every change.
         Filtros = ""
         If CbGrupo.SelectedIndex > 0 Then

@@ -60,7 +60,8 @@ Friend Class StockMargenes
     End Sub
     Private Sub DGV_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellEnter
         ' The grid scrolls right one column at a time until the current cell shows at full width.
-        Do While Not DGV.CurrentCell.Displayed OrElse DGV.GetCellDisplayRectangle(DGV.CurrentCell.ColumnIndex, DGV.CurrentCell.RowIndex, True).Width <> DGV.Columns(DGV.CurrentCell.ColumnIndex).Width
+        ' It stops at the last column, as when the grid is not laid out yet (Mono, during Load).
+        Do While (Not DGV.CurrentCell.Displayed OrElse DGV.GetCellDisplayRectangle(DGV.CurrentCell.ColumnIndex, DGV.CurrentCell.RowIndex, True).Width <> DGV.Columns(DGV.CurrentCell.ColumnIndex).Width) AndAlso DGV.FirstDisplayedScrollingColumnIndex < DGV.ColumnCount - 1
             DGV.FirstDisplayedScrollingColumnIndex += 1
         Loop
     End Sub

@@ -112,7 +112,7 @@ Partial Friend Class SueldosNovedades
     End Sub
     Private Sub DGVN_CurrentCellChanged(sender As Object, e As EventArgs) Handles DGVN.CurrentCellChanged
         If Not IsNothing(DGVN.CurrentRow) Then
-            If Trim(DGVN.Item("DGVNNombre", DGVN.CurrentRow.Index).Value.ToString) = "" Then
+            If Trim(NulltoNada(DGVN.Item("DGVNNombre", DGVN.CurrentRow.Index).Value)) = "" Then
                 ' A row with no name sends the cursor back to its first column, where the employee
                 ' is chosen.
                 SendKeys.Send("{HOME}")

@@ -1,5 +1,3 @@
-Imports DAO
-
 Partial Class SueldosNovedades
     Inherits System.Windows.Forms.Form
 
@@ -16,7 +14,7 @@ Partial Class SueldosNovedades
         TextOS.BackColor = IIf(Trim(TextOS.Text) = "" And _Option1_1.Checked, Color.LightCoral, SystemColors.Window)
     End Sub
     Private Sub GetDataNovedades()
-        If CanFocus Then
+        If CanFocus And Not IsNothing(adaptador) Then
             adaptador.Update(copia, "OP")
             copia.Tables("OP").AcceptChanges()
         End If

@@ -505,7 +505,8 @@ Partial Friend Class TareasAsientos
         Tlb.Enabled = Not Edita
         Maskdia.Enabled = Edita
         MaskRg.Enabled = Not Edita
-        ComboMes.Text = Strings.Right(Lblcontroli.Text, 7)
+        ' The entry's month, which Registra reads with the day.
+        ComboMes.Items.Clear() : ComboMes.Items.Add(Strings.Right(Lblcontroli.Text, 7)) : ComboMes.SelectedIndex = 0
         DGV.ReadOnly = Not Edita
         DGV.AllowUserToAddRows = Edita
         DGV.AllowUserToDeleteRows = Edita
@@ -523,7 +524,7 @@ Partial Friend Class TareasAsientos
         Dim MBase As Database = ConectarBD(MiRuta)
         Dim Rs As Recordset = Consulta(MBase, "Select count(*), sum(iif(modulo<=p0,1,0)) from (Select modulo from " & MNube & "FIngegr where modulo<>'Fondos' and month(dia)=p1 and year(dia)=p2 union Select modulo from " & MNube & "VValore where left(modulo,2)='Rg' and month(dia)=p1 and year(dia)=p2 union Select op as modulo from " & MNube & "VValore where left(op,2)='Rg' and month(baja)=p1 and year(baja)=p2)",
                                        "Rg" & Strings.Right("    " & Trim(Strings.Right(Nro, 4)), 4), Controlm, Controla).OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
-        LbAsiento.Text = "Registro " & Nulo(Rs.Fields(1).Value, 0) & " de " & Nulo(Rs.Fields(0).Value, 0)
+        LbAsiento.Text = "Registro " & Nulo(Rs.Fields(1).Value, 1) & " de " & Nulo(Rs.Fields(0).Value, 1)
         Rs.Close()
         MBase.Close()
     End Sub

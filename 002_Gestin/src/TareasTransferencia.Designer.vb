@@ -14,8 +14,11 @@ Partial Class TareasTransferencia
     Public WithEvents Maskdia As System.Windows.Forms.MaskedTextBox
     Public WithEvents Lblcontroli As System.Windows.Forms.Label
     Public WithEvents TextNeto As System.Windows.Forms.TextBox
+    Public WithEvents CmValores As System.Windows.Forms.Button
+    Public WithEvents Registra As System.Windows.Forms.Button
+    Public WithEvents Cancela As System.Windows.Forms.Button
 
-    ' The plainest layout: the two account lists side by side, the day and the amount below.
+    ' The plainest layout: the two account lists side by side, the day, the amount and the buttons below.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.DGVDe = New System.Windows.Forms.DataGridView()
@@ -23,6 +26,10 @@ Partial Class TareasTransferencia
         Me.Maskdia = New System.Windows.Forms.MaskedTextBox()
         Me.Lblcontroli = New System.Windows.Forms.Label()
         Me.TextNeto = New System.Windows.Forms.TextBox()
+        Me.CmValores = New System.Windows.Forms.Button With {.Name = "CmValores", .Text = "Valores", .Location = New System.Drawing.Point(450, 318)}
+        Me.Registra = New System.Windows.Forms.Button With {.Name = "Registra", .Text = "Registra", .Location = New System.Drawing.Point(10, 350)}
+        Me.Cancela = New System.Windows.Forms.Button With {.Name = "Cancela", .Text = "Cancela", .Location = New System.Drawing.Point(545, 350), .DialogResult = System.Windows.Forms.DialogResult.Cancel}
+        Me.DGVDe.Name = "DGVDe" : Me.DGVA.Name = "DGVA" : Me.Maskdia.Name = "Maskdia" : Me.Lblcontroli.Name = "Lblcontroli" : Me.TextNeto.Name = "TextNeto"
         For Each Grilla As System.Windows.Forms.DataGridView In New System.Windows.Forms.DataGridView() {Me.DGVDe, Me.DGVA}
             Grilla.AllowUserToAddRows = False
             Grilla.AllowUserToDeleteRows = False
@@ -47,8 +54,9 @@ Partial Class TareasTransferencia
         Me.TextNeto.Location = New System.Drawing.Point(320, 320)
         Me.TextNeto.Size = New System.Drawing.Size(120, 20)
         Me.TextNeto.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ClientSize = New System.Drawing.Size(630, 355)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.DGVDe, Me.DGVA, Me.Maskdia, Me.Lblcontroli, Me.TextNeto})
+        Me.ClientSize = New System.Drawing.Size(630, 385)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.DGVDe, Me.DGVA, Me.Maskdia, Me.Lblcontroli, Me.TextNeto, Me.CmValores, Me.Registra, Me.Cancela})
+        Me.CancelButton = Me.Cancela
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Transferencias entre cuentas de fondos"

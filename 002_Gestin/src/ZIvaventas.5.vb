@@ -298,6 +298,10 @@ Partial Friend Class ZIvaventas
         ' The form may be closing by the time the worker ends. In that case the results are not
         ' bound.
         If Me.CanFocus Or Me.Visible Then
+            ' Mono sorts a bound column only when its DataPropertyName has the exact case of the field.
+            For Each Col As DataGridViewColumn In DGV.Columns
+                If e.Result.Tables("table1").Columns.Contains(Col.DataPropertyName) Then Col.DataPropertyName = e.Result.Tables("table1").Columns(Col.DataPropertyName).ColumnName
+            Next
             DGV.DataSource = e.Result
             DGV.DataMember = "table1"
             ' Columna and Direccion reapply the last sort on every reload. The printout also reads

@@ -64,7 +64,7 @@ Partial Friend Class ZIvaventas
     'BASE DE DATOS MDB CON DAO
     Private ReadOnly Mdb As DAO.DBEngine
     '
-    Dim MiFiltroN As Declaraciones.DatosFiltrado
+    Dim MiFiltroN As New Declaraciones.DatosFiltrado
     '
     Dim MiBusca As String
     Dim Filtros As String

@@ -403,7 +403,7 @@ Partial Class ZResumenCliente
         DataGridViewCellStyle15.Format = "F2"
         Me.DGVResCdebe.DefaultCellStyle = DataGridViewCellStyle15
         Me.DGVResCdebe.HeaderText = "Debe"
-        Me.DGVResCdebe.Name = "DGVResCdebe"
+        Me.DGVResCdebe.Name = "DGVResCDebe"
         Me.DGVResCdebe.ReadOnly = True
         Me.DGVResCdebe.Width = 72
         '
@@ -414,7 +414,7 @@ Partial Class ZResumenCliente
         DataGridViewCellStyle16.Format = "F2"
         Me.DGVResChaber.DefaultCellStyle = DataGridViewCellStyle16
         Me.DGVResChaber.HeaderText = "Haber"
-        Me.DGVResChaber.Name = "DGVResChaber"
+        Me.DGVResChaber.Name = "DGVResCHaber"
         Me.DGVResChaber.ReadOnly = True
         Me.DGVResChaber.Width = 72
         '

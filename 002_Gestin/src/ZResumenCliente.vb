@@ -227,17 +227,17 @@ Friend Class ZResumenCliente
                 Else
                     ' Sale rows build a key from fecha, cuit, tipo_compr, the last 13 characters
                     ' of detalle and the formatted amount. Credit amounts are prefixed with "-".
-                    If DGV("DGVResCdebe", DGV.CurrentRow.Index).Value.ToString <> "" Then
+                    If DGV("DGVResCDebe", DGV.CurrentRow.Index).Value.ToString <> "" Then
                         If Mid(CbProv.Text, 101, 13) = "00-00000000-0" Then
-                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCdebe", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCDebe", DGV.CurrentRow.Index).FormattedValue
                         Else
-                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCdebe", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + DGV("DGVResCDebe", DGV.CurrentRow.Index).FormattedValue
                         End If
                     Else
                         If Mid(CbProv.Text, 101, 13) = "00-00000000-0" Then
-                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResChaber", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + "00-00000000-0" + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResCHaber", DGV.CurrentRow.Index).FormattedValue
                         Else
-                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResChaber", DGV.CurrentRow.Index).FormattedValue
+                            Principal.Tag = "Co" + DGV("DGVResCfecha", DGV.CurrentRow.Index).Value + Mid(CbProv.Text, 101, 13) + DGV("DGVResCTipocompr", DGV.CurrentRow.Index).Value + Microsoft.VisualBasic.Right(DGV("DGVResCDetalle", DGV.CurrentRow.Index).Value, 13) + "-" + DGV("DGVResCHaber", DGV.CurrentRow.Index).FormattedValue
                         End If
                     End If
                 End If
@@ -291,8 +291,8 @@ Friend Class ZResumenCliente
         End Try
     End Sub
     Private Sub AjustaTx()
-        UbicaTx(DGV, "DGVResCdebe", Lb1_0)
-        UbicaTx(DGV, "DGVResChaber", Lb1_1)
+        UbicaTx(DGV, "DGVResCDebe", Lb1_0)
+        UbicaTx(DGV, "DGVResCHaber", Lb1_1)
         UbicaTx(DGV, "DGVResCsaldo", Lb1_2)
     End Sub
     Sub CambioPeríodo()

@@ -79,7 +79,7 @@ Partial Class ZResumenVentas
                 DGV.Columns("DGVImputacion").HeaderCell.Tag = I : DGV.Columns("DGVNombreimp").HeaderCell.Tag = NI
                 DGV.Columns("DGVSucursal").HeaderCell.Tag = S : DGV.Columns("DGVNombresuc").HeaderCell.Tag = NS
                 DGV.Columns("DGVVende").HeaderCell.Tag = V : DGV.Columns("DGVNombreVen").HeaderCell.Tag = NV
-                MiSql = "Select " & I & " as IMPUTACION, " & NI & " as NOMBREIMP, " & S & " as SUCURSAL, " & NS & " as NOMBRESUC, " & V & " as VENDE, " & NV & " as NOMBREVEN, sum(" & Cab & ".neto) as NETO, sum(bruto) as TOTAL " &
+                MiSql = "Select " & I & " as imputacion, " & NI & " as NombreImp, " & S & " as sucursal, " & NS & " as NombreSuc, " & V & " as vende, " & NV & " as NombreVen, sum(" & Cab & ".neto) as Neto, sum(bruto) as Total " &
                     "from " & Cab & ", VCuenta, FSucurs, VVende where imputacion=VCuenta.codigo and sucursal=FSucurs.codigo and vende=VVende.codigo" & Periodo & Filtros &
                     " group by " & I & ", " & NI & ", " & S & ", " & NS & ", " & V & ", " & NV & " " & MiFiltroN.Resultado & " order by " & I & ", " & S & ", " & V
                 LlenaDGV(StrConexion, MiSql, DGV, False)
@@ -90,10 +90,10 @@ Partial Class ZResumenVentas
                 Dim Signo As String = IIf(Tag = "Presup", "1", TxAux)
                 Dim Cod As String = IIf(Option3.Checked, Det & ".codigo", "left(" & Det & ".codigo,2)"), Deta As String = IIf(Option3.Checked, Det & ".detalle", "''")
                 Dim PorCompr As Boolean = Option3.Checked And Option7_0.Checked
-                Dim Compr As String = IIf(PorCompr, IIf(Tag = "Presup", "'00'", Cab & ".tipo_compr") & " as TIPO_COMPR, " & Cab & ".numero as NUMERO, " & Det & ".iva as IVA, sucursal as SUCURSAL, vende as VENDE",
-                                          "'' as TIPO_COMPR, '' as NUMERO, null as IVA, '' as SUCURSAL, '' as VENDE")
-                MiSql = "Select " & Cod & " as CODIGO, VGrupos.nombre as RUBRO, " & Deta & " as DETALLE, " & Compr & ", sum(cantidad*" & Signo & ") as VCANTIDAD, sum(importe*" & Signo & ") as VIMPORTE " &
-                    "from " & Cab & ", " & Det & ", " & MNube & "VGrupos where " & Junta & " and left(" & Det & ".codigo,2)=VGrupos.codigo" & Periodo & Filtros & Replace(Filtro1, "grupo", "VGrupos.codigo") &
+                Dim Compr As String = IIf(PorCompr, IIf(Tag = "Presup", "'00'", Cab & ".tipo_compr") & " as tipo_compr, " & Cab & ".numero as numero, " & Det & ".iva as iva, sucursal as sucursal, vende as vende",
+                                          "'' as tipo_compr, '' as numero, null as iva, '' as sucursal, '' as vende")
+                MiSql = "Select " & Cod & " as codigo, VGrupos.nombre as rubro, " & Deta & " as detalle, " & Compr & ", sum(cantidad*" & Signo & ") as vcantidad, sum(importe*" & Signo & ") as vimporte " &
+                    "from (" & Cab & " inner join " & Det & " on " & Junta & ") left join " & MNube & "VGrupos on left(" & Det & ".codigo,2)=VGrupos.codigo where 1=1" & Periodo & Filtros & Replace(Filtro1, "grupo", "left(" & Det & ".codigo,2)") &
                     " group by " & Cod & ", VGrupos.nombre" & IIf(Option3.Checked, ", " & Deta, "") & IIf(PorCompr, ", " & IIf(Tag = "Presup", "", Cab & ".tipo_compr, ") & Cab & ".numero, " & Det & ".iva, sucursal, vende", "") &
                     " " & MiFiltroN1.Resultado & " order by " & Cod
                 LlenaDGV(StrConexion, MiSql, DGVA, False)
@@ -104,17 +104,17 @@ Partial Class ZResumenVentas
                 ' the TxAux sign.
                 Dim Campos, Grupo As String
                 If ChAgrupaTipo.Checked Then
-                    Campos = "'' as DIA, vtipoco.codigo as IMPUTACION, vtipoco.nombre as NOMBREIMP, vtasiva.nombre as NOMBRESUC, '' as CUIT, 0 as BRUTO"
+                    Campos = "'' as DIA, vtipoco.codigo as imputacion, vtipoco.nombre as nombreimp, vtasiva.nombre as NOMBRESUC, '' as CUIT, 0 as Bruto"
                     Grupo = "vtipoco.codigo, vtipoco.nombre, vtasiva.nombre, "
                 ElseIf ChAgrupaNro.Checked Then
-                    Campos = "DIA, " & Cab & ".tipo_compr as IMPUTACION, " & Cab & ".numero as NOMBREIMP, proveedor as NOMBRESUC, cuit as CUIT, bruto as BRUTO"
+                    Campos = "DIA, " & Cab & ".tipo_compr as imputacion, " & Cab & ".numero as nombreimp, proveedor as NOMBRESUC, cuit as CUIT, bruto as Bruto"
                     Grupo = "DIA, " & Cab & ".tipo_compr, " & Cab & ".numero, proveedor, cuit, bruto, "
                 Else
-                    Campos = "'' as DIA, '' as IMPUTACION, '' as NOMBREIMP, vtasiva.nombre as NOMBRESUC, '' as CUIT, 0 as BRUTO"
+                    Campos = "'' as DIA, '' as imputacion, '' as nombreimp, vtasiva.nombre as NOMBRESUC, '' as CUIT, 0 as Bruto"
                     Grupo = "vtasiva.nombre, "
                 End If
-                MiSql = "Select " & Campos & ", round(" & Det & ".iva,1) as SUCURSAL, sum(" & Det & ".importe*" & TxAux & ") as NETO, " &
-                    "sum(round(" & Det & ".importe*(iif(isnull(" & Det & ".iva),0," & Det & ".iva)/100)*" & TxAux & ",2)) as TOTAL " &
+                MiSql = "Select " & Campos & ", round(" & Det & ".iva,1) as SUCURSAL, sum(" & Det & ".importe*" & TxAux & ") as neto, " &
+                    "sum(round(" & Det & ".importe*(iif(isnull(" & Det & ".iva),0," & Det & ".iva)/100)*" & TxAux & ",2)) as total " &
                     "from " & Cab & ", " & Det & ", vtipoco, vtasiva where " & Junta & " and " & Cab & ".tipo_compr=vtipoco.codigo and iif(isnull(" & Det & ".iva),-1," & Det & ".iva)=iif(isnull(tasa),-1,tasa)" & Periodo & Filtros &
                     " group by " & Grupo & "round(" & Det & ".iva,1) having sum(" & Det & ".importe)<>0 " & MiFiltroN2.Resultado & " order by " & Grupo & "round(" & Det & ".iva,1)"
                 LlenaDGV(StrConexion, MiSql, DGVComp, False)
@@ -127,7 +127,7 @@ Partial Class ZResumenVentas
             Case 3
                 ' IIBB withholdings suffered, per receipt and jurisdiction, or by jurisdiction only.
                 Dim Ag As Boolean = ChAgrupaJur.Checked
-                MiSql = "Select " & IIf(Ag, "''", "C.num_op") & " as IMPUTACION, " & IIf(Ag, "''", "C.fecha_pago") & " as NOMBREIMP, " & IIf(Ag, "''", "C.proveedor") & " as NOMBRESUC, jurisdiccion+'- '+detalle as SUCURSAL, sum(R.importe) as TOTAL " &
+                MiSql = "Select " & IIf(Ag, "''", "C.num_op") & " as IMPUTACION, " & IIf(Ag, "''", "C.fecha_pago") & " as NOMBREIMP, " & IIf(Ag, "''", "C.proveedor") & " as nombresuc, jurisdiccion+'- '+detalle as SUCURSAL, sum(R.importe) as total " &
                     "from " & MNube & "VRetIIBB as R, DGR, (Select num_op, fecha_pago, min(proveedor) as proveedor from " & MNube & "VCobros group by num_op, fecha_pago) as C " &
                     "where R.op=C.num_op and R.fecha=C.fecha_pago and (R.jurisdiccion=DGR.codigo or (DGR.codigo='   ' and R.jurisdiccion='913'))" &
                     " and year(C.fecha_pago)=" & Controla & IIf(ChAño.Checked, "", " and month(C.fecha_pago)=" & Controlm) &
@@ -136,7 +136,7 @@ Partial Class ZResumenVentas
                 DGVPerc.Columns("DGVPercOP").Visible = Not Ag : DGVPerc.Columns("DGVPercDia").Visible = Not Ag : DGVPerc.Columns("DGVPercProveedor").Visible = Not Ag
                 Lb1_10.Text = Nulo(DGVPerc.DataSource.Tables("table1").Compute("Sum(Total)", ""), 0)
             Case Else
-                MiSql = "Select imputac as IMPUTACION, FImppag.nombre as NOMBREIMP, '' as SUCURSAL, '' as NOMBRESUC, sum(pagos-iva-gcias-ibrutos-sijp) as NETO, sum(pagos) as TOTAL " &
+                MiSql = "Select imputac as imputacion, FImppag.nombre as nombreimp, '' as sucursal, '' as nombresuc, sum(pagos-iva-gcias-ibrutos-sijp) as neto, sum(pagos) as total " &
                     "from " & MNube & "VCobros, FImppag where imputac=FImppag.codigo and year(fecha_pago)=" & Controla & IIf(ChAño.Checked, "", " and month(fecha_pago)=" & Controlm) &
                     " group by imputac, FImppag.nombre " & MiFiltroN4.Resultado & " order by imputac"
                 LlenaDGV(StrConexion, MiSql, DGVP, False)

@@ -41,7 +41,7 @@ Partial Friend Class ZSubdiarioCobros
             .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
         For Each Col As String In {"Num_op|Número", "Fecha_pago|Fecha", "Provee|Cliente", "Nombre|Forma de cobro", "Cheque|Valor", "Recibo|Recibo", "Importe|Importe",
                                    "Retiva|Ret. IVA", "RetGcias|Ret. Gcias.", "RetIb|Ret. IB", "RetSIJP|Ret. SIJP", "Total|Total", "Imputac|Imp.", "Cobra|Cobrador", "Cuit|CUIT", "ME|T.C.", "ObsPago|Observaciones"}
-            Dim c As New DataGridViewTextBoxColumn With {.Name = "DGV" & Split(Col, "|")(0), .DataPropertyName = Split(Col, "|")(0), .HeaderText = Split(Col, "|")(1)}
+            Dim c As New DataGridViewTextBoxColumn With {.Name = "DGV" & Split(Col, "|")(0), .DataPropertyName = LCase(Split(Col, "|")(0)), .HeaderText = Split(Col, "|")(1)}
             DGV.Columns.Add(c)
         Next
         Controls.AddRange(New Control() {DGV, ChTodos, ChAño, Command1, Tlb})

@@ -73,7 +73,7 @@ Friend Class ZSubdiarioCobros
         ' Importe es lo cobrado menos las cuatro retenciones sufridas; Total es lo cobrado.
         MiSql = "Select * from (Select num_op, fecha_pago, iif(min(proveedor)<>max(proveedor),iif(cuit='00-00000000-0','VARIOS',min(proveedor)), min(proveedor)) as provee, " &
                 "nombre, cheque, recibo, sum(pagos-iva-gcias-ibrutos-sijp) as importe, sum(iva) as retiva, sum(gcias) as retgcias, sum(ibrutos) as retib, sum(sijp) as retsijp, " &
-                "sum(pagos) as total, imputac, cobra, cuit, " & MNube & "VCobros.ME as ME, max(obspago) as obspago from " & MNube & "VCobros, FImppag " &
+                "sum(pagos) as total, imputac, cobra, cuit, " & MNube & "VCobros.ME as me, max(obspago) as obspago from " & MNube & "VCobros, FImppag " &
                 "where " & MNube & "VCobros.imputac=FImppag.codigo" & Periodo & Filtros &
                 " group by num_op, fecha_pago, nombre, cheque, recibo, imputac, cobra, cuit, " & MNube & "VCobros.ME) as SubCo where 1=1" & MiFiltro & " order by fecha_pago, num_op, imputac"
         LlenaDGV(StrConexion, MiSql, DGV, False)

@@ -164,7 +164,7 @@ Friend Partial Class ZVentascarga
         SSTab1.TabPages.AddRange(New TabPage() {_SSTab1_TabPage0, _SSTab1_TabPage1}) : SSTab1.Dock = DockStyle.Fill
         Controls.Add(SSTab1)
         ClientSize = New Size(800, 520) : KeyPreview = True : StartPosition = FormStartPosition.CenterScreen
-        Text = "Registro de comprobantes de ventas o ingresos"
+        Name = "ZVentascarga" : Text = "Registro de comprobantes de ventas o ingresos"
     End Sub
 
     'Agrega los controles al contenedor en una fila nueva, uno a continuación del otro.

@@ -2,7 +2,7 @@
 ' key (auth.afip.gob.ar) with its "Comprobantes en línea" and "Mis Comprobantes" services, and the home-banking logins
 ' (Supervielle, Multipay, Zebra). One HTTPS listener on 127.0.0.1 with a certificate made at start; Chromium reaches it
 ' through --host-resolver-rules and accepts the certificate with --ignore-certificate-errors (chromium.d-sitios), so the
-' program's addresses stay as they are. Pages and files are built from the data file (see sitios.txt).
+' program's addresses stay as they are. Pages and files are built from the data file (see sitios.txt), read afresh for each request.
 ' Usage: mono Sitios.exe <data file> [port (8443)]. Each accepted login and each file served is written to stdout.
 Imports System.IO
 Imports System.Net
@@ -13,8 +13,7 @@ Imports System.Security.Cryptography
 Imports System.Security.Cryptography.X509Certificates
 
 Module Servidor
-    ''' <summary>Lines of the data file, split at ';'.</summary>
-    Friend Datos As New List(Of String())
+    Private RutaDatos As String
     Private Certificado As X509Certificate2
 
     Friend Class Respuesta
@@ -22,9 +21,7 @@ Module Servidor
     End Class
 
     Sub Main(ByVal args As String())
-        For Each L In File.ReadAllLines(args(0), Encoding.UTF8)
-            If L.Trim <> "" AndAlso Not L.StartsWith("#") Then Datos.Add(L.Split(";"c))
-        Next
+        RutaDatos = args(0)
         Dim Rsa As New RSACryptoServiceProvider(2048)
         Dim Cb As New Mono.Security.X509.X509CertificateBuilder(3) With {.SerialNumber = {1, 2, 3}, .IssuerName = "CN=Sitios", .SubjectName = "CN=Sitios",
             .NotBefore = Date.UtcNow.AddDays(-1), .NotAfter = Date.UtcNow.AddYears(1), .SubjectPublicKey = Rsa, .Hash = "SHA256"}
@@ -84,6 +81,11 @@ Module Servidor
         End Try
         Cliente.Close()
     End Sub
+
+    ''' <summary>Lines of the data file, split at ';', read afresh for each request.</summary>
+    Friend Function Datos() As List(Of String())
+        Return File.ReadAllLines(RutaDatos, Encoding.UTF8).Where(Function(L) L.Trim <> "" AndAlso Not L.StartsWith("#")).Select(Function(L) L.Split(";"c)).ToList
+    End Function
 
     Private Function Decodifica(s As String) As String
         Return Uri.UnescapeDataString(s.Replace("+", " "))
