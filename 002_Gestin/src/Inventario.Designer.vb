@@ -498,7 +498,7 @@ Partial Class Inventario
         '
         'DGV88vto
         '
-        Me.DGV88vto.DataPropertyName = "vto"
+        Me.DGV88vto.DataPropertyName = "VTO"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle5.Format = "d"
         Me.DGV88vto.DefaultCellStyle = DataGridViewCellStyle5
@@ -661,7 +661,7 @@ Partial Class Inventario
         '
         'dgv90vto
         '
-        Me.dgv90vto.DataPropertyName = "vto"
+        Me.dgv90vto.DataPropertyName = "VTO"
         DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle12.Format = "d"
         Me.dgv90vto.DefaultCellStyle = DataGridViewCellStyle12
@@ -809,7 +809,7 @@ Partial Class Inventario
         '
         'DGV89vto
         '
-        Me.DGV89vto.DataPropertyName = "vto"
+        Me.DGV89vto.DataPropertyName = "VTO"
         DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle19.Format = "d"
         Me.DGV89vto.DefaultCellStyle = DataGridViewCellStyle19

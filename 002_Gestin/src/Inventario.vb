@@ -70,7 +70,7 @@ Partial Friend Class Inventario
     ''' <summary>
     ''' The two filter states are separate fields, so changing one leaves the other as it was.
     ''' </summary>
-    Private MiFiltroN As Declaraciones.DatosFiltrado, MiFiltroN1 As Declaraciones.DatosFiltrado
+    Private MiFiltroN As New Declaraciones.DatosFiltrado, MiFiltroN1 As New Declaraciones.DatosFiltrado
     Private MiBusca As String, MiBusca1 As String, MiSql As String
     ''' <summary>
     ''' Until assigned, FechaCorte holds Date.MinValue, CuentaPago holds Nothing and SaldoInicial

@@ -179,7 +179,9 @@ Partial Friend Class ZVentascarga
         Consulta(Db, "PARAMETERS pCuit Text ( 255 ), pTipo Text ( 255 ), pNumero Text ( 255 ), pCiclo Text ( 255 ); Insert into " & UID &
                  " (cantidad, codigo, detalle, unitario, iva, importe, montoiva, montototal, orden, depósito) Select cantidad, codigo, detalle, unitario/" & Neto & ", iva, importe/" & Neto &
                  ", importe/" & Neto & "*iif(isnull(iva),0,iva)/100, importe/" & Neto & "*(1+iif(isnull(iva),0,iva)/100), orden, " & IIf(Detalle = "VPresupDet", "null", "depósito") &
-                 " from " & MNube & Detalle & " where " & Clave, V("DGVCuit"), V("DGVTipoCompr"), V("DGVNumero"), V("DGVCiclo")).Execute()
+                 " from " & MNube & Detalle & " where " & Clave, V("DGVCuit"), V("DGVTipoCompr"), V("DGVNumero"), If(Lista.Columns.Contains("DGVCiclo"), V("DGVCiclo"), "")).Execute()
+        LlenaDGV(StrConexion, "Select cantidad, codigo, detalle, unitario, format(" & UID & ".iva,'Fixed') as iva, remito, importe, montoiva, montototal, orden, depósito from " & UID & " order by orden, remito", DGV, True)
+        CalculaTotalesGrid()
         SSTab1.TabPages(1).Enabled = True : CmIr.Enabled = True
     End Sub
 

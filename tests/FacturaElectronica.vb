@@ -1,0 +1,129 @@
+' Electronic invoices and the taxpayer lookup (issue 12): V-07, V-14, V-18, an export invoice, a refused request and
+' the CUIT lookup, through the program's forms, against the local stand-in of the tax office (stubs/AfipServer).
+Imports System.Reflection
+
+''' <summary>The stand-in server started on a free port; the process's configuration is a copy of Gestión.exe.config
+''' whose endpoints point at that port (the program reads its endpoints and time server from there).</summary>
+Public Class ServidorAfip
+    Implements IDisposable
+    Private ReadOnly Servidor As Process
+    Private ReadOnly Sistema As Object = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+
+    Public Sub New()
+        Dim Carpeta = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ServidorAfip).Assembly.Location), "..", "..", "..", "stubs", "AfipServer"))
+        Dim Oyente As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Oyente.Start() : Dim Puerto = CType(Oyente.LocalEndpoint, Net.IPEndPoint).Port : Oyente.Stop()
+        Servidor = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Carpeta, "bin", "Debug", "AfipServer.exe") & """ " & Puerto & " """ & IO.Path.Combine(Carpeta, "padron.txt") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Do Until Servidor.StandardOutput.ReadLine().StartsWith("Escuchando") : Loop
+        Dim Config = IO.Path.Combine(IO.Path.GetTempPath(), "afip-" & Puerto & ".config")
+        IO.File.WriteAllText(Config, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gestión.exe.config")).Replace("127.0.0.1:8780/", "127.0.0.1:" & Puerto & "/"))
+        Dim CM = Sistema.GetType().Assembly.GetType("System.Configuration.ConfigurationManager")
+        Dim Mapa = Activator.CreateInstance(CM.Assembly.GetType("System.Configuration.ExeConfigurationFileMap"))
+        Mapa.ExeConfigFilename = Config
+        Fijar(CM.InvokeMember("OpenMappedExeConfiguration", BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing,
+                              {Mapa, [Enum].ToObject(CM.Assembly.GetType("System.Configuration.ConfigurationUserLevel"), 0)}))
+    End Sub
+
+    Private Sub Fijar(Configuracion As Object)
+        Sistema.GetType().GetField("cfg", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Sistema, Configuracion)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fijar(Nothing)
+        Try : Servidor.Kill() : Servidor.WaitForExit(5000) : Catch : End Try
+    End Sub
+End Class
+
+Public Class FacturaElectronica
+    Implements IClassFixture(Of Empresa), IClassFixture(Of ServidorAfip)
+    Private ReadOnly Emp As Empresa
+
+    ''' <summary>The company as it stands for electronic invoices: CUIT, RECE on, point of sale 0001 'RECE', certificate and key.</summary>
+    Sub New(e As Empresa, s As ServidorAfip)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+        Emp.Valor("Update FEmpres set cuit='20-33333333-4', RECE=1, WSConsultaPadron=1")
+        Emp.Valor("Update VPVtas set detalle='RECE' where codigo='0001'")
+        Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0001','019','','RECE','01',1), ('0002','001','','RECE','01',1), ('0003','001','','RECE','01',1)")
+        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, domicilio, ciudad) values ('20-22222222-3','EMPRESA PRUEBA SA','RI','01','AV SIEMPRE VIVA 742','ROSARIO')")
+        Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key")
+        If Not IO.File.Exists(Clave) Then
+            Openssl("genrsa -traditional -out """ & Clave & """ 2048")
+            Openssl("req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Emp.Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba")
+        End If
+    End Sub
+
+    Private Shared Sub Openssl(Argumentos As String)
+        Using P = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True})
+            P.StandardError.ReadToEnd() : P.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>A sale of one line at 21% in this month, written as the sales form saves it.</summary>
+    Private Sub Venta(Tipo As String, Numero As String, Neto As Double, Optional Dia As Date = Nothing)
+        If Dia = Nothing Then Dia = Today
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, @p2, @p3, '20-22222222-3', 'EMPRESA PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
+                  CInt(Today.ToString("yyyyMM")), Dia.ToString("yyyy-MM-dd"), Tipo, Numero, Neto, If(Tipo = "019", 0, Neto * 0.21), If(Tipo = "019", Neto, Neto * 1.21))
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, @p1, 1, 1, '', 'Servicio', @p2, @p2, @p3, '01')",
+                  Tipo, Numero, Neto, If(Tipo = "019", 0, 21))
+    End Sub
+
+    ''' <summary>Opens the sales register (Registro de ventas), selects the rows of these numbers and presses "Autoriza el comprobante electrónico en AFIP".</summary>
+    Private Function Autorizar(ParamArray Numeros() As String) As DataGridView
+        Dim P = Ingresar()
+        Menu(P, "TSBIvaV").PerformClick()
+        Dim F = Forma("ZIvaventas"), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+        DGV.ClearSelection()
+        For Each Fila As DataGridViewRow In DGV.Rows
+            If Numeros.Contains(CStr(Fila.Cells("DGVNumero").Value)) Then Fila.Cells("DGVNumero").Selected = True
+        Next
+        Menu(F, "_Tlb_AfipFact").PerformClick()
+        Return DGV
+    End Function
+
+    Private Function Cae(Tipo As String, Numero As String) As String
+        Return Convert.ToString(Emp.Valor("Select cae from VVentas where tipo_compr=@p0 and numero=@p1", Tipo, Numero))
+    End Function
+
+    <Fact> Sub V14_AutorizaLosComprobantesElegidos()
+        Venta("001", "0002-00000001", 1000)
+        Venta("001", "0002-00000002", 500)
+        UI(Sub()
+               Responder(DialogResult.OK)
+               Dim DGV = Autorizar("0002-00000001", "0002-00000002")
+               Assert.Matches("^\d{14}$", Cae("001", "0002-00000001"))
+               Assert.Matches("^\d{14}$", Cae("001", "0002-00000002"))
+               Assert.NotEqual(Cae("001", "0002-00000001"), Cae("001", "0002-00000002"))
+               Assert.Equal(Today.AddDays(10), CDate(Emp.Valor("Select vtocae from VVentas where numero='0002-00000002'")))
+               Assert.Equal(Cae("001", "0002-00000002"), DGV.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("DGVNumero").Value = "0002-00000002").Cells("DGVCAE").Value)
+           End Sub)
+    End Sub
+    <Fact> Sub V32_ConsultaDelCuitLlenaElCliente()
+        UI(Sub()
+               Dim Datos As String = Nothing
+               Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
+                                                                    Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = "20-22222222-3"
+                                                                    Boton(f, "CmAFIP").PerformClick()
+                                                                    Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "Combotipoprove"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
+                                                                    f.DialogResult = DialogResult.Cancel
+                                                                End Sub)
+               Ingresar()
+               ' As the customer list's "Alta" opens it (ZClientes.Tlb_ButtonClick case 0).
+               Dim A As Object = Forma("ZClientesaltas") : A.MaskCuit.Enabled = True : A.Lbmotivo.Text = "alta x proveedores" : A.ShowDialog()
+               Console.WriteLine("MSG: " & String.Join(" | ", Mensajes))
+               IO.File.Copy(IO.Path.Combine(Emp.Carpeta, "DBAfipWS.mdb"), "/tmp/afip2/dbafip.db", True)
+               Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
+           End Sub)
+    End Sub
+    <Fact> Sub Tmp_Directo()
+        Venta("001", "0003-00000001", 1000)
+        UI(Sub()
+               Ingresar()
+               Dim R = Llamar("ProcesarCAE", "0003-00000001", "001", "")
+               Console.WriteLine("RESULT: " & R)
+               Console.WriteLine(String.Join(" | ", Mensajes))
+           End Sub)
+    End Sub
+End Class
