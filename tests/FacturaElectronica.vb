@@ -69,10 +69,16 @@ Public Class FacturaElectronica
                   Tipo, Numero, Neto, If(Tipo = "019", 0, 21))
     End Sub
 
+    ''' <summary>Logs in; the web-service buttons are for licensed copies (Liberado), so the test begins behind the licence check.</summary>
+    Private Function Entrar() As Form
+        Dim P = Ingresar()
+        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+        Return P
+    End Function
+
     ''' <summary>Opens the sales register (Registro de ventas), selects the rows of these numbers and presses "Autoriza el comprobante electrónico en AFIP".</summary>
     Private Function Autorizar(ParamArray Numeros() As String) As DataGridView
-        Dim P = Ingresar()
-        Menu(P, "TSBIvaV").PerformClick()
+        Menu(Entrar(), "TSBIvaV").PerformClick()
         Dim F = Forma("ZIvaventas"), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
         DGV.ClearSelection()
@@ -109,21 +115,74 @@ Public Class FacturaElectronica
                                                                     Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "Combotipoprove"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
                                                                     f.DialogResult = DialogResult.Cancel
                                                                 End Sub)
-               Ingresar()
+               Entrar()
                ' As the customer list's "Alta" opens it (ZClientes.Tlb_ButtonClick case 0).
                Dim A As Object = Forma("ZClientesaltas") : A.MaskCuit.Enabled = True : A.Lbmotivo.Text = "alta x proveedores" : A.ShowDialog()
-               Console.WriteLine("MSG: " & String.Join(" | ", Mensajes))
-               IO.File.Copy(IO.Path.Combine(Emp.Carpeta, "DBAfipWS.mdb"), "/tmp/afip2/dbafip.db", True)
                Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
            End Sub)
     End Sub
-    <Fact> Sub Tmp_Directo()
-        Venta("001", "0003-00000001", 1000)
+    <Fact> Sub V14_YaAutorizadoSeRecuperaDelServicio()
+        ' The answer was lost (no CAE kept): authorising it again finds it at the service instead of asking for a new one.
+        Venta("001", "0004-00000001", 300)
         UI(Sub()
-               Ingresar()
-               Dim R = Llamar("ProcesarCAE", "0003-00000001", "001", "")
-               Console.WriteLine("RESULT: " & R)
-               Console.WriteLine(String.Join(" | ", Mensajes))
+               Responder(DialogResult.OK)
+               Autorizar("0004-00000001")
+               Dim Primero = Cae("001", "0004-00000001")
+               Emp.Valor("Update VVentas set cae=null, vtocae=null where numero='0004-00000001'")
+               Responder(DialogResult.OK)
+               Autorizar("0004-00000001")
+               Assert.Contains("Autorizado previamente.", Mensajes.Last())
+               Assert.Equal(Primero, Cae("001", "0004-00000001"))
+           End Sub)
+    End Sub
+
+    <Fact> Sub V14_RechazosMuestranElMotivo()
+        Venta("001", "0003-00000001", 100, Today.AddDays(-30))   ' refused by the service: date out of range
+        Venta("001", "0003-00000005", 100)                       ' refused before sending: not the next number
+        UI(Sub()
+               Responder(DialogResult.OK)
+               Autorizar("0003-00000001", "0003-00000005")
+               Assert.Contains("no puede diferir en mas de 10 dias", Mensajes.Last())
+               Assert.Contains("Último autorizado=0, solicitado=5", Mensajes.Last())
+               Assert.Equal("", Cae("001", "0003-00000001") & Cae("001", "0003-00000005"))
+           End Sub)
+    End Sub
+
+    <Fact> Sub V14_FacturaDeExportacion()
+        Venta("019", "0001-00000001", 2000)
+        UI(Sub()
+               Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
+                                                                         Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
+                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica"
+                                                                         Campo(Of Button)(f, "Acepta").PerformClick()
+                                                                     End Sub)
+               Responder(DialogResult.OK)
+               Autorizar("0001-00000001")
+               Assert.Matches("^\d{14}$", Cae("019", "0001-00000001"))
+           End Sub)
+    End Sub
+
+    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
+        Return F.GetType().GetField(Nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(F)
+    End Function
+
+    <Fact> Sub V18_EmisionMasivaAutorizaAlEmitir()
+        Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values ('20-22222222-3', 'EMPRESA PRUEBA SA', '001', '0005', '01', '01', '01', 1000, 210, 0, 0, 0, 0, 1210, 1, 0, 0, 0, 1)")
+        Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('20-22222222-3', '001', 1, 1, 1, '', 'Abono -PERACT-', 1000, 1000, 21, '01')")
+        Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0005','001','','RECE','01',1)")
+        UI(Sub()
+               Dim P As Object = Entrar()
+               Responder(Function(f) f.Name = "ZVentasmasivasemision", Sub(f)
+                                                                            Ctl(Of RadioButton)(f, "RadioButton1").Checked = True
+                                                                            Boton(f, "Acepta").PerformClick()
+                                                                        End Sub)
+               Responder(DialogResult.OK)
+               P.Menumasiva.PerformClick()
+               Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").PerformClick()
+               Console.WriteLine("MSG: " & String.Join(" | ", Mensajes) & " rows=" & Ctl(Of DataGridView)(Forma("ZVentasmasivas"), "DGV").Rows.Count & " en=" & Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").Enabled)
+               Assert.Matches("^\d{14}$", Cae("001", "0005-00000001"))
+               Assert.Contains("CAE--> " & Cae("001", "0005-00000001"), Mensajes.Last())
            End Sub)
     End Sub
 End Class

@@ -11,7 +11,7 @@ CREATE TABLE VCobra (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT C
 CREATE TABLE VVende (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, usa INTEGER DEFAULT 1, "memo" MEMO COLLATE NOCASE);
 CREATE TABLE VGrupos (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, usa INTEGER DEFAULT 1);
 CREATE TABLE VLista (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, usa INTEGER DEFAULT 1, formula TEXT COLLATE NOCASE);
-CREATE TABLE FImpPag (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, tipo VARCHAR(1) COLLATE NOCASE, usa INTEGER DEFAULT 1, "memo" MEMO COLLATE NOCASE, "ME" INTEGER DEFAULT 0, ChDiferido INTEGER DEFAULT 0, CnWeb TEXT COLLATE NOCASE, Clave1 TEXT COLLATE NOCASE, Clave2 TEXT COLLATE NOCASE, Clave3 TEXT COLLATE NOCASE, TCME DOUBLE);
+CREATE TABLE FImpPag (codigo VARCHAR(2) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, tipo VARCHAR(1) COLLATE NOCASE, usa INTEGER DEFAULT 1, "memo" MEMO COLLATE NOCASE, "ME" INTEGER DEFAULT 0, ChDiferido INTEGER DEFAULT 0, CnWeb TEXT COLLATE NOCASE, Clave1 TEXT COLLATE NOCASE, Clave2 TEXT COLLATE NOCASE, Clave3 TEXT COLLATE NOCASE);
 CREATE TABLE VTipoCo (codigo VARCHAR(3) COLLATE NOCASE PRIMARY KEY, nombre TEXT COLLATE NOCASE, condicion INTEGER, tipo INTEGER);
 CREATE TABLE VTasIva (tasa DOUBLE UNIQUE, nombre TEXT COLLATE NOCASE, usa INTEGER DEFAULT 1);
 CREATE TABLE VMonedas (codigo INTEGER PRIMARY KEY, nombre TEXT COLLATE NOCASE, valor DOUBLE, usa INTEGER DEFAULT 1, "memo" MEMO COLLATE NOCASE);
@@ -105,7 +105,8 @@ INSERT INTO CGcias2 (desde, hasta, pagara, mas_tasa, hastaperiodo) VALUES (0,800
 INSERT INTO VLista (codigo, nombre, usa, formula) VALUES ('01','Lista general',1,'');
 INSERT INTO VGrupos (codigo, nombre, usa) VALUES ('01','General',1);
 INSERT INTO FSucurs (codigo, nombre, usa, "Depósito") VALUES ('01','Casa central',1,1);
-INSERT INTO FImpPag (codigo, nombre, tipo, usa, "ME", ChDiferido) VALUES ('01','Caja','0',1,0,0),('02','Banco','1',1,0,0),('03','Valores de terceros en cartera','6',1,0,0);
+-- FImpPag.tipo: '1' the main cash (code '10', which the journal leaves out of FIngegr), '0' other cash, '3' bank, '6' third-party values.
+INSERT INTO FImpPag (codigo, nombre, tipo, usa, "ME", ChDiferido) VALUES ('10','Caja','1',1,0,0),('20','Banco','3',1,0,0),('30','Valores de terceros en cartera','6',1,0,0);
 INSERT INTO CCuenta (codigo, nombre, usa) VALUES ('01','Mercaderías',1),('02','Gastos generales',1);
 INSERT INTO VCuenta (codigo, nombre, usa) VALUES ('01','Ventas',1);
 INSERT INTO VCobra (codigo, nombre, usa) VALUES ('01','Cobranza directa',1);

@@ -70,6 +70,7 @@ Module Wsfe
                 Dim det As XmlElement = Nodo(Nodo(Nodo(op, "FeCAEReq"), "FeDetReq"), "FECAEDetRequest")
                 Dim clave As String = "fe|" & cuit & "|" & Val(Hijo(cab, "PtoVta")) & "|" & Val(Hijo(cab, "CbteTipo"))
                 Dim codigo As Integer = 0, mensaje As String = errAuth
+                Dim fecha As DateTime, dias As Integer = If(Val(Hijo(det, "Concepto")) = 1, 5, 10)
                 If mensaje IsNot Nothing Then
                     codigo = 600 : mensaje = "ValidacionDeToken: " & mensaje
                 Else
@@ -78,6 +79,9 @@ Module Wsfe
                         codigo = 10000
                     ElseIf Val(Hijo(det, "CbteDesde")) <> Ultimo(clave) + 1 OrElse Val(Hijo(det, "CbteHasta")) <> Val(Hijo(det, "CbteDesde")) Then
                         codigo = 10016 : mensaje = "El numero o fecha del comprobante no se corresponde con el proximo a autorizar. Consultar metodo FECompUltimoAutorizado."
+                    ElseIf Not DateTime.TryParseExact(Hijo(det, "CbteFch"), "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, fecha) OrElse Math.Abs((fecha - Ahora().Date).TotalDays) > dias Then
+                        ' Goods (concepto 1) may be dated up to 5 days around the day of sending, services up to 10.
+                        codigo = 10016 : mensaje = "La fecha del comprobante (CbteFch) no puede diferir en mas de " & dias & " dias de la fecha de envio."
                     End If
                 End If
                 Dim aprobado As Comprobante = If(codigo = 0, Autorizar(clave, CLng(Val(Hijo(det, "CbteDesde"))), det, Hijo(det, "CbteFch")), Nothing)

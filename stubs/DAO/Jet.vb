@@ -202,6 +202,7 @@ Namespace DAO
         Friend Sub Ejecutar(ByVal conn As SqliteConnection, ByVal jetSql As String, ByVal params As Dictionary(Of String, Object), Optional ByVal ignorar As Boolean = False)
             Dim s = Traducir(jetSql, ignorar, False)
             If s.Nada Then Return
+            If s.Destino IsNot Nothing Then Conversiones(conn, s.Destino)
             If s.Externo IsNot Nothing Then Bruto(conn, "ATTACH DATABASE '" & RutaReal(s.Externo).Replace("'", "''") & "' AS ext", Nothing)
             Try
                 If s.Into IsNot Nothing Then
@@ -215,6 +216,15 @@ Namespace DAO
                             Dim n = r.Nombres(i).ToLowerInvariant()
                             Dim it = If(s.Items.Count = r.Nombres.Count, s.Items(i), s.Items.FirstOrDefault(Function(x) x.Count > 2 AndAlso x(x.Count - 2).N = "as" AndAlso x.Last.N = n))
                             If it IsNot Nothing Then t = Adivinar(it)
+                            If t.StartsWith("?") Then
+                                ' a column of a table of the FROM list: its declared type
+                                Dim col = t.Substring(Math.Max(1, t.LastIndexOf("."c) + 1))
+                                t = ""
+                                For Each tabla In s.Desde
+                                    Dim defs = Columnas(conn, tabla)
+                                    If defs.ContainsKey(col) Then t = defs(col) : Exit For
+                                Next
+                            End If
                         End If
                         If t = "" AndAlso r.Tipos(i) IsNot Nothing Then t = TipoSql(TipoDao(r.Tipos(i), Nothing), 0)
                         If TipoNet(t) Is GetType(String) AndAlso Not t.ToUpperInvariant().Contains("COLLATE") Then t &= " COLLATE NOCASE"
@@ -238,6 +248,29 @@ Namespace DAO
             Using cmd = Comando(conn, sql, params)
                 cmd.ExecuteNonQuery()
             End Using
+        End Sub
+
+        ''' Jet converts a value written into a date or number column to the column's type (text dates read in es-AR,
+        ''' '' and what can't be read become Null): this connection's triggers on the table do it after each INSERT and UPDATE.
+        Private Sub Conversiones(ByVal conn As SqliteConnection, ByVal tabla As String)
+            Using cmd = Comando(conn, "SELECT count(*) FROM sqlite_temp_master WHERE type='trigger' AND name='" & ("jet_c_" & tabla).Replace("'", "''") & "'", Nothing)
+                If CLng(cmd.ExecuteScalar()) > 0 Then Return
+            End Using
+            Dim conds As New List(Of String), sets As New List(Of String)
+            For Each c In Columnas(conn, tabla)
+                Dim t = TipoNet(c.Value), n = Cita(c.Key)
+                If t Is GetType(Date) Then
+                    conds.Add("(typeof(new." & n & ")='text' AND new." & n & " NOT GLOB '[0-9][0-9][0-9][0-9]-[0-9][0-9]-[0-9][0-9]*')")
+                    sets.Add(n & "=jet_asignar(" & n & ",'D')")
+                ElseIf t IsNot Nothing AndAlso t IsNot GetType(String) AndAlso t IsNot GetType(Boolean) Then
+                    conds.Add("typeof(new." & n & ")='text'")
+                    sets.Add(n & "=jet_asignar(" & n & ",'N')")
+                End If
+            Next
+            If sets.Count = 0 Then Return
+            Dim cuerpo = " ON main." & Cita(tabla) & " WHEN " & String.Join(" OR ", conds) & " BEGIN UPDATE " & Cita(tabla) & " SET " & String.Join(", ", sets) & " WHERE rowid=new.rowid; END"
+            Bruto(conn, "CREATE TEMP TRIGGER " & Cita("jet_c_" & tabla) & " AFTER INSERT" & cuerpo, Nothing)
+            Bruto(conn, "CREATE TEMP TRIGGER " & Cita("jet_u_" & tabla) & " AFTER UPDATE" & cuerpo, Nothing)
         End Sub
 
         Friend Function EsNombreDeTabla(ByVal origen As String) As Boolean
@@ -421,12 +454,14 @@ Namespace DAO
             Public InsertarEn As String
             Public Externo As String
             Public Tabla As String
+            Public Destino As String ' lower-case name of the table an INSERT or UPDATE writes
             Public Items As List(Of List(Of Tok))
+            Public Desde As New List(Of String)
             Public Nada As Boolean
         End Class
 
         Private ReadOnly Claves As New HashSet(Of String)(Split("select from where and or not as on by group order having in between like is case when then else end into values set join left right inner outer union all distinct limit asc desc update delete insert table create drop top exists alter column parameters"))
-        Private ReadOnly Funciones As New HashSet(Of String)(Split("left right mid len trim instr val cstr cdbl str format year month date now datevalue cdate datediff round abs sgn"))
+        Private ReadOnly Funciones As New HashSet(Of String)(Split("left right mid len trim instr val cstr cdbl str format year month day date now datevalue cdate datediff round abs sgn"))
 
         Private Function Tokens(ByVal sql As String) As List(Of Tok)
             Dim l As New List(Of Tok)
@@ -592,6 +627,7 @@ Namespace DAO
                 t(2).T = "ext." & t(2).T
                 t.RemoveRange(3, 2)
             End If
+            If (k0 = "insert" AndAlso s.Externo Is Nothing AndAlso t.Count > 2 AndAlso t(2).K = "i"c) OrElse (k0 = "update" AndAlso t.Count > 1 AndAlso t(1).K = "i"c) Then s.Destino = t(If(k0 = "insert", 2, 1)).N
             ExpandirAlias(t)
             NombrarExpresiones(t)
             If k0 = "insert" AndAlso t.Count > 3 AndAlso t(3).N = "select" Then
@@ -609,6 +645,14 @@ Namespace DAO
                         s.Into = t(i + 1).T
                         s.Items = Items(t, 0, i)
                         t.RemoveRange(i, 2)
+                        ' the tables of the FROM list, where a column an item names is looked up
+                        Dim p = 0
+                        For j = i To t.Count - 1
+                            If t(j).K = "("c Then p += 1
+                            If t(j).K = ")"c Then p -= 1
+                            If p = 0 AndAlso {"where", "group", "order", "having", "union", "limit"}.Contains(t(j).N) Then Exit For
+                            If p = 0 AndAlso t(j).K = "i"c AndAlso j > 0 AndAlso ({"from", "join"}.Contains(t(j - 1).N) OrElse t(j - 1).K = ","c) Then s.Desde.Add(t(j).N)
+                        Next
                         Exit For
                     End If
                     If prof = 0 AndAlso t(i).N = "from" Then Exit For
@@ -809,9 +853,10 @@ Namespace DAO
             If x.K = "s"c Then Return "VARCHAR(255) COLLATE NOCASE"
             If x.K = "d"c Then Return "DATETIME"
             If x.K = "n"c Then Return If(x.T.Contains("."), "DOUBLE", "INTEGER")
+            If x.K = "i"c AndAlso e.Count = 1 AndAlso Not {"null", "true", "false"}.Contains(x.N) Then Return "?" & x.N
             Select Case x.T.ToLowerInvariant()
                 Case "jet_cdbl", "jet_val", "jet_round", "sum", "avg", "jet_abs" : Return "DOUBLE"
-                Case "count", "jet_year", "jet_month", "jet_len", "jet_instr", "jet_sgn", "jet_datediff" : Return "INTEGER"
+                Case "count", "jet_year", "jet_month", "jet_day", "jet_len", "jet_instr", "jet_sgn", "jet_datediff" : Return "INTEGER"
                 Case "jet_left", "jet_right", "jet_mid", "jet_trim", "jet_cstr", "jet_str", "jet_format" : Return "VARCHAR(255) COLLATE NOCASE"
                 Case "jet_date", "jet_now", "jet_datevalue", "jet_cdate" : Return "DATETIME"
                 Case "iif"
@@ -842,6 +887,41 @@ Namespace DAO
         Private Function Numero(ByVal d As Double) As Object
             If d = Math.Floor(d) AndAlso Math.Abs(d) < 9.0E+15 Then Return CLng(d)
             Return d
+        End Function
+
+        ''' A date format of Jet (VB) as .NET reads it: m is the month unless it follows h or comes before s, n the minutes, h the 24-hour clock.
+        Private Function FormatoFecha(ByVal f As String) As String
+            If Regex.IsMatch(f, "^\s*(general date|long date|medium date|short date|long time|medium time|short time|general number|currency|fixed|standard|percent|scientific|yes/no|true/false|on/off)?\s*$", RegexOptions.IgnoreCase) Then Return f
+            Dim sb As New StringBuilder, hora = False, i = 0
+            Dim ampm = Regex.IsMatch(f, "am/pm|a/p", RegexOptions.IgnoreCase)
+            While i < f.Length
+                Dim c = f(i)
+                If c = """"c OrElse c = "'"c Then
+                    Dim j = f.IndexOf(c, i + 1)
+                    If j < 0 Then j = f.Length - 1
+                    sb.Append(f, i, j - i + 1) : i = j + 1 : Continue While
+                End If
+                If c = "\"c AndAlso i + 1 < f.Length Then sb.Append(f, i, 2) : i += 2 : Continue While
+                Dim m = Regex.Match(f.Substring(i), "^(am/pm|a/p)", RegexOptions.IgnoreCase)
+                If m.Success Then sb.Append(If(m.Length = 5, "tt", "t")) : i += m.Length : Continue While
+                Dim l = Char.ToLowerInvariant(c)
+                If "ydmhns".IndexOf(l) < 0 Then sb.Append(c) : i += 1 : Continue While
+                Dim n = 1
+                While i + n < f.Length AndAlso Char.ToLowerInvariant(f(i + n)) = l
+                    n += 1
+                End While
+                Select Case l
+                    Case "m"c
+                        Dim minutos = hora OrElse Regex.IsMatch(f.Substring(i + n), "^[^a-zA-Z]*[sS]")
+                        sb.Append(New String(If(minutos, "m"c, "M"c), If(minutos, Math.Min(n, 2), n)))
+                    Case "h"c : sb.Append(New String(If(ampm, "h"c, "H"c), Math.Min(n, 2)))
+                    Case "n"c : sb.Append(New String("m"c, Math.Min(n, 2)))
+                    Case Else : sb.Append(New String(l, n))
+                End Select
+                hora = l = "h"c
+                i += n
+            End While
+            Return sb.ToString()
         End Function
 
         Friend Function Llamar(ByVal nombre As String, ByVal a As Object()) As Object
@@ -891,6 +971,7 @@ Namespace DAO
                 Case "format"
                     Dim fmt = If(a.Length > 1 AndAlso a(1) IsNot DBNull.Value, CStr(a(1)), "")
                     Dim o As Object = If(EsFecha(v), CObj(ADate(v)), If(TypeOf v Is String, v, Num(v)))
+                    If TypeOf o Is Date Then fmt = FormatoFecha(fmt)
                     Dim previa = Threading.Thread.CurrentThread.CurrentCulture
                     Threading.Thread.CurrentThread.CurrentCulture = EsAR
                     Try
@@ -900,6 +981,14 @@ Namespace DAO
                     End Try
                 Case "year" : Return CLng(ADate(v).Year)
                 Case "month" : Return CLng(ADate(v).Month)
+                Case "day" : Return CLng(ADate(v).Day)
+                Case "asignar"
+                    If Not TypeOf v Is String Then Return v
+                    Dim d As Double
+                    If CStr(a(1)) = "N" Then Return If(Double.TryParse(CStr(v), NumberStyles.Any, EsAR, d), Numero(d), CObj(DBNull.Value))
+                    If EsFecha(v) Then Return v
+                    Dim f As Date
+                    Return If(Date.TryParse(CStr(v).Trim(), EsAR, DateTimeStyles.None, f), CObj(Fecha(f)), DBNull.Value)
                 Case "datevalue" : Return Fecha(ADate(v).Date)
                 Case "cdate" : Return Fecha(ADate(v))
                 Case "round" : Return Numero(Math.Round(Num(v), If(a.Length > 1, CInt(Num(a(1))), 0), MidpointRounding.ToEven))
@@ -930,6 +1019,8 @@ Namespace DAO
     <SqliteFunction(Name:="jet_format", Arguments:=-1, FuncType:=FunctionType.Scalar)> Friend Class jet_format : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_year", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_year : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_month", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_month : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_day", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_day : Inherits FuncionJet : End Class
+    <SqliteFunction(Name:="jet_asignar", Arguments:=2, FuncType:=FunctionType.Scalar)> Friend Class jet_asignar : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_date", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class jet_date : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_now", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class jet_now : Inherits FuncionJet : End Class
     <SqliteFunction(Name:="jet_datevalue", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class jet_datevalue : Inherits FuncionJet : End Class

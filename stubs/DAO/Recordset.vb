@@ -13,6 +13,7 @@ Namespace DAO
         Private ReadOnly _tabla As Boolean
         Private _pos As Integer
         Private _vistos As Integer
+        Private _agregadas As Integer ' rows added by AddNew: a dynaset counts them as well
         Private _modo As Integer ' 0 none, 1 Edit, 2 AddNew
         Private _buffer As Object()
 
@@ -62,9 +63,9 @@ Namespace DAO
 
         Public ReadOnly Property RecordCount As Integer
             Get
-                Dim n = If(_tabla, _res.Filas.Count, _vistos)
-                For i = 0 To n - 1
-                    If _borrado(i) Then n -= 1
+                Dim n = If(_tabla, _res.Filas.Count, Math.Min(_vistos, _res.Filas.Count - _agregadas) + _agregadas)
+                For i = 0 To _res.Filas.Count - 1
+                    If _borrado(i) AndAlso (_tabla OrElse i < _vistos OrElse i >= _res.Filas.Count - _agregadas) Then n -= 1
                 Next
                 Return n
             End Get
@@ -180,6 +181,7 @@ Namespace DAO
                 _res.Filas.Add(Jet.Fila(_conn, _res, id, _buffer))
                 _res.RowIds.Add(id)
                 _borrado.Add(False)
+                _agregadas += 1
                 If alFinal Then _pos = _res.Filas.Count
             End If
             _modo = 0
