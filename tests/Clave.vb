@@ -30,3 +30,43 @@ Public Class Clave
            End Sub)
     End Sub
 End Class
+
+' I-01 with several users (rango above 15): the password picks the user among ZUsuarios; a second user is written the
+' way the users' screen writes one (Datosempresa.3.vb: Encriptacion of each field, rango = count of permission rows).
+Public Class ClaveVariosUsuarios
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Update FEmpres set nombre='Mi empresa'")
+        Emp.Vincular("001-Mi empresa")
+        UI(Sub()
+               Emp.Valor("Insert into ZUsuarios (Usuario, Contraseña) values (@p0, @p1)", C("Pedro"), C("clave2"))
+               Emp.Valor("Insert into ZPermisos (PUsuario, PModulo, PTipo, PObsNombre, PObsDetalle) values (@p0, @p1, @p2, @p3, @p3)", C("Pedro"), C("VentasVenta"), C("C", "roVentasVenta"), C(""))
+               Emp.Valor("Update FEmpres set rango=@p0", C(CStr(Emp.Valor("Select count(*) from ZUsuarios, ZPermisos where PUsuario=Usuario"))))
+           End Sub)
+    End Sub
+
+    Private Shared Function C(Texto As String, Optional Clave As String = "SISTEMAS INFORMACION") As Object
+        Return Llamar("Encriptacion", Texto, Clave)
+    End Function
+
+    <Fact> Sub I01_LaClaveEligeAlUsuario()
+        UI(Sub()
+               Responder(Function(f) f.Name = "Introducción",
+                         Sub(f)
+                             Ctl(Of TextBox)(f, "TextRango").Text = "mala"
+                             Boton(f, "cmdOK").PerformClick()
+                             Ctl(Of TextBox)(f, "TextRango").Text = "clave2"
+                             Boton(f, "cmdOK").PerformClick()
+                         End Sub)
+               Dim P = Ingresar()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Clave de acceso incorrecta."))
+               Assert.EndsWith("Usuario: Pedro", Ctl(Of StatusStrip)(P, "StatusBar1_AE").Items(1).Text)
+               Dim Permisos = CType(Glob("SeguridadR"), String(,)) ' the chosen user's permission, decoded with its own key
+               Assert.Equal({"Pedro", "C"}, {Permisos(0, 0), Permisos(0, 1)})
+               Assert.Equal("VentasVenta", CType(Glob("SeguridadT"), String())(0))
+           End Sub)
+    End Sub
+End Class

@@ -44,8 +44,8 @@ Public Class FacturaElectronica
         Emp.Vincular("001-Su empresa ")
         Emp.Valor("Update FEmpres set cuit='20-33333333-4', RECE=1, WSConsultaPadron=1")
         Emp.Valor("Update VPVtas set detalle='RECE' where codigo='0001'")
-        Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0001','019','','RECE','01',1), ('0002','001','','RECE','01',1), ('0003','001','','RECE','01',1)")
-        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, domicilio, ciudad) values ('20-22222222-3','EMPRESA PRUEBA SA','RI','01','AV SIEMPRE VIVA 742','ROSARIO')")
+        Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0001','019','','RECE','01',1), ('0002','001','','RECE','01',1), ('0003','001','','RECE','01',1), ('0004','001','','RECE','01',1)")
+        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values ('20-22222222-3','EMPRESA PRUEBA SA','RI','01','01',0,0,'AV SIEMPRE VIVA 742','ROSARIO','','','','')")
         Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key")
         If Not IO.File.Exists(Clave) Then
             Openssl("genrsa -traditional -out """ & Clave & """ 2048")
@@ -121,6 +121,51 @@ Public Class FacturaElectronica
                Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
            End Sub)
     End Sub
+    <Fact(Skip:="Blocked by sales: typing a detail line recurses without end (ZVentascarga.2.vb:350-360 CellValidating -> CellValidated -> EndEdit), a stack overflow that ends the run")>
+    Sub V07_RegistraYSolicitaCAE()
+        UI(Sub()
+               Dim P As Object = Entrar()
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), Cuit = Campo(Of MaskedTextBox)(F, "MaskCuit")
+                                                                  Cuit.Text = "20-22222222-3" : CType(F, Object).MaskCuit_Validating(Cuit, New ComponentModel.CancelEventArgs())
+                                                                  For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
+                                                                      Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
+                                                                  Next
+                                                                  Campo(Of Button)(F, "CmIr").PerformClick()
+                                                                  For Each C In {"DGVCodigo=9999999999", "DGVCantidad=1", "DGVDetalle=Servicio", "DGVUnitario=1000"}
+                                                                      DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : DGV.BeginEdit(True) : DGV.CurrentCell.Value = C.Split("="c)(1) : DGV.EndEdit()
+                                                                  Next
+                                                                  DGV.CurrentCell = DGV("DGVDetalle", 0)
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
+                                                                  Campo(Of Button)(F, "RegistraE").PerformClick()
+                                                              End Sub)
+               Responder(DialogResult.OK)   ' the customer's registration record, shown when its due date is not kept
+               Responder(DialogResult.OK)   ' the result of the request
+               Menu(P, "TSBVentasCarga").PerformClick()
+               Assert.Matches("^\d{14}$", Cae("001", "0001-00000001"))
+               Assert.Contains("CAE--> " & Cae("001", "0001-00000001"), Mensajes.Last())
+           End Sub)
+    End Sub
+
+    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
+        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
+    End Sub
+
+    <Fact> Sub V32_CuitDesconocidoMuestraElMotivo()
+        UI(Sub()
+               Entrar()
+               Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
+                                                                    Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = "20-11111111-2"
+                                                                    Boton(f, "CmAFIP").PerformClick()
+                                                                    f.DialogResult = DialogResult.Cancel
+                                                                End Sub)
+               Responder(DialogResult.OK)
+               Dim A As Object = Forma("ZClientesaltas") : A.MaskCuit.Enabled = True : A.Lbmotivo.Text = "alta x proveedores" : A.ShowDialog()
+               Assert.Contains("No existe persona con ese Id", Mensajes.Last())
+           End Sub)
+    End Sub
+
     <Fact> Sub V14_YaAutorizadoSeRecuperaDelServicio()
         ' The answer was lost (no CAE kept): authorising it again finds it at the service instead of asking for a new one.
         Venta("001", "0004-00000001", 300)
@@ -153,7 +198,7 @@ Public Class FacturaElectronica
         UI(Sub()
                Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
                                                                          Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
-                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica"
+                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica" : Campo(Of ComboBox)(f, "CbMedida").SelectedIndex = 2
                                                                          Campo(Of Button)(f, "Acepta").PerformClick()
                                                                      End Sub)
                Responder(DialogResult.OK)
@@ -162,8 +207,11 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
+    ''' <summary>A control of a form by its field name (some forms' controls have no Name).</summary>
     Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
-        Return F.GetType().GetField(Nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(F)
+        Const Todo = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim P = F.GetType().GetProperty(Nombre, Todo)
+        Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
     End Function
 
     <Fact> Sub V18_EmisionMasivaAutorizaAlEmitir()
@@ -180,7 +228,6 @@ Public Class FacturaElectronica
                Responder(DialogResult.OK)
                P.Menumasiva.PerformClick()
                Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").PerformClick()
-               Console.WriteLine("MSG: " & String.Join(" | ", Mensajes) & " rows=" & Ctl(Of DataGridView)(Forma("ZVentasmasivas"), "DGV").Rows.Count & " en=" & Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").Enabled)
                Assert.Matches("^\d{14}$", Cae("001", "0005-00000001"))
                Assert.Contains("CAE--> " & Cae("001", "0005-00000001"), Mensajes.Last())
            End Sub)

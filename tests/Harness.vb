@@ -1,22 +1,29 @@
-' Test harness: runs the program's own start-up and forms on one UI thread, on a fresh company folder.
+' Test harness: the program's own start-up and forms, run on one UI thread (es-AR) on a fresh company folder.
 '
-'  Public Class MisTests : Implements IClassFixture(Of Empresa)          ' one fresh company folder per class
-'      Sub New(e As Empresa) : Emp = e : End Sub
+'  Public Class MisTests : Implements IClassFixture(Of Empresa)          ' a fresh company folder per class:
+'      Private ReadOnly Emp As Empresa                                   ' *.mdb made by sqlite3 from the SQL files,
+'      Sub New(e As Empresa) : Emp = e : End Sub                          ' linked in the registry as "001-Su empresa "
 '      <Fact> Sub Algo()
-'          UI(Sub()                                                         ' all form work inside UI(...)
-'                 Dim P = Ingresar()                                        ' Principal shown and logged in (admin)
-'                 Responder(Function(f) f.Name = "MiForm", Sub(f) Boton(f, "Aceptar").PerformClick())
-'                 Menu(P, "MiMenu").PerformClick()                          ' opens the form as the program does
-'                 Assert.Contains("texto", Mensajes(0))                     ' texts of the dialogs answered
-'                 Assert.Equal(1L, Emp.Valor("Select count(*) from Tabla")) ' reads the company's database
+'          UI(Sub()                                                        ' every form step inside UI(...)
+'                 Dim P = Ingresar()                                       ' Principal shown, Introducción passed (admin),
+'                 Responder(Function(f) f.Name = "MiForm",                 '   ArrancaSistema run: logged in
+'                           Sub(f) Boton(f, "Aceptar").PerformClick())     ' queued BEFORE the step that opens the modal
+'                 Responder(DialogResult.Yes)                              ' the next MsgBox/MessageBox answered Yes
+'                 Menu(P, "MiMenu").PerformClick()                         ' menu item / toolbar button, as the user does
+'                 Assert.Contains(Mensajes, Function(m) m.EndsWith(": texto"))  ' "title: text" of each modal seen
+'                 Assert.Equal(1L, Emp.Valor("Select count(*) from T where a=@p0", "x"))  ' the db, read with SQLite
 '             End Sub)
 '      End Sub
 '  End Class
 '
-'  Forma("Nombre") is the program's default instance (My.Forms); Ctl(Of T)(form, "Nombre") finds a control,
-'  Boton(form, "Nombre") a button; Glob/Llamar reach the module Declaraciones. A modal form (MsgBox too) is
-'  answered by the first Responder whose condition fits it, else closed with Cancel; Mensajes keeps every
-'  modal's title and text in order. Avoid the program's `End` paths (they end the test run).
+'  A modal form (ShowDialog, MsgBox, file dialog) gets the first queued Responder whose condition fits it, run from
+'  the message loop; one with none is closed with Cancel, and one still open after 60 s is disposed and fails the test.
+'  A form shown modeless (MuestraForm) is reached with Forma("Nombre"), the program's default instance (My.Forms).
+'  Ctl(Of T)(form, "Nombre") finds a control, Boton a button, Columna(grid, "Col") a column's shown values;
+'  Glob("Nombre") reads and Llamar("Función", args) calls the module Declaraciones (ConectarBD, Encriptacion...).
+'  Emp.Vincular("nnn-Nombre") relinks the company; a name other than "001-Su empresa " keeps Introducción open.
+'  tests/run runs the runner from beside Gestión.exe, with its date, in a HOME of its own (Mono's registry).
+'  The program's `End` (users' table adulterated, a wrong password outside Ingresar, no company left) ends the run.
 Imports System.Reflection
 Imports System.Threading
 Imports Mono.Data.Sqlite
@@ -101,11 +108,11 @@ Public Module Harness
         Dim Fallo As Exception = Nothing, Listo As New ManualResetEventSlim()
         Trabajos.Add(Sub()
                          Mensajes.Clear() : Respuestas.Clear() : Vistos.Clear() : Fallos.Clear() : Plazo = Now.AddSeconds(60) : Reloj.Start()
-                         Try
-                             Accion()
-                             If Fallos.Count > 0 Then Throw Fallos(0)
-                         Catch ex As Exception : Fallo = ex
-                         Finally : Reloj.Stop() : Listo.Set() : End Try
+                         Try : Accion() : Catch ex As Exception : Fallo = ex : End Try
+                         If Fallos.Count > 0 Then Fallo = Fallos(0) ' a failed dialog answer comes first: it is the cause
+                         Reloj.Stop()
+                         For Each F In Vistos.Where(Function(x) Not x.IsDisposed) : F.Dispose() : Next ' Mono crashes finalizing a form left undisposed
+                         Listo.Set()
                      End Sub)
         If Not Listo.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end (a dialog left open?)")
         If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
@@ -171,6 +178,11 @@ Public Module Harness
         Dim C = Padre.Controls.Find(Nombre, True)
         If C.Length = 0 Then Throw New ArgumentException("No control " & Nombre & " in " & Padre.Name)
         Return TryCast(C(0), T)
+    End Function
+
+    ''' <summary>The formatted values of one column of a grid, row by row.</summary>
+    Public Function Columna(Grilla As DataGridView, Nombre As String) As String()
+        Return Enumerable.Range(0, Grilla.RowCount).Select(Function(i) CStr(Grilla(Nombre, i).FormattedValue)).ToArray()
     End Function
 
     Public Function Boton(Padre As Control, Nombre As String) As Button

@@ -18,8 +18,62 @@ Public Class Vinculos
 
     Private Shared Function Vinculos() As String()
         Dim T = GetAllSettings("EC Gestión", "Settings")
-        Return Enumerable.Range(0, T.GetLength(0)).Select(Function(i) T(i, 0) & "=" & T(i, 1)).OrderBy(Function(x) x).ToArray()
+        Return Enumerable.Range(0, T.GetLength(0)).Where(Function(i) Not {"Letra", "Fondo", "Opacidad"}.Contains(T(i, 0))).Select(Function(i) T(i, 0) & "=" & T(i, 1)).OrderBy(Function(x) x).ToArray()
     End Function
+
+    ''' <summary>Answers CmAdd's OpenFileDialog (Mono's own dialog form) with this file.</summary>
+    Private Shared Sub Elegir(Archivo As String)
+        Responder(Function(f) f.Text = "Seleccione la base 'Externa.mdb':",
+                  Sub(f)
+                      f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = Archivo
+                      f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>CmAdd refuses a file not named Externa.mdb and a company already in the list; neither is linked.</summary>
+    <Fact> Sub I02_RechazaOtroArchivoYEmpresaYaVinculada()
+        Dim Filas As String() = Nothing
+        UI(Sub()
+               Responder(Function(f) f.Name = "Introducción",
+                         Sub(f)
+                             Boton(f, "CmAdd").PerformClick()
+                             Boton(f, "CmAdd").PerformClick()
+                             Filas = Columna(Ctl(Of DataGridView)(f, "DGV"), "DGVRuta")
+                             Boton(f, "cmdOK").PerformClick()
+                         End Sub)
+               Elegir(IO.Path.Combine(Otra.Carpeta, "Herramientas.mdb"))
+               Responder(DialogResult.OK)
+               Elegir(Emp.Externa)
+               Responder(DialogResult.OK)
+               Ingresar()
+               Assert.Equal({Emp.Externa}, Filas)
+               Assert.Equal({"001-Mi empresa=" & Emp.Externa}, Vinculos())
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Debe seleccionar una base de datos denominada 'Externa.mdb'."))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": La base de datos seleccionada ya se encuentra activa."))
+           End Sub)
+    End Sub
+
+    ''' <summary>I-01 error path: a linked company whose folder lost its database is refused, the chooser stays.</summary>
+    <Fact> Sub I01_EmpresaSinArchivosNoIngresa()
+        Dim Perdida = IO.Path.Combine(Otra.Carpeta, "Perdida", "Externa.mdb")
+        Dim Titulo As String = Nothing
+        UI(Sub()
+               SaveSetting("EC Gestión", "Settings", "002-Perdida", Perdida)
+               Responder(Function(f) f.Name = "Introducción",
+                         Sub(f)
+                             Dim G = Ctl(Of DataGridView)(f, "DGV")
+                             G.CurrentCell = G("DGVNombre", Array.IndexOf(Columna(G, "DGVNombre"), "002-Perdida"))
+                             Boton(f, "cmdOK").PerformClick()
+                             Titulo = Forma("Principal").Text
+                             G.CurrentCell = G("DGVNombre", Array.IndexOf(Columna(G, "DGVNombre"), "001-Mi empresa"))
+                             Boton(f, "cmdOK").PerformClick()
+                         End Sub)
+               Dim P = Ingresar()
+               Assert.Equal("EC-Gestión", Titulo)
+               Assert.Contains(Mensajes, Function(m) m.Contains(": La empresa 002-Perdida no contiene los archivos necesarios"))
+               Assert.Equal("EC-Gestión - 001- Mi empresa", P.Text)
+           End Sub)
+    End Sub
 
     <Fact> Sub I02_AgregaVinculo()
         Dim Filas As String() = Nothing
@@ -27,14 +81,11 @@ Public Class Vinculos
                Responder(Function(f) f.Name = "Introducción",
                          Sub(f)
                              Boton(f, "CmAdd").PerformClick()
-                             Filas = Ctl(Of DataGridView)(f, "DGV").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("DGVNombre").Value & "=" & r.Cells("DGVRuta").Value).ToArray()
+                             Dim G = Ctl(Of DataGridView)(f, "DGV")
+                             Filas = Columna(G, "DGVNombre").Zip(Columna(G, "DGVRuta"), Function(n, r) n & "=" & r).ToArray()
                              Boton(f, "cmdOK").PerformClick()
                          End Sub)
-               Responder(Function(f) f.Text = "Seleccione la base 'Externa.mdb':",
-                         Sub(f)
-                             f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = Otra.Externa
-                             f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                         End Sub)
+               Elegir(Otra.Externa)
                Dim P = Ingresar()
                Assert.Equal({"001-Mi empresa=" & Emp.Externa, "002-Otra=" & Otra.Externa}, Filas)
                Assert.Equal({"001-Mi empresa=" & Emp.Externa, "002-Otra=" & Otra.Externa}, Vinculos())
@@ -48,10 +99,10 @@ Public Class Vinculos
                Responder(Function(f) f.Name = "Introducción",
                          Sub(f)
                              Dim G = Ctl(Of DataGridView)(f, "DGV")
-                             G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("DGVNombre").Value = "002-Otra").Cells("DGVNombre")
+                             G.CurrentCell = G("DGVNombre", Array.IndexOf(Columna(G, "DGVNombre"), "002-Otra"))
                              Responder(DialogResult.Yes)
                              Boton(f, "CmDel").PerformClick()
-                             Assert.Equal({"001-Mi empresa"}, G.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("DGVNombre").Value)))
+                             Assert.Equal({"001-Mi empresa"}, Columna(G, "DGVNombre"))
                              Boton(f, "cmdOK").PerformClick()
                          End Sub)
                Dim P = Ingresar()

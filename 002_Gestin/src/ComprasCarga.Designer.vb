@@ -37,9 +37,11 @@ Partial Class ComprasCarga
         Me.Label23 = New Label : Me.Label24 = New Label : Me.Label25 = New Label : Me.Label26 = New Label : Me.Label27 = New Label : Me.Label28 = New Label : Me.Label29 = New Label
         Me.Label30 = New Label : Me.Label31 = New Label : Me.Label32 = New Label : Me.Label33 = New Label : Me.Label34 = New Label : Me.Label35 = New Label
         For Each Mk As MaskedTextBox In New MaskedTextBox() {MaskFecha, MaskCuit, MaskNumero, MaskCAI, MaskVtoCAI, MaskVto, MaskCuotas, MaskGracia, MaskLapso, MaskDifiere, Maskañodesp, MaskDespacho, MaskFinDespacho, MaskFechaDespacho}
-            Mk.PromptChar = " "c
+            Mk.PromptChar = " "c : Mk.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
         Next
         Me.MaskFecha.Name = "MaskFecha" : Me.MaskCuit.Name = "MaskCuit" : Me.MaskNumero.Name = "MaskNumero"
+        ' Mono drops the text format whenever the code changes the number's mask: it is set again on the change.
+        AddHandler MaskNumero.TextChanged, Sub() If MaskNumero.TextMaskFormat <> MaskFormat.IncludePromptAndLiterals Then MaskNumero.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
         Me.TextNeto_0.Text = "0.00" : Me.TextNeto_1.Text = "0.00" : Me.TextNeto_2.Text = "0.00" : Me.TextNeto_3.Text = "0.00" : Me.TextNeto_4.Text = "0.00" : Me.TextNeto_5.Text = "0.00"
         Me.TxNeto.Text = "0.00" : Me.TxTotal.Text = "0.00" : Me.TxCambio.Text = "1" : Me.TxLitros.Text = "0.00" : Me.CmStock.Tag = "0" : Me.CmStock.Visible = False
         Me.TxNeto.ReadOnly = True : Me.TxTotal.ReadOnly = True : Me.TextBarras.TabStop = False : Me.Text1.Multiline = True : Me.Text1.Size = New Size(600, 200) : Me.Text1.Location = New Point(8, 8)

@@ -156,9 +156,15 @@ Partial Module Declaraciones
         If IsDate(VtoCI) AndAlso CDate(VtoCI) >= Today Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim AFIPWS As New AFIPWSClient.AFIPWSClient.Servicio
-        Dim Persona As AFIPWSClient.WsConstancia.personaReturn = AFIPWS.ObtenerConstancia(MiRutaS & "\ECProducción.crt", MiRutaS & "\ECPrivada.key", Val(Replace(Cuit, "-", "")), Val(Replace(IdPersona, "-", "")), MiRutaS)
+        Dim Persona As New AFIPWSClient.WsConstancia.personaReturn, Motivo As String = ""
+        Try
+            Persona = AFIPWS.ObtenerConstancia(MiRutaS & "\ECProducción.crt", MiRutaS & "\ECPrivada.key", Val(Replace(Cuit, "-", "")), Val(Replace(IdPersona, "-", "")), MiRutaS)
+        Catch ex As Exception
+            ' A refusal of the service (unknown CUIT, ticket) comes as a fault: its text is shown.
+            Motivo = vbCrLf & vbCrLf & ex.Message
+        End Try
         If IsNothing(Persona.datosGenerales) Then
-            MsgBox("No se pudo obtener la constancia de inscripción del CUIT " & IdPersona & ".", MsgBoxStyle.Exclamation)
+            MsgBox("No se pudo obtener la constancia de inscripción del CUIT " & IdPersona & "." & Motivo, MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' One line per tax and per activity, as WSCategoríaIVA and WSCategoríaRetenciones read them.

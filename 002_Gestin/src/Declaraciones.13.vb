@@ -262,6 +262,7 @@ Partial Module Declaraciones
                     tOpcionales(1).Id = 27
                     tOpcionales(1).Valor = IIf(FEModoTransf = "Agente de depósito colectivo", "ADC", "SCA")
                 ElseIf Not IsNothing(FEAnulaFCE) Then
+                    ReDim Preserve tOpcionales(0)
                     tOpcionales(0) = New AFIPWSClient.Wsfev1.Opcional
                     tOpcionales(0).Id = 22
                     tOpcionales(0).Valor = FEAnulaFCE

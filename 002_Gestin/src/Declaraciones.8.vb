@@ -194,13 +194,20 @@ Partial Module Declaraciones
         Dim da As New OleDbDataAdapter(Sql, Con)
 
         da.Fill(DS, "table1")
+        ' Mono matches DataPropertyName to the query's field case-sensitively (sorting fails otherwise).
+        For Each Col As DataGridViewColumn In DGV.Columns
+            If Col.DataPropertyName <> "" AndAlso DS.Tables("table1").Columns.Contains(Col.DataPropertyName) Then DS.Tables("table1").Columns(Col.DataPropertyName).ColumnName = Col.DataPropertyName
+        Next
         If DGV.ColumnCount > 0 Then
             DGV.AutoGenerateColumns = False
         Else
             DGV.AutoGenerateColumns = True
         End If
+        ' Under Mono a rebound grid with a new row keeps a stray row, or loses the new row, unless it is off meanwhile.
+        DGV.CancelEdit() : Dim Nueva As Boolean = DGV.AllowUserToAddRows : DGV.AllowUserToAddRows = False
         DGV.DataSource = DS
         DGV.DataMember = "table1"
+        DGV.AllowUserToAddRows = Nueva
         ' Leaves the grid with no current cell.
         If BorraSelección Then DGV.CurrentCell = Nothing
         da.Dispose()

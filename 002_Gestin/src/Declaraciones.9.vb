@@ -217,7 +217,7 @@ Partial Module Declaraciones
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         ' The index must be below m_streams.Count here. HasMorePages keeps it in range, provided
         ' Print starts with the index at 0.
-        Dim pageImage As New Metafile(m_streams(m_currentPageIndex))
+        Dim pageImage As Image = New Bitmap(New Metafile(m_streams(m_currentPageIndex)))
 
         ' Adjust rectangular area with printer margins.
         Dim adjustedRect As New Rectangle(ev.PageBounds.Left - CInt(ev.PageSettings.HardMarginX), ev.PageBounds.Top - CInt(ev.PageSettings.HardMarginY), ev.PageBounds.Width, ev.PageBounds.Height)

@@ -50,6 +50,9 @@
         SSTab1.SetBounds(0, 0, 780, 500)
         Me.Controls.Add(SSTab1) : Ubica(Me, 510, Command1, Button11, Button16)
         Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.Name = "PosicionIva" : Me.Text = "Posición de impuestos"
+        For Each Campo In GetType(PosicionIva).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) ' cada control lleva el nombre de su campo
+            If TypeOf Campo.GetValue(Me) Is Control AndAlso Campo.Name.StartsWith("_") AndAlso CType(Campo.GetValue(Me), Control).Name = "" Then CType(Campo.GetValue(Me), Control).Name = Campo.Name.Substring(1)
+        Next
     End Sub
 
     'Pone los controles en filas de cuatro dentro de Padre, desde Y; devuelve la altura ocupada.

@@ -77,9 +77,9 @@ Partial Friend Class Principal
                         ElseIf tbc.Fields("tipo").Value = "1" Then
                             MiSaldo("sum(iif(zona=2,ingreso,-ingreso)) from " & MNube & "FIngegr where dia<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
                             MiSaldo("sum(ingreso) from " & MNube & "CValore where dia<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
-                            MiSaldo("sum(ingreso) from " & MNube & "CValore2 where dia<#" & Str(vta) & "#", tbc.Fields(0).Value)
-                            MiSaldo("-sum(ingreso) from " & MNube & "VValore where dia<#" & Str(vta) & "#", tbc.Fields(0).Value)
-                            MiSaldo("sum(ingreso) from " & MNube & "VValore where baja<#" & Str(vta) & "#", tbc.Fields(0).Value)
+                            MiSaldo("sum(ingreso) from " & MNube & "CValore2 where dia<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
+                            MiSaldo("-sum(ingreso) from " & MNube & "VValore where dia<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
+                            MiSaldo("sum(ingreso) from " & MNube & "VValore where baja<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
                             MiSaldo("-sum(pagos-iva-gcias-ibrutos-sijp) from " & MNube & "CPagos, FImppag where imputac=codigo and (imputac='" + TextoSql(tbc.Fields(0).Value) + "' or tipo='5' or tipo='6') and fecha_pago<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
                             MiSaldo("sum(pagos-iva-gcias-ibrutos-sijp) from " & MNube & "VCobros, FImppag where codigo=imputac and (imputac='" + TextoSql(tbc.Fields(0).Value) + "' or tipo='6') and fecha_pago<#" & AFechaServer(vta) & "#", tbc.Fields(0).Value)
                         Else

@@ -1,5 +1,7 @@
 Partial Class Principal
     Private components As System.ComponentModel.IContainer
+    Friend WithEvents MinimizarTodoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RestaurarTodoToolStripMenuItem As ToolStripMenuItem
 
     Public Sub New()
         InitializeComponent()
@@ -140,6 +142,8 @@ Partial Class Principal
         MUpdate = New ToolStripMenuItem With {.Name = "MUpdate", .Text = "Actualizar sistema"}
         MVersiónPremium = New ToolStripMenuItem With {.Name = "MVersiónPremium", .Text = "Versión Full!"}
         ToolStripMenuItem4 = New ToolStripSeparator With {.Name = "ToolStripMenuItem4"}
+        MinimizarTodoToolStripMenuItem = New ToolStripMenuItem With {.Name = "MinimizarTodoToolStripMenuItem", .Text = "Minimizar todo"}
+        RestaurarTodoToolStripMenuItem = New ToolStripMenuItem With {.Name = "RestaurarTodoToolStripMenuItem", .Text = "Restaurar todo"}
         MBloqueo = New ToolStripMenuItem With {.Name = "MBloqueo", .Text = "Bloquear terminal"}
         M1Ayuda = New ToolStripMenuItem With {.Name = "M1Ayuda", .Text = "Ayuda"}
         Mayuda = New ToolStripMenuItem With {.Name = "Mayuda", .Text = "Ayuda"}
@@ -148,8 +152,9 @@ Partial Class Principal
         MAcercaDe = New ToolStripMenuItem With {.Name = "MAcercaDe", .Text = "Acerca de..."}
         M1Ayuda.DropDownItems.AddRange(New ToolStripItem() {Mayuda, ToolStripMenuItem1, MAsRem, MAcercaDe})
         Salir = New ToolStripMenuItem With {.Name = "Salir", .Text = "Salir"}
-        MSist.DropDownItems.AddRange(New ToolStripItem() {MUpdate, MVersiónPremium, ToolStripMenuItem4, MBloqueo, M1Ayuda, Salir})
+        MSist.DropDownItems.AddRange(New ToolStripItem() {MUpdate, MVersiónPremium, ToolStripMenuItem4, MinimizarTodoToolStripMenuItem, RestaurarTodoToolStripMenuItem, MBloqueo, M1Ayuda, Salir})
         MainMenu1_AE.Items.AddRange(New ToolStripItem() {ModStock, ModCompras, ModVentas, ModFondos, MenuSdos, Herramientasfondos, MSist})
+        TsmChRech.Image = My.Resources.DiarioAdd
         TlbClientes = New ToolStripButton With {.Name = "TlbClientes", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = "Clientes", .Image = My.Resources.Clientes}
         TlbBotones = New SeparadorAncho With {.Name = "TlbBotones", .AutoSize = False, .Width = 414}
         TlbPeríodo = New ToolStripButton With {.Name = "TlbPeríodo", .DisplayStyle = ToolStripItemDisplayStyle.Image, .ToolTipText = ""}

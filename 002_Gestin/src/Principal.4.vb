@@ -2,7 +2,7 @@ Imports dao
 Partial Friend Class Principal
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly Saldo() As Double
+    Private ReadOnly Saldo(99) As Double
 
     ''' <summary>
     ''' Cadena is everything after "Select". Only the first field of the first row is read, and its

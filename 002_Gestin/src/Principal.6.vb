@@ -144,7 +144,7 @@ Partial Friend Class Principal
     ''' <summary>
     ''' The main form and any form named "Obs" are left as they are.
     ''' </summary>
-    Private Sub MinimizarTodoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MinimizarTodoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MinimizarTodoToolStripMenuItem.Click
         For Each frm As Form In My.Application.OpenForms
             If frm Is Me Then Continue For
             If frm.Name <> "Obs" Then frm.WindowState = FormWindowState.Minimized
@@ -154,7 +154,7 @@ Partial Friend Class Principal
     ''' <summary>
     ''' Every other form goes to Normal, including "Obs" and forms that were maximized.
     ''' </summary>
-    Private Sub RestaurarTodoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RestaurarTodoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestaurarTodoToolStripMenuItem.Click
         For Each frm As Form In My.Application.OpenForms
             If frm Is Me Then Continue For
             frm.WindowState = FormWindowState.Normal

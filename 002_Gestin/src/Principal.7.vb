@@ -9,8 +9,8 @@ Partial Friend Class Principal
         MueveForms(Me, 1)
         MiCommand = Command()
         Sep = Application.CurrentCulture.NumberFormat.NumberDecimalSeparator
-        ' Mid(UID, 3) is the machine key; the two-letter prefix keeps the scratch table names valid.
-        UID = "ID" & Environment.MachineName
+        ' Mid(UID, 3) is the machine key; prefix and letters-only name keep the scratch table names valid.
+        UID = "ID" & System.Text.RegularExpressions.Regex.Replace(Environment.MachineName, "\W", "")
         IdBloqueoPuro = (From Placa In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
                          Where Placa.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback
                          Select Mac = Placa.GetPhysicalAddress.ToString).FirstOrDefault

@@ -38,7 +38,7 @@ Partial Class Resumenproveedor
         For Each Col As String() In New String()() {New String() {"fecha", "Fecha", ""}, New String() {"detalle", "Detalle", ""}, New String() {"debe", "Debe", "N2"},
                 New String() {"haber", "Haber", "N2"}, New String() {"saldo", "Saldo", "N2"}, New String() {"subdiario", "Subdiario", ""}, New String() {"modulo", "Módulo", ""},
                 New String() {"valor", "Valor", ""}, New String() {"vto", "Vto.", ""}, New String() {"obs", "Obs.", ""}, New String() {"tipo_compr", "Tipo", ""}}
-            Dim C As New DataGridViewTextBoxColumn With {.Name = "DGVResC" & Col(0).Replace("_", ""), .DataPropertyName = Col(0), .HeaderText = Col(1)}
+            Dim C As New DataGridViewTextBoxColumn With {.Name = "DGVResC" & If(Col(0) = "fecha", "fecha", StrConv(Col(0).Replace("_", ""), VbStrConv.ProperCase)), .DataPropertyName = Col(0), .HeaderText = Col(1)}
             C.DefaultCellStyle.Format = Col(2)
             If Col(0) = "subdiario" Or Col(0) = "modulo" Or Col(0) = "valor" Or Col(0) = "vto" Or Col(0) = "obs" Or Col(0) = "tipo_compr" Then C.Visible = False
             Me.DGV.Columns.Add(C)

@@ -60,5 +60,6 @@ Partial Class TareasTransferencia
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Transferencias entre cuentas de fondos"
+        Me.Name = "TareasTransferencia"
     End Sub
 End Class

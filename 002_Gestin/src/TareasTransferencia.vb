@@ -76,6 +76,10 @@ Friend Class TareasTransferencia
         Close()
     End Sub
 
+    Private Sub TareasTransferencia_LocationChanged(ByVal Sender As Object, ByVal e As EventArgs) Handles Me.LocationChanged
+        MueveForms(Me, 1)
+    End Sub
+
     Private Sub TareasTransferencia_FormClosed(ByVal Sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         ' Values picked for a transfer that was not registered are released.
         Dim Base As DAO.Database = ConectarBD(MiRuta)

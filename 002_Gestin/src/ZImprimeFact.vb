@@ -40,21 +40,37 @@ Friend Class ZImprimeFact
             If Modo = -2 Then MandaMailconPDF(LbDatos_3.Text, "Orden de pago " & LbDatos_2.Text & " (" & Usuario & ")", "CCuit")
             Exit Sub
         End If
+        ' The voucher is read with its keys as parameters: p0 type or number, p1 number or date, p2 CUIT.
         Dim MiSql As String
         Select Case LbDatos_1.Text
             Case "Presupuesto"
-                MiSql = "Select " & MNube & "VPresup.*, cantidad, codigo, detalle, unitario, importe, iva from " & MNube & "VPresup left join " & MNube & "VPresupDet on " & MNube & "VPresup.numero=" & MNube & "VPresupDet.numero where " & MNube & "VPresup.numero='" & Replace(LbDatos_2.Text, "'", "''") & "' order by orden"
+                MiSql = "Select " & MNube & "VPresup.*, cantidad, codigo, detalle, unitario, importe, iva from " & MNube & "VPresup left join " & MNube & "VPresupDet on " & MNube & "VPresup.numero=" & MNube & "VPresupDet.numero where " & MNube & "VPresup.numero=[p1] order by orden"
             Case "Remito"
-                MiSql = "Select * from " & MNube & "SStock where tipo=2 and numero='" & Replace(LbDatos_2.Text, "'", "''") & "' and cuit='" & Replace(LbDatos_3.Text, "'", "''") & "'"
+                MiSql = "Select * from " & MNube & "SStock where tipo=2 and numero=[p1] and cuit=[p2]"
             Case "Recibo"
-                MiSql = "Select " & MNube & "VCobros.*, nombre from " & MNube & "VCobros, FImppag where imputac=codigo and num_op=" & Val(LbDatos_2.Text) & " and fecha_pago=#" & AFechaServer(LbDatos_0.Text) & "#"
+                MiSql = "Select " & MNube & "VCobros.*, nombre from " & MNube & "VCobros, FImppag where imputac=codigo and num_op=val([p1]) and format(fecha_pago,'dd/MM/yyyy')=[p0]"
             Case Else
-                MiSql = "Select " & MNube & "VVentas.*, cantidad, codigo, detalle, unitario, importe, VDetall.iva as alicuota from " & MNube & "VVentas left join " & MNube & "VDetall on " & MNube & "VVentas.tipo_compr=" & MNube & "VDetall.tipo_compr and " & MNube & "VVentas.numero=" & MNube & "VDetall.numero where " & MNube & "VVentas.tipo_compr='" & Replace(LbDatos_1.Text, "'", "''") & "' and " & MNube & "VVentas.numero='" & Replace(LbDatos_2.Text, "'", "''") & "' order by orden"
+                MiSql = "Select " & MNube & "VVentas.*, cantidad, codigo, detalle, unitario, importe, VDetall.iva as alicuota from " & MNube & "VVentas left join " & MNube & "VDetall on " & MNube & "VVentas.tipo_compr=" & MNube & "VDetall.tipo_compr and " & MNube & "VVentas.numero=" & MNube & "VDetall.numero where " & MNube & "VVentas.tipo_compr=[p0] and " & MNube & "VVentas.numero=[p1] order by orden"
         End Select
-        Dim Ds As New DataSet
-        Dim Da As New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion)
-        Da.Fill(Ds, "Clientes")
-        Da.Dispose()
+        Dim Db As Database = ConectarBD(MiRuta)
+        Dim Qd As QueryDef = Db.CreateQueryDef("", "PARAMETERS p0 Text ( 255 ), p1 Text ( 255 ), p2 Text ( 255 ); " & MiSql)
+        Qd.Parameters("p0").Value = IIf(LbDatos_1.Text = "Recibo", Format(CDate(LbDatos_0.Text), "dd/MM/yyyy"), LbDatos_1.Text)
+        Qd.Parameters("p1").Value = LbDatos_2.Text
+        Qd.Parameters("p2").Value = LbDatos_3.Text
+        Dim Rs As Recordset = Qd.OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
+        Dim Ds As New DataSet, Tabla As DataTable = Ds.Tables.Add("Clientes")
+        For k As Integer = 0 To Rs.Fields.Count - 1
+            Tabla.Columns.Add(Rs.Fields(k).Name)
+        Next
+        Do While Not Rs.EOF
+            Dim Fila As DataRow = Tabla.NewRow()
+            For k As Integer = 0 To Rs.Fields.Count - 1
+                Fila(k) = Rs.Fields(k).Value
+            Next
+            Tabla.Rows.Add(Fila)
+            Rs.MoveNext()
+        Loop
+        Rs.Close() : Qd.Close() : Db.Close()
         ImprimeRep(Titulo & " (" & Usuario & ")", "ReportFactura.rdlc", Ds, False, True, LbDatos_3.Text, TxLeyenda.Text, "", 0, Destino, Me, LbDatos_0.Text, LbDatos_4.Text, LbDatos_5.Text & "|" & LbDatos_6.Text, LbDatos_7.Text & "|" & LbDatos_8.Text, "", LbDatos_9.Text, True, "")
         If Modo = -2 Then MandaMailconPDF(LbDatos_3.Text, Titulo & " (" & Usuario & ")", "VCuit")
     End Sub

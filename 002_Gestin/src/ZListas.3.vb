@@ -100,7 +100,7 @@ Partial Friend Class ZListas
         If Not IsNothing(DGVA.CurrentRow) And CanFocus Then
             ' On a row with no code yet, Home moves to the first column, so the code gets typed
             ' first.
-            If Trim(DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value.ToString) = "" Then SendKeys.Send("{HOME}")
+            If Trim(NulltoNada(DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value)) = "" Then SendKeys.Send("{HOME}")
         End If
     End Sub
 

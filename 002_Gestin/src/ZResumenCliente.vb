@@ -353,7 +353,8 @@ Friend Class ZResumenCliente
             NewBD.Close() : X = 100 : Barra(X)
             GetData() : Lbproveedor.Text = RTrim(Strings.Left(CbProv.Text, 60))
             Ubicarse(DGV.Columns("DGVResCDetalle").Index, -1, True, DGV, "______________ " & Controlt & " ______________", 0, "", 0, "", 0, "")
-            DGV.FirstDisplayedCell = DGV.CurrentCell : Cursor.Current = Cursors.Default
+            If DGV.CurrentCell IsNot Nothing Then DGV.FirstDisplayedCell = DGV.CurrentCell
+            Cursor.Current = Cursors.Default
     End Sub
         Private Sub CopiarTSM_Click(sender As Object, e As System.EventArgs) Handles CopiarTSM.Click
             CopiaCeldasDGV(ActiveControl)

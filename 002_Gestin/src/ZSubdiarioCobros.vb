@@ -99,12 +99,18 @@ Friend Class ZSubdiarioCobros
             If VerificoPermiso("VentasCobro", "M", "B", ToolTip1, DGV, "") Then
                 If MsgBox("¿Desea eliminar la Orden de cobro " & DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Dim Mi As Database = ConectarBD(MiRuta)
-                    Dim Fecha As String = AFechaServer(DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value)
+                    Dim Fecha As String = Format(CDate(DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value), "dd/MM/yyyy")
                     Dim Nro As Integer = DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value
                     ' Los valores recibidos se guardan con el módulo "OC" y el número en cuatro posiciones.
-                    Mi.Execute("Delete from " & MNube & "VValore where modulo='OC" & Strings.Right("    " & Str(Nro), 4) & "' and dia=#" & Fecha & "#", RecordsetOptionEnum.dbSeeChanges)
-                    Mi.Execute("Delete from " & MNube & "VRetIIBB where op=" & Nro & " and fecha=#" & Fecha & "#", RecordsetOptionEnum.dbSeeChanges)
-                    Mi.Execute("Delete from " & MNube & "VCobros where num_op=" & Nro & " and fecha_pago=#" & Fecha & "#", RecordsetOptionEnum.dbSeeChanges)
+                    For Each Sql As String In {"Delete from " & MNube & "VValore where modulo=[pModulo] and format(dia,'dd/MM/yyyy')=[pFecha]",
+                                               "Delete from " & MNube & "VRetIIBB where op=val([pNro]) and format(fecha,'dd/MM/yyyy')=[pFecha]",
+                                               "Delete from " & MNube & "VCobros where num_op=val([pNro]) and format(fecha_pago,'dd/MM/yyyy')=[pFecha]"}
+                        Dim Qd As QueryDef = Mi.CreateQueryDef("", "PARAMETERS pModulo Text ( 255 ), pNro Text ( 255 ), pFecha Text ( 255 ); " & Sql)
+                        Qd.Parameters("pModulo").Value = "OC" & Strings.Right("    " & Str(Nro), 4)
+                        Qd.Parameters("pNro").Value = CStr(Nro)
+                        Qd.Parameters("pFecha").Value = Fecha
+                        Qd.Execute(RecordsetOptionEnum.dbSeeChanges) : Qd.Close()
+                    Next
                     Mi.Close()
                     GetData()
                 End If

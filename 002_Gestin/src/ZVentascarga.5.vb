@@ -283,8 +283,8 @@ Partial Friend Class ZVentascarga
                  IIf(EsPre, "", "[pTipo], depósito, ") & "[pNumero], orden, cantidad, codigo, detalle, " &
                  IIf(LbTP.Text = "RI", "unitario, importe", "unitario*(1+iif(isnull(iva),0,iva)/100), montototal") & ", iva from " & UID & " order by orden", Tipo, Numero).Execute(DAO.RecordsetOptionEnum.dbSeeChanges)
         If CbPresup.Visible Then
-            Consulta(Db, "PARAMETERS pFactura Text ( 255 ), pNumero Text ( 255 ); Update " & MNube & "VPresup set status=" & CbPresup.SelectedIndex & ", factura=[pFactura] where numero=[pNumero]",
-                     Tipo & " " & Numero, ZIvaventas2.DGV("DGVNumero", ZIvaventas2.DGV.CurrentRow.Index).Value).Execute()
+            Consulta(Db, "PARAMETERS pFactura Text ( 255 ), pNumero Text ( 255 ), pStatus Text ( 255 ); Update " & MNube & "VPresup set status=val([pStatus]), factura=[pFactura] where numero=[pNumero]",
+                     Tipo & " " & Numero, ZIvaventas2.DGV("DGVNumero", ZIvaventas2.DGV.CurrentRow.Index).Value, CbPresup.SelectedIndex).Execute()
         End If
         Db.Close()
         If Not EsPre Then ProcesaStock()

@@ -1,0 +1,90 @@
+' Purchases and suppliers (jobs.md §3, issue 7): a purchase registered through its form shows in the purchase register,
+' the supplier's statement and debts; a payment order cancels it; suppliers and purchase accounts are kept.
+Imports System.Reflection
+
+Public Class Compras
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+    Private Const Cuit = "20-22222222-3"
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'RI', '01', '')", Cuit)
+    End Sub
+
+    ''' <summary>A purchase of this month, written as ComprasCarga's Registra saves it.</summary>
+    Private Sub Compra(Numero As String, Bruto As Double, Optional Cuotas As Integer = 1)
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', @p3, @p4, @p5, 0, 0, 0, 0, 0, @p5, '01', '01', @p6, 0, @p7, 0, 1, 0, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, "001", Numero, Bruto, Cuotas, If(Cuotas > 1, 30, 0))
+    End Sub
+
+    ''' <summary>Raises a control's Validating as leaving it does.</summary>
+    Private Shared Sub Validar(C As Control)
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {New ComponentModel.CancelEventArgs()})
+    End Sub
+
+    ''' <summary>A control of a form by its field name (the plain layouts name few controls).</summary>
+    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
+        Return F.GetType().GetField("_" & Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+    End Function
+
+    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
+        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
+    End Sub
+
+    ''' <summary>Fills ComprasCarga with a Factura A of the test supplier for this net (no VAT detail).</summary>
+    Private Shared Sub LlenaCompra(F As Form, Numero As String, Neto As Double)
+        Dim MaskCuit = Campo(Of MaskedTextBox)(F, "MaskCuit")
+        MaskCuit.Text = Cuit : Validar(MaskCuit)
+        Elegir(Campo(Of ComboBox)(F, "CbTC"), "001")
+        Campo(Of MaskedTextBox)(F, "MaskNumero").Text = Numero
+        Campo(Of TextBox)(F, "TextNeto_0").Text = Neto.ToString()
+    End Sub
+
+    <Fact> Sub C01_C04_RegistraLaCompraYSeVeEnElRegistro()
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  LlenaCompra(f, "0001-00000011", 1000)
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(P, "TSBComprasCarga").PerformClick()
+               Menu(P, "TSBIvaC").PerformClick()
+               Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
+               Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+               Assert.Contains("0001-00000011", Columna(DGV, "DGVNumero"))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-14: the statement lists the month's purchase in Haber and ends with the balance owed.</summary>
+    <Fact> Sub C14_ResumenDelProveedor()
+        Compra("0001-00000021", 500)
+        UI(Sub()
+               Menu(Ingresar(), "TSBRP").PerformClick()
+               Dim R = Forma("Resumenproveedor"), DGV = Ctl(Of DataGridView)(R, "DGVResC")
+               Elegir(Campo(Of ComboBox)(R, "CbProv"), "PROVEEDOR PRUEBA SA")
+               Dim Fila = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value) = "Factura A 0001-00000021")
+               Assert.Equal(500.0, CDbl(Fila.Cells("DGVResCHaber").Value))
+               Dim Deuda = CDbl(Emp.Valor("Select sum(bruto) from CCompras where cuit=@p0", Cuit)) - CDbl(Emp.Valor("Select ifnull(sum(pagos),0) from CPagos where cuit=@p0", Cuit))
+               Assert.Equal(-Deuda, CDbl(DGV.Rows(DGV.RowCount - 1).Cells("DGVResCSaldo").Value), 2)
+           End Sub)
+    End Sub
+
+    ''' <summary>C-15, C-16: an unpaid purchase shows in the debts; one in three instalments shows three times in the payment schedule.</summary>
+    <Fact> Sub C15_C16_DeudaYCronograma()
+        Compra("0001-00000031", 700)
+        Compra("0001-00000032", 900, 3)
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBCxP").PerformClick()
+               Dim D = Ctl(Of DataGridView)(Forma("CxP"), "DGV")
+               Assert.Equal(700.0, CDbl(D.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000031").Cells("DGVBruto").Value))
+               Menu(P, "TSBCronPagos").PerformClick()
+               Dim Cr = Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV")
+               Assert.Equal({300.0, 300.0, 300.0}, Cr.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000032").Select(Function(x) CDbl(x.Cells("DGVMontocuota").Value)))
+               Assert.DoesNotContain("0001-00000031", Columna(Cr, "DGVNumero"))
+           End Sub)
+    End Sub
+End Class

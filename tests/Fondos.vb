@@ -1,0 +1,111 @@
+' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
+' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
+Public Class Fondos
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+        For Each T In {"FIngegr", "FExtractos", "FPendientes"} : Emp.Valor("Delete from " & T) : Next
+        Emp.Valor("Update FEmpres set num_fo=0, subdiario=200012, CierreIVA=200012, mesactivo=null")
+    End Sub
+
+    ''' <summary>Opens the fund entries (TareasAsientos, toolbar TSBAsientos), presses Alta and puts in two lines: one to
+    ''' the debit, one to the credit. The lines go into the grid's rows (Mono's grid does not take typing into its new
+    ''' row); editing the last amount cell then runs the grid's own validation, which totals the columns.</summary>
+    Private Shared Function Lineas(P As Form, Debe As String, ImporteDebe As Double, Haber As String, ImporteHaber As Double, Detalle As String) As Form
+        Menu(P, "TSBAsientos").PerformClick()
+        Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
+        Menu(F, "_Tlb_A").PerformClick()
+        Dim T = CType(G.DataSource, DataSet).Tables(G.DataMember)
+        For Each L In {New Object() {Debe, "debe", ImporteDebe}, New Object() {Haber, "haber", ImporteHaber}}
+            Dim R = T.NewRow()
+            R("cuenta") = L(0) : R("detalle") = Detalle : R(L(1)) = L(2) : R("tipo") = "Normal" : R("valor") = 0
+            T.Rows.Add(R)
+        Next
+        G.CurrentCell = G("DGVHaber", 1) : G.BeginEdit(True) : G.EndEdit()
+        G.CurrentCell = G("DGVDetalle", 0)
+        Return F
+    End Function
+
+    ''' <summary>Opens the cash accounts (Caja, toolbar TSBCaja) on the main cash and waits for its account grid.</summary>
+    Private Shared Function AbrirCaja(P As Form) As Form
+        Menu(P, "TSBCaja").PerformClick()
+        Dim C = Forma("Caja")
+        Esperar(Function() Not Ctl(Of Control)(C, "PicLoading").Visible)
+        Return C
+    End Function
+
+    ''' <summary>The rows of a grid as "col1|col2|..." of these columns.</summary>
+    Private Shared Function Filas(G As DataGridView, ParamArray Cols() As String) As String()
+        Return Enumerable.Range(0, G.RowCount).Where(Function(i) Not G.Rows(i).IsNewRow).Select(Function(i) String.Join("|", Cols.Select(Function(c) CStr(G(c, i).FormattedValue)))).ToArray()
+    End Function
+
+    ''' <summary>F-02 and F-05: an entry saved shows in the cash account.</summary>
+    <Fact> Sub F02_AsientoSeRegistraYSeVeEnCaja()
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim F = Lineas(P, "20- Banco", 150, "10- Caja", 150, "Depósito")
+               Boton(F, "Registra").PerformClick()
+               Assert.False(Ctl(Of Control)(F, "Frame2").Visible) ' back to browsing: registered
+               ' the main cash keeps no lines of its own: the bank's debit is the entry
+               Assert.Equal("Rg   1|20|4|150.0|Depósito", Emp.Valor("Select group_concat(modulo||'|'||imputacion||'|'||zona||'|'||ingreso||'|'||detalle) from FIngegr"))
+               Assert.Equal(1L, Emp.Valor("Select num_fo from FEmpres"))
+               Dim C = AbrirCaja(P)
+               Assert.Contains("Rg   1|Depósito||150,00|-150,00", Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DGVResCModulo", "DetalleC", "DGVResCDebe", "DGVResCHaber", "DGVResCSaldo"))
+               Assert.Equal("150,00", Ctl(Of Control)(C, "LbT_1").Text)
+           End Sub)
+    End Sub
+
+    ''' <summary>An entry whose sides differ is refused: nothing is written and the form stays in edit mode.</summary>
+    <Fact> Sub F02_AsientoQueNoCuadraNoSeRegistra()
+        UI(Sub()
+               Dim F = Lineas(Ingresar(), "20- Banco", 150, "10- Caja", 140, "Depósito")
+               Assert.Equal("10,00", Ctl(Of Control)(F, "LbDif").Text)
+               Boton(F, "Registra").PerformClick()
+               Assert.True(Ctl(Of Control)(F, "Frame2").Visible)
+               Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
+           End Sub)
+    End Sub
+
+    ''' <summary>A transfer (TareasTransferencia, toolbar TSBTransf): from one account to the other, this amount, on this day.</summary>
+    Private Shared Sub Transferir(P As Form, De As String, A As String, Importe As String, Optional Dia As String = "05")
+        Responder(Function(f) f.Name = "TareasTransferencia",
+                  Sub(f)
+                      Dim GD = Ctl(Of DataGridView)(f, "DGVDe"), GA = Ctl(Of DataGridView)(f, "DGVA")
+                      GD.CurrentCell = GD("Cuenta", Array.IndexOf(Columna(GD, "Cuenta"), De))
+                      GA.CurrentCell = GA("ACuenta", Array.IndexOf(Columna(GA, "ACuenta"), A))
+                      Ctl(Of TextBox)(f, "TextNeto").Text = Importe : Ctl(Of Control)(f, "Maskdia").Text = Dia
+                      Boton(f, "Registra").PerformClick()
+                      If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' if refused, the user gives up
+                  End Sub)
+        Menu(P, "TSBTransf").PerformClick()
+    End Sub
+
+    ''' <summary>F-01 and F-05: a transfer from the main cash to the bank goes out of the cash account and its daily sheet.</summary>
+    <Fact> Sub F01_TransferenciaSaleDeCajaYEntraAlBanco()
+        UI(Sub()
+               Dim P = Ingresar()
+               Transferir(P, "10- Caja", "20- Banco", "100")
+               Assert.Equal(Today.ToString("yyyy-MM-05") & "|Rg   1|20|4|100.0|Transferencia de Caja a Banco", Emp.Valor("Select group_concat(dia||'|'||modulo||'|'||imputacion||'|'||zona||'|'||ingreso||'|'||detalle) from FIngegr"))
+               Dim C = AbrirCaja(P)
+               Assert.Contains("Rg   1|Transferencia de Caja a Banco||100,00|-100,00", Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DGVResCModulo", "DetalleC", "DGVResCDebe", "DGVResCHaber", "DGVResCSaldo"))
+               Assert.Equal({"0,00", "100,00", "-100,00"}, {"LbT_0", "LbT_1", "LbT_2"}.Select(Function(n) Ctl(Of Control)(C, n).Text))
+               ' the daily sheet of the 5th (the transfer's day, now the working day)
+               Ctl(Of TabControl)(C, "SSResumen").SelectedIndex = 1
+               Assert.Contains("Transferencia de Caja a Banco|100,00", Filas(Ctl(Of DataGridView)(C, "DGV"), "EDetalle", "Egreso"))
+               Assert.Contains("Saldo final|-100,00", Filas(Ctl(Of DataGridView)(C, "DGVT"), "DataGridViewTextBoxColumn14", "DataGridViewTextBoxColumn17"))
+           End Sub)
+    End Sub
+
+    <Fact> Sub F01_TransferenciaALaMismaCuentaOSinImporteSeRechaza()
+        UI(Sub()
+               Dim P = Ingresar()
+               Transferir(P, "20- Banco", "20- Banco", "100")
+               Transferir(P, "10- Caja", "20- Banco", "0")
+               Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
+               Assert.Equal(0L, Emp.Valor("Select num_fo from FEmpres"))
+           End Sub)
+    End Sub
+End Class
