@@ -87,4 +87,44 @@ Public Class Compras
                Assert.DoesNotContain("0001-00000031", Columna(Cr, "DGVNumero"))
            End Sub)
     End Sub
+
+    ''' <summary>Types a value into a grid cell as the user does (edit, value, leave the cell).</summary>
+    Private Shared Sub Tipear(DGV As DataGridView, Columna As String, Fila As Integer, Valor As String)
+        DGV.CurrentCell = DGV(Columna, Fila) : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
+    End Sub
+
+    ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
+    ''' from the cash account (10- Caja) and registers.</summary>
+    Private Sub PagaEnCaja(P As Form, Numero As String, Importe As Double)
+        Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                      Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                      Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                      Tipear(DGV, "DGVPago", DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Index, Importe.ToString())
+                                                      Campo(Of Button)(f, "Pagar").PerformClick()
+                                                      f.Close()
+                                                  End Sub)
+        Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                        Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                        Campo(Of Button)(f, "Registra").PerformClick()
+                                                    End Sub)
+        Menu(P, "TSBOP").PerformClick()
+    End Sub
+
+    ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher is saved in CPagos with the next order number, cancels
+    ''' the debt and shows in the payments register.</summary>
+    <Fact> Sub C08_C09_C10_OrdenDePagoCancelaLaCompra()
+        Compra("0001-00000041", 400)
+        UI(Sub()
+               Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+               PagaEnCaja(P, "0001-00000041", 400)
+               Assert.Equal(400.0, CDbl(Emp.Valor("Select pagos from CPagos where numero='0001-00000041' and num_op=@p0 and imputac='10'", Numero)))
+               Assert.Equal(Numero, CInt(Emp.Valor("Select num_op from FEmpres")))
+               Menu(P, "TSBCxP").PerformClick()
+               Assert.DoesNotContain("0001-00000041", Columna(Ctl(Of DataGridView)(Forma("CxP"), "DGV"), "DGVNumero"))
+               Menu(P, "TSBSubP").PerformClick()
+               Dim S = Forma("SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               Esperar(Function() Not Ctl(Of Control)(S, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+               Assert.Contains(DGV.Rows.Cast(Of DataGridViewRow), Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero AndAlso CDbl(x.Cells("DGVImporte").Value) = 400)
+           End Sub)
+    End Sub
 End Class

@@ -37,6 +37,13 @@ Public Class Fondos
         Return C
     End Function
 
+    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
+        For Each H As Control In C.Controls
+            Yield H
+            For Each N In Todos(H) : Yield N : Next
+        Next
+    End Function
+
     ''' <summary>The rows of a grid as "col1|col2|..." of these columns.</summary>
     Private Shared Function Filas(G As DataGridView, ParamArray Cols() As String) As String()
         Return Enumerable.Range(0, G.RowCount).Where(Function(i) Not G.Rows(i).IsNewRow).Select(Function(i) String.Join("|", Cols.Select(Function(c) CStr(G(c, i).FormattedValue)))).ToArray()
@@ -102,10 +109,93 @@ Public Class Fondos
     <Fact> Sub F01_TransferenciaALaMismaCuentaOSinImporteSeRechaza()
         UI(Sub()
                Dim P = Ingresar()
-               Transferir(P, "20- Banco", "20- Banco", "100")
-               Transferir(P, "10- Caja", "20- Banco", "0")
+               Dim Abierta As Boolean
+               Responder(Function(f) f.Name = "TareasTransferencia",
+                         Sub(f)
+                             Dim GD = Ctl(Of DataGridView)(f, "DGVDe"), GA = Ctl(Of DataGridView)(f, "DGVA")
+                             GD.CurrentCell = GD("Cuenta", 1) : GA.CurrentCell = GA("ACuenta", 1)
+                             Ctl(Of TextBox)(f, "TextNeto").Text = "100"
+                             Boton(f, "Registra").PerformClick()
+                             GD.CurrentCell = GD("Cuenta", 0)
+                             Ctl(Of TextBox)(f, "TextNeto").Text = "0"
+                             Boton(f, "Registra").PerformClick()
+                             Abierta = f.Visible
+                             f.DialogResult = DialogResult.Cancel
+                         End Sub)
+               Menu(P, "TSBTransf").PerformClick()
+               Assert.True(Abierta)
                Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
                Assert.Equal(0L, Emp.Valor("Select num_fo from FEmpres"))
+           End Sub)
+    End Sub
+
+    ''' <summary>F-07: the bank's statement lines are kept, and reconciling them with the books keeps what does not match
+    ''' as the month's pending items: the transfer meets the deposit, the bank's fee stays pending.</summary>
+    <Fact> Sub F07_ExtractoYConciliacionQuedanGuardados()
+        UI(Sub()
+               Dim P = Ingresar()
+               Transferir(P, "10- Caja", "20- Banco", "100")
+               Menu(P, "TSBBancos").PerformClick()
+               Dim C = Forma("Conciliación"), Tabs = Ctl(Of TabControl)(C, "SSMovimfondos")
+               Assert.StartsWith("20- Banco", CType(Menu(C, "DbCuentas"), ToolStripComboBox).Text)
+               Assert.Contains("Rg   1|Transferencia de Caja a Banco|100,00", Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DGVResCModulo", "DGVResCDetalle", "DGVCDebe"))
+               Tabs.SelectedIndex = 1
+               ' two statement lines, as the grid's new row starts them (UserAddedRow: bank, provisional number)
+               Dim T = CType(CType(Ctl(Of DataGridView)(C, "DGVExt").DataSource, BindingSource).DataSource, DataTable)
+               For Each L In {New Object() {5, "Depósito", "haber", 100}, New Object() {10, "Comisión", "debe", 7}}
+                   Dim R = T.NewRow()
+                   R("fecha") = New Date(Today.Year, Today.Month, L(0)) : R("banco") = "20" : R("ID") = 999999999 : R("detalle") = L(1) : R(L(2)) = L(3)
+                   T.Rows.Add(R)
+               Next
+               Menu(P, "TsButtonNoBorrar").PerformClick() ' commits the statement being edited
+               Assert.Equal("Comisión|7.0|;Depósito||100.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where banco='20' order by detalle)"))
+               Tabs.SelectedIndex = 2
+               Boton(C, "Conciliar").PerformClick()
+               Assert.Equal("Comisión|7.0", Emp.Valor("Select group_concat(detalle||'|'||haber) from FPendientes where banco='20' and debe is null"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from FPendientes where debe is not null"))
+               Assert.Contains("Comisión", Filas(Ctl(Of DataGridView)(C, "DGVConc"), "DGVCDetalle"))
+           End Sub)
+    End Sub
+
+    ''' <summary>P-04: the toolbar's month buttons move the active period (to the next month and back) and the open cash
+    ''' account follows it, carrying the balance over.</summary>
+    <Fact> Sub P04_CambiaElPeriodoActivo()
+        UI(Sub()
+               Dim P = Ingresar()
+               Transferir(P, "10- Caja", "20- Banco", "100")
+               Dim C = AbrirCaja(P), Antes = CStr(Glob("Controlt"))
+               Menu(P, "TsButtonMas").PerformClick()
+               Assert.Equal(Today.AddMonths(1).ToString("MM/yyyy"), Glob("Controlt"))
+               Esperar(Function() Not Ctl(Of Control)(C, "PicLoading").Visible)
+               Assert.DoesNotContain(Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DetalleC"), Function(x) x.StartsWith("Transferencia"))
+               Assert.Equal("-100,00", Ctl(Of Control)(C, "LbT_2").Text)
+               Menu(P, "TsButtonMenos").PerformClick()
+               Assert.Equal(Antes, Glob("Controlt"))
+           End Sub)
+    End Sub
+
+    ''' <summary>P-01/P-02: the total close of the active period checks the data, asks, closes the period in the company
+    ''' and exports EC-Datos.zip to the chosen folder.</summary>
+    <Fact> Sub P01_CierreTotalCierraElPeriodoYExporta()
+        Dim Destino = IO.Path.Combine(Emp.Carpeta, "export")
+        IO.Directory.CreateDirectory(Destino)
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbPeríodo").PerformClick()
+               Dim M = Forma("Mesactivo")
+               Ctl(Of CheckBox)(M, "ChCerrar").Checked = True
+               Ctl(Of ComboBox)(M, "CbCierre").SelectedIndex = 0 ' total
+               Ctl(Of ComboBox)(M, "CbTipo").SelectedIndex = 0  ' local folder
+               SaveSetting("EC Gestión" & CStr(Glob("NroEmpresa")), "Settings", "ExpRuta", Destino)
+               Responder(DialogResult.Yes)
+               Responder(Function(f) f.Text = "Browse For Folder", Sub(f) Todos(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()) ' Mono's folder dialog, at the saved folder
+               Ctl(Of Button)(M, "CmExp").PerformClick()
+               Dim Mes = CLng(Today.ToString("yyyyMM"))
+               Assert.Equal(Mes, Emp.Valor("Select subdiario from FEmpres"))
+               Assert.Equal(Mes, Emp.Valor("Select CierreIVA from FEmpres"))
+               Assert.True(IO.File.Exists(IO.Path.Combine(Destino, "EC-Datos.zip")))
+               Assert.Equal(CStr(Glob("Controlt")), Ctl(Of Control)(M, "Lblúltimo").Text)
+               Assert.Equal(Color.Red, Menu(P, "TlbPeríodo").ForeColor) ' the active period shows as closed
            End Sub)
     End Sub
 End Class

@@ -148,6 +148,7 @@ Public Class DatosDeLaEmpresa
                              Mensajes.Add("DBG " & f.Visible & " " & CStr(Glob("Domicilio")))
                          End Sub)
                Herramientas.Item(P, "Empresa").PerformClick()
+               Mensajes.Add("DBG after " & Forma("Datosempresa").Visible)
                Entrar()
                Assert.Equal("Calle Falsa 123", Glob("Domicilio"))
                Assert.Equal("4444-5555", Glob("Telefonos"))

@@ -227,7 +227,7 @@ Partial Friend Class Caja
                     Dim MiAdapBco As OleDbDataAdapter = New OleDbDataAdapter("Select * from " & UID & "Caja where 1=1 " & MiFiltroN1.Resultado, StrConexion)
                     Dim DsBco As DataSet = New DataSet
                     MiAdapBco.Fill(DsBco, "Clientes")
-                    ImprimeRep("Planilla de caja diaria " & Microsoft.VisualBasic.Left(CbDia.Text, 10) & " (" & Usuario & ")", "ReportCaja.rdlc", DsBco, True, True, StB.Items(0).Text, "-", DGV.SortedColumn.DataPropertyName, DGV.SortOrder, GoPr, Me, Microsoft.VisualBasic.Left(DbCuentas.Text, 50), CbDia.Text, "", "", Usuario, "", True, "")
+                    ImprimeRep("Planilla de caja diaria " & Split(CbDia.Text, " - ")(0) & " (" & Usuario & ")", "ReportCaja.rdlc", DsBco, True, True, StB.Items(0).Text, "-", DGV.SortedColumn.DataPropertyName, DGV.SortOrder, GoPr, Me, Microsoft.VisualBasic.Left(DbCuentas.Text, 50), CbDia.Text, "", "", Usuario, "", True, "")
                 End If
             Case 4 : If SSResumen.SelectedIndex = 0 Then ExpExcel(DGVResC, ToolTip1) Else ExpExcel(DGV, ToolTip1)
             Case 6 : CopiaPantalla(Me, ToolTip1, Tlb)
@@ -259,7 +259,7 @@ Partial Friend Class Caja
                     ' side.
                     If DGV.CurrentCell.ColumnIndex < 4 Then
                         MiDet = Microsoft.VisualBasic.Left(DGV.Item("IModulo", DGV.CurrentRow.Index).Value, 6)
-                        MiDia = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+                        MiDia = Split(CbDia.Text, " - ")(0)
                         MiMod = DGV.Item("IDetalle", DGV.CurrentRow.Index).Value : Y = DGV.Item("IDetalle", DGV.CurrentRow.Index)
                         ' The variable names are swapped, but the call still passes module, day
                         ' and detail in the same order as the other branches.
@@ -267,7 +267,7 @@ Partial Friend Class Caja
                         Y.Value = MiMod
                     Else
                         MiMod = Microsoft.VisualBasic.Left(DGV.Item("EModulo", DGV.CurrentRow.Index).Value, 6)
-                        MiDia = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+                        MiDia = Split(CbDia.Text, " - ")(0)
                         MiDet = DGV.Item("EDetalle", DGV.CurrentRow.Index).Value : Y = DGV.Item("EDetalle", DGV.CurrentRow.Index)
                         LlamaInfo(MiMod, MiDia, MiDet, 0, 0)
                         Y.Value = MiDet
@@ -291,13 +291,13 @@ Partial Friend Class Caja
                 Else
                     If DGV.CurrentCell.ColumnIndex < 4 Then
                         MiDia = Microsoft.VisualBasic.Left(DGV.Item("IModulo", DGV.CurrentRow.Index).Value, 6)
-                        MiMod = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+                        MiMod = Split(CbDia.Text, " - ")(0)
                         MiDet = DGV.Item("IDetalle", DGV.CurrentRow.Index).Value : Y = DGV.Item("IDetalle", DGV.CurrentRow.Index)
                         LlamaInfo(MiDia, MiMod, MiDet, 0, 0)
                         Y.Value = MiDet
                     Else
                         MiDet = Microsoft.VisualBasic.Left(DGV.Item("EModulo", DGV.CurrentRow.Index).Value, 6)
-                        MiMod = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+                        MiMod = Split(CbDia.Text, " - ")(0)
                         MiDia = DGV.Item("EDetalle", DGV.CurrentRow.Index).Value : Y = DGV.Item("EDetalle", DGV.CurrentRow.Index)
                         LlamaInfo(MiDet, MiMod, MiDia, 0, 0)
                         Y.Value = MiDia
@@ -350,7 +350,7 @@ Partial Friend Class Caja
             StB.Items(0).Text = MiFiltroN.TextoFiltro
             GetData()
         Else
-            FechaPlanilla = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+            FechaPlanilla = Split(CbDia.Text, " - ")(0)
             FechaTrabajo = FechaPlanilla
             Try
                 Midb.Execute("Drop table " & UID & "Caja")
@@ -546,8 +546,8 @@ Partial Friend Class Caja
         Else
             CbDia.Text = Format(FechaTrabajo, "short date") & " - " & StrConv(WeekdayName(Weekday(FechaTrabajo, FirstDayOfWeek.System), , FirstDayOfWeek.System), VbStrConv.ProperCase)
         End If
-        ' Left 10 assumes the short date format takes exactly 10 characters, such as dd/mm/yyyy.
-        FechaPlanilla = Microsoft.VisualBasic.Left(CbDia.Text, 10)
+        ' The day is the text before " - " (the short date's length varies with the culture).
+        FechaPlanilla = Split(CbDia.Text, " - ")(0)
         FechaTrabajo = FechaPlanilla
         ' On the summary tab the data is reloaded by calling the tab-change handler directly.
         If SSResumen.SelectedIndex = 0 Then SSResumen_SelectedIndexChanged(SSResumen, New System.EventArgs)

@@ -480,7 +480,7 @@ Partial Class CronogramaPagos
         Style3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVTipoCompr.DefaultCellStyle = Style3
         Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
-        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.Name = "DGVTipocompr"
         Me.DGVTipoCompr.ReadOnly = True
         Me.DGVTipoCompr.Width = 21
         '

@@ -332,7 +332,7 @@ Partial Class CxP
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVTipoCompr.DefaultCellStyle = DataGridViewCellStyle4
         Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
-        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.Name = "DGVTipocompr"
         Me.DGVTipoCompr.ReadOnly = True
         Me.DGVTipoCompr.Width = 21
         '

@@ -118,7 +118,7 @@ Partial Module Declaraciones
         options = New OpenQA.Selenium.Chrome.ChromeOptions
         options.AddExcludedArgument("ignore-certificate-errors")
         options.AddArgument("disable-infobars")
-        options.AddUserProfilePreference("download.default_directory", MiEscPath & "\VEPs")
+        options.AddUserProfilePreference("download.default_directory", IO.Path.Combine(MiEscPath, "VEPs"))
         options.AddArguments("--window-position=-10,0")
         If HayAutomatismo Then
             options.AddArguments("--window-size=1920,1080")

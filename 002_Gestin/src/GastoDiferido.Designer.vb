@@ -547,7 +547,7 @@ Partial Class GastoDiferido
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVTipoCompr.DefaultCellStyle = DataGridViewCellStyle5
         Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
-        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.Name = "DGVTipocompr"
         Me.DGVTipoCompr.ReadOnly = True
         Me.DGVTipoCompr.Width = 21
         '

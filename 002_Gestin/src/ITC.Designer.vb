@@ -326,7 +326,7 @@ Partial Class ITC
         DataGridViewCellStyle10.Format = "F2"
         Me.DGVOtros.DefaultCellStyle = DataGridViewCellStyle10
         Me.DGVOtros.HeaderText = "Percepciones"
-        Me.DGVOtros.Name = "DGVOtros"
+        Me.DGVOtros.Name = "DGVOTROS"
         Me.DGVOtros.ReadOnly = True
         Me.DGVOtros.Width = 60
         '

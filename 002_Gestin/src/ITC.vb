@@ -214,7 +214,7 @@ Friend Class ITC
                 Else
                     ' Principal.Tag carries the key to InfoCompras: date, CUIT, supplier, type,
                     ' number and the formatted total, joined with no separator.
-                    Principal.Tag = "Co" & DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVProveedor", DGV.CurrentRow.Index).Value + DGV("DGVTipocompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
+                    Principal.Tag = "Co" & DGV("DGVDia", DGV.CurrentRow.Index).Value + DGV("DGVCuit", DGV.CurrentRow.Index).Value + DGV("DGVProveedor", DGV.CurrentRow.Index).Value + DGV("DGVTipoCompr", DGV.CurrentRow.Index).Value + DGV("DGVNumero", DGV.CurrentRow.Index).Value + DGV("DGVBruto", DGV.CurrentRow.Index).FormattedValue
                 End If
                 InfoCompras.ShowDialog()
             Case 1 ''Más información.

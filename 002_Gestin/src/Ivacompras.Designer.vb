@@ -585,7 +585,7 @@ Partial Class Ivacompras
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVTipoCompr.DefaultCellStyle = DataGridViewCellStyle4
         Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
-        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.Name = "DGVTipocompr"
         Me.DGVTipoCompr.ReadOnly = True
         Me.DGVTipoCompr.Width = 21
         '
@@ -797,7 +797,7 @@ Partial Class Ivacompras
         DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVCUIT.DefaultCellStyle = DataGridViewCellStyle23
         Me.DGVCUIT.HeaderText = "C.U.I.T."
-        Me.DGVCUIT.Name = "DGVCUIT"
+        Me.DGVCUIT.Name = "DGVCuit"
         Me.DGVCUIT.ReadOnly = True
         Me.DGVCUIT.Width = 70
         '

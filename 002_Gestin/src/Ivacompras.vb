@@ -111,7 +111,7 @@ Friend Class Ivacompras
         ' Deletion is allowed when the row's period is after CierreIVA, for type "099" when it is
         ' after Limite, or always for Super. This refines the general ReCierre setting from
         ' HabilitaControles.
-        If DGV("DGVSubdiario", e.RowIndex).Value > CierreIVA Or (DGV("DGVTipoCompr", e.RowIndex).Value = "099" And DGV("DGVSubdiario", e.RowIndex).Value > Limite) Or Super Then
+        If DGV("DGVSubdiario", e.RowIndex).Value > CierreIVA Or (DGV("DGVTipocompr", e.RowIndex).Value = "099" And DGV("DGVSubdiario", e.RowIndex).Value > Limite) Or Super Then
             _Tlb_B.Enabled = True
         Else
             _Tlb_B.Enabled = False
@@ -139,7 +139,7 @@ Friend Class Ivacompras
         Dim Bd As DAO.Database = ConectarBD(MiRuta)
 
         ' Customs rows are deleted only when RG1361 is 1 and the comprobante type is 066.
-        If RG1361 = 1 And InStr("'" & "066" & "'", DGV("DGVTipoCompr", DGV.CurrentRow.Index).Value.ToString) > 0 Then Bd.Execute("Delete from " & MNube & "aduana where cuit='" & EscapaSql(DGV("DGVCuit", DGV.CurrentRow.Index).Value) & "' and numero='" & EscapaSql(DGV("DGVNumero", DGV.CurrentRow.Index).Value) & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
+        If RG1361 = 1 And InStr("'" & "066" & "'", DGV("DGVTipocompr", DGV.CurrentRow.Index).Value.ToString) > 0 Then Bd.Execute("Delete from " & MNube & "aduana where cuit='" & EscapaSql(DGV("DGVCuit", DGV.CurrentRow.Index).Value) & "' and numero='" & EscapaSql(DGV("DGVNumero", DGV.CurrentRow.Index).Value) & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
         Bd.Execute("Delete from " & MNube & "CCompras where dia=#" & AFechaServer(DGV("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit='" & EscapaSql(DGV("DGVCuit", DGV.CurrentRow.Index).Value) & "' and proveedor='" & EscapaSql(DGV("DGVProveedor", DGV.CurrentRow.Index).Value) & "' and numero='" & EscapaSql(DGV("DGVNumero", DGV.CurrentRow.Index).Value) & "' and tipo_compr='" & EscapaSql(DGV("DGVTipocompr", DGV.CurrentRow.Index).Value) & "' ", DAO.RecordsetOptionEnum.dbSeeChanges)
         Bd.Execute("Delete from " & MNube & "SStock where isnull(fecha) and cuit='" & EscapaSql(DGV("DGVCuit", DGV.CurrentRow.Index).Value) & "' and nrofact='" & EscapaSql(DGV("DGVNumero", DGV.CurrentRow.Index).Value) & "' and tipo_compr='" & EscapaSql(DGV("DGVTipocompr", DGV.CurrentRow.Index).Value) & "' and tipo=1", DAO.RecordsetOptionEnum.dbSeeChanges)
         ' Stock movements that already have a fecha are kept but unlinked from the invoice.

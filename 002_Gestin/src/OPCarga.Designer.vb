@@ -618,7 +618,7 @@ Partial Class OPCarga
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGVTipoCompr.DefaultCellStyle = DataGridViewCellStyle3
         Me.DGVTipoCompr.HeaderText = "Tº (tipo de comprobante)"
-        Me.DGVTipoCompr.Name = "DGVTipoCompr"
+        Me.DGVTipoCompr.Name = "DGVTipocompr"
         Me.DGVTipoCompr.ReadOnly = True
         Me.DGVTipoCompr.Visible = False
         Me.DGVTipoCompr.Width = 32
@@ -710,7 +710,7 @@ Partial Class OPCarga
         '
         Me.DGVIVA_RI.DataPropertyName = "iva_ri"
         Me.DGVIVA_RI.HeaderText = "IVA"
-        Me.DGVIVA_RI.Name = "DGVIVA_RI"
+        Me.DGVIVA_RI.Name = "DGVIva_RI"
         Me.DGVIVA_RI.Visible = False
         '
         'Lb1_2

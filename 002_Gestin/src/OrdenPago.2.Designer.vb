@@ -636,7 +636,7 @@ Partial Class OrdenPago
         Me.DGV89vto.DefaultCellStyle = DataGridViewCellStyle4
         Me.DGV89vto.HeaderText = "Vto."
         Me.DGV89vto.MaxInputLength = 10
-        Me.DGV89vto.Name = "DGV89vto"
+        Me.DGV89vto.Name = "DGV89Vto"
         Me.DGV89vto.Width = 55
         '
         'DGV89banco
@@ -656,7 +656,7 @@ Partial Class OrdenPago
         Me.DGV89valor.DefaultCellStyle = DataGridViewCellStyle8
         Me.DGV89valor.HeaderText = "Nº valor"
         Me.DGV89valor.MaxInputLength = 8
-        Me.DGV89valor.Name = "DGV89valor"
+        Me.DGV89valor.Name = "DGV89Valor"
         Me.DGV89valor.Width = 55
         '
         'DGV89ingreso
@@ -792,7 +792,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGV88modulo.DefaultCellStyle = DataGridViewCellStyle14
         Me.DGV88modulo.HeaderText = "Módulo"
-        Me.DGV88modulo.Name = "DGV88modulo"
+        Me.DGV88modulo.Name = "DGV88Modulo"
         Me.DGV88modulo.Visible = False
         Me.DGV88modulo.Width = 55
         '
@@ -803,7 +803,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle7.Format = "d"
         Me.DGV88dia.DefaultCellStyle = DataGridViewCellStyle7
         Me.DGV88dia.HeaderText = "Entregado"
-        Me.DGV88dia.Name = "DGV88dia"
+        Me.DGV88dia.Name = "DGV88Dia"
         Me.DGV88dia.Visible = False
         Me.DGV88dia.Width = 55
         '
@@ -815,7 +815,7 @@ Partial Class OrdenPago
         Me.DGV88vto.DefaultCellStyle = DataGridViewCellStyle9
         Me.DGV88vto.HeaderText = "Vto."
         Me.DGV88vto.MaxInputLength = 10
-        Me.DGV88vto.Name = "DGV88vto"
+        Me.DGV88vto.Name = "DGV88Vto"
         Me.DGV88vto.Width = 55
         '
         'DGV88valor
@@ -825,7 +825,7 @@ Partial Class OrdenPago
         Me.DGV88valor.DefaultCellStyle = DataGridViewCellStyle10
         Me.DGV88valor.HeaderText = "Nº valor"
         Me.DGV88valor.MaxInputLength = 8
-        Me.DGV88valor.Name = "DGV88valor"
+        Me.DGV88valor.Name = "DGV88Valor"
         Me.DGV88valor.Width = 55
         '
         'DGV88detalle
@@ -833,7 +833,7 @@ Partial Class OrdenPago
         Me.DGV88detalle.DataPropertyName = "detalle"
         Me.DGV88detalle.HeaderText = "Descripción"
         Me.DGV88detalle.MaxInputLength = 100
-        Me.DGV88detalle.Name = "DGV88detalle"
+        Me.DGV88detalle.Name = "DGV88Detalle"
         Me.DGV88detalle.Visible = False
         Me.DGV88detalle.Width = 200
         '
@@ -869,7 +869,7 @@ Partial Class OrdenPago
         Me.DGV88Op.FalseValue = "0"
         Me.DGV88Op.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.DGV88Op.HeaderText = ""
-        Me.DGV88Op.Name = "DGV88Op"
+        Me.DGV88Op.Name = "DGV88OP"
         Me.DGV88Op.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGV88Op.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.DGV88Op.TrueValue = "1"
@@ -966,7 +966,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DGV90modulo.DefaultCellStyle = DataGridViewCellStyle15
         Me.DGV90modulo.HeaderText = "Módulo"
-        Me.DGV90modulo.Name = "DGV90modulo"
+        Me.DGV90modulo.Name = "DGV90Modulo"
         Me.DGV90modulo.ReadOnly = True
         Me.DGV90modulo.Width = 43
         '
@@ -977,7 +977,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle16.Format = "d"
         Me.DGV90dia.DefaultCellStyle = DataGridViewCellStyle16
         Me.DGV90dia.HeaderText = "Recepción"
-        Me.DGV90dia.Name = "DGV90dia"
+        Me.DGV90dia.Name = "DGV90Dia"
         Me.DGV90dia.ReadOnly = True
         Me.DGV90dia.Width = 54
         '
@@ -999,7 +999,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle18.Format = "F0"
         Me.DGV90valor.DefaultCellStyle = DataGridViewCellStyle18
         Me.DGV90valor.HeaderText = "Nº valor"
-        Me.DGV90valor.Name = "DGV90valor"
+        Me.DGV90valor.Name = "DGV90Valor"
         Me.DGV90valor.ReadOnly = True
         Me.DGV90valor.Width = 47
         '

@@ -64,7 +64,7 @@ Partial Class OrdenPago
     Private Sub DGV90_Enter(sender As Object, e As EventArgs) Handles DGV90.Enter
         ' Focus lands on the OP column of the current row. When there is no current row, the Try
         ' keeps entry from throwing.
-        Try : DGV90.CurrentCell = DGV90("DGV90Op", DGV90.CurrentRow.Index) : Catch : End Try
+        Try : DGV90.CurrentCell = DGV90("DGV90OP", DGV90.CurrentRow.Index) : Catch : End Try
     End Sub
 
     Private Sub DGV90_Scroll(sender As Object, e As ScrollEventArgs) Handles DGV90.Scroll
@@ -144,7 +144,7 @@ Partial Class OrdenPago
                 ElseIf DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88Valor").Index Then
                     DGV88("DGV88Valor", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
                 ElseIf DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88ingreso").Index Then
-                    DGV88("DGV88Ingreso", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
+                    DGV88("DGV88ingreso", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
                 End If
                 ' This runs the validated logic straight away so the total reflects the converted
                 ' amount. It acts only while the cell is still in edit mode on the ingreso column.
@@ -195,7 +195,7 @@ Partial Class OrdenPago
                 .AutoCompleteMode = AutoCompleteMode.None
             End With
         End If
-        If DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88Garante").Index AndAlso TypeOf e.Control Is TextBox Then
+        If DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88garante").Index AndAlso TypeOf e.Control Is TextBox Then
             With DirectCast(e.Control, TextBox)
                 .AutoCompleteMode = AutoCompleteMode.SuggestAppend
                 .AutoCompleteSource = AutoCompleteSource.CustomSource
@@ -229,7 +229,7 @@ Partial Class OrdenPago
 
     Private Sub DGV88_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV88.RowValidating
         If NulltoNada(DGV88("DGV88Vto", e.RowIndex).Value) <> "" Then 'para que no de error cuando el garante es ""
-            If Nulo(DGV88("DGV88Ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True
+            If Nulo(DGV88("DGV88ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True
             ' A row without a garante or a Vto cannot be committed.
             If DGV88("DGV88garante", e.RowIndex).Value.ToString = "" Or DGV88("DGV88Vto", e.RowIndex).Value.ToString = "" Then e.Cancel = True
             If e.Cancel Then MuestraTooltip("Faltan datos necesarios para registrar esta línea. Presione 'Escape' si desea eliminar la línea completa.", sender, 1)
@@ -243,7 +243,7 @@ Partial Class OrdenPago
     Private Sub DGV88_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGV88.UserAddedRow
         ' A new row starts at zero. Row validation rejects a zero ingreso, so the user must enter
         ' an amount before leaving the row.
-        If Me.CanFocus Then DGV88("DGV88Ingreso", DGV88.CurrentRow.Index).Value = 0 'para que no ingrese un TB vacío
+        If Me.CanFocus Then DGV88("DGV88ingreso", DGV88.CurrentRow.Index).Value = 0 'para que no ingrese un TB vacío
     End Sub
 
     Private Sub DGV89_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles DGV89.CellValidated
@@ -276,7 +276,7 @@ Partial Class OrdenPago
             ElseIf DGV89.CurrentCell.ColumnIndex = DGV89.Columns("DGV89Valor").Index Then
                 DGV89("DGV89Valor", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
             ElseIf DGV89.CurrentCell.ColumnIndex = DGV89.Columns("DGV89ingreso").Index Then
-                DGV89("DGV89Ingreso", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
+                DGV89("DGV89ingreso", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
             End If
             DGV89_CellValidated(sender, New DataGridViewCellEventArgs(DGV89.CurrentCell.ColumnIndex, DGV89.CurrentCell.RowIndex))
         End If

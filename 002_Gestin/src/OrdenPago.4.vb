@@ -50,8 +50,8 @@ Partial Friend Class OrdenPago
         ' Only a line with a due date is checked. An amount of zero blocks leaving the row without
         ' showing the tooltip.
         If NulltoNada(DGV89("DGV89Vto", e.RowIndex).Value) <> "" Then
-            If Nulo(DGV89("DGV89Ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True
-            If DGV89("DGV89Banco", e.RowIndex).Value.ToString = "" Or
+            If Nulo(DGV89("DGV89ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True
+            If DGV89("DGV89banco", e.RowIndex).Value.ToString = "" Or
         DGV89("DGV89Vto", e.RowIndex).Value.ToString = "" Then
                 e.Cancel = True
                 MuestraTooltip(
@@ -72,7 +72,7 @@ Partial Friend Class OrdenPago
     End Sub
 
     Private Sub DGV89_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles DGV89.UserAddedRow
-        If Me.CanFocus Then DGV89("DGV89Ingreso", DGV89.CurrentRow.Index).Value = 0
+        If Me.CanFocus Then DGV89("DGV89ingreso", DGV89.CurrentRow.Index).Value = 0
     End Sub
 
     Private Sub OrdenPago_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

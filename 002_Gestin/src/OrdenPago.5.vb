@@ -193,7 +193,7 @@ Partial Friend Class OrdenPago
                     Else
                         .DGVA.Focus()
                         CbImppag.Text = .DGVA.Item("ACuenta", .DGVA.CurrentRow.Index).Value + .DGVA.Item("ADetalle", .DGVA.CurrentRow.Index).Value
-                        If Not IsNothing(DGV88.CurrentRow) Then DGV88.CurrentCell = DGV88.Item("DGV88Op", DGV88.CurrentRow.Index)
+                        If Not IsNothing(DGV88.CurrentRow) Then DGV88.CurrentCell = DGV88.Item("DGV88OP", DGV88.CurrentRow.Index)
                     End If
                     CbImppag.Enabled = False
                 End With
@@ -204,7 +204,7 @@ Partial Friend Class OrdenPago
                 CbImppag.Enabled = True
                 Lb_90.Visible = False
                 CmTodo.Visible = False
-                DGV90.Columns("DGV90Op").Visible = False
+                DGV90.Columns("DGV90OP").Visible = False
                 DGV90.Columns("DGV90Op2").Visible = True
                 Width *= 1.1
                 With DGV90
@@ -313,7 +313,7 @@ Partial Friend Class OrdenPago
                 For Each fila As DataGridViewRow In DGV89.Rows
                     ' Nulo with a default of 1 means a null Ingreso counts as entered and is
                     ' checked.
-                    If Nulo(DGV89.Item("DGV89Ingreso", fila.Index).Value, 1) <> 0 Then
+                    If Nulo(DGV89.Item("DGV89ingreso", fila.Index).Value, 1) <> 0 Then
                         If CDate(MaskFecha.Text) >= DGV89.Item("DGV89Vto", fila.Index).Value Then
                             MuestraTooltip("La fecha de la Orden de Pago no puede ser posterior al vencimiento de alguno de los valores entregados.", Sender, 1)
                             e.Cancel = True

@@ -39,7 +39,7 @@ Partial Friend Class OrdenPago
         DGV88.Columns("DGV88Dia").Visible = True
         DGV88.Columns("DGV88Modulo").Visible = True
         DGV88.Columns("DGV88Detalle").Visible = True
-        DGV88.Columns("DGV88Op").Visible = True
+        DGV88.Columns("DGV88OP").Visible = True
         DGV88.RowHeadersVisible = False
         DGV88.AllowUserToAddRows = False
         DGV88.AllowUserToDeleteRows = False
@@ -352,7 +352,7 @@ Partial Friend Class OrdenPago
         Dim TablaValore As Recordset = DB.OpenRecordset("Select * from " & MNube & "CValore", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)  ' Tabla de valores (Cartera)
         For Each Fila As DataGridViewRow In DGV89.Rows
             ' Only rows whose Ingreso resolves to 0 through Nulo are skipped.
-            If Nulo(DGV89("DGV89Ingreso", Fila.Index).Value, 1) <> 0 Then
+            If Nulo(DGV89("DGV89ingreso", Fila.Index).Value, 1) <> 0 Then
                 TablaValore.AddNew()
                 TablaValore.Fields("dia").Value = MaskFecha.Text
                 TablaValore.Fields("baja").Value = DGV89("DGV89Vto", Fila.Index).Value
@@ -363,8 +363,8 @@ Partial Friend Class OrdenPago
                 TablaValore.Fields("valor").Value = DGV89("DGV89Valor", Fila.Index).Value
                 ' The detail is cut to 100 characters, then trailing spaces are trimmed.
                 TablaValore.Fields("Detalle").Value = Strings.Left(Detalle, 100).TrimEnd()
-                TablaValore.Fields("banco").Value = Strings.Left(DGV89("DGV89Banco", Fila.Index).Value, 2)
-                TablaValore.Fields("ingreso").Value = DGV89("DGV89Ingreso", Fila.Index).Value
+                TablaValore.Fields("banco").Value = Strings.Left(DGV89("DGV89banco", Fila.Index).Value, 2)
+                TablaValore.Fields("ingreso").Value = DGV89("DGV89ingreso", Fila.Index).Value
                 TablaValore.Update()
             End If
         Next
@@ -374,7 +374,7 @@ Partial Friend Class OrdenPago
         Dim DB As Database = ConectarBD(MiRuta)
         Dim TablaValore2 As Recordset = DB.OpenRecordset("Select * from " & MNube & "CValore2", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
         For Each Fila As DataGridViewRow In DGV88.Rows
-            If Nulo(DGV88("DGV88Ingreso", Fila.Index).Value, 1) <> 0 Then
+            If Nulo(DGV88("DGV88ingreso", Fila.Index).Value, 1) <> 0 Then
                 TablaValore2.AddNew()
                 TablaValore2.Fields("dia").Value = MaskFecha.Text
                 TablaValore2.Fields("vto").Value = DGV88("DGV88Vto", Fila.Index).Value
@@ -383,8 +383,8 @@ Partial Friend Class OrdenPago
                 TablaValore2.Fields("modulo").Value = "OP" & Strings.Right("    " & Str(Puntero), 4)
                 TablaValore2.Fields("valor").Value = DGV88("DGV88Valor", Fila.Index).Value
                 TablaValore2.Fields("Detalle").Value = Strings.Left(Detalle, 100).TrimEnd()
-                TablaValore2.Fields("garante").Value = DGV88("DGV88Garante", Fila.Index).Value
-                TablaValore2.Fields("ingreso").Value = DGV88("DGV88Ingreso", Fila.Index).Value
+                TablaValore2.Fields("garante").Value = DGV88("DGV88garante", Fila.Index).Value
+                TablaValore2.Fields("ingreso").Value = DGV88("DGV88ingreso", Fila.Index).Value
                 TablaValore2.Update()
             End If
         Next

@@ -257,7 +257,7 @@ Partial Class ResumenCompras
                 MiCampos3 = MNube & "CCompras.numero"
                 MiCampos4 = MNube & "CCompras.cuit"
                 MiCampos5 = "sum(bruto)"
-                DGVPerc.Columns("DGVPercDIA").Visible = True
+                DGVPerc.Columns("DGVPercDia").Visible = True
                 DGVPerc.Columns("DGVPercProveedor").Visible = True
                 DGVPerc.Columns("DGVPercImputacion").Visible = False
                 DGVPerc.Columns("DGVPercNumero").Visible = True
@@ -269,7 +269,7 @@ Partial Class ResumenCompras
                 MiCampos3 = "iif(1=1,'','')"
                 MiCampos4 = "iif(1=1,'','')"
                 MiCampos5 = "sum(0)"
-                DGVPerc.Columns("DGVPercDIA").Visible = False
+                DGVPerc.Columns("DGVPercDia").Visible = False
                 DGVPerc.Columns("DGVPercProveedor").Visible = False
                 DGVPerc.Columns("DGVPercImputacion").Visible = False
                 DGVPerc.Columns("DGVPercNumero").Visible = False
@@ -281,7 +281,7 @@ Partial Class ResumenCompras
             DGVPerc.Columns("DGVPercNumero").HeaderCell.Tag = MiCampos3
             DGVPerc.Columns("DGVPercSucursal").HeaderCell.Tag = MiDetalleJuris
             DGVPerc.Columns("DGVPercTotal").HeaderCell.Tag = MiSelect
-            DGVPerc.Columns("DGVPercCuit").HeaderCell.Tag = MiCampos4
+            DGVPerc.Columns("DGVPerCCuit").HeaderCell.Tag = MiCampos4
             DGVPerc.Columns("DGVPercBruto").HeaderCell.Tag = MiCampos5
             MiSql = "Select " & MiAgrupa & " as DIA, " & MiCampos2 & " as NOMBRESUC, " & MiCampos1 & " as IMPUTACION, " & MiCampos3 & " as NOMBREIMP, " & MiDetalleJuris & " as SUCURSAL, " &
                 MiSelect & " as TOTAL, " & MiCampos4 & " as cuit, " & MiCampos5 & " as bruto from " &

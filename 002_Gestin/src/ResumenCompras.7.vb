@@ -38,14 +38,14 @@ Partial Class ResumenCompras
         DGVP.Columns("DGVPNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         ' Resets this column to a known width before the fill passes, so spare width is computed
         ' afresh on every resize.
-        DGVComp.Columns("DGVCompNombreimp").Width = 173
+        DGVComp.Columns("DGVCompNombreImp").Width = 173
         DGVComp.Columns("DGVCompNombre").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVComp.Columns("DGVCompNombre").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         ' Each column fills in turn, so this order decides which column receives the free width.
         DGVComp.Columns("DGVCompProveedor").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVComp.Columns("DGVCompProveedor").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        DGVComp.Columns("DGVCompNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        DGVComp.Columns("DGVCompNombreimp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        DGVComp.Columns("DGVCompNombreImp").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        DGVComp.Columns("DGVCompNombreImp").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         DGVPerc.Columns("DGVPercSucursal").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         DGVPerc.Columns("DGVPercSucursal").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
     End Sub

@@ -754,7 +754,7 @@ Partial Class ResumenCompras
         '
         Me.DGVCompDia.DataPropertyName = "DIA"
         Me.DGVCompDia.HeaderText = "Fecha"
-        Me.DGVCompDia.Name = "DGVCompDia"
+        Me.DGVCompDia.Name = "DGVCompDIA"
         Me.DGVCompDia.ReadOnly = True
         Me.DGVCompDia.Width = 55
         '

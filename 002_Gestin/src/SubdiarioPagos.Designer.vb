@@ -746,7 +746,7 @@ Partial Class SubdiarioPagos
         DataGridViewCellStyle9.Format = "F2"
         Me.DGVRetIB.DefaultCellStyle = DataGridViewCellStyle9
         Me.DGVRetIB.HeaderText = "Ret. II.BB."
-        Me.DGVRetIB.Name = "DGVRetIB"
+        Me.DGVRetIB.Name = "DGVRetib"
         Me.DGVRetIB.ReadOnly = True
         Me.DGVRetIB.Width = 60
         '
@@ -757,7 +757,7 @@ Partial Class SubdiarioPagos
         DataGridViewCellStyle10.Format = "F2"
         Me.DGVRetSIJP.DefaultCellStyle = DataGridViewCellStyle10
         Me.DGVRetSIJP.HeaderText = "Ret.SICOSS"
-        Me.DGVRetSIJP.Name = "DGVRetSIJP"
+        Me.DGVRetSIJP.Name = "DGVRetsijp"
         Me.DGVRetSIJP.ReadOnly = True
         Me.DGVRetSIJP.Width = 60
         '
