@@ -10,7 +10,7 @@ Public Class Compras
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'RI', '01', '')", Cuit)
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'S', 'RI', '01', '')", Cuit)
     End Sub
 
     ''' <summary>A purchase of this month, written as ComprasCarga's Registra saves it.</summary>
@@ -125,6 +125,12 @@ Public Class Compras
                Dim S = Forma("SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                Esperar(Function() Not Ctl(Of Control)(S, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
                Assert.Contains(DGV.Rows.Cast(Of DataGridViewRow), Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero AndAlso CDbl(x.Cells("DGVImporte").Value) = 400)
+           End Sub)
+    End Sub
+    <Fact> Sub ZZDebug()
+        UI(Sub()
+               Ingresar()
+               Try : Activator.CreateInstance(Programa.GetType("Gestión.OrdenPago"), True) : Catch ex As Exception : Console.WriteLine("DBG " & ex.ToString()) : End Try
            End Sub)
     End Sub
 End Class

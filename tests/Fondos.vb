@@ -1,5 +1,9 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
+' Left untested: F-08 (pending items of earlier periods) and P-03 (re-opening) open only behind the supervisor's daily
+' code, checked inline in the same handler as the work (Conciliación.Modificar_Click, MesActivoApertura.TextRango_
+' TextChanged), so there is nothing after the check to call; the home-banking login itself (F-09) needs Chromium and
+' the bank's site, only its refusal without a web profile is tested.
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -7,13 +11,15 @@ Public Class Fondos
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        For Each T In {"FIngegr", "FExtractos", "FPendientes"} : Emp.Valor("Delete from " & T) : Next
+        For Each T In {"FIngegr", "FExtractos", "FPendientes", "VValore"} : Emp.Valor("Delete from " & T) : Next
         Emp.Valor("Update FEmpres set num_fo=0, subdiario=200012, CierreIVA=200012, mesactivo=null")
+        Emp.Valor("Delete from FImpPag where codigo not in ('10', '20', '30')")
     End Sub
 
     ''' <summary>Opens the fund entries (TareasAsientos, toolbar TSBAsientos), presses Alta and puts in two lines: one to
     ''' the debit, one to the credit. The lines go into the grid's rows (Mono's grid does not take typing into its new
-    ''' row); editing the last amount cell then runs the grid's own validation, which totals the columns.</summary>
+    ''' row), with the type "Normal" the grid gives a cash or bank account; editing the last amount then runs the
+    ''' grid's own validation, which totals the columns.</summary>
     Private Shared Function Lineas(P As Form, Debe As String, ImporteDebe As Double, Haber As String, ImporteHaber As Double, Detalle As String) As Form
         Menu(P, "TSBAsientos").PerformClick()
         Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
@@ -42,6 +48,11 @@ Public Class Fondos
             Yield H
             For Each N In Todos(H) : Yield N : Next
         Next
+    End Function
+
+    ''' <summary>A menu item below the top level (Mono's ToolStrip.Items.Find does not reach it), by its field.</summary>
+    Private Shared Function Elemento(P As Form, Nombre As String) As ToolStripItem
+        Return P.GetType().GetProperty(Nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(P)
     End Function
 
     ''' <summary>The rows of a grid as "col1|col2|..." of these columns.</summary>
@@ -148,7 +159,7 @@ Public Class Fondos
                    T.Rows.Add(R)
                Next
                Menu(P, "TsButtonNoBorrar").PerformClick() ' commits the statement being edited
-               Assert.Equal("Comisión|7.0|;Depósito||100.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where banco='20' order by detalle)"))
+               Assert.Equal("Comisión|7.0|;Depósito||100.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where banco='20' and detalle<>'Saldo inicial' order by detalle)"))
                Tabs.SelectedIndex = 2
                Boton(C, "Conciliar").PerformClick()
                Assert.Equal("Comisión|7.0", Emp.Valor("Select group_concat(detalle||'|'||haber) from FPendientes where banco='20' and debe is null"))
@@ -196,6 +207,182 @@ Public Class Fondos
                Assert.True(IO.File.Exists(IO.Path.Combine(Destino, "EC-Datos.zip")))
                Assert.Equal(CStr(Glob("Controlt")), Ctl(Of Control)(M, "Lblúltimo").Text)
                Assert.Equal(Color.Red, Menu(P, "TlbPeríodo").ForeColor) ' the active period shows as closed
+           End Sub)
+    End Sub
+
+    ''' <summary>A cheque received into the values account (as the entries form writes a 'Debe' line on a tipo '6' account).</summary>
+    Private Sub Cheque(Dia As Date, Vto As Date, Optional Importe As Double = 500)
+        Emp.Valor("Insert into VValore (dia, modulo, vto, valor, detalle, plaza, endosante, titular, endosable, ingreso, imputacion) values (@p0, 'Rg   1', @p1, 123, 'Banco Nación', 'Rosario', 'Juan Pérez', 'Juan Pérez', 'Si', @p2, '30')",
+                  Dia.ToString("yyyy-MM-dd"), Vto.ToString("yyyy-MM-dd"), Importe)
+    End Sub
+
+    ''' <summary>F-10: the values inventory lists the cheques held in the account, with their total.</summary>
+    <Fact> Sub F10_InventarioDeValores()
+        Cheque(New Date(Today.Year, Today.Month, 3), Today.AddDays(20))
+        UI(Sub()
+               Menu(Ingresar(), "TSBValores").PerformClick()
+               Dim I = Forma("Inventario")
+               Assert.Equal({"123|Banco Nación|Juan Pérez|500,00"}, Filas(Ctl(Of DataGridView)(I, "DGV90"), "DGV90valor", "DGV90detalle", "DGV90endosante", "DGV90ingreso"))
+               Assert.Equal("500,00", Ctl(Of Control)(I, "Lb1").Text)
+           End Sub)
+    End Sub
+
+    ''' <summary>F-11: the projected cash flow puts a cheque held in the month it falls due, and the money it came out of
+    ''' in the opening balance.</summary>
+    <Fact> Sub F11_FlujoDeFondosProyectado()
+        Dim Vto = Today.AddMonths(1)
+        Cheque(New Date(Today.Year, Today.Month, 3), Vto)
+        Dim Flujo As String() = Nothing, Saldo As String = Nothing
+        UI(Sub()
+               Responder(Function(f) f.Name = "PresupuestoFin", Sub(f)
+                                                                  Flujo = Filas(Ctl(Of DataGridView)(f, "DGV"), "DGVDetalle", "DGVValores90", "DGVSaldoacum")
+                                                                  Saldo = Ctl(Of Control)(f, "Label11").Text
+                                                                  f.Close()
+                                                              End Sub)
+               Menu(Ingresar(), "TSBPresup").PerformClick()
+           End Sub)
+        Assert.Equal("-500,00", Saldo)
+        Assert.Equal({Vto.ToString("MM/yyyy") & "|500,00|0,00"}, Flujo)
+    End Sub
+
+    ''' <summary>F-12, F-13, F-14: the fund accounts, currencies and cost centres lists open on their own tables.</summary>
+    <Fact> Sub F12_F13_F14_ListasDeCuentasMonedasYCentrosDeCosto()
+        Dim Listas As New List(Of String)
+        UI(Sub()
+               Dim P = Ingresar()
+               For Each M In {"Ctafondos", "MMoneda", "CtaSucursales"}
+                   Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
+                                                                       Listas.Add(f.Text & ": " & String.Join(", ", Filas(Ctl(Of DataGridView)(f, "DGV"), "DGVCodigo", "DGVNombre")))
+                                                                       f.DialogResult = DialogResult.Cancel
+                                                                   End Sub)
+                   Elemento(P, M).PerformClick()
+               Next
+           End Sub)
+        Assert.Equal({"Cuentas de fondos: 10|Caja, 20|Banco, 30|Valores de terceros en cartera", "Tipos de moneda: 0|Pesos, 1|Dólares estadounidenses", "Centros de costo (sucursales): 01|Casa central"}, Listas)
+    End Sub
+
+    ''' <summary>F-03: the entries form opens on the month's last entry, and the navigation buttons go back to the earlier one.</summary>
+    <Fact> Sub F03_NavegaLosAsientosDelMes()
+        UI(Sub() Transferir(Ingresar(), "10- Caja", "20- Banco", "100"))
+        UI(Sub()
+               Dim P = Forma("Principal")
+               Transferir(P, "20- Banco", "10- Caja", "40", "06")
+               Menu(P, "TSBAsientos").PerformClick()
+               Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
+               Assert.Equal({"20- Banco||40,00", "10- Caja|40,00|"}, Filas(G, "DGVCuenta", "DGVDebe", "DGVHaber")) ' the main cash balances it
+               Assert.Equal("Registro 2 de 2", Ctl(Of Control)(F, "LbAsiento").Text)
+               Boton(F, "CommandAnterior").PerformClick()
+               Assert.Equal({"20- Banco|100,00|", "10- Caja||100,00"}, Filas(G, "DGVCuenta", "DGVDebe", "DGVHaber"))
+               Assert.Equal("Registro 1 de 2", Ctl(Of Control)(F, "LbAsiento").Text)
+           End Sub)
+    End Sub
+
+    ''' <summary>P-02 and the close's error path: "Verificar" lists a cheque held long past its due date; a total close
+    ''' that meets it and is not confirmed in the checks' window leaves the period open.</summary>
+    <Fact> Sub P02_VerificacionesDetienenElCierre()
+        Cheque(Today.AddMonths(-2), Today.AddMonths(-1))
+        Dim Texto As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbPeríodo").PerformClick()
+               Dim M = Forma("Mesactivo")
+               Responder(Function(f) f.Name = "Verificaciones", Sub(f)
+                                                                   Texto = Ctl(Of TextBox)(f, "Text1").Text
+                                                                   Boton(f, "Acepta").PerformClick()
+                                                               End Sub)
+               Boton(M, "Command2").PerformClick()
+               Ctl(Of CheckBox)(M, "ChCerrar").Checked = True
+               Ctl(Of ComboBox)(M, "CbCierre").SelectedIndex = 0
+               Responder(Function(f) f.Name = "Verificaciones", Sub(f) Boton(f, "Cancela").PerformClick())
+               Ctl(Of Button)(M, "CmExp").PerformClick()
+           End Sub)
+        Assert.Contains("Valores en existencia, vencidos hace 10 o más días", Texto)
+        Assert.Contains("Cuenta 30", Texto)
+        Assert.Equal(200012L, Emp.Valor("Select subdiario from FEmpres"))
+    End Sub
+
+    ''' <summary>F-04: the rejected-cheques form opens from its menu (a licensed copy) and warns of the articles it needs.</summary>
+    <Fact> Sub F04_ChequesRechazadosAbre()
+        Dim Aviso As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True) : Llamar("ActualizaPeriodo")
+               Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
+                                                                     Aviso = Ctl(Of Control)(f, "LbDetF1").Text
+                                                                     f.DialogResult = DialogResult.Cancel
+                                                                 End Sub)
+               Elemento(P, "TsmChRech").PerformClick()
+           End Sub)
+        Assert.Equal("Defina artículo '98 99999900 - Cheque rechazado' (no gravado en IVA)", Aviso)
+    End Sub
+
+    ''' <summary>F-06: the cash account's report saved as PDF on the desktop (a licensed copy), with the transfer in it.</summary>
+    <Fact> Sub F06_InformeDeCajaEnPdf()
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Transferir(P, "10- Caja", "20- Banco", "100")
+               Dim C = AbrirCaja(P)
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Elemento(C, "_Tlb_Impresion2").PerformClick()
+               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+               Assert.Single(Nuevos)
+               Assert.StartsWith("Resumen de cuenta", IO.Path.GetFileName(Nuevos(0)))
+               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+           End Sub)
+    End Sub
+
+    ''' <summary>F-12: a fund account added through the accounts list's "Alta" is kept; a second main cash is refused.</summary>
+    <Fact> Sub F12_AltaDeCuentaDeFondos()
+        UI(Sub()
+               Dim P = Ingresar()
+               For Each Cuenta In {"40|Banco Provincia|3", "50|Otra caja|1"}
+                   Dim Datos = Cuenta.Split("|"c)
+                   Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
+                                                                       Elemento(f, "_Tlb_A").PerformClick()
+                                                                       f.DialogResult = DialogResult.Cancel
+                                                                   End Sub)
+                   Responder(Function(f) f.Name = "CuentasComprasAltasFondos", Sub(f)
+                                                                                  Ctl(Of MaskedTextBox)(f, "MaskCodigo").Text = Datos(0)
+                                                                                  Ctl(Of TextBox)(f, "TxNombre").Text = Datos(1)
+                                                                                  Dim Tipo = Ctl(Of ComboBox)(f, "Cbtipo")
+                                                                                  Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Datos(2)))
+                                                                                  Boton(f, "Acepta").PerformClick()
+                                                                                  If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' refused: the user gives up
+                                                                              End Sub)
+                   Elemento(P, "Ctafondos").PerformClick()
+               Next
+           End Sub)
+        Assert.Equal("Banco Provincia|3|1", Emp.Valor("Select nombre||'|'||tipo||'|'||usa from FImpPag where codigo='40'"))
+        Assert.Equal(0L, Emp.Valor("Select count(*) from FImpPag where codigo='50'"))
+    End Sub
+
+    ''' <summary>F-09: the home-banking button refuses an account with no web profile and says where to set one.</summary>
+    <Fact> Sub F09_HomeBankingSinPerfil()
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBBancos").PerformClick()
+               Responder(DialogResult.OK)
+               Elemento(Forma("Conciliación"), "_Tlb_Link").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.Contains("No ha definido un perfil de conexión a una web para esta cuenta."))
+           End Sub)
+    End Sub
+
+    ''' <summary>F-08, from behind the supervisor's daily code (Modificar_Click asks it, then calls AjustaConciliación): the
+    ''' pending items open for editing, and a pending item put in is kept when the grid is left.</summary>
+    <Fact> Sub F08_PartidaPendienteAgregadaTrasLaClave()
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBBancos").PerformClick()
+               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVConc")
+               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 2
+               C.GetType().GetMethod("AjustaConciliación", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, Nothing)
+               Assert.True(G.AllowUserToAddRows And Not G.Columns("DGVCPL").ReadOnly)
+               Dim T = CType(CType(G.DataSource, BindingSource).DataSource, DataTable), R = T.NewRow()
+               R("Fecha") = Today.AddMonths(-2) : R("dia") = Glob("Controld") : R("banco") = "20" : R("detalle") = "Cheque no debitado" : R("debe") = 50
+               T.Rows.Add(R)
+               C.GetType().GetMethod("DGVConc_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {G, EventArgs.Empty})
+               Assert.Equal("Cheque no debitado|50.0", Emp.Valor("Select detalle||'|'||debe from FPendientes where banco='20'"))
            End Sub)
     End Sub
 End Class

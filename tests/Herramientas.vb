@@ -113,9 +113,8 @@ Public Class Herramientas
 End Class
 
 ' Y-01 company data and Y-04 users through Herramientas > Datos de la empresa; both read back at the next start.
-Public Class DatosDeLaEmpresa
-    Implements IClassFixture(Of Empresa)
-    Private ReadOnly Emp As Empresa
+Public MustInherit Class EmpresaConNombre
+    Protected ReadOnly Emp As Empresa
 
     Sub New(e As Empresa)
         Emp = e
@@ -125,7 +124,7 @@ Public Class DatosDeLaEmpresa
     End Sub
 
     ''' <summary>Passes Introducción with a password (empty: the administrator) and returns Principal.</summary>
-    Private Shared Function Entrar(Optional Clave As String = "") As Form
+    Protected Shared Function Entrar(Optional Clave As String = "") As Form
         Responder(Function(f) f.Name = "Introducción",
                   Sub(f)
                       Ctl(Of TextBox)(f, "TextRango").Text = Clave
@@ -134,25 +133,153 @@ Public Class DatosDeLaEmpresa
         Return Ingresar()
     End Function
 
+End Class
+
+Public Class DatosDeLaEmpresa
+    Inherits EmpresaConNombre
+    Implements IClassFixture(Of Empresa)
+    Sub New(e As Empresa)
+        MyBase.New(e)
+    End Sub
+
     <Fact> Sub Y01_DatosGrabadosSeLeenAlReiniciar()
         UI(Sub()
                Dim P = Entrar()
                Responder(Function(f) f.Name = "Datosempresa",
                          Sub(f)
-                             Mensajes.Add("DBG0")
                              Ctl(Of TextBox)(f, "TxDomicilio").Text = "Calle Falsa 123"
-                             Mensajes.Add("DBG1")
                              Ctl(Of TextBox)(f, "TxTelefono").Text = "4444-5555"
-                             Mensajes.Add("DBG " & Boton(f, "Acepta").CanSelect & " " & Boton(f, "Acepta").Enabled)
+                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com" ' required (Mono validates every field on close)
                              Boton(f, "Acepta").PerformClick()
-                             Mensajes.Add("DBG " & f.Visible & " " & CStr(Glob("Domicilio")))
                          End Sub)
                Herramientas.Item(P, "Empresa").PerformClick()
-               Mensajes.Add("DBG after " & Forma("Datosempresa").Visible)
                Entrar()
                Assert.Equal("Calle Falsa 123", Glob("Domicilio"))
                Assert.Equal("4444-5555", Glob("Telefonos"))
            End Sub)
         Assert.Equal("Calle Falsa 123", Emp.Valor("Select direccion from FEmpres"))
     End Sub
+End Class
+Public Class Usuarios
+    Inherits EmpresaConNombre
+    Implements IClassFixture(Of Empresa)
+    Sub New(e As Empresa)
+        MyBase.New(e)
+    End Sub
+
+    ''' <summary>Y-04: a user added with its password and one permission changed logs in at the next start with that permission.
+    ''' Users and permissions are a full-version function (NoLiberado): the test begins behind the licence check.</summary>
+    <Fact> Sub Y04_UsuarioAgregadoIngresaConSusPermisos()
+        UI(Sub()
+               Dim P = Entrar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Responder(Function(f) f.Name = "Datosempresa",
+                         Sub(f)
+                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
+                             Ctl(Of TabControl)(f, "SSTab1").SelectedIndex = 3
+                             Responder(Function(s) s.Name = "SeguridadAltas",
+                                       Sub(s)
+                                           Ctl(Of TextBox)(s, "TxNombre").Text = "Pedro"
+                                           Ctl(Of TextBox)(s, "t_password").Text = "clave2" : Ctl(Of TextBox)(s, "TxConfirma").Text = "clave2"
+                                           Boton(s, "Acepta").PerformClick()
+                                       End Sub)
+                             Boton(f, "CmAgrega").PerformClick()
+                             Dim G = Ctl(Of DataGridView)(f, "DGVPermisos")
+                             G("DGVPermisosPTipo", Array.IndexOf(Columna(G, "DGVPermisosPModulo"), "VentasVenta")).Value = "C"
+                             Boton(f, "Acepta").PerformClick()
+                         End Sub)
+               Herramientas.Item(P, "Empresa").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Las nuevas configuraciones de seguridad tendrán efecto cuando se reinicie su EC-Gestión."))
+               P = Entrar("clave2")
+               Assert.EndsWith("Usuario: Pedro", Ctl(Of StatusStrip)(P, "StatusBar1_AE").Items(1).Text)
+               Dim Modulos = CType(Glob("SeguridadT"), String()), Permisos = CType(Glob("SeguridadR"), String(,))
+               Assert.Equal("C", Permisos(Array.IndexOf(Modulos, "VentasVenta"), 1))
+           End Sub)
+    End Sub
+End Class
+
+' Y-05/Y-06 backup and restore, Y-07 repair and compact, from the Sistema menu, on the company's SQLite files.
+Public Class Datos
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    ''' <summary>Restore refuses without a backup; a backup, then a change, then restore brings the data back.</summary>
+    <Fact> Sub Y05_Y06_CopiaYRestauracion()
+        UI(Sub()
+               Dim P = Ingresar()
+               Herramientas.Item(P, "Restore").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": No hay ninguna copia de seguridad de su sistema."))
+               Emp.Valor("Update FEmpres set direccion='Antes 1'")
+               Responder(DialogResult.Yes) : Responder(DialogResult.No)
+               Herramientas.Item(P, "Backup").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.Contains(": Backup finalizado exitosamente."))
+               Assert.True(IO.File.Exists(IO.Path.Combine(Emp.Carpeta, "Backup.mdb")))
+               Emp.Valor("Update FEmpres set direccion='Después 2'")
+               Responder(DialogResult.Yes)
+               Herramientas.Item(P, "Restore").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Base de datos restaurada."))
+           End Sub)
+        Assert.Equal("Antes 1", Emp.Valor("Select direccion from FEmpres"))
+    End Sub
+
+    ''' <summary>Y-07: repair and compact reports success and keeps the data.</summary>
+    <Fact> Sub Y07_ReparaYCompacta()
+        Emp.Valor("Update FEmpres set telefonos='111'")
+        UI(Sub()
+               Dim P = Ingresar()
+               Herramientas.Item(P, "Repararycompactar").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Las bases de datos del sistema han sido compactadas."))
+           End Sub)
+        Assert.Equal("111", Emp.Valor("Select telefonos from FEmpres"))
+        Assert.Equal("ok", Emp.Valor("Pragma integrity_check"))
+    End Sub
+End Class
+
+' S-01 a stock movement entered in Stock > Carga shows in S-02 Stock > Consulta of its type.
+Public Class Stock
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Update FEmpres set CatStock=1, AjStock=0")
+    End Sub
+
+    <Fact> Sub S01_S02_MovimientoGuardadoSeVeEnLaConsulta()
+        Dim Filas As String() = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
+               Dim F = Forma("StockCarga")
+               Responder(Function(d) d Is F, Sub(d) Return)
+               AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
+                   Sub()
+                       Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
+                       Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000007"
+                       Dim G = Ctl(Of DataGridView)(F, "DGV")
+                       DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(5, "9999999999", "Tornillos", 2, 10, "", Today, DirectCast(G.Columns("DGVDepósito"), DataGridViewComboBoxColumn).Items(0))
+                       Mensajes.Add("DBG [" & Ctl(Of MaskedTextBox)(F, "MaskFecha").Text & "] [" & CStr(Glob("Limited")) & "] [" & Ctl(Of MaskedTextBox)(F, "MaskCuit").Text & "] [" & Ctl(Of MaskedTextBox)(F, "MaskNumero").Text & "] " & G.Rows.Count & " " & G.AllowUserToAddRows & " [" & CStr(G("DGVDepósito", 0).Value) & "] " & CStr(Glob("Cierre")) & Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex)
+                       Boton(F, "Registra").PerformClick()
+                       F.Close()
+                   End Sub))
+               Item(P, "Menust2").PerformClick()
+               Item(P, "Menust3").PerformClick()
+               Dim C = Forma("StockCargaConsulta")
+               Filas = Columna(Ctl(Of DataGridView)(C, "DGV"), "DGVNumero")
+               C.Close()
+               Dim M = Mensajes.ToList()
+               Mensajes.Clear() : Mensajes.AddRange(M)
+           End Sub)
+        Assert.Equal("", String.Join("|", Mensajes))
+        Assert.Equal(5.0, Emp.Valor("Select cantidad from SStock where numero='0001-00000007' and codigo='9999999999' and tipo=0"))
+        Assert.Contains("0001-00000007", Filas)
+    End Sub
+
+    Private Shared Function Item(P As Form, Nombre As String) As ToolStripItem
+        Return Herramientas.Item(P, Nombre)
+    End Function
 End Class

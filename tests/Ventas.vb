@@ -33,8 +33,8 @@ Public Class Ventas
         Next
         Campo(Of RadioButton)(F, If(Contado, "OptionOP", "OptionCC")).Checked = True
         Campo(Of Button)(F, "CmIr").PerformClick()
-        For Each C In {"DGVCodigo=9999999999", "DGVCantidad=1", "DGVDetalle=Servicio", "DGVUnitario=" & Unitario}
-            DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : DGV.BeginEdit(True) : DGV.CurrentCell.Value = C.Split("="c)(1) : DGV.EndEdit()
+        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVUnitario=" & Unitario}
+            DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : Application.DoEvents() : Console.WriteLine("DBG " & C & " " & DGV.CurrentCell.OwningColumn.Name) : DGV.BeginEdit(True) : DGV.EditingControl.Text = C.Split("="c)(1) : DGV.EndEdit()
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
         Campo(Of Button)(F, "CmVuelve").PerformClick()
@@ -47,7 +47,9 @@ Public Class Ventas
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
                                                            Llenar(F, Unitario, Contado)
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                           Console.WriteLine("DBG " & String.Join("|", {"TextProveedor", "MaskNumero", "CbTC", "CbPV", "CbImp", "CbSuc", "CbVen", "TxTotal", "MaskFecha", "ComboMes", "LbABM"}.Select(Function(n) n & "=" & Campo(Of Control)(F, n).Text)) & Campo(Of Button)(F, "Registra").Visible & Campo(Of Button)(F, "Registra").Enabled & Campo(Of Button)(F, "Registra").CanSelect & Glob("Super") & Glob("SoloUnUser") & Llamar("VerificoPermiso", "VentasVenta", "A", "B", Nothing, Campo(Of Button)(F, "Registra"), "0001") & "/" & CType(F, Object).Tag & "/" & Campo(Of Control)(F, "Check1").Text)
                                                            Campo(Of Button)(F, "Registra").PerformClick()
+                                                           Console.WriteLine("DBG2 " & Emp.Valor("select count(*) from VVentas").ToString() & "[" & Campo(Of Control)(F, "MaskCuit").Text & "]")
                                                        End Sub)
         Menu(P, "TSBVentasCarga").PerformClick()
         Return Numero

@@ -43,7 +43,7 @@ Partial Class Asistencia
         Else
             MsgBox("Debe actualizar su sistema para utilizar esta función." &vbCrLf & _
                    "Se utilizará un sistema web provisiorio para hacer la conexión.", MsgBoxStyle.Exclamation)
-            Process.Start("https://showmypc.com/mac/java-client.html?seq=1")
+            Process.Start("xdg-open", "https://showmypc.com/mac/java-client.html?seq=1") ' Mono opens no URL by itself: the desktop's opener does
         End If
     End Sub
 End Class

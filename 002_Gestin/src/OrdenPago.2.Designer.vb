@@ -1062,7 +1062,7 @@ Partial Class OrdenPago
         DataGridViewCellStyle20.SelectionBackColor = System.Drawing.Color.LimeGreen
         Me.DGV90OP.DefaultCellStyle = DataGridViewCellStyle20
         Me.DGV90OP.FalseValue = ""
-        Me.DGV90OP.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.DGV90OP.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.DGV90OP.HeaderText = "Entr."
         Me.DGV90OP.Name = "DGV90OP"
         Me.DGV90OP.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic

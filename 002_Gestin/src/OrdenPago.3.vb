@@ -69,7 +69,7 @@ Partial Class OrdenPago
 
     Private Sub DGV90_Scroll(sender As Object, e As ScrollEventArgs) Handles DGV90.Scroll
         ' Horizontal scrolling moves the total box so it stays under the ingreso column.
-        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then UbicaTx(DGV90, "DGV90ingreso", Lb_90)
+        If Me.CanFocus And e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then UbicaTx(DGV90, "DGV90ingreso", Lb_90)
     End Sub
 
     Private Sub DGV90_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGV89.DataError, DGV88.DataError, DGV90.DataError
@@ -237,7 +237,7 @@ Partial Class OrdenPago
     End Sub
 
     Private Sub DGV88_Scroll(sender As Object, e As ScrollEventArgs) Handles DGV88.Scroll
-        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then UbicaTx(DGV88, "DGV88ingreso", LbTotal88)
+        If Me.CanFocus And e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then UbicaTx(DGV88, "DGV88ingreso", LbTotal88)
     End Sub
 
     Private Sub DGV88_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGV88.UserAddedRow

@@ -67,7 +67,7 @@ Partial Friend Class OrdenPago
     End Sub
 
     Private Sub DGV89_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV89.Scroll
-        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then _
+        If Me.CanFocus And e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then _
       UbicaTx(DGV89, "DGV89ingreso", LbTotal89)
     End Sub
 

@@ -165,7 +165,7 @@ Partial Friend Class Principal
                     End If
                     ttb.Close()
                     '------------------------------------------------------
-                    BEmpresa.Execute("Insert into " & MNube & "SStock Select '00-00000000-0' as cuit, 'Elim-historic' as numero, #" & AFechaServer(vta.ToOADate - 1) & "# as fecha, 0 as importe, 0 as tipo, 'Eliminación datos históricos' as detalle, sum(iif(tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'),-sstock.cantidad,sstock.cantidad)) as cantidad, codigo from " & MNube & "SStock where tipo=9 group by codigo")
+                    BEmpresa.Execute("Insert into " & MNube & "SStock Select '00-00000000-0' as cuit, 'Elim-historic' as numero, #" & AFechaServer(vta.AddDays(-1)) & "# as fecha, 0 as importe, 0 as tipo, 'Eliminación datos históricos' as detalle, sum(iif(tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'),-sstock.cantidad,sstock.cantidad)) as cantidad, codigo from " & MNube & "SStock where tipo=9 group by codigo")
                     ' This must run after the insert above, or the quantities would be gone
                     ' before they were summed.
                     BEmpresa.Execute("Delete from " & MNube + "SStock where tipo=9", DAO.RecordsetOptionEnum.dbSeeChanges)
@@ -241,7 +241,7 @@ Partial Friend Class Principal
                     ttb.Close()
                     ' One opening row per product built from the sale lines whose numero was
                     ' nulled above.
-                    BEmpresa.Execute("Insert into " & MNube & "SStock Select '00-00000000-0' as cuit, 'Elim-historic' as numero, #" & AFechaServer(vta.ToOADate - 1) & "# as fecha, 0 as importe, 0 as tipo, 'Eliminación datos históricos' as detalle, sum(iif(tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208')," & MNube & "VDetall.cantidad,-vdetall.cantidad)) as cantidad, " + MNube + "VDetall.codigo as codigo from " & MNube & "VDetall where isnull(numero) group by " + MNube + "VDetall.codigo")
+                    BEmpresa.Execute("Insert into " & MNube & "SStock Select '00-00000000-0' as cuit, 'Elim-historic' as numero, #" & AFechaServer(vta.AddDays(-1)) & "# as fecha, 0 as importe, 0 as tipo, 'Eliminación datos históricos' as detalle, sum(iif(tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208')," & MNube & "VDetall.cantidad,-vdetall.cantidad)) as cantidad, " + MNube + "VDetall.codigo as codigo from " & MNube & "VDetall where isnull(numero) group by " + MNube + "VDetall.codigo")
                     BEmpresa.Execute("Delete from " & MNube + "VDetall where isnull(tipo_compr)", DAO.RecordsetOptionEnum.dbSeeChanges)
                     ttb = BEmpresa.OpenRecordset("Select * from " & MNube & "VCobros where fecha_pago<#" & AFechaServer(vta) & "# and (left(numero,8)='Anticipo' or left(numero,8)='Ajuste  ') and pagos>0 order by fecha_pago desc", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
                     If Not ttb.EOF Then
@@ -305,7 +305,7 @@ Partial Friend Class Principal
                                 ' cut-off stays the same. The amount is stored as an absolute
                                 ' value and its sign picks zona (4 or 2). For example, 1500.00
                                 ' before and 200.00 after gives ingreso 1300.00.
-                                BEmpresa.Execute("Insert into " & MNube & "FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values (#" & AFechaServer(vta.ToOADate - 1) & "#, 'Rg0000', 'Eliminación datos históricos', " & IIf(Invierte(Math.Round(mimer - Saldo(Val(ttb.Fields(0).Value)), 2)) > 0, 4, 2) & ", '" + TextoSql(ttb.Fields(0).Value) + "', " & Invierte(Math.Abs(Math.Round(mimer - Saldo(Val(ttb.Fields(0).Value)), 2))) & ")")
+                                BEmpresa.Execute("Insert into " & MNube & "FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values (#" & AFechaServer(vta.AddDays(-1)) & "#, 'Rg0000', 'Eliminación datos históricos', " & IIf(Invierte(Math.Round(mimer - Saldo(Val(ttb.Fields(0).Value)), 2)) > 0, 4, 2) & ", '" + TextoSql(ttb.Fields(0).Value) + "', " & Invierte(Math.Abs(Math.Round(mimer - Saldo(Val(ttb.Fields(0).Value)), 2))) & ")")
                             Else
                                 ' Aca se pasa todo a nada.
                             End If
@@ -317,7 +317,7 @@ Partial Friend Class Principal
                     ' the opposite sign rule to the per-account rows. This makes the inserted
                     ' opening entries offset each other.
                     If acumulado <> 0 Then
-                        BEmpresa.Execute("Insert into " & MNube & "FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values (#" & AFechaServer(vta.ToOADate - 1) & "#, 'Rg0000', 'Eliminación datos históricos', " & IIf(acumulado < 0, 4, 2) & ", '49', " & Invierte(Math.Abs(acumulado)) & ")")
+                        BEmpresa.Execute("Insert into " & MNube & "FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values (#" & AFechaServer(vta.AddDays(-1)) & "#, 'Rg0000', 'Eliminación datos históricos', " & IIf(acumulado < 0, 4, 2) & ", '49', " & Invierte(Math.Abs(acumulado)) & ")")
                     End If
                     BEmpresa.CommitTrans(0)
                     BEmpresa.Close()

@@ -151,7 +151,7 @@ Partial Friend Class Principal
             ' And does not short-circuit, so ControlUso(True) is called even when the user answers
             ' No. The copy runs only on Yes with ControlUso returning False.
             If MsgBox("Este proceso sustituirá los datos actuales con los de la última copia" & Chr(13) & _
-            "de seguridad efectuada el " & Format$(CStr(FileDateTime(MiRutaS & "\backup.mdb")), "Long date") & " a las " & Format$(CStr(FileDateTime(MiRutaS & "\backup.mdb")), "Short time") & "." & Chr(13) & Chr(13) & _
+            "de seguridad efectuada el " & Format$(CStr(FileDateTime(MiRutaS & "\Backup.mdb")), "Long date") & " a las " & Format$(CStr(FileDateTime(MiRutaS & "\Backup.mdb")), "Short time") & "." & Chr(13) & Chr(13) & _
             "¿Desea realmente continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation) = MsgBoxResult.Yes And Not ControlUso(True) Then
                 ' Overwrites the current database at MiRuta with the backup file. The date and
                 ' time shown in the prompt are the backup file's timestamp.

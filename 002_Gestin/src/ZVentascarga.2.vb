@@ -266,9 +266,10 @@ Partial Friend Class ZVentascarga
         End If
     End Sub
     Private Sub DGV_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellValidated
-        If sender.IsCurrentCellInEditMode Then
+        Static Validando As Boolean ' Mono raises CellValidating/CellValidated again inside this EndEdit
+        If sender.IsCurrentCellInEditMode And Not Validando Then
             If NulltoNada(DGV("DGVCodigo", e.RowIndex).Value) <> "" Then
-                DGV.EndEdit(True)
+                Validando = True : DGV.EndEdit(True) : Validando = False
                 If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVCodigo").Index Then
                     DGV("DGVIncompleta", e.RowIndex).Value = Nothing
                     Dim BD As DAO.Database = ConectarBD(MiRuta)

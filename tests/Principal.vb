@@ -1,0 +1,219 @@
+' The main window's own jobs (jobs.md Y, I-05, E-03): purge of history, backup on exit, notices, appearance, lock,
+' remote assistance, the chart and the status-bar panels. A company with a password of its own, so the login is asked.
+' Y-13 (help) is not tested: Mono's Help.ShowHelp(control, file, navigator, topic) is a stub that does nothing, and no
+' .chm ships with the program (the updater downloads it), so there is nothing a test could see.
+Public Class Sistema
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Update FEmpres set nombre='Mi empresa'")
+        Emp.Vincular("001-Mi empresa") ' also clears the saved appearance
+        Emp.Valor("Update ZUsuarios set Contraseña=@p0", UI(Function() Llamar("Encriptacion", "secreta", "SISTEMAS INFORMACION")))
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", "..", "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True)
+    End Sub
+
+    Private Shared Function Entrar() As Form
+        Responder(Function(f) f.Name = "Introducción", Sub(f) Clave(f, "secreta"))
+        Return Ingresar()
+    End Function
+
+    Private Shared Sub Clave(f As Form, Texto As String)
+        Ctl(Of TextBox)(f, "TextRango").Text = Texto
+        Boton(f, "cmdOK").PerformClick()
+    End Sub
+
+    ''' <summary>A menu item at any depth of the main menu or the status bar.</summary>
+    Private Shared Function Item(P As Form, Nombre As String) As ToolStripItem
+        Dim Busca As Func(Of ToolStripItemCollection, ToolStripItem) = Nothing
+        Busca = Function(Items) Items.Cast(Of ToolStripItem).Select(Function(i) If(i.Name = Nombre, i, If(TypeOf i Is ToolStripDropDownItem, Busca(DirectCast(i, ToolStripDropDownItem).DropDownItems), Nothing))).FirstOrDefault(Function(i) i IsNot Nothing)
+        Return If(Busca(Ctl(Of ToolStrip)(P, "MainMenu1_AE").Items), Busca(Ctl(Of ToolStrip)(P, "StatusBar1_AE").Items))
+    End Function
+
+    ''' <summary>The InputBox titled Titulo gets Texto and OK.</summary>
+    Private Shared Sub Escribir(Titulo As String, Texto As String)
+        Responder(Function(f) f.Text = Titulo AndAlso f.Controls.OfType(Of TextBox).Any(),
+                  Sub(f)
+                      f.Controls.OfType(Of TextBox).First().Text = Texto
+                      f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>Y-08: the purge up to 01/2024 deletes the older movement of the bank and carries its balance as one entry
+    ''' the day before the cut-off; the later one stays. The box takes the user's password (no supervisor CUIT set, the
+    ''' program's own rule); a wrong code purges nothing.</summary>
+    <Fact> Sub Y08_EliminaHistoricosConSaldoDeArrastre()
+        Emp.Valor("Insert into FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values ('2023-05-10', 'Rg0001', 'Vieja', 4, '20', 1000), ('2023-06-10', 'Rg0002', 'Vieja2', 4, '20', 500), ('2024-02-10', 'Rg0003', 'Nueva', 4, '20', 300)")
+        UI(Sub()
+               Dim P = Entrar()
+               Escribir("Eliminar datos históricos", "otra")
+               Item(P, "MeliminaDatos").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Clave incorrecta."))
+               Assert.Equal(3L, Emp.Valor("Select count(*) from FIngegr"))
+               Escribir("Eliminar datos históricos", "secreta")
+               Escribir("Eliminar datos históricos", "01/2024")
+               Responder(DialogResult.OK)
+               Item(P, "MeliminaDatos").PerformClick()
+               Assert.True(P.Enabled)
+           End Sub)
+        Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr where detalle like 'Vieja%'"))
+        Assert.Equal(1L, Emp.Valor("Select count(*) from FIngegr where detalle='Nueva'"))
+        Assert.Equal(1500.0, Emp.Valor("Select ingreso from FIngegr where detalle='Eliminación datos históricos' and imputacion='20' and zona=4 and date(dia)='2023-12-31'"))
+        Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr where imputacion='49'")) ' the main cash's difference offsets the bank's
+        Assert.True(IO.File.Exists(IO.Path.Combine(Emp.Carpeta, "Reorganización al " & Today.ToString("dd-MM-yyyy") & ".mdb")))
+    End Sub
+
+    ''' <summary>Y-09: Salir saves the active period (moved one month ahead) and, the newer backup being 7 days old,
+    ''' copies the database over the older one; the next start opens on the saved period.</summary>
+    <Fact> Sub Y09_CopiaDeSeguridadAlSalir()
+        Dim B0 = IO.Path.Combine(Emp.Carpeta, "Backup0.mdb"), B1 = IO.Path.Combine(Emp.Carpeta, "Backup1.mdb")
+        IO.File.WriteAllText(B0, "vieja") : IO.File.SetLastWriteTime(B0, Now.AddDays(-10))
+        IO.File.WriteAllText(B1, "menos vieja") : IO.File.SetLastWriteTime(B1, Now.AddDays(-7))
+        Dim Periodo As Integer
+        UI(Sub()
+               Dim P = Entrar()
+               Menu(P, "TsButtonMas").PerformClick()
+               Periodo = Glob("Controli")
+               Item(P, "Salir").PerformClick()
+               Assert.True(P.IsDisposed)
+           End Sub)
+        Assert.Equal(CLng(Periodo), Emp.Valor("Select mesactivo from FEmpres"))
+        Assert.Equal(IO.File.ReadAllBytes(Emp.Externa), IO.File.ReadAllBytes(B0))
+        Assert.Equal("menos vieja", IO.File.ReadAllText(B1))
+        Assert.Equal(Periodo, UI(Function()
+                                     Entrar()
+                                     Return CInt(Glob("Controli"))
+                                 End Function))
+    End Sub
+
+    ''' <summary>Y-14: with nothing to announce (fresh licence; the free version checks no due vouchers) the notice button
+    ''' stays hidden; a notice is shown as a tooltip, an update notice as an error.</summary>
+    <Fact> Sub Y14_Avisos()
+        Emp.Valor("Update VPVtas set vto='2020-01-31' where codigo='0001' and tipocomp='001'")
+        UI(Sub()
+               Dim P = Entrar()
+               Dim Aviso = Menu(P, "TlbAtención"), Tip As ToolTip = CObj(P).ToolTip1
+               Assert.Equal(CBool(Glob("Liberado")), CStr(Aviso.Tag).Contains("Existen comprobantes de ventas que están vencidos"))
+               Assert.Equal(CStr(Aviso.Tag) <> "", Aviso.Available)
+               Aviso.Tag = "● Hace 40 días que no efectúa un cierre mensual." & vbCr
+               Aviso.PerformClick()
+               Assert.Equal("Atención:", Tip.ToolTipTitle)
+               Assert.Equal(ToolTipIcon.Warning, Tip.ToolTipIcon)
+               Assert.Equal(CStr(Aviso.Tag), Tip.GetToolTip(Ctl(Of Control)(P, "Label2")))
+               Aviso.Tag = "● Su sistema EC-Gestión necesita actualizarse." & vbCr
+               Aviso.PerformClick()
+               Assert.Equal("MUY IMPORTANTE:", Tip.ToolTipTitle)
+               Assert.Equal(ToolTipIcon.Error, Tip.ToolTipIcon)
+           End Sub)
+    End Sub
+
+    ''' <summary>Y-15: zoom 120 %, dark background and translucency are applied, saved, and applied again at the next start.</summary>
+    <Fact> Sub Y15_AparienciaSeGuardaYSeAplicaAlReiniciar()
+        UI(Sub()
+               Dim P = Entrar()
+               Item(P, "Tsm120").PerformClick()
+               Item(P, "TsmOscuro").PerformClick()
+               Item(P, "TsmTranslúcido").PerformClick()
+               Assert.Equal(0.97, P.Opacity, 2)
+               P = Entrar()
+               Assert.Equal("120%", Item(P, "TsmZoom").Text)
+               Assert.Equal("Dark", Item(P, "TsmFondo").Text)
+               Assert.Equal("Translúcido", Item(P, "TsmTransp").Text)
+               Assert.Equal(0.97, P.Opacity, 2)
+               Assert.Equal(3, CInt(Glob("LetraGrande")))
+           End Sub)
+    End Sub
+
+    ''' <summary>Y-16: locking asks the login again; a wrong password is refused and keeps it locked.</summary>
+    <Fact> Sub Y16_BloqueoPideLaClave()
+        Dim AbiertaTrasMala As Boolean
+        UI(Sub()
+               Dim P = Entrar()
+               Responder(Function(f) f.Name = "Introducción",
+                         Sub(f)
+                             Clave(f, "mala")
+                             AbiertaTrasMala = f.Visible
+                             Clave(f, "secreta")
+                         End Sub)
+               Item(P, "MBloqueo").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Clave de acceso incorrecta."))
+               Assert.Equal("EC-Gestión - 001- Mi empresa", P.Text)
+           End Sub)
+        Assert.True(AbiertaTrasMala)
+    End Sub
+
+    ''' <summary>P-04's status bar: the program panel opens "Acerca de", the period panel the active-period window, the
+    ''' company panel the company data.</summary>
+    <Fact> Sub PanelesDeLaBarraDeEstado()
+        UI(Sub()
+               Dim P = Entrar()
+               Responder(DialogResult.OK)
+               Menu(P, "_StatusBar1_Panel2").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.StartsWith("Acerca de EC-Gestión: Sistema EC-Gestión"))
+               Assert.StartsWith("Período activo: ", Menu(P, "_StatusBar1_Panel3").Text)
+               Menu(P, "_StatusBar1_Panel3").PerformClick()
+               Assert.True(Forma("Mesactivo").Visible)
+               Forma("Mesactivo").Close()
+               Dim Abierta As Boolean
+               Responder(Function(f) f.Name = "Datosempresa",
+                         Sub(f)
+                             Abierta = f.Visible
+                             f.DialogResult = DialogResult.Cancel
+                         End Sub)
+               Responder(DialogResult.Yes)
+               Menu(P, "_StatusBar1_Panel4").PerformClick()
+               Assert.True(Abierta)
+           End Sub)
+    End Sub
+
+    ''' <summary>I-05 (MAsRem): with no SMPC.exe beside the program the remote assistance warns and opens the web tool
+    ''' (through the desktop's opener, here a script on the PATH that notes what it was given).</summary>
+    <Fact> Sub I05_AsistenciaRemota()
+        Dim Abre = IO.Path.Combine(Emp.Carpeta, "xdg-open"), Nota = IO.Path.Combine(Emp.Carpeta, "abierto.txt")
+        IO.File.WriteAllText(Abre, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & Nota & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Abre & """").WaitForExit()
+        Dim Camino = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Emp.Carpeta & ":" & Camino)
+        Try
+            UI(Sub()
+                   Dim P = Entrar()
+                   Responder(DialogResult.OK)
+                   Responder(Function(f) f.Name = "Asistencia",
+                             Sub(f) ' closed once its warning (shown from its Shown) is answered
+                                 Dim T As New Timer With {.Interval = 200}
+                                 AddHandler T.Tick, Sub()
+                                                        If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then Return
+                                                        T.Dispose()
+                                                        Boton(f, "Command3").PerformClick()
+                                                    End Sub
+                                 T.Start()
+                             End Sub)
+                   Item(P, "MAsRem").PerformClick()
+                   Assert.Contains(Mensajes, Function(m) m.Contains("Debe actualizar su sistema para utilizar esta función."))
+               End Sub)
+            Esperar(Function() IO.File.Exists(Nota))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Camino)
+        End Try
+        Assert.StartsWith("https://showmypc.com/", IO.File.ReadAllText(Nota))
+    End Sub
+
+    ''' <summary>E-03: the chart sums net sales and purchases of the active period, credit notes subtracting.</summary>
+    <Fact> Sub E03_GraficoVentasYCompras()
+        UI(Sub()
+               Dim P = Entrar()
+               Dim Per = CInt(Glob("Controli")), Dia = CDate(Glob("Controld")).ToString("yyyy-MM-dd")
+               Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, neto) values (@p0, @p1, '001', '0001-00000901', 1000), (@p0, @p1, '003', '0001-00000902', 200)", Per, Dia)
+               Emp.Valor("Insert into CCompras (subdiario, dia, cuit, tipo_compr, numero, neto) values (@p0, @p1, '20-22222222-3', '001', '0001-00000901', 400)", Per, Dia)
+               Menu(P, "TSBCalc").PerformClick()
+               Dim F = Forma("Obs")
+               Dim Lista = Function(n As String) DirectCast(F.GetType().GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), List(Of Double))
+               Assert.True(F.Visible)
+               Assert.Equal(800.0, Lista("Ventas").Last())
+               Assert.Equal(400.0, Lista("Compras").Last())
+               Assert.Equal(12, Lista("Ventas").Count)
+               F.Close()
+           End Sub)
+    End Sub
+End Class
