@@ -1,9 +1,8 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
-' Left untested: F-08 (pending items of earlier periods) and P-03 (re-opening) open only behind the supervisor's daily
-' code, checked inline in the same handler as the work (Conciliación.Modificar_Click, MesActivoApertura.TextRango_
-' TextChanged), so there is nothing after the check to call; the home-banking login itself (F-09) needs Chromium and
-' the bank's site, only its refusal without a web profile is tested.
+' Left untested: P-03 (re-opening) runs inline in the same handler as the supervisor's daily-code comparison
+' (MesActivoApertura.TextRango_TextChanged), so there is nothing after the check to call; the home-banking login itself
+' (F-09) needs Chromium and the bank's site, only its refusal without a web profile is tested.
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
