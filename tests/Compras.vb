@@ -100,11 +100,15 @@ Public Class Compras
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
                                                       Tipear(DGV, "DGVPago", DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Index, Importe.ToString())
+                                                      Console.WriteLine("DBG pagar " & String.Join(" | ", Mensajes))
                                                       Campo(Of Button)(f, "Pagar").PerformClick()
+                                                      Console.WriteLine("DBG pagado " & String.Join(" | ", Mensajes))
                                                       f.Close()
                                                   End Sub)
         Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                        Console.WriteLine("DBG op " & String.Join(" | ", Mensajes))
                                                         Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                        Console.WriteLine("DBG op2 " & String.Join(" | ", Mensajes))
                                                         Campo(Of Button)(f, "Registra").PerformClick()
                                                     End Sub)
         Menu(P, "TSBOP").PerformClick()
@@ -130,7 +134,12 @@ Public Class Compras
     <Fact> Sub ZZDebug()
         UI(Sub()
                Ingresar()
-               Try : Activator.CreateInstance(Programa.GetType("Gestión.OrdenPago"), True) : Catch ex As Exception : Console.WriteLine("DBG " & ex.ToString()) : End Try
+               Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                        Console.WriteLine("DBG shown") : f.Close()
+                                                    End Sub)
+               CType(Forma("OrdenPago"), Form).Opacity = 1
+               Try : CType(Forma("OrdenPago"), Form).ShowDialog() : Catch ex As Exception : Console.WriteLine("DBG " & ex.ToString()) : End Try
+               Console.WriteLine("DBG end " & String.Join(" | ", Mensajes))
            End Sub)
     End Sub
 End Class

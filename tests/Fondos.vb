@@ -2,7 +2,8 @@
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
 ' Left untested: P-03 (re-opening) runs inline in the same handler as the supervisor's daily-code comparison
 ' (MesActivoApertura.TextRango_TextChanged), so there is nothing after the check to call; the home-banking login itself
-' (F-09) needs Chromium and the bank's site, only its refusal without a web profile is tested.
+' (F-09) needs Chromium and the bank's site, only its refusal without a web profile is tested; of F-04 only the opening
+' is tested (the cheque to reject is picked in the payments dialog, OrdenPago).
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -86,6 +87,13 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>Transfers, rejected cheques, PDF reports and the reduced export are for licensed copies (Liberado): the
+    ''' test begins behind the licence check, and the period's menus are set again as for a licensed copy.</summary>
+    Private Shared Sub Licenciada()
+        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+        Llamar("ActualizaPeriodo")
+    End Sub
+
     ''' <summary>A transfer (TareasTransferencia, toolbar TSBTransf): from one account to the other, this amount, on this day.</summary>
     Private Shared Sub Transferir(P As Form, De As String, A As String, Importe As String, Optional Dia As String = "05")
         Responder(Function(f) f.Name = "TareasTransferencia",
@@ -97,6 +105,8 @@ Public Class Fondos
                       Boton(f, "Registra").PerformClick()
                       If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' if refused, the user gives up
                   End Sub)
+        Licenciada()
+        Assert.True(Menu(P, "TSBTransf").Enabled) ' Mono's PerformClick does not look at it
         Menu(P, "TSBTransf").PerformClick()
     End Sub
 
@@ -132,6 +142,7 @@ Public Class Fondos
                              Abierta = f.Visible
                              f.DialogResult = DialogResult.Cancel
                          End Sub)
+               Licenciada()
                Menu(P, "TSBTransf").PerformClick()
                Assert.True(Abierta)
                Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
@@ -194,7 +205,6 @@ Public Class Fondos
                Menu(P, "TlbPeríodo").PerformClick()
                Dim M = Forma("Mesactivo")
                Ctl(Of CheckBox)(M, "ChCerrar").Checked = True
-               Ctl(Of ComboBox)(M, "CbCierre").SelectedIndex = 0 ' total
                Ctl(Of ComboBox)(M, "CbTipo").SelectedIndex = 0  ' local folder
                SaveSetting("EC Gestión" & CStr(Glob("NroEmpresa")), "Settings", "ExpRuta", Destino)
                Responder(DialogResult.Yes)
@@ -291,7 +301,6 @@ Public Class Fondos
                                                                End Sub)
                Boton(M, "Command2").PerformClick()
                Ctl(Of CheckBox)(M, "ChCerrar").Checked = True
-               Ctl(Of ComboBox)(M, "CbCierre").SelectedIndex = 0
                Responder(Function(f) f.Name = "Verificaciones", Sub(f) Boton(f, "Cancela").PerformClick())
                Ctl(Of Button)(M, "CmExp").PerformClick()
            End Sub)
@@ -305,7 +314,7 @@ Public Class Fondos
         Dim Aviso As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True) : Llamar("ActualizaPeriodo")
+               Licenciada()
                Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
                                                                      Aviso = Ctl(Of Control)(f, "LbDetF1").Text
                                                                      f.DialogResult = DialogResult.Cancel
@@ -319,7 +328,7 @@ Public Class Fondos
     <Fact> Sub F06_InformeDeCajaEnPdf()
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Transferir(P, "10- Caja", "20- Banco", "100")
                Dim C = AbrirCaja(P)
                Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
@@ -383,5 +392,35 @@ Public Class Fondos
                C.GetType().GetMethod("DGVConc_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {G, EventArgs.Empty})
                Assert.Equal("Cheque no debitado|50.0", Emp.Valor("Select detalle||'|'||debe from FPendientes where banco='20'"))
            End Sub)
+    End Sub
+
+    ''' <summary>P-01, "Sólo exportar" with the reduced export (a licensed copy): the zip's database has the bank statements
+    ''' emptied while the company keeps them, and the period stays open.</summary>
+    <Fact> Sub P01_SoloExportarReducidoNoCierra()
+        Emp.Valor("Insert into FExtractos (banco, fecha, detalle, haber) values ('20', @p0, 'Depósito', 100)", Today.ToString("yyyy-MM-05"))
+        Dim Destino = IO.Path.Combine(Emp.Carpeta, "reducida")
+        IO.Directory.CreateDirectory(Destino)
+        UI(Sub()
+               Dim P = Ingresar()
+               Licenciada()
+               Menu(P, "TlbPeríodo").PerformClick()
+               Dim M = Forma("Mesactivo")
+               Dim Ch = Ctl(Of CheckBox)(M, "ChCerrar")
+               GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ch, {EventArgs.Empty}) ' a click
+               Ctl(Of ComboBox)(M, "CbTipo").SelectedIndex = 0
+               Ctl(Of ComboBox)(M, "CbExp").SelectedIndex = 1
+               SaveSetting("EC Gestión" & CStr(Glob("NroEmpresa")), "Settings", "ExpRuta", Destino)
+               Responder(Function(f) f.Text = "Browse For Folder", Sub(f) Todos(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
+               Assert.Equal("Sólo exportar", Boton(M, "CmExp").Text)
+               Boton(M, "CmExp").PerformClick()
+           End Sub)
+        Dim FastZip As Object = Activator.CreateInstance(Type.GetType("ICSharpCode.SharpZipLib.Zip.FastZip, ICSharpCode.SharpZipLib"))
+        FastZip.ExtractZip(IO.Path.Combine(Destino, "EC-Datos.zip"), Destino, "")
+        Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Destino, "Exporta.mdb")), Cmd = Cn.CreateCommand()
+            Cn.Open() : Cmd.CommandText = "Select count(*) from FExtractos"
+            Assert.Equal(0L, Cmd.ExecuteScalar())
+        End Using
+        Assert.Equal(1L, Emp.Valor("Select count(*) from FExtractos"))
+        Assert.Equal(200012L, Emp.Valor("Select subdiario from FEmpres"))
     End Sub
 End Class

@@ -18,6 +18,7 @@
 '
 '  A modal form (ShowDialog, MsgBox, file dialog) gets the first queued Responder whose condition fits it, run from
 '  the message loop; one with none is closed with Cancel, and one still open after 60 s is disposed and fails the test.
+'  A UI(...) still busy after 3 min fails, and so does every later one (the UI thread, and Mono's X11 with it, is stuck).
 '  A form shown modeless (MuestraForm) is reached with Forma("Nombre"), the program's default instance (My.Forms).
 '  Ctl(Of T)(form, "Nombre") finds a control, Boton a button, Columna(grid, "Col") a column's shown values;
 '  Glob("Nombre") reads and Llamar("Función", args) calls the module Declaraciones (ConectarBD, Encriptacion...).
@@ -79,8 +80,8 @@ Public Class Empresa
 End Class
 
 Public Module Harness
-    Private ReadOnly Trabajos As New Concurrent.BlockingCollection(Of Action)
-    Private HiloUI As Thread, Plazo As Date
+    Private Trabajos As Concurrent.BlockingCollection(Of Action)
+    Private HiloUI As Thread, Plazo As Date, Atascado As String
     Private Reloj As Windows.Forms.Timer
     Private ReadOnly Vistos As New HashSet(Of Form)
     Private ReadOnly Fallos As New List(Of Exception)
@@ -92,14 +93,19 @@ Public Module Harness
     ''' <summary>Runs the action on the one UI thread (es-AR) and waits; its exception is thrown here.</summary>
     Public Sub UI(Accion As Action)
         If Thread.CurrentThread Is HiloUI Then Accion() : Return
-        SyncLock Trabajos
+        If Atascado IsNot Nothing Then Throw New TimeoutException("UI thread stuck since: " & Atascado) ' Mono's X11 layer is stuck with it
+        SyncLock Mensajes
             If HiloUI Is Nothing Then
+                Dim Cola As New Concurrent.BlockingCollection(Of Action)
+                Trabajos = Cola
                 HiloUI = New Thread(Sub()
                                         Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-AR")
                                         Thread.CurrentThread.CurrentUICulture = Thread.CurrentThread.CurrentCulture
+                                        ' An exception the program leaves in an event fails the test (Mono would show a dialog).
+                                        AddHandler Application.ThreadException, Sub(s, e) Fallos.Add(e.Exception)
                                         Reloj = New Windows.Forms.Timer With {.Interval = 100}
                                         AddHandler Reloj.Tick, AddressOf Vigila
-                                        For Each T In Trabajos.GetConsumingEnumerable() : T() : Next
+                                        For Each T In Cola.GetConsumingEnumerable() : T() : Next
                                     End Sub) With {.IsBackground = True}
                 HiloUI.SetApartmentState(ApartmentState.STA)
                 HiloUI.Start()
@@ -114,7 +120,10 @@ Public Module Harness
                          For Each F In Vistos.Where(Function(x) Not x.IsDisposed) : F.Dispose() : Next ' Mono crashes finalizing a form left undisposed
                          Listo.Set()
                      End Sub)
-        If Not Listo.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end (a dialog left open?)")
+        If Not Listo.Wait(TimeSpan.FromMinutes(3)) Then
+            Atascado = New StackTrace().GetFrames().Select(Function(f) f.GetMethod()).FirstOrDefault(Function(m) m.GetCustomAttributes(GetType(FactAttribute), True).Any())?.Name & " " & String.Join(" | ", Mensajes)
+            Throw New TimeoutException("UI work did not end: " & String.Join(" | ", Mensajes))
+        End If
         If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
     End Sub
 

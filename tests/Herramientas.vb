@@ -14,6 +14,17 @@ Public Class Herramientas
         Return Busca(Ctl(Of MenuStrip)(P, "MainMenu1_AE").Items)
     End Function
 
+    ''' <summary>The repository (tests/run may name it in GESTION_RAIZ and run from a copy).</summary>
+    Friend Shared Function Raiz() As String
+        Return If(Environment.GetEnvironmentVariable("GESTION_RAIZ"), IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", ".."))
+    End Function
+
+    ''' <summary>The tax-site login saved in the company data (as Datosempresa saves it): it enables PosicionIva's AFIP tab.</summary>
+    Private Shared Sub ClaveFiscal()
+        SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "CUIT", "20222222223")
+        SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "ClaveF", "x")
+    End Sub
+
     ''' <summary>E-02: a French-system loan (1000 at 5 % in 12 instalments) gives its payment and a 12-row schedule.</summary>
     <Fact> Sub E02_PrestamoFrances()
         UI(Sub()
@@ -24,9 +35,51 @@ Public Class Herramientas
                Boton(F, "Command9").PerformClick()
                Assert.Equal("112,83", Ctl(Of TextBox)(F, "Text13").Text)
                Dim G = Ctl(Of DataGridView)(F, "DGV")
-               Assert.Equal(12, G.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+               Assert.Equal(12, G.RowCount - If(G.AllowUserToAddRows, 1, 0))
                F.Close()
            End Sub)
+    End Sub
+
+    ''' <summary>T-02: the SICORE export writes Sicore&lt;period&gt;.txt with one line for the period's sale that carries a VAT perception.</summary>
+    <Fact> Sub T02_ExportaSicore()
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '001', '0003-00000401', '30-71234567-1', 'PERCIBIDO SA', 2000, 420, 60, 0, 0, 0, 2480, '01', '01', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"))
+        Dim Archivo As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBPosicionIva").PerformClick()
+               Archivo = IO.Path.Combine(Emp.Carpeta, "Sicore" & Glob("Controli") & ".txt")
+               Responder(DialogResult.No)
+               Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
+               Boton(Forma("PosicionIva"), "Command10").PerformClick()
+               Forma("PosicionIva").Close()
+           End Sub)
+        Dim Lineas = IO.File.ReadAllLines(Archivo)
+        Assert.Single(Lineas)
+        Assert.StartsWith("01" & Today.ToString("dd/MM/yyyy") & "000300000401    " & "2480,00".PadLeft(16) & " 767602", Lineas(0))
+        Assert.Contains("8030712345671", Lineas(0))
+    End Sub
+
+    ''' <summary>T-03: the IIBB withholdings export writes rr&lt;cuit&gt;&lt;period&gt;.txt with the period's payment order that withheld
+    ''' (25 on 1000 = 2.5 %), and leaves out the order without a withholding.</summary>
+    <Fact> Sub T03_ExportaRetencionesIIBB()
+        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove) values ('30-71234567-1', 'PROVEEDOR SA', '1')")
+        For Each O In {({5, 25}), ({6, 0})}
+            Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, neto, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac) " &
+                      "values (@p0, '30-71234567-1', 'PROVEEDOR SA', '001', @p1, 975, 1000, @p0, @p2, 0, 0, @p3, 0, '10')", Today.ToString("yyyy-MM-dd"), "0001-0000007" & O(0), O(0), O(1))
+        Next
+        Dim Archivo As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBPosicionIva").PerformClick()
+               Archivo = IO.Path.Combine(Emp.Carpeta, "rr" & Replace(Glob("Cuit"), "-", "") & Glob("Controli") & ".txt")
+               Responder(DialogResult.No)
+               Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
+               Boton(Forma("PosicionIva"), "Command3").PerformClick()
+               Forma("PosicionIva").Close()
+           End Sub)
+        Dim D = Today.ToString("ddMMyyyy")
+        Assert.Equal({"30-71234567-1" & "PROVEEDOR SA".PadRight(80) & D & "000100000075" & D & "1000.00".PadLeft(15) & " 2.50" & "25.00".PadLeft(15)}, IO.File.ReadAllLines(Archivo))
     End Sub
 
     ''' <summary>T-04: the IIBB perceptions export writes pp&lt;cuit&gt;&lt;period&gt;.txt in the company folder with the period's sale
@@ -57,7 +110,6 @@ Public Class Herramientas
     ''' a voucher of a point of sale not set up is refused and reported.</summary>
     <Fact> Sub T09_ImportaEmitidosDesdeZip()
         Emp.Valor("Update FEmpres set RECE=1")
-        Dim Numeros As New List(Of String)
         UI(Sub()
                Dim P = Ingresar()
                Dim Carpeta = IO.Path.Combine(Glob("MiEscPath"), "VEPs") : IO.Directory.CreateDirectory(Carpeta)
@@ -68,8 +120,7 @@ Public Class Herramientas
                    Today.ToString("yyyy-MM-dd") & ";1 - Factura A;9;5;5;74123456789013;80;20222222223;CLIENTE ZIP SA;1;$;100,00;0;0;0;21,00;121,00" & vbLf)
                Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Nombre & ".zip", Carpeta, False, "\.csv$")
                IO.File.Delete(Nombre & " (montos expresados en pesos).csv")
-               SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "CUIT", "20222222223") ' the tax-site login of the company data: it enables the AFIP tab
-               SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "ClaveF", "x")
+               ClaveFiscal()
                Menu(P, "TSBPosicionIva").PerformClick()
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
@@ -85,14 +136,42 @@ Public Class Herramientas
                Assert.Contains("Debe definir el punto de venta '0009'", Ctl(Of TextBox)(F, "Label57").Text)
                F.Close()
            End Sub)
-        Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas"))
+        Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where cae like '7412345678901_'"))
         Assert.Equal(1000.0, Emp.Valor("Select neto from VVentas where tipo_compr='001' and numero='0001-00000201' and cuit='20-22222222-3' and cae='74123456789012'"))
         Assert.Equal("CLIENTE ZIP SA", Emp.Valor("Select proveedor from VCuit where cuit='20-22222222-3'"))
     End Sub
 
+    ''' <summary>T-11: the purchase import parameters are saved in the company data and shown again when reopened.</summary>
+    <Fact> Sub T11_ParametrosDeImportacion()
+        Dim Leido As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               ClaveFiscal()
+               Menu(P, "TSBPosicionIva").PerformClick()
+               Dim F = Forma("PosicionIva")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
+                         Sub(d)
+                             Ctl(Of TextBox)(d, "TxNoImportaCuits").Text = "30-11111111-1"
+                             Ctl(Of CheckBox)(d, "ChNoImportaCF").Checked = True
+                             Boton(d, "Acepta").PerformClick()
+                         End Sub)
+               Boton(F, "BtParámetrosImpoC").PerformClick()
+               Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
+                         Sub(d)
+                             Leido = Ctl(Of TextBox)(d, "TxNoImportaCuits").Text & "|" & Ctl(Of CheckBox)(d, "ChNoImportaCF").Checked
+                             d.Close()
+                         End Sub)
+               Boton(F, "BtParámetrosImpoC").PerformClick()
+               F.Close()
+           End Sub)
+        Assert.Equal("30-11111111-1|True", Leido)
+        Assert.Equal({"30-11111111-1", "1"}, {CStr(Emp.Valor("Select NoImportaCuits from FEmpres")), CStr(Emp.Valor("Select NoImportaCF from FEmpres"))})
+    End Sub
+
     ''' <summary>Y-12: a SELECT fills the grid; an UPDATE is refused while the window is locked (no daily code).</summary>
     <Fact> Sub Y12_ComandoSQL()
-        Dim Filas As Integer = -1, Nombre As Object = Nothing
+        Dim Filas As Integer = -1
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(f) f.Name = "TareasSelect",
@@ -100,7 +179,7 @@ Public Class Herramientas
                              Ctl(Of TextBox)(f, "Text1").Text = "Select nro, nombre from FEmpres"
                              Boton(f, "Registra").PerformClick()
                              Dim G = Ctl(Of DataGridView)(f, "DGV")
-                             Filas = G.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                             Filas = G.RowCount - If(G.AllowUserToAddRows, 1, 0)
                              Ctl(Of TextBox)(f, "Text1").Text = "Update FEmpres set nombre='Otro'"
                              Boton(f, "Registra").PerformClick()
                              f.Close()
@@ -120,7 +199,7 @@ Public MustInherit Class EmpresaConNombre
         Emp = e
         Emp.Valor("Update FEmpres set nombre='Mi empresa', cuit='20-22222222-3'") ' "001-Su empresa " alone would log in without asking
         Emp.Vincular("001-Mi empresa")
-        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", "..", "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True)
+        IO.File.Copy(IO.Path.Combine(Herramientas.Raiz(), "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True) ' Datosempresa shows the company's logo
     End Sub
 
     ''' <summary>Passes Introducción with a password (empty: the administrator) and returns Principal.</summary>
@@ -246,11 +325,11 @@ Public Class Stock
 
     Sub New(e As Empresa)
         Emp = e
-        Emp.Valor("Update FEmpres set CatStock=1, AjStock=0")
+        Emp.Valor("Update FEmpres set CatStock=1, AjStock=0, Remitos=0") ' no delivery note printed
     End Sub
 
     <Fact> Sub S01_S02_MovimientoGuardadoSeVeEnLaConsulta()
-        Dim Filas As String() = Nothing
+        Dim Filas As String() = Nothing, Fallo As Exception = Nothing
         UI(Sub()
                Dim P = Ingresar()
                ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
@@ -258,28 +337,209 @@ Public Class Stock
                Responder(Function(d) d Is F, Sub(d) Return)
                AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
                    Sub()
-                       Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
-                       Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000007"
-                       Dim G = Ctl(Of DataGridView)(F, "DGV")
-                       DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(5, "9999999999", "Tornillos", 2, 10, "", Today, DirectCast(G.Columns("DGVDepósito"), DataGridViewComboBoxColumn).Items(0))
-                       Mensajes.Add("DBG [" & Ctl(Of MaskedTextBox)(F, "MaskFecha").Text & "] [" & CStr(Glob("Limited")) & "] [" & Ctl(Of MaskedTextBox)(F, "MaskCuit").Text & "] [" & Ctl(Of MaskedTextBox)(F, "MaskNumero").Text & "] " & G.Rows.Count & " " & G.AllowUserToAddRows & " [" & CStr(G("DGVDepósito", 0).Value) & "] " & CStr(Glob("Cierre")) & Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex)
-                       Boton(F, "Registra").PerformClick()
+                       Try
+                           Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
+                           Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000007"
+                           Dim G = Ctl(Of DataGridView)(F, "DGV"), Dep = DirectCast(G.Columns("DGVDepósito"), DataGridViewComboBoxColumn).Items(0)
+                           ' The lines go into the grid's rows (Mono's grid takes no typing into its new row, and shows the last row added as it).
+                           For Each L In {({5, "Tornillos"}), ({3, "Tuercas"}), ({Nothing, Nothing})}
+                               DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(L(0), If(L(1) Is Nothing, Nothing, "9999999999"), L(1), 2, 10, "", Today, If(L(1) Is Nothing, Nothing, Dep))
+                           Next
+                           Boton(F, "Registra").PerformClick()
+                       Catch ex As Exception
+                           Fallo = ex
+                       End Try
                        F.Close()
                    End Sub))
                Item(P, "Menust2").PerformClick()
                Item(P, "Menust3").PerformClick()
                Dim C = Forma("StockCargaConsulta")
+               Esperar(Function() Ctl(Of DataGridView)(C, "DGV").RowCount > 0) ' the query loads in the background
                Filas = Columna(Ctl(Of DataGridView)(C, "DGV"), "DGVNumero")
                C.Close()
-               Dim M = Mensajes.ToList()
-               Mensajes.Clear() : Mensajes.AddRange(M)
            End Sub)
-        Assert.Equal("", String.Join("|", Mensajes))
-        Assert.Equal(5.0, Emp.Valor("Select cantidad from SStock where numero='0001-00000007' and codigo='9999999999' and tipo=0"))
+        Assert.Null(Fallo)
+        Assert.Equal(8.0, Emp.Valor("Select sum(cantidad) from SStock where numero='0001-00000007' and codigo='9999999999' and tipo=0"))
         Assert.Contains("0001-00000007", Filas)
+    End Sub
+
+    ''' <summary>S-04: the valued inventory shows an article of the catalogue with the stock its movements leave.</summary>
+    <Fact> Sub S04_InventarioValorizado()
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000042', 'MARTILLO', 150, 21, 0, 100, 50, 0, 0, 1)")
+        For Each C In {7, -2}
+            Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', @p0, @p1, '0100000042', @p2, 100, 0, 'MARTILLO', '01')", "0001-0000009" & (C + 2), Today.ToString("yyyy-MM-dd"), C)
+        Next
+        Dim Codigos, Finales As String()
+        UI(Sub()
+               Dim P = Ingresar()
+               Item(P, "MenuSt6").PerformClick()
+               Dim G = Ctl(Of DataGridView)(Forma("StockInventario"), "DGV")
+               Codigos = Columna(G, "DGVCodigo") : Finales = Columna(G, "DGVFinal")
+               Forma("StockInventario").Close()
+           End Sub)
+        Assert.Equal(5.0, CDbl(Finales(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000042")))))
+    End Sub
+
+    ''' <summary>S-05: the margins by product list an article of the catalogue with the stock its movements leave.</summary>
+    <Fact> Sub S05_MargenesPorProducto()
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000043', 'PINZA', 150, 21, 0, 100, 50, 0, 0, 1)")
+        Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', '0001-00000088', @p0, '0100000043', 4, 100, 0, 'PINZA', '01')", Today.ToString("yyyy-MM-dd"))
+        Dim Codigos, Stocks As String()
+        UI(Sub()
+               Dim P = Ingresar()
+               Item(P, "MenuMargenes").PerformClick()
+               Dim G = Ctl(Of DataGridView)(Forma("StockMargenes"), "DGV")
+               Codigos = Columna(G, "DGVCodigo") : Stocks = Columna(G, "DGVI")
+               Forma("StockMargenes").Close()
+           End Sub)
+        Assert.Equal(4.0, CDbl(Stocks(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000043")))))
     End Sub
 
     Private Shared Function Item(P As Form, Nombre As String) As ToolStripItem
         Return Herramientas.Item(P, Nombre)
     End Function
+End Class
+
+' E-01 statistics (Herramientas > Estadísticas) on a company of its own: only this class's sales count.
+Public Class Estadisticas
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    ''' <summary>E-01: sales statistics: total, count and the grid by voucher type; "Procesar" over a narrower range leaves out the older sale.</summary>
+    <Fact> Sub E01_EstadisticasDeVentas()
+        For Each V In {({"0001-00000301", Today.ToString("yyyy-MM-dd"), "1210"}), ({"0001-00000302", Today.AddYears(-1).ToString("yyyy-MM-dd"), "605"})}
+            Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                      "values (0, @p0, '001', @p1, '20-22222222-3', 'CLIENTE', 0, 0, 0, 0, 0, 0, @p2, '01', '01', '01', 1, 0, 0, 0)", V(1), V(0), CDbl(V(2)))
+        Next
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim Antes, Despues As Double(), Tipos As String() = Nothing
+               Responder(Function(f) f.Name = "Estadísticas",
+                         Sub(f)
+                             Antes = {CDbl(Ctl(Of Label)(f, "LbEst_0").Text), CDbl(Ctl(Of Label)(f, "LbEst_2").Text)}
+                             Tipos = Columna(Ctl(Of DataGridView)(f, "DGV1"), "DGV1Expr1000").Where(Function(x) x <> "").ToArray()
+                             Ctl(Of MaskedTextBox)(f, "MaskFecha_0").Text = Today.AddDays(-1).ToString("dd/MM/yyyy")
+                             Boton(f, "Command3").PerformClick()
+                             Despues = {CDbl(Ctl(Of Label)(f, "LbEst_0").Text), CDbl(Ctl(Of Label)(f, "LbEst_2").Text)}
+                             f.Close()
+                         End Sub)
+               Menu(P, "TSBEstadisticas").PerformClick()
+               Assert.Equal({1815.0, 2.0}, Antes)
+               Assert.Equal({"001- Factura A"}, Tipos)
+               Assert.Equal({1210.0, 1.0}, Despues)
+           End Sub)
+    End Sub
+End Class
+
+' Y-10 update through the internet, against the local stand-in of the update server (stubs/UpdateServer), which serves
+' the files of a folder (none here) and never grants a licence.
+Public Class Actualizacion
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    <Fact> Sub Y10_ActualizaSinOtorgarLicencia()
+        Emp.Valor("Alter table FEmpres drop column NoImportaCF") ' a database from before that field
+        Dim Carpeta = IO.Path.Combine(Emp.Carpeta, "servidor") : IO.Directory.CreateDirectory(Carpeta)
+        Using Servidor = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Herramientas.Raiz(), "stubs", "UpdateServer", "bin", "Debug", "UpdateServer.exe") & """ http://127.0.0.1:18089/ """ & Carpeta & """") With {.UseShellExecute = False})
+            Try
+                Threading.Thread.Sleep(1500)
+                Dim Texto As String = Nothing, Liberado As Boolean
+                UI(Sub()
+                       SaveSetting("EC Gestión", "Settings", "ServidorActualizaciones", "http://127.0.0.1:18089")
+                       Dim P = Ingresar()
+                       Responder(Function(f) f.Name = "UpdateSV",
+                                 Sub(f)
+                                     Boton(f, "Command2").PerformClick()
+                                     Texto = Ctl(Of TextBox)(f, "Label1").Text
+                                     f.Close()
+                                 End Sub)
+                       For i = 1 To 20 : Responder(DialogResult.OK) : Next ' the files the stand-in lacks: "Ha ocurrido un error al intentar bajar el archivo"
+                       Menu(P, "TlbUpdate").PerformClick()
+                       Liberado = CBool(Glob("Liberado"))
+                   End Sub)
+                Assert.Contains("Licencia Free", Texto)
+                Assert.Contains("Estructura de la base de datos... Ok.", Texto)
+                Assert.Contains("Descarga finalizada.", Texto)
+                Assert.False(Liberado)
+                Assert.Equal(0L, Emp.Valor("Select count(NoImportaCF) from FEmpres"))
+            Finally
+                Servidor.Kill()
+            End Try
+        End Using
+    End Sub
+End Class
+
+' N-02 an employee added in Sueldos > Novedades ("Altas" tab): the notice goes out by mail (an .eml in the company folder)
+' and the employee is recorded without a file number.
+Public Class Sueldos
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Update FEmpres set MailS='sueldos@ejemplo.com', TipoMail=1") ' MAPI: the message is left as an .eml for the mail program
+    End Sub
+
+    <Fact> Sub N02_AltaDeEmpleado()
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbSueldosNov").PerformClick()
+               Dim F = Forma("SueldosNovedades")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 0 ' Altas
+               For Each C In {({"TextNombre", "PEREZ JUAN"}), ({"TxDomicilio", "Calle 1"}), ({"TxCategoria", "Vendedor"}), ({"TxSueldo", "500000"})}
+                   Ctl(Of TextBox)(F, C(0)).Text = C(1)
+               Next
+               Ctl(Of MaskedTextBox)(F, "MaskCuit").Text = "20-22222222-3" : Ctl(Of MaskedTextBox)(F, "MaskFecha").Text = Today.ToString("dd/MM/yyyy")
+               Boton(F, "CommandExporta_0").PerformClick()
+               F.Close()
+           End Sub)
+        Assert.Equal("    ", Emp.Valor("Select legajo from SLegajos where nombre='PEREZ JUAN' and cuil='20-22222222-3'"))
+        Assert.Contains("ALTA de empleado", IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
+    End Sub
+    ''' <summary>N-04: a novelty of the month typed into the "Novedades" grid is saved when the grid is left.</summary>
+    <Fact> Sub N04_NovedadDelMes()
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbSueldosNov").PerformClick()
+               Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               Dim T = DirectCast(G.DataSource, DataTable), R = T.NewRow() ' the line goes into the grid's rows (Mono's grid takes no typing into its new row)
+               R("nombre") = "0001 GOMEZ ANA" : R("novedad") = "Horas extras (HE50)" : R("desde") = Today : R("hasta") = Today : R("importe") = 5000
+               T.Rows.Add(R)
+               F.Close()
+           End Sub)
+        Assert.Equal(5000.0, Emp.Valor("Select importe from SNovedades where nombre='0001 GOMEZ ANA' and novedad='Horas extras (HE50)'"))
+    End Sub
+
+    ''' <summary>N-06: the firm's employees file (Legajos.mdb on the desktop) replaces the employees and shows in the grid.</summary>
+    <Fact> Sub N06_ImportaLegajosDelEstudio()
+        Emp.Valor("Insert into SLegajos (legajo, nombre) values ('0009', 'VIEJO EMPLEADO')")
+        Dim Nombres As String() = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim Archivo = IO.Path.Combine(Glob("MiEscPath"), "Legajos.mdb")
+               IO.File.Copy(IO.Path.Combine(Emp.Carpeta, "Legajos.mdb"), Archivo, True)
+               Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Archivo), Cmd = Cn.CreateCommand()
+                   Cn.Open() : Cmd.CommandText = "Insert into Legajos (legajo, nombre, cuil) values ('0001', 'GOMEZ ANA', '27-22222222-4')" : Cmd.ExecuteNonQuery()
+               End Using
+               Menu(P, "TlbSueldosNov").PerformClick()
+               Dim F = Forma("SueldosNovedades")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
+               Responder(DialogResult.Yes)
+               Boton(F, "Command6").PerformClick()
+               Nombres = Columna(Ctl(Of DataGridView)(F, "DGV"), "DGVNombre")
+               F.Close()
+           End Sub)
+        Assert.Contains("GOMEZ ANA", Nombres)
+        Assert.Equal(1L, Emp.Valor("Select count(*) from SLegajos"))
+        Assert.Equal("0001", Emp.Valor("Select legajo from SLegajos where nombre='GOMEZ ANA'"))
+    End Sub
 End Class

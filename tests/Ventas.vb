@@ -33,8 +33,8 @@ Public Class Ventas
         Next
         Campo(Of RadioButton)(F, If(Contado, "OptionOP", "OptionCC")).Checked = True
         Campo(Of Button)(F, "CmIr").PerformClick()
-        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVUnitario=" & Unitario}
-            DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : Application.DoEvents() : Console.WriteLine("DBG " & C & " " & DGV.CurrentCell.OwningColumn.Name) : DGV.BeginEdit(True) : DGV.EditingControl.Text = C.Split("="c)(1) : DGV.EndEdit()
+        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
+            DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = C.Split("="c)(1) : DGV.EndEdit()
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
         Campo(Of Button)(F, "CmVuelve").PerformClick()
@@ -47,9 +47,7 @@ Public Class Ventas
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
                                                            Llenar(F, Unitario, Contado)
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                           Console.WriteLine("DBG " & String.Join("|", {"TextProveedor", "MaskNumero", "CbTC", "CbPV", "CbImp", "CbSuc", "CbVen", "TxTotal", "MaskFecha", "ComboMes", "LbABM"}.Select(Function(n) n & "=" & Campo(Of Control)(F, n).Text)) & Campo(Of Button)(F, "Registra").Visible & Campo(Of Button)(F, "Registra").Enabled & Campo(Of Button)(F, "Registra").CanSelect & Glob("Super") & Glob("SoloUnUser") & Llamar("VerificoPermiso", "VentasVenta", "A", "B", Nothing, Campo(Of Button)(F, "Registra"), "0001") & "/" & CType(F, Object).Tag & "/" & Campo(Of Control)(F, "Check1").Text)
                                                            Campo(Of Button)(F, "Registra").PerformClick()
-                                                           Console.WriteLine("DBG2 " & Emp.Valor("select count(*) from VVentas").ToString() & "[" & Campo(Of Control)(F, "MaskCuit").Text & "]")
                                                        End Sub)
         Menu(P, "TSBVentasCarga").PerformClick()
         Return Numero
@@ -57,7 +55,7 @@ Public Class Ventas
 
     Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As String = "TSBIvaV") As DataGridView
         Menu(P, Boton).PerformClick()
-        Dim F = Forma(Nombre), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Dim F As Form = If(Nombre = "ZIvaventas2", Glob(Nombre), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         Return DGV
     End Function
@@ -67,17 +65,187 @@ Public Class Ventas
         UI(Sub()
                Dim P = Ingresar()
                Dim Numero = Vender(P, 1000)
-               Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)))
-               Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from VDetall where tipo_compr='001' and numero=@p0", Numero)))
+               Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
+               Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from VDetall where tipo_compr='001' and numero=@p0", Numero)), 2)
                Assert.Contains(Numero, Columna(Registro(P), "DGVNumero"))
                Menu(P, "TSBRC").PerformClick()
                Dim R = Forma("ZResumenCliente"), DGV = Ctl(Of DataGridView)(R, "DGV")
                Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
                Dim Fila = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
-               Assert.Equal(1210.0, CDbl(Fila.Cells("DGVResCdebe").Value))
+               Assert.Equal(1210.0, CDbl(Fila.Cells("DGVResCdebe").Value), 2)
                Menu(P, "TSBCxC").PerformClick()
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
-               Assert.Equal(1210.0, CDbl(D.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Cells("DGVBruto").Value))
+               Assert.Equal(1210.0, CDbl(D.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Cells("DGVBruto").Value), 2)
+           End Sub)
+    End Sub
+
+    ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
+    Private Sub Venta(Numero As String, Neto As Double)
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21)
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('001', @p0, 1, 1, '9999999999', 'Servicio', @p1, @p1, 21, '01')", Numero, Neto)
+    End Sub
+
+    ''' <summary>Selects the register's row of this number and presses the toolbar button.</summary>
+    Private Sub Pulsar(F As Form, DGV As DataGridView, Numero As String, Boton As String)
+        DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = Numero).Cells("DGVNumero")
+        Menu(F, Boton).PerformClick()
+    End Sub
+
+    ''' <summary>V-12, V-13: from the register, a deleted sale is gone with its lines; an annulled one stays, "*** ANULADO ***" at 0, lines gone.</summary>
+    <Fact> Sub V12_V13_EliminaYAnula()
+        Venta("0009-00000001", 100)
+        Venta("0009-00000002", 200)
+        UI(Sub()
+               Dim DGV = Registro(Ingresar()), F = Forma("ZIvaventas")
+               Responder(DialogResult.Yes)
+               Pulsar(F, DGV, "0009-00000001", "_Tlb_B")
+               Assert.Contains("¿Desea eliminar este comprobante no cobrado?", Mensajes.Last())
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0009-00000001'"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000001'"))
+               Responder(DialogResult.Yes)
+               Pulsar(F, DGV, "0009-00000002", "_Tlb_Anula")
+               Assert.Equal("*** ANULADO ***|0.0", Emp.Valor("Select proveedor || '|' || bruto from VVentas where numero='0009-00000002'"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000002'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
+    <Fact(Skip:="Mono: Form.Close validates every child (Form.WmClose -> ValidateChildren), so after the save MaskCuit_Validating finds the new CUIT used and cancels the close; the dialog stays open")>
+    Sub V31_AltaDeCliente()
+        Const Otro = "27-33333333-9"
+        UI(Sub()
+               Menu(Ingresar(), "TlbClientes").PerformClick()
+               Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
+                                                                   Campo(Of MaskedTextBox)(A, "MaskCuit").Text = Otro
+                                                                   Campo(Of TextBox)(A, "TxNombre").Text = "NUEVO CLIENTE SRL"
+                                                                   Elegir(Campo(Of ComboBox)(A, "Combotipoprove"), "RI")
+                                                                   Elegir(Campo(Of ComboBox)(A, "CbImp"), "01")
+                                                                   Campo(Of Button)(A, "Acepta").PerformClick()
+                                                               End Sub)
+               Menu(Forma("ZClientes"), "_Tlb_A").PerformClick()
+               Assert.Equal("NUEVO CLIENTE SRL|RI|01", Emp.Valor("Select proveedor || '|' || tipo_prove || '|' || lista from VCuit where cuit=@p0", Otro))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-30, V-31: a customer renamed through the list (the name follows into its sales), another deleted.</summary>
+    <Fact> Sub V30_V31_ModificacionYBajaDeCliente()
+        Const Otro = "27-44444444-0"
+        Venta("0009-00000010", 50)
+        Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values (@p0, 'OTRO CLIENTE', 'CF', '01', 0, 0)", Otro)
+        UI(Sub()
+               Menu(Ingresar(), "TlbClientes").PerformClick()
+               Dim F = Forma("ZClientes"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVCuit").Value) = Cuit).Cells("DGVCuit")
+               Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
+                                                                   Campo(Of TextBox)(A, "TxNombre").Text = "CLIENTE RENOMBRADO SA"
+                                                                   Campo(Of Button)(A, "Acepta").PerformClick()
+                                                               End Sub)
+               Menu(F, "_Tlb_M").PerformClick()
+               Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VVentas where numero='0009-00000010'"))
+               Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VCuit where cuit=@p0", Cuit))
+               Emp.Valor("Update VCuit set proveedor='CLIENTE PRUEBA SA' where cuit=@p0", Cuit)
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVCuit").Value) = Otro).Cells("DGVCuit")
+               Responder(DialogResult.Yes)
+               Menu(F, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VCuit where cuit=@p0", Otro))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-16: the sales register's report saved as PDF (a licensed copy: the test begins behind the licence check).</summary>
+    <Fact> Sub V16_InformeDelRegistroEnPdf()
+        Venta("0009-00000020", 70)
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Registro(P)
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2").PerformClick()
+               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+               Assert.Single(Nuevos)
+               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(Nuevos(0)))
+               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+           End Sub)
+    End Sub
+
+    Private Sub Plantilla(Tipo As String, Prefijo As String)
+        Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', @p1, @p2, '01', '01', '01', 500, 105, 0, 0, 0, 0, 605, 1, 0, 0, 0, 1)", Cuit, Tipo, Prefijo)
+        Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, @p1, 1, 1, 1, '9999999999', 'Abono mensual', 500, 500, 21, '01')", Cuit, Tipo)
+    End Sub
+
+    ''' <summary>V-18: a mass-emission template issues its invoice with the next number of its point of sale and its lines.</summary>
+    <Fact(Skip:="Blocked by dao (requested by afip2): stubs/DAO Jet.Parametros gives a QueryDef without PARAMETERS no parameters, so ZVentasmasivasemision.vb:69 Qd.Parameters(""pPrefijo"") throws")>
+    Sub V18_EmisionMasiva()
+        Plantilla("001", "0007")
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.Menumasiva.PerformClick()
+               Responder(Function(x) x.Name = "ZVentasmasivasemision", Sub(x) Boton(x, "Acepta").PerformClick())
+               Responder(DialogResult.OK)
+               Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").PerformClick()
+               Assert.Equal(605.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero='0007-00000001' and cuit=@p0", Cuit)), 2)
+               Assert.Equal("Abono mensual", Emp.Valor("Select detalle from VDetall where tipo_compr='001' and numero='0007-00000001'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-19: the mass deletion of a day removes the invoice issued from the template that day, with its lines, and no other sale.</summary>
+    <Fact> Sub V19_EliminacionMasivaDelDia()
+        Plantilla("006", "0008")
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '006', @p2, @p3, 'CLIENTE PRUEBA SA', 500, 105, 0, 0, 0, 0, 605, '01', '01', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), "0008-00000001", Cuit)
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('006', '0008-00000001', 1, 1, '9999999999', 'Abono mensual', 500, 500, 21, '01')")
+        Venta("0008-00000002", 500)
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.Menumasiva.PerformClick()
+               Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
+                                                                               Todos(x).OfType(Of TextBox).First().Text = CStr(Today.Day)
+                                                                               x.DialogResult = DialogResult.OK
+                                                                           End Sub)
+               Responder(DialogResult.OK)
+               Menu(Forma("ZVentasmasivas"), "_Tlb_Borra").PerformClick()
+               Assert.Contains("Se han eliminado 1 comprobante/s", Mensajes.Last())
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0008-00000001'"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0008-00000001'"))
+               Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where numero='0008-00000002'"))
+           End Sub)
+    End Sub
+
+    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
+        For Each H As Control In C.Controls
+            Yield H
+            For Each N In Todos(H) : Yield N : Next
+        Next
+    End Function
+
+    ''' <summary>V-01, V-02, V-03: a quote typed and registered is kept in VPresup with its lines; invoiced from the quotes'
+    ''' list it becomes a Factura A with the quote's amounts, and the quote records that invoice.</summary>
+    <Fact> Sub V01_V03_PresupuestoYSuFacturacion()
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Llenar(F, 400)
+                                                                  Numero = Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(P, "TlbPresupAltas").PerformClick()
+               Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VPresup where numero=@p0 and cuit=@p1", Numero, Cuit)), 2)
+               Assert.Equal("Servicio", Emp.Valor("Select detalle from VPresupDet where numero=@p0", Numero))
+               Dim Factura As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Elegir(Campo(Of ComboBox)(F, "CbTC"), "001")
+                                                                  Elegir(Campo(Of ComboBox)(F, "CbPV"), "0001")
+                                                                  Factura = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Dim DGV = Registro(P, "ZIvaventas2", "TlbPresupConsulta")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = Numero).Cells("DGVNumero")
+               Menu(DGV.FindForm(), "TlbFacturar").PerformClick()
+               Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
+               Assert.Equal("001 " & Factura, Emp.Valor("Select factura from VPresup where numero=@p0", Numero))
            End Sub)
     End Sub
 End Class

@@ -33,7 +33,10 @@ Friend Class PosicionIvaParametrosImporta
         Next
         Acepta = New Button With {.Text = "Aceptar", .Location = New Point(400, 340)} : Cancela = New Button With {.Text = "Cancelar", .Location = New Point(490, 340)}
         Me.Controls.AddRange(New Control() {TabControl1, Acepta, Cancela})
-        Me.ClientSize = New Size(590, 375) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.FormBorderStyle = FormBorderStyle.FixedDialog : Me.Text = "Parámetros de importación de comprobantes"
+        Me.ClientSize = New Size(590, 375) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.FormBorderStyle = FormBorderStyle.FixedDialog : Me.Text = "Parámetros de importación de comprobantes" : Me.Name = "PosicionIvaParametrosImporta"
+        For Each Campo In GetType(PosicionIvaParametrosImporta).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) ' cada control lleva el nombre de su campo
+            If TypeOf Campo.GetValue(Me) Is Control AndAlso Campo.Name.StartsWith("_") Then CType(Campo.GetValue(Me), Control).Name = Campo.Name.Substring(1)
+        Next
     End Sub
 
     Private Sub PosicionIvaParametrosImporta_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -178,8 +178,10 @@ Friend Class StockCarga
         If sender.IsCurrentCellInEditMode Then
             If e.ColumnIndex = DGV.Columns("DGVCantidad").Index Then Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
             If NulltoNada(DGV.Item("DGVCodigo", e.RowIndex).Value) <> "" Then
-                ' Commits the edit so the lookups below read the typed value.
-                DGV.EndEdit()
+                ' Commits the edit so the lookups below read the typed value. Mono raises CellValidated again inside EndEdit: that call is skipped.
+                Static Confirmando As Boolean
+                If Confirmando Then Exit Sub
+                Confirmando = True : DGV.EndEdit() : Confirmando = False
                 If DGV.CurrentCell.ColumnIndex = DGV.Columns.Item("DGVCodigo").Index Then
                     DGV.Item("DGVIncompleta", e.RowIndex).Value = Nothing
                     Mdb = ConectarBD(MiRuta)

@@ -211,7 +211,8 @@ Partial Friend Class SueldosNovedades
         End If
     End Sub
     Private Sub DGV_Validated(sender As Object, e As EventArgs) Handles DGV.Validated
-        ' Employee changes are saved whenever the grid finishes validating.
+        ' Employee changes are saved whenever the grid finishes validating. Mono validates every grid on closing, also one never loaded.
+        If adaptadorL Is Nothing Then Exit Sub
         adaptadorL.Update(copiaL, "OP")
         copiaL.Tables("OP").AcceptChanges()
     End Sub

@@ -90,6 +90,7 @@ Friend Partial Class ZVentascarga
         For Each m As MaskedTextBox In {MaskFecha, MaskCuit, MaskNumero, MaskCuotas, MaskGracia, MaskLapso, MaskVto}
             m.PromptChar = " "c
         Next
+        MaskCuit.TextMaskFormat = MaskFormat.IncludePromptAndLiterals : MaskNumero.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
         CbTC = New ComboBox : CbPV = New ComboBox : CbImp = New ComboBox : CbSuc = New ComboBox : CbVen = New ComboBox : CbPresup = New ComboBox
         ComboMes = New ComboBox : ComboIva = New ComboBox : CbLista = New ComboBox : CbMoneda = New ComboBox : CbDepósito = New ComboBox
         TextProveedor = New TextBox : TextNeto = New TextBox : TextIva_RI = New TextBox : TextIvaPerc = New TextBox : TextIBPerc = New TextBox

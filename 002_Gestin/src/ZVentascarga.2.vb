@@ -349,8 +349,7 @@ Partial Friend Class ZVentascarga
         PintaDGV(sender, e, False)
     End Sub
     Private Sub DGV_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DGV.CellValidating
-        Static Validando As Boolean ' Mono raises CellValidating again from the EndEdit of CellValidated
-        If sender.IsCurrentCellInEditMode And Not Validando Then
+        If sender.IsCurrentCellInEditMode Then
             If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVCantidad").Index Then
                 DGV("DGVCantidad", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
             ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVUnitario").Index Then
@@ -358,7 +357,7 @@ Partial Friend Class ZVentascarga
             End If
             ' CellValidated only acts while the cell is in edit mode, so the line is recomputed
             ' here with the converted value before editing ends.
-            Validando = True : DGV_CellValidated(sender, New DataGridViewCellEventArgs(DGV.CurrentCell.ColumnIndex, DGV.CurrentCell.RowIndex)) : Validando = False
+            DGV_CellValidated(sender, New DataGridViewCellEventArgs(DGV.CurrentCell.ColumnIndex, DGV.CurrentCell.RowIndex))
         End If
     End Sub
 #End Region

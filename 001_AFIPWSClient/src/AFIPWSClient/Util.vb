@@ -37,8 +37,7 @@ Namespace AFIPWSClient
 
             'Stops code hang if NTP is blocked
             socket.Send(ntpData)
-            ' The first four receives wait up to two seconds each. The fifth sets 0, which means
-            ' no timeout, so it can wait indefinitely.
+            ' Each of the five receives waits up to two seconds; the last failure reaches the caller.
             socket.ReceiveTimeout = 2000
             Try
                 socket.Receive(ntpData)
@@ -52,7 +51,7 @@ Namespace AFIPWSClient
                         Try
                             socket.Receive(ntpData)
                         Catch ex As Exception
-                            socket.ReceiveTimeout = 0
+                            socket.ReceiveTimeout = 2000
                             socket.Receive(ntpData)
                         End Try
                     End Try
