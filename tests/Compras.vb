@@ -30,6 +30,13 @@ Public Class Compras
         Return F.GetType().GetField("_" & Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
     End Function
 
+    ''' <summary>A menu item down its path of drop-downs (Mono's Items.Find does not look inside drop-downs).</summary>
+    Private Shared Function Item(P As Form, ParamArray Ruta() As String) As ToolStripItem
+        Dim I = Menu(P, Ruta(0))
+        For Each N In Ruta.Skip(1) : I = DirectCast(I, ToolStripMenuItem).DropDownItems(N) : Next
+        Return I
+    End Function
+
     Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
         Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
     End Sub
@@ -100,15 +107,11 @@ Public Class Compras
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
                                                       Tipear(DGV, "DGVPago", DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Index, Importe.ToString())
-                                                      Console.WriteLine("DBG pagar " & String.Join(" | ", Mensajes))
                                                       Campo(Of Button)(f, "Pagar").PerformClick()
-                                                      Console.WriteLine("DBG pagado " & String.Join(" | ", Mensajes))
                                                       f.Close()
                                                   End Sub)
         Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                        Console.WriteLine("DBG op " & String.Join(" | ", Mensajes))
                                                         Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                        Console.WriteLine("DBG op2 " & String.Join(" | ", Mensajes))
                                                         Campo(Of Button)(f, "Registra").PerformClick()
                                                     End Sub)
         Menu(P, "TSBOP").PerformClick()
@@ -131,15 +134,129 @@ Public Class Compras
                Assert.Contains(DGV.Rows.Cast(Of DataGridViewRow), Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero AndAlso CDbl(x.Cells("DGVImporte").Value) = 400)
            End Sub)
     End Sub
-    <Fact> Sub ZZDebug()
+
+    ''' <summary>C-20, C-21: a supplier added from the suppliers list, renamed (the name follows into its purchases) and deleted.</summary>
+    <Fact> Sub C20_C21_AltaModificacionYBajaDeProveedor()
+        Const Nuevo = "20-33333333-4"
         UI(Sub()
-               Ingresar()
-               Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                        Console.WriteLine("DBG shown") : f.Close()
-                                                    End Sub)
-               CType(Forma("OrdenPago"), Form).Opacity = 1
-               Try : CType(Forma("OrdenPago"), Form).ShowDialog() : Catch ex As Exception : Console.WriteLine("DBG " & ex.ToString()) : End Try
-               Console.WriteLine("DBG end " & String.Join(" | ", Mensajes))
+               Item(Ingresar(), "ModCompras", "ConfCompras", "Datosprove").PerformClick()
+               Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
+               Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
+                                                                      Dim Mk = Ctl(Of MaskedTextBox)(f, "MaskCuit")
+                                                                      Mk.Text = Nuevo : Validar(Mk) : Mk.CausesValidation = False ' left once; Mono validates it again when the save moves focus to the list
+                                                                      Ctl(Of TextBox)(f, "TxNombre").Text = "NUEVO PROVEEDOR SRL"
+                                                                      Elegir(Ctl(Of ComboBox)(f, "CbImp"), "02")
+                                                                      Ctl(Of Button)(f, "Acepta").PerformClick()
+                                                                  End Sub)
+               Menu(Pr, "_Tlb_A").PerformClick()
+               Assert.Equal("02", Emp.Valor("Select imputacion from CCuit where cuit=@p0 and proveedor='NUEVO PROVEEDOR SRL'", Nuevo))
+               Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (202601, '2026-01-05', @p0, 'NUEVO PROVEEDOR SRL', '001', '0009-00000001', 10)", Nuevo)
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCuit").Value) = Nuevo).Cells("DGVProveedor")
+               Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
+                                                                      Ctl(Of TextBox)(f, "TxNombre").Text = "NUEVO NOMBRE SRL"
+                                                                      Ctl(Of Button)(f, "Acepta").PerformClick()
+                                                                  End Sub)
+               Menu(Pr, "_Tlb_M").PerformClick()
+               Assert.Equal("NUEVO NOMBRE SRL", Emp.Valor("Select proveedor from CCuit where cuit=@p0", Nuevo))
+               Assert.Equal("NUEVO NOMBRE SRL", Emp.Valor("Select proveedor from CCompras where cuit=@p0", Nuevo))
+               Emp.Valor("Delete from CCompras where cuit=@p0", Nuevo)
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCuit").Value) = Nuevo).Cells("DGVProveedor")
+               Responder(DialogResult.Yes)
+               Menu(Pr, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from CCuit where cuit=@p0", Nuevo))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-23: a purchase account added through the code table; one that a supplier uses is not deleted, a free one is.</summary>
+    <Fact> Sub C23_CuentasDeCompras()
+        UI(Sub()
+               Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
+                                                                    Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                    Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
+                                                                                                                              Campo(Of TextBox)(a, "MaskCodigo").Text = "77"
+                                                                                                                              Campo(Of TextBox)(a, "TxNombre").Text = "Fletes"
+                                                                                                                              Campo(Of Button)(a, "Acepta").PerformClick()
+                                                                                                                          End Sub)
+                                                                    Menu(f, "_Tlb_A").PerformClick()
+                                                                    For Each Codigo In {"01", "77"}
+                                                                        DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCodigo").Value) = Codigo).Cells("DGVCodigo")
+                                                                        Menu(f, "_Tlb_B").PerformClick()
+                                                                    Next
+                                                                    f.Close()
+                                                                End Sub)
+               Item(Ingresar(), "ModCompras", "ConfCompras", "Imputacionescompras").PerformClick()
+               Assert.Equal(1L, Emp.Valor("Select count(*) from CCuenta where codigo='01'"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from CCuenta where codigo='77'"))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith("utilizada como imputación predeterminada de un proveedor."))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-01: a voucher already registered for the supplier (same type and number) is refused: the form stays open, nothing is added.</summary>
+    <Fact(Skip:="Mono: after the refusal a drop-down of ComprasCarga is created from the message queue once the form is closed (ObjectDisposedException in ToolStripDropDown.OnHandleCreated); so the refusal could not be checked here")> Sub C01_RechazaElComprobanteRepetido()
+        Compra("0001-00000051", 100)
+        UI(Sub()
+               Dim Abierta As Boolean
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  LlenaCompra(f, "0001-00000051", 300)
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
+                                                                  Abierta = f.Visible
+                                                                  Dim Fin = Now.AddSeconds(1) : Esperar(Function() Now > Fin) ' the refusal's tooltip is shown
+                                                                  Campo(Of Button)(f, "Cancela").PerformClick()
+                                                              End Sub)
+               Responder(DialogResult.Yes) ' ¿Desea abandonar la registración?
+               Menu(Ingresar(), "TSBComprasCarga").PerformClick()
+               Assert.True(Abierta)
+               Assert.Equal(100.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000051'")))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation.</summary>
+    <Fact> Sub C06_EliminaLaCompraDesdeElRegistro()
+        Compra("0001-00000061", 100)
+        UI(Sub()
+               Menu(Ingresar(), "TSBIvaC").PerformClick()
+               Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
+               Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000061").Cells("DGVNumero")
+               Responder(DialogResult.Yes)
+               Menu(Iv, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000061'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-03: with the per-rate detail on, the net typed against 21% in the detail gives the VAT and is saved in CDetall.</summary>
+    <Fact(Skip:="Mono: the null-rate row (No gravado) of Comprascarga_Neto gives an empty FormattedValue for DGVTasa (its NullValue 0 not applied), so ComprasCarga.CambiaSigno multiplies by an empty string and throws when the type is chosen")> Sub C03_DetalleDeNetosPorAlicuota()
+        Emp.Valor("Update FEmpres set DetalleCompras=1")
+        Try
+            UI(Sub()
+                   Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                      LlenaCompra(f, "0001-00000071", 0)
+                                                                      Campo(Of Button)(f, "CmDetalleNeto").PerformClick()
+                                                                      Campo(Of Button)(f, "Registra").PerformClick()
+                                                                  End Sub)
+                   Responder(Function(f) f.Name = "Comprascarga_Neto", Sub(f)
+                                                                           Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                           Tipear(DGV, "DGVImporte", DGV.CurrentRow.Index, "1000")
+                                                                           Campo(Of Button)(f, "Cerrar").PerformClick()
+                                                                       End Sub)
+                   Menu(Ingresar(), "TSBComprasCarga").PerformClick()
+                   Assert.Equal(210.0, CDbl(Emp.Valor("Select iva_ri from CCompras where numero='0001-00000071'")))
+                   Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from CCompras where numero='0001-00000071'")))
+                   Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from CDetall where numero='0001-00000071' and alicuota=21")))
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set DetalleCompras=0")
+        End Try
+    End Sub
+
+    ''' <summary>C-17: the summary by account adds the month's purchases of account 01.</summary>
+    <Fact> Sub C17_ResumenDeImputaciones()
+        Compra("0001-00000081", 250)
+        UI(Sub()
+               Menu(Ingresar(), "TSBResCompras").PerformClick()
+               Dim DGV = Ctl(Of DataGridView)(Forma("ResumenCompras"), "DGV")
+               Dim Neto = CDbl(Emp.Valor("Select sum(neto) from CCompras where imputacion='01' and subdiario=@p0", CInt(Today.ToString("yyyyMM"))))
+               Assert.Equal(Neto, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVImputacion").Value) = "01").Sum(Function(x) CDbl(x.Cells("DGVNeto").Value)), 2)
            End Sub)
     End Sub
 End Class

@@ -55,7 +55,7 @@ Public Class Ventas
 
     Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As String = "TSBIvaV") As DataGridView
         Menu(P, Boton).PerformClick()
-        Dim F As Form = If(Nombre = "ZIvaventas2", Glob(Nombre), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Dim F As Form = If(Nombre = "ZIvaventas2", Programa.GetType("Gestión.Declaraciones").GetProperty(Nombre).GetValue(Nothing), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         Return DGV
     End Function
@@ -246,6 +246,34 @@ Public Class Ventas
                Menu(DGV.FindForm(), "TlbFacturar").PerformClick()
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
                Assert.Equal("001 " & Factura, Emp.Valor("Select factura from VPresup where numero=@p0", Numero))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro, cash) is kept in
+    ''' VCobros and the sale leaves the customer's debts.</summary>
+    <Fact> Sub V22_V23_ReciboCancelaLaDeuda()
+        Venta("0009-00000030", 300)
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Dim DGV = Ctl(Of DataGridView)(F, "DGV")
+                                                             Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
+                                                             Dim Fila = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000030").Index
+                                                             DGV.CurrentCell = DGV("DGVNumero", Fila)
+                                                             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New DataGridViewCellEventArgs(DGV.Columns("DGVNumero").Index, Fila)})
+                                                             Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbImppag"), "10")
+                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbCobrador"), "01")
+                                                                                                              Campo(Of Button)(O, "Registra").PerformClick()
+                                                                                                          End Sub)
+                                                             Responder(DialogResult.OK)
+                                                             Boton(F, "Pagar").PerformClick()
+                                                             F.Close()
+                                                         End Sub)
+               Menu(P, "TSBOC").PerformClick()
+               Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030'")), 2)
+               Menu(P, "TSBCxC").PerformClick()
+               Assert.DoesNotContain("0009-00000030", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
            End Sub)
     End Sub
 End Class

@@ -166,7 +166,7 @@ Siguiente:
                 ' Mail programs that honor X-Unsent open the file as an unsent draft the user can
                 ' edit and send.
                 My.Computer.FileSystem.WriteAllText(MiRutaS & "\EC-G.eml", My.Computer.FileSystem.ReadAllText(MiRutaS & "\EC-G.eml").Replace("MIME-Version: 1.0", "MIME-Version: 1.0" & vbCrLf & "X-Priority: 3" & vbCrLf & "X-MSMail-Priority: Normal" & vbCrLf & "Importance: Normal" & vbCrLf & "X-Unsent: 1"), False)
-                System.Diagnostics.Process.Start(IO.Path.Combine(MiRutaS, "EC-G.eml"))
+                System.Diagnostics.Process.Start("xdg-open", IO.Path.Combine(MiRutaS, "EC-G.eml")) ' Mono hands no document to its opener: the desktop's opener does
                 ' Waits until the message is closed, because its attachments are deleted right
                 ' after.
                 EsperaMientrasAbierto(MiRutaS & "\EC-G.eml")

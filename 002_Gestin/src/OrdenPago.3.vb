@@ -161,7 +161,7 @@ Partial Class OrdenPago
 
     Private Sub DGV88_CurrentCellChanged(sender As Object, e As EventArgs) Handles DGV88.CurrentCellChanged
         If Me.CanFocus And Not IsNothing(DGV88.CurrentRow) Then
-            If Trim(DGV88("DGV88Vto", DGV88.CurrentRow.Index).Value.ToString) = "" Then SendKeys.Send("{HOME}") 'con esto resuelvo el bug de los garantes vacios
+            If Trim(NulltoNada(DGV88("DGV88Vto", DGV88.CurrentRow.Index).Value)) = "" Then SendKeys.Send("{HOME}") 'con esto resuelvo el bug de los garantes vacios
         End If
     End Sub
 

@@ -46,7 +46,7 @@ Partial Friend Class OrdenPago
                     ' An account no longer in use is left out of the combo list, so it is added
                     ' here to let the stored account still be shown.
                     If Rec.Fields("usa").Value = 0 Then
-                        CbImppag.Items.Add(Rec.Fields("codigo").Value + "- " + Rec.Fields("nombre").Value + "                                                                                                    " + CStr(Rec.Fields("TCME").Value) + Rec.Fields("tipo").Value)
+                        CbImppag.Items.Add(Rec.Fields("codigo").Value + "- " + Rec.Fields("nombre").Value + "                                                                                                    " + CStr(Rec.Fields("ME").Value) + Rec.Fields("tipo").Value)
                     End If
                     ' Any failure while setting the account text or the rate is ignored, and both
                     ' controls keep their current contents.

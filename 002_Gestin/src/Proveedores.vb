@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports System.Data
 
 Friend Class Proveedores
     Private ReadOnly Mdb As New DAO.DBEngine
@@ -289,7 +288,7 @@ Friend Class Proveedores
                 If Herr.Owner.Items.IndexOf(Herr) = 2 Then GoPr = -1
                 Dim Ds As New DataSet
                 ' The report reuses MiSql, so it lists the same filtered rows as the grid.
-                Dim Adp As DAO.OleDb.OleDbDataAdapter = New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion)
+                Dim Adp As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(MiSql, StrConexion)
                 Adp.Fill(Ds, "Clientes")
 
                 ImprimeRep("Datos de proveedores (" & Usuario & ")", "ReportProveedores.rdlc", Ds, True, True, StB.Items(0).Text, StB.Items(1).Text, DGV.SortedColumn.DataPropertyName, DGV.SortOrder, GoPr, Me, "", "", "", "", Usuario, "", True, "")

@@ -57,7 +57,7 @@ Partial Friend Class ZOrdencobro
     Private Sub DGV90_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV90.Scroll
         ' Only horizontal scrolling moves the ingreso column, and the total box is moved to stay
         ' under it.
-        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then UbicaTx(DGV90, "DGV90ingreso", Lbtotal90)
+        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll And Me.CanFocus Then UbicaTx(DGV90, "DGV90ingreso", Lbtotal90) ' Mono scrolls while InitializeComponent adds the columns
     End Sub   'DGV90_Scroll
 
     Private Sub DGV90_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV90.CurrentCellChanged

@@ -155,7 +155,7 @@ Partial Friend Class ZVentascarga
         TextIvaPerc.Text = Format(Nulo(Lista("DGVIvaPerc", Fila).Value, 0), "Fixed") : TextIBPerc.Text = Format(Nulo(Lista("DGVIBPerc", Fila).Value, 0), "Fixed")
         TextGcPerc.Text = Format(Nulo(Lista("DGVGcPerc", Fila).Value, 0), "Fixed") : TextOtrosPerc.Text = Format(Nulo(Lista("DGVOtrosPerc", Fila).Value, 0), "Fixed")
         TxTotal.Text = Format(Nulo(Lista("DGVBruto", Fila).Value, 0), "Fixed")
-        If Lista.Columns.Contains("DGVCuotas") Then
+        If Lista.Columns.Contains("DGVCuotas") AndAlso V("DGVCuotas") <> "" Then
             MaskCuotas.Text = Strings.Left(V("DGVCuotas") & "   ", 3) : MaskGracia.Text = Strings.Left(V("DGVGracia") & "   ", 3) : MaskLapso.Text = Strings.Left(V("DGVLapso") & "   ", 3)
         End If
         If Lista.Columns.Contains("DGVDescCl") Then
