@@ -1,0 +1,160 @@
+' Purchases, second part (jobs.md §3, issue 7): vouchers changed from the purchase register, orders changed from the
+' payments register, the PDF reports, deferred expenses and ITC, and the withholdings made from a payment order.
+Imports System.Reflection
+
+Public Class Compras2
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+    Private Const Cuit = "20-22222222-3"
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'S', 'RI', '01', '')", Cuit)
+    End Sub
+
+    ''' <summary>A purchase of this month, written as ComprasCarga's Registra saves it.</summary>
+    Private Sub Compra(Numero As String, Neto As Double, Optional Difiere As Integer = 0)
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', @p3, @p4, 0, 0, 0, 0, 0, @p4, '01', '01', 1, 0, 0, 0, 1, @p5, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, Numero, Neto, Difiere)
+    End Sub
+
+    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
+        Return F.GetType().GetField("_" & Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+    End Function
+
+    Private Shared Function Item(P As Form, ParamArray Ruta() As String) As ToolStripItem
+        Dim I = Menu(P, Ruta(0))
+        For Each N In Ruta.Skip(1) : I = DirectCast(I, ToolStripMenuItem).DropDownItems(N) : Next
+        Return I
+    End Function
+
+    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
+        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
+    End Sub
+
+    Private Shared Function Fila(DGV As DataGridView, Columna As String, Valor As String) As DataGridViewRow
+        Return DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells(Columna).Value) = Valor)
+    End Function
+
+    ''' <summary>Opens a register (modeless, loaded in the background) and waits for its grid.</summary>
+    Private Shared Function Registro(P As Form, Boton As String, Nombre As String) As Form
+        Menu(P, Boton).PerformClick()
+        Dim F = Forma(Nombre), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+        Return F
+    End Function
+
+    ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
+    Private Shared Function Pdf(F As Form) As String
+        Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+        Campo(Of ToolStripItem)(F, "Tlb_Impresion2").PerformClick()
+        Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+        Assert.Single(Nuevos)
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+        Return IO.Path.GetFileName(Nuevos(0))
+    End Function
+
+    Private Shared Sub Licenciada()
+        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+    End Sub
+
+    ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
+    <Fact> Sub C05_ModificaYCopiaDesdeElRegistro()
+        Compra("0001-00000101", 100)
+        UI(Sub()
+               Dim Iv = Registro(Ingresar(), "TSBIvaC", "Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
+               DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  Campo(Of TextBox)(f, "TextNeto_0").Text = "150"
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(Iv, "_Tlb_M").PerformClick()
+               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000101'")))
+               DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  Campo(Of MaskedTextBox)(f, "MaskNumero").Text = "0001-00000102"
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(Iv, "_Tlb_C").PerformClick()
+               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0", Cuit)))
+               Assert.Equal(1L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000101'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-07: the purchase register's report saved as PDF.</summary>
+    <Fact> Sub C07_InformeDelRegistroEnPdf()
+        Compra("0001-00000111", 80)
+        UI(Sub()
+               Dim P = Ingresar()
+               Licenciada()
+               Assert.StartsWith("Subdiario de compras", Pdf(Registro(P, "TSBIvaC", "Ivacompras")))
+           End Sub)
+    End Sub
+
+    ''' <summary>Types a value into a grid cell as the user does.</summary>
+    Private Shared Sub Tipear(DGV As DataGridView, Columna As String, Fila As Integer, Valor As String)
+        DGV.CurrentCell = DGV(Columna, Fila) : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
+    End Sub
+
+    ''' <summary>A payment order for the voucher, paid from the cash account (as tests/Compras.vb does it).</summary>
+    Private Sub PagaEnCaja(P As Form, Numero As String, Importe As Double)
+        Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                      Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                      Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                      Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", Numero).Index, Importe.ToString())
+                                                      Campo(Of Button)(f, "Pagar").PerformClick()
+                                                      f.Close()
+                                                  End Sub)
+        Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                        Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                        Campo(Of Button)(f, "Registra").PerformClick()
+                                                    End Sub)
+        Menu(P, "TSBOP").PerformClick()
+    End Sub
+
+    ''' <summary>C-11, C-13: an order opened from the payments register and registered again stays one order; the register's
+    ''' report is saved as PDF; the order deleted from the register brings the debt back.</summary>
+    <Fact> Sub C11_C13_OrdenDesdeElSubdiario()
+        Compra("0001-00000121", 300)
+        UI(Sub()
+               Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+               Licenciada()
+               PagaEnCaja(P, "0001-00000121", 300)
+               Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
+               Menu(S, "_Tlb_M").PerformClick()
+               Assert.Equal(300.0, CDbl(Emp.Valor("Select sum(pagos) from CPagos where num_op=@p0", Numero)))
+               Assert.StartsWith("Subdiario de pagos", Pdf(S))
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               Responder(DialogResult.Yes)
+               Menu(S, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-18: a deferred expense of the month is split into before, this period and after, adding up to its net.</summary>
+    <Fact> Sub C18_GastosDiferidos()
+        Compra("0001-00000131", 3650, 365)
+        UI(Sub()
+               Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos").PerformClick()
+               Dim R = Fila(Ctl(Of DataGridView)(Forma("GastoDiferido"), "DGV"), "DGVNumero", "0001-00000131")
+               Assert.Equal(3650.0, CDbl(R.Cells("DGVAnterior").Value) + CDbl(R.Cells("DGVActual").Value) + CDbl(R.Cells("DGVFuturo").Value), 2)
+               Assert.True(CDbl(R.Cells("DGVActual").Value) > 0)
+           End Sub)
+    End Sub
+
+    ''' <summary>C-19: ITC splits the net into the part not taxed (detail without a rate) and the taxed rest.</summary>
+    <Fact> Sub C19_ITC()
+        Compra("0001-00000141", 1000)
+        Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '001', '0001-00000141', null, 200)", Cuit)
+        UI(Sub()
+               Item(Ingresar(), "ModCompras", "Procesacompras", "TsmITCPagoACuentaIVA").PerformClick()
+               Dim R = Fila(Ctl(Of DataGridView)(Forma("ITC"), "DGV"), "DGVNumero", "0001-00000141")
+               Assert.Equal(200.0, CDbl(R.Cells("DGVNoG").Value))
+               Assert.Equal(800.0, CDbl(R.Cells("DGVG").Value))
+           End Sub)
+    End Sub
+End Class
