@@ -49,7 +49,7 @@ Public Class Compras2
     ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
     Private Shared Function Pdf(F As Form) As String
         Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-        Campo(Of ToolStripItem)(F, "Tlb_Impresion2").PerformClick()
+        Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
         Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
         Assert.Single(Nuevos)
         Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
@@ -72,9 +72,11 @@ Public Class Compras2
                                                               End Sub)
                Menu(Iv, "_Tlb_M").PerformClick()
                Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000101'")))
+               Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso Columna(DGV, "DGVNumero").Contains("0001-00000101"))
                DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   Campo(Of MaskedTextBox)(f, "MaskNumero").Text = "0001-00000102"
+                                                                  Elegir(Campo(Of ComboBox)(f, "ComboMes"), Today.ToString("MM/yyyy")) ' a copy starts on the first period listed
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Menu(Iv, "_Tlb_C").PerformClick()
@@ -156,5 +158,36 @@ Public Class Compras2
                Assert.Equal(200.0, CDbl(R.Cells("DGVNoG").Value))
                Assert.Equal(800.0, CDbl(R.Cells("DGVG").Value))
            End Sub)
+    End Sub
+    ''' <summary>T-14: with the company a VAT withholding agent, the withholding computed from the order (10.5% of the paid net) is
+    ''' registered from the order and saved with it.</summary>
+    <Fact> Sub T14_RetencionDeIVAEnLaOrden()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000151', 10000, 2100, 0, 0, 0, 0, 12100, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
+        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
+        Emp.Valor("Update FEmpres set Ret_IVA=1")
+        Try
+            UI(Sub()
+                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000151").Index, "12100")
+                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
+                                                                 f.Close()
+                                                             End Sub)
+                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                                   Responder(Function(r) r.Name = "RetIVA", Sub(r) Campo(Of Button)(r, "Registra").PerformClick())
+                                                                   Campo(Of Button)(f, "CmRetIVA").PerformClick()
+                                                                   Campo(Of Button)(f, "Registra").PerformClick()
+                                                               End Sub)
+                   Menu(P, "TSBOP").PerformClick()
+                   Assert.Equal("", String.Join(" | ", Mensajes))
+                   Assert.Equal(1050.0, CDbl(Emp.Valor("Select sum(iva) from CPagos where num_op=@p0", Numero)))
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set Ret_IVA=0")
+        End Try
     End Sub
 End Class

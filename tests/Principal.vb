@@ -40,7 +40,7 @@ Public Class Sistema
                   End Sub)
     End Sub
 
-    ''' <summary>Y-08: the purge up to 01/2024 deletes the older movement of the bank and carries its balance as one entry
+    ''' <summary>Y-08: the purge up to 01/2024 deletes the bank's older movements and carries their balance as one entry
     ''' the day before the cut-off; the later one stays. The box takes the user's password (no supervisor CUIT set, the
     ''' program's own rule); a wrong code purges nothing.</summary>
     <Fact> Sub Y08_EliminaHistoricosConSaldoDeArrastre()

@@ -86,7 +86,7 @@ INSERT INTO VTipoCo (codigo, nombre, condicion, tipo) VALUES
  ('211','Factura de crédito electrónica MiPyME C',3,0),('212','Nota de débito electrónica MiPyME C',3,0),('213','Nota de crédito electrónica MiPyME C',3,0);
 INSERT INTO VTasIva (tasa, nombre, usa) VALUES (NULL,'No gravado',1),(0,'Exento',1),(2.5,'2,5%',1),(5,'5%',1),(10.5,'10,5%',1),(21,'21%',1),(27,'27%',1),(-21,'Reintegro IVA a turistas',0);
 INSERT INTO VMonedas (codigo, nombre, valor, usa) VALUES (0,'Pesos',1,1),(1,'Dólares estadounidenses',1,1);
-INSERT INTO VTipoCl (tipo, concepto) VALUES ('RI','Responsable inscripto'),('RS','Responsable monotributo'),('EX','Exento'),('CF','Consumidor final'),('NC','No categorizado'),('NA','No alcanzado');
+INSERT INTO VTipoCl (tipo, concepto) VALUES ('RI','Responsable inscripto en Iva'),('RS','Responsable simplificado'),('EX','Responsable exento de Iva'),('CF','Consumidor final'),('NC','Sujeto No Categorizado'),('NA','No alcanzado');
 INSERT INTO DGR (codigo, detalle) VALUES ('901','Convenio Mult. Ciudad de Buenos Aires'),('902','Convenio Mult. Buenos Aires'),('903','Convenio Mult. Catamarca'),
  ('904','Convenio Mult. Córdoba'),('905','Convenio Mult. Corrientes'),('906','Convenio Mult. Chaco'),('907','Convenio Mult. Chubut'),('908','Convenio Mult. Entre Ríos'),
  ('909','Convenio Mult. Formosa'),('910','Convenio Mult. Jujuy'),('911','Convenio Mult. La Pampa'),('912','Convenio Mult. La Rioja'),('913','Convenio Mult. Mendoza'),
@@ -96,10 +96,10 @@ INSERT INTO DGR (codigo, detalle) VALUES ('901','Convenio Mult. Ciudad de Buenos
 -- Income-tax withholding regimes (tipo = CCuit.tipo_prove; tasas_i 0 = scale of CGcias2); valid up to hastaperiodo (yyyymm).
 INSERT INTO CGcias (tipo, concepto, minimos, tasas_i, tasas_ni, retmin_i, retmin_ni, hastaperiodo) VALUES
  ('0','Facturas M (RG 1575)',1000,3,3,0,0,999912),('1','Alquileres de inmuebles',11200,6,28,240,240,999912),
- ('2','Enajenación de bienes muebles',224000,2,10,240,240,999912),('3','Honorarios profesionales',67170,0,28,240,240,999912),
- ('4','Intereses',0,6,28,240,240,999912),('5','Locaciones de obra y servicios',67170,2,28,240,240,999912),
- ('A','Monotributo excedido, bienes (RG 2616)',0,10,10,0,0,999912),('B','Monotributo excedido, servicios (RG 2616)',0,28,28,0,0,999912),
- ('C','No categorizados (RG 2616)',0,28,28,0,0,999912),('E','Comprobantes con retención total (RG 1575)',0,3,3,0,0,999912);
+ ('2','Locaciones de obra y servicios',67170,2,28,240,240,999912),('3','Honorarios profesionales',67170,0,28,240,240,999912),
+ ('4','Intereses',0,6,28,240,240,999912),('5','R.830 Compras de bienes',224000,2,10,240,240,999912),
+ ('A','R.2616 Monotributistas (servicios)',0,28,28,0,0,999912),('B','R.2616 Monotributistas (bienes)',0,10,10,0,0,999912),
+ ('C','R.2616 No inscripto IVA ni Ganancias',0,28,28,0,0,999912),('E','Comprobantes con retención total (RG 1575)',0,3,3,0,0,999912);
 INSERT INTO CGcias2 (desde, hasta, pagara, mas_tasa, hastaperiodo) VALUES (0,8000,0,5,999912),(8000,16000,400,9,999912),(16000,24000,1120,12,999912),
  (24000,32000,2080,15,999912),(32000,48000,3280,19,999912),(48000,64000,6320,23,999912),(64000,96000,10000,27,999912),(96000,999999999,18640,31,999912);
 INSERT INTO VLista (codigo, nombre, usa, formula) VALUES ('01','Lista general',1,'');

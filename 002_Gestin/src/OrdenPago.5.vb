@@ -34,8 +34,8 @@ Partial Friend Class OrdenPago
                     Lbvalor.Text = .DGV.Item("DGVImporte", .DGV.CurrentRow.Index).FormattedValue
                     LbIVA.Text = .DGV.Item("DGVRetIva", .DGV.CurrentRow.Index).FormattedValue
                     Lbgcias.Text = .DGV.Item("DGVRetGcias", .DGV.CurrentRow.Index).FormattedValue
-                    LbIB.Text = .DGV.Item("DGVRetIB", .DGV.CurrentRow.Index).FormattedValue
-                    LbSUSS.Text = .DGV.Item("DGVRetSijp", .DGV.CurrentRow.Index).FormattedValue
+                    LbIB.Text = .DGV.Item("DGVRetib", .DGV.CurrentRow.Index).FormattedValue
+                    LbSUSS.Text = .DGV.Item("DGVRetsijp", .DGV.CurrentRow.Index).FormattedValue
                     TxTotal.Text = .DGV.Item("DGVTotal", .DGV.CurrentRow.Index).FormattedValue
                     LbTotal89.Text = Lbvalor.Text
                     LbTotal88.Text = Lbvalor.Text

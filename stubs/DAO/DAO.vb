@@ -71,9 +71,12 @@ Namespace DAO
         Implements IDisposable
         Friend Conn As SqliteConnection
         Private ReadOnly _tableDefs As New TableDefs(Me)
+        ' A transaction belongs to the workspace: a Database opened on the same file while it is pending shares its connection.
+        Friend Shared Pendientes As New Dictionary(Of String, SqliteConnection)
+        Private Prestada As Boolean, Real As String
 
         Friend Sub New(ByVal ruta As String)
-            Conn = Jet.Abrir(ruta)
+            Real = Jet.RutaReal(ruta) : Prestada = Pendientes.TryGetValue(Real, Conn) : If Not Prestada Then Conn = Jet.Abrir(ruta)
         End Sub
 
         Public ReadOnly Property TableDefs As TableDefs
@@ -100,14 +103,16 @@ Namespace DAO
 
         Public Sub BeginTrans()
             Jet.Bruto(Conn, "BEGIN", Nothing)
+            Pendientes(Real) = Conn
         End Sub
 
         Public Sub CommitTrans(Optional ByVal Options As Object = Nothing)
             Jet.Bruto(Conn, "COMMIT", Nothing)
+            Pendientes.Remove(Real)
         End Sub
 
         Public Sub Close()
-            If Conn IsNot Nothing Then Conn.Dispose()
+            If Conn IsNot Nothing AndAlso Not Prestada Then Conn.Dispose()
             Conn = Nothing
         End Sub
 
@@ -424,8 +429,10 @@ Namespace DAO
 
         Friend Sub New(ByVal conn As SqliteConnection, ByVal sql As String)
             _conn = conn
+            Dim l = Jet.Parametros(sql, conn)
+            If l.Count > 0 AndAlso Jet.Parametros(sql).Count = 0 Then sql = "PARAMETERS [" & String.Join("], [", l) & "]; " & sql ' Jet's undeclared parameters
             _sql = sql
-            For Each n In Jet.Parametros(sql)
+            For Each n In l
                 Parameters.Lista.Add(New Parameter With {.Name = n})
             Next
         End Sub

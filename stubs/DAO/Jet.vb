@@ -551,9 +551,21 @@ Namespace DAO
             Return d
         End Function
 
-        Friend Function Parametros(ByVal sql As String) As List(Of String)
+        ' The PARAMETERS list; without one and given the connection, as Jet does, each bracketed name that is no table,
+        ' column of the tables named or alias (in order of appearance).
+        Friend Function Parametros(ByVal sql As String, Optional ByVal conn As SqliteConnection = Nothing) As List(Of String)
             Dim l As New List(Of String)
             Dim t = Tokens(sql)
+            If t.Count > 0 AndAlso t(0).N <> "parameters" AndAlso conn IsNot Nothing Then
+                Dim conocidos As New HashSet(Of String)(t.Where(Function(x, i) x.K = "i"c AndAlso i > 0 AndAlso (t(i - 1).N = "as" OrElse t(i - 1).N = "into")).Select(Function(x) x.N))
+                For Each x In t.Where(Function(y) y.K = "i"c AndAlso Not Claves.Contains(y.N)).Select(Function(y) y.N).Distinct().ToList()
+                    Dim cols = Columnas(conn, x)
+                    If cols.Count > 0 Then conocidos.Add(x) : conocidos.UnionWith(cols.Keys.Select(Function(c) c.ToLowerInvariant()))
+                Next
+                For Each x In t
+                    If x.K = "i"c AndAlso x.T.StartsWith("""") AndAlso Not x.N.Contains(".") AndAlso Not conocidos.Contains(x.N) AndAlso Not l.Contains(x.N) Then l.Add(x.N)
+                Next
+            End If
             If t.Count = 0 OrElse t(0).N <> "parameters" Then Return l
             Dim esperaNombre = True
             For i = 1 To t.Count - 1
@@ -853,6 +865,7 @@ Namespace DAO
             If x.K = "s"c Then Return "VARCHAR(255) COLLATE NOCASE"
             If x.K = "d"c Then Return "DATETIME"
             If x.K = "n"c Then Return If(x.T.Contains("."), "DOUBLE", "INTEGER")
+            If e.Any(Function(y) y.T = "+") AndAlso e.Any(Function(y) y.K = "s"c) Then Return "VARCHAR(255) COLLATE NOCASE" ' + with a text is text
             If x.K = "i"c AndAlso e.Count = 1 AndAlso Not {"null", "true", "false"}.Contains(x.N) Then Return "?" & x.N
             Select Case x.T.ToLowerInvariant()
                 Case "jet_cdbl", "jet_val", "jet_round", "sum", "avg", "jet_abs" : Return "DOUBLE"

@@ -1,0 +1,152 @@
+' Payroll (N-01, N-03, N-05) and VAT position (T-01, T-05, T-06) jobs of shared/jobs.md not covered in Herramientas.vb.
+' Y-11 (UpdateNA) is left untested: its Load reads the dollar rate from the bank's web page (ValorUSS), an outside address.
+' N-07 (SueldosNovedades "Visualiza"/print screen) is left untested: it only hands the form to the PrintForm stand-in.
+Public Class Sueldos2
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Update FEmpres set MailS='sueldos@ejemplo.com', TipoMail=1") ' MAPI: the message is left as an .eml
+    End Sub
+
+    ''' <summary>N-01: sheets 5 to 7 give 31 days x 2 copies each in the report, and the next number (8) is stored;
+    ''' a range that ends before it starts prints nothing.</summary>
+    <Fact> Sub N01_PlanillasHorarias()
+        Dim Filas As Integer = -1, Siguiente As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(f) f.Name = "PlanillaHoraria",
+                         Sub(F)
+                             Ctl(Of TextBox)(F, "Text1").Text = "9" : Ctl(Of TextBox)(F, "Text2").Text = "3"
+                             Boton(F, "_Imprimir_0").PerformClick() ' refused: no report
+                             Responder(Function(d) d.Name = "FrmReport",
+                                       Sub(d)
+                                           Filas = DirectCast(CObj(d).ClientesBindingSource.DataSource, DataSet).Tables("Clientes").Rows.Count
+                                           d.Close()
+                                       End Sub)
+                             Ctl(Of TextBox)(F, "Text1").Text = "5" : Ctl(Of TextBox)(F, "Text2").Text = "7"
+                             Boton(F, "_Imprimir_0").PerformClick()
+                             Siguiente = Ctl(Of TextBox)(F, "Text1").Text
+                             F.Close()
+                         End Sub)
+               Herramientas.Item(P, "MenuFormNotas").PerformClick() ' a modal form
+           End Sub)
+        Assert.Equal(186, Filas)
+        Assert.Equal("8", Siguiente)
+        Assert.Equal(8.0, CDbl(Emp.Valor("Select PH from FEmpres")))
+    End Sub
+
+    ''' <summary>N-03: the termination notice of an employee picked in the "Bajas" tab goes out by mail and records the leaving date.</summary>
+    <Fact> Sub N03_BajaDeEmpleado()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0007', 'LOPEZ LUIS', '20-22222222-3')")
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbSueldosNov").PerformClick()
+               Dim F = Forma("SueldosNovedades")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 1 ' Bajas
+               Dim C = Ctl(Of ComboBox)(F, "Combo3")
+               C.SelectedIndex = C.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().Contains("LOPEZ LUIS"))
+               Ctl(Of MaskedTextBox)(F, "MaskBaja").Text = Today.ToString("dd/MM/yyyy")
+               Boton(F, "CommandExporta_0").PerformClick()
+               F.Close()
+           End Sub)
+        Assert.False(IsDBNull(Emp.Valor("Select egreso from SLegajos where legajo='0007'")))
+        Assert.Contains("BAJA de empleado", IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
+    End Sub
+
+    ''' <summary>N-05: a name changed in the "Legajos" grid is saved when the grid is left.</summary>
+    <Fact> Sub N05_EdicionDeLegajo()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0003', 'DIAZ EVA', '27-22222222-4')")
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TlbSueldosNov").PerformClick()
+               Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGV")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
+               Dim i = Array.IndexOf(Columna(G, "DGVNombre"), "DIAZ EVA")
+               DirectCast(G.Rows(i).DataBoundItem, DataRowView).Row("nombre") = "DIAZ EVA MARIA"
+               F.Close()
+           End Sub)
+        Assert.Equal("DIAZ EVA MARIA", Emp.Valor("Select nombre from SLegajos where legajo='0003'"))
+    End Sub
+End Class
+
+' T-01 VAT position figures on a company of its own: only this class's vouchers count.
+Public Class PosicionDeIva
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    ''' <summary>T-01: the period's sale (VAT 210) and purchase (VAT 105, perception 10) give the debit, the credit and the technical balance.</summary>
+    <Fact> Sub T01_PosicionDeIva()
+        Dim Per = CInt(Today.ToString("yyyyMM")), Dia = Today.ToString("yyyy-MM-dd")
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '001', '0001-00000501', '20-22222222-3', 'CLIENTE', 1000, 210, 0, 0, 0, 0, 1210, '01', '01', '01', 1, 0, 0, 0)", Per, Dia)
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '001', '0001-00000502', '20-22222222-3', 'CLIENTE', 3000, 630, 0, 0, 0, 0, 3630, '01', '01', '01', 1, 0, 0, 0)", Per - 1, Dia) ' another period
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '30-71234567-1', 'PROVEEDOR SA', '001', '0002-00000123', 500, 105, 10, 0, 0, 0, 615, '10', '01', 1, 0, 0, 0)", Per, Dia)
+        Dim Cifras As Double() = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBPosicionIva").PerformClick()
+               Dim F = Forma("PosicionIva")
+               Cifras = {"LbIvaDF", "LbIvaCF", "LbIvaPerc", "LbSaldoTec", "TextIvaTant"}.Select(Function(n) CDbl(Ctl(Of Control)(F, n).Text)).ToArray()
+               F.Close()
+           End Sub)
+        Assert.Equal({210.0, -105.0, -10.0}, Cifras.Take(3).ToArray())
+        Assert.Equal(105.0 + Cifras(4), Cifras(3))
+    End Sub
+End Class
+
+' T-05, T-06 exports of the VAT position's "Exportaciones" tab on a company of its own.
+Public Class ExportacionesIva
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    Private Function Exportar(Boton As String, Archivo As Func(Of String)) As String()
+        Dim Ruta As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBPosicionIva").PerformClick()
+               Ruta = IO.Path.Combine(Emp.Carpeta, Archivo() & ".txt")
+               Responder(DialogResult.No)
+               Dim F = Forma("PosicionIva")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 1
+               Harness.Boton(F, Boton).PerformClick()
+               F.Close()
+           End Sub)
+        Return IO.File.ReadAllLines(Ruta)
+    End Function
+
+    ''' <summary>T-05: the purchases export writes compra_&lt;period&gt;.txt: the period's invoice (net 1000, VAT 21 %) and the trailer with the count.</summary>
+    <Fact> Sub T05_ExportaComprobantesDeCompra()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '30-71234567-1', 'PROVEEDOR SA', '001', '0002-00000123', 1000, 210, 0, 0, 0, 0, 1210, '10', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"))
+        Dim Lineas = Exportar("Command4", Function() "compra_" & Glob("Controli"))
+        Assert.Equal(2, Lineas.Length)
+        Assert.StartsWith("1" & Today.ToString("yyyyMMdd") & "001 000200000123001", Lineas(0))
+        Assert.Contains("8030712345671PROVEEDOR SA             000000000121000000000000000000000000000100000" & "0021000000000021000", Lineas(0))
+        Assert.StartsWith("2" & Today.ToString("yyyyMM") & "  1  ", Lineas(1))
+    End Sub
+
+    ''' <summary>T-06: the SIRCAR withholdings export has the period's payment order that withheld 30 on 1000 (3 %), not the one without.</summary>
+    <Fact> Sub T06_ExportaSircarRetenciones()
+        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove) values ('30-71234567-1', 'PROVEEDOR SA', '1')")
+        For Each O In {({8, 30}), ({9, 0})}
+            Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, neto, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac) " &
+                      "values (@p0, '30-71234567-1', 'PROVEEDOR SA', '001', @p1, 970, 1000, @p0, @p2, 0, 0, @p3, 0, '10')", Today.ToString("yyyy-MM-dd"), "0001-0000008" & O(0), O(0), O(1))
+        Next
+        Dim Lineas = Exportar("Button18", Function() "Sircar_Ret_" & Replace(Glob("Cuit"), "-", "") & "_" & Glob("Controli"))
+        Assert.Single(Lineas)
+        Assert.StartsWith("00001,1,1,", Lineas(0))
+        Assert.EndsWith(",1000.00,3.00,30.00,101,913", Lineas(0))
+    End Sub
+End Class
