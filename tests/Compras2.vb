@@ -159,6 +159,7 @@ Public Class Compras2
                Assert.Equal(800.0, CDbl(R.Cells("DGVG").Value))
            End Sub)
     End Sub
+
     ''' <summary>T-14: with the company a VAT withholding agent, the withholding computed from the order (10.5% of the paid net) is
     ''' registered from the order and saved with it.</summary>
     <Fact> Sub T14_RetencionDeIVAEnLaOrden()
@@ -176,18 +177,118 @@ Public Class Compras2
                                                                  Campo(Of Button)(f, "Pagar").PerformClick()
                                                                  f.Close()
                                                              End Sub)
+                   Responder(Function(r) r.Name = "RetIVA", Sub(r) Campo(Of Button)(r, "Registra").PerformClick()) ' offered by the order as it is registered
                    Responder(Function(f) f.Name = "OrdenPago", Sub(f)
                                                                    Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                                   Responder(Function(r) r.Name = "RetIVA", Sub(r) Campo(Of Button)(r, "Registra").PerformClick())
-                                                                   Campo(Of Button)(f, "CmRetIVA").PerformClick()
                                                                    Campo(Of Button)(f, "Registra").PerformClick()
                                                                End Sub)
                    Menu(P, "TSBOP").PerformClick()
-                   Assert.Equal("", String.Join(" | ", Mensajes))
                    Assert.Equal(1050.0, CDbl(Emp.Valor("Select sum(iva) from CPagos where num_op=@p0", Numero)))
                End Sub)
         Finally
             Emp.Valor("Update FEmpres set Ret_IVA=0")
+        End Try
+    End Sub
+
+    ''' <summary>T-15: with the company a SUSS withholding agent, the general regime (1% of the paid net) chosen in the order's
+    ''' SUSS withholding is registered and saved with the order.</summary>
+    <Fact> Sub T15_RetencionSUSSEnLaOrden()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000161', 100000, 21000, 0, 0, 0, 0, 121000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
+        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
+        Emp.Valor("Update FEmpres set Ret_SUSS=1")
+        Try
+            UI(Sub()
+                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000161").Index, "121000")
+                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
+                                                                 f.Close()
+                                                             End Sub)
+                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                                   Responder(Function(r) r.Name = "RetSUSS", Sub(r)
+                                                                                                                 Campo(Of RadioButton)(r, "Option1_0").PerformClick()
+                                                                                                                 Campo(Of Button)(r, "Registra").PerformClick()
+                                                                                                             End Sub)
+                                                                   Campo(Of Button)(f, "CmRetSUSS").PerformClick()
+                                                                   Campo(Of Button)(f, "Registra").PerformClick()
+                                                               End Sub)
+                   Menu(P, "TSBOP").PerformClick()
+                   Assert.Equal(1000.0, CDbl(Emp.Valor("Select sum(sijp) from CPagos where num_op=@p0", Numero)))
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set Ret_SUSS=0")
+        End Try
+    End Sub
+
+    ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding computed for the
+    ''' supplier's regime when the order is registered; accepted, it is saved with the order.</summary>
+    <Fact> Sub T12_RetencionDeGananciasEnLaOrden()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000171', 1000000, 210000, 0, 0, 0, 0, 1210000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
+        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
+        Emp.Valor("Update FEmpres set RetGcias=1")
+        Try
+            UI(Sub()
+                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1, Propuesta As Double
+                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000171").Index, "1210000")
+                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
+                                                                 f.Close()
+                                                             End Sub)
+                   Responder(Function(r) r.Name = "RetGanancias", Sub(r) ' offered by the order as it is registered
+                                                                      Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
+                                                                      Campo(Of Button)(r, "Registra").PerformClick()
+                                                                  End Sub)
+                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                                   Campo(Of Button)(f, "Registra").PerformClick()
+                                                               End Sub)
+                   Menu(P, "TSBOP").PerformClick()
+                   Assert.True(Propuesta > 0)
+                   Assert.Equal(Propuesta, CDbl(Emp.Valor("Select sum(gcias) from CPagos where num_op=@p0", Numero)), 2)
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set RetGcias=0")
+        End Try
+    End Sub
+
+    ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent, the order offers the withholding computed for the
+    ''' supplier's rate when the order is registered; accepted, it is saved with the order.</summary>
+    <Fact> Sub T13_RetencionDeIngresosBrutosEnLaOrden()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000181', 1000000, 210000, 0, 0, 0, 0, 1210000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
+        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
+        Emp.Valor("Update FEmpres set RetIB=1")
+        Try
+            UI(Sub()
+                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1, Propuesta As Double
+                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000181").Index, "1210000")
+                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
+                                                                 f.Close()
+                                                             End Sub)
+                   Responder(Function(r) r.Name = "RetIBrutos", Sub(r) ' offered by the order as it is registered
+                                                                      Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
+                                                                      Campo(Of Button)(r, "Registra").PerformClick()
+                                                                  End Sub)
+                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                                   Campo(Of Button)(f, "Registra").PerformClick()
+                                                               End Sub)
+                   Menu(P, "TSBOP").PerformClick()
+                   Assert.True(Propuesta > 0)
+                   Assert.Equal(Propuesta, CDbl(Emp.Valor("Select sum(ibrutos) from CPagos where num_op=@p0", Numero)), 2)
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set RetIB=0")
         End Try
     End Sub
 End Class

@@ -266,7 +266,7 @@ Friend Class RetGanancias
                         ' In the general case type 099 and rows whose memo starts with the
                         ' rejection text are left out. Rows with a zero total count their full
                         ' payment.
-                        rs = bdr.OpenRecordset("Select sum(iif(total=0,pago,neto/bruto*pago)) as pagoneto from " & UID & "OP where pago<>0 and (tipo_compr<>'099' or isnull(tipo_compr) or tipo_compr='') and left(memo,22)<>'Por rechazo del valor '", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+                        rs = bdr.OpenRecordset("Select sum(iif(total=0,pago,neto/bruto*pago)) as pagoneto from " & UID & "OP where pago<>0 and (tipo_compr<>'099' or isnull(tipo_compr) or tipo_compr='') and (isnull(memo) or left(memo,22)<>'Por rechazo del valor ')", DAO.RecordsetTypeEnum.dbOpenSnapshot)
                     End If
                 End If
                 LbPagoAct.Text = Nulo(rs.Fields("pagoneto").Value, 0)
