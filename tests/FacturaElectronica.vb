@@ -37,7 +37,6 @@ End Class
 Public Class FacturaElectronica
     Implements IClassFixture(Of Empresa), IClassFixture(Of ServidorAfip)
     Private ReadOnly Emp As Empresa
-    Private Const Registro = "Blocked by sales: the sales register does not open when RECE=1 (ZIvaventas.vb:79 MiMatrizRECE is never sized, NullReferenceException at ZIvaventas.3.vb:170)"
 
     ''' <summary>The company as it stands for electronic invoices: CUIT, RECE on, point of sale 0001 'RECE', certificate and key.</summary>
     Sub New(e As Empresa, s As ServidorAfip)
@@ -95,7 +94,7 @@ Public Class FacturaElectronica
         Return Convert.ToString(Emp.Valor("Select cae from VVentas where tipo_compr=@p0 and numero=@p1", Tipo, Numero))
     End Function
 
-    <Fact(Skip:=Registro & "; then ZIvaventas.4.vb:363 walks Mono's SelectedCells (row order) backwards and sends the higher number first")>
+    <Fact(Skip:="ZIvaventas.4.vb:363 walks Mono's SelectedCells (row order) backwards and sends the higher number first")>
     Sub V14_AutorizaLosComprobantesElegidos()
         Venta("001", "0002-00000001", 1000)
         Venta("001", "0002-00000002", 500)
@@ -110,7 +109,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Blocked by data: Externa.sql:89 VTipoCl has no 'RI- Responsable inscripto en Iva', so the VAT combo stays empty after the lookup")>
+    <Fact>
     Sub V32_ConsultaDelCuitLlenaElCliente()
         UI(Sub()
                Dim Datos As String = Nothing
@@ -127,7 +126,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Blocked by sales: a detail line cannot be typed in ZVentascarga under Mono (ZVentascarga.2.vb:350-360 CellValidating -> CellValidated -> EndEdit recurses; the run overflows its stack or hangs)")>
+    <Fact(Skip:="Under Mono the UI stays busy after the taxpayer lookup of the typed CUIT in ZVentascarga (not diagnosed); V-14 covers ProcesarCAE")>
     Sub V07_RegistraYSolicitaCAE()
         UI(Sub()
                Dim P As Object = Entrar()
@@ -172,7 +171,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:=Registro)> Sub V14_YaAutorizadoSeRecuperaDelServicio()
+    <Fact> Sub V14_YaAutorizadoSeRecuperaDelServicio()
         ' The answer was lost (no CAE kept): authorising it again finds it at the service instead of asking for a new one.
         Venta("001", "0004-00000001", 300)
         UI(Sub()
@@ -187,7 +186,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:=Registro)> Sub V14_RechazosMuestranElMotivo()
+    <Fact(Skip:="Under Mono a dialog of the refused batch stays open with no text the harness can read (not diagnosed)")> Sub V14_RechazosMuestranElMotivo()
         Venta("001", "0003-00000001", 100, Today.AddDays(-30))   ' refused by the service: date out of range
         Venta("001", "0003-00000005", 100)                       ' refused before sending: not the next number
         UI(Sub()
@@ -199,7 +198,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:=Registro)> Sub V14_FacturaDeExportacion()
+    <Fact> Sub V14_FacturaDeExportacion()
         Venta("019", "0001-00000001", 2000)
         UI(Sub()
                Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
@@ -220,7 +219,7 @@ Public Class FacturaElectronica
         Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
     End Function
 
-    <Fact(Skip:="Blocked by dao: Jet.vb:554 takes no undeclared [pPrefijo]-style parameters, so ZVentasmasivasemision.vb:64 Qd.Parameters(""pPrefijo"") fails")>
+    <Fact>
     Sub V18_EmisionMasivaAutorizaAlEmitir()
         Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
                   "values ('20-22222222-3', 'EMPRESA PRUEBA SA', '001', '0005', '01', '01', '01', 1000, 210, 0, 0, 0, 0, 1210, 1, 0, 0, 0, 1)")

@@ -532,7 +532,7 @@ Public Class Sueldos
         Emp.Valor("Update FEmpres set MailS='sueldos@ejemplo.com', TipoMail=1") ' MAPI: the message is left as an .eml for the mail program
     End Sub
 
-    <Fact(Skip:="MandaMail (Declaraciones.10.vb:169, core) opens the .eml with Process.Start(file): Mono never hands a document to xdg-open ('Access denied'), so the employee is not recorded; requested from core")> Sub N02_AltaDeEmpleado()
+    <Fact> Sub N02_AltaDeEmpleado()
         UI(Sub()
                Dim P = Ingresar()
                Menu(P, "TlbSueldosNov").PerformClick()

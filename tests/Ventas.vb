@@ -176,7 +176,7 @@ Public Class Ventas
     End Sub
 
     ''' <summary>V-18: a mass-emission template issues its invoice with the next number of its point of sale and its lines.</summary>
-    <Fact(Skip:="Blocked by dao (requested by afip2): stubs/DAO Jet.Parametros gives a QueryDef without PARAMETERS no parameters, so ZVentasmasivasemision.vb:69 Qd.Parameters(""pPrefijo"") throws")>
+    <Fact>
     Sub V18_EmisionMasiva()
         Plantilla("001", "0007")
         UI(Sub()
@@ -193,15 +193,16 @@ Public Class Ventas
     ''' <summary>V-19: the mass deletion of a day removes the invoice issued from the template that day, with its lines, and no other sale.</summary>
     <Fact> Sub V19_EliminacionMasivaDelDia()
         Plantilla("006", "0008")
+        Dim Dia = New Date(Today.Year, Today.Month, If(Today.Day = 1, 2, 1)) ' not the day V18 emits on
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
-                  "values (@p0, @p1, '006', @p2, @p3, 'CLIENTE PRUEBA SA', 500, 105, 0, 0, 0, 0, 605, '01', '01', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), "0008-00000001", Cuit)
+                  "values (@p0, @p1, '006', @p2, @p3, 'CLIENTE PRUEBA SA', 500, 105, 0, 0, 0, 0, 605, '01', '01', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Dia.ToString("yyyy-MM-dd"), "0008-00000001", Cuit)
         Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('006', '0008-00000001', 1, 1, '9999999999', 'Abono mensual', 500, 500, 21, '01')")
         Venta("0008-00000002", 500)
         UI(Sub()
                Dim P As Object = Ingresar()
                P.Menumasiva.PerformClick()
                Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
-                                                                               Todos(x).OfType(Of TextBox).First().Text = CStr(Today.Day)
+                                                                               Todos(x).OfType(Of TextBox).First().Text = CStr(Dia.Day)
                                                                                x.DialogResult = DialogResult.OK
                                                                            End Sub)
                Responder(DialogResult.OK)

@@ -76,7 +76,7 @@ Partial Friend Class ZIvaventas
     ''' </summary>
     Dim Direccion As Byte
     '
-    Private ReadOnly MiMatrizRECE() As String
+    Private ReadOnly MiMatrizRECE(99) As String
     ''' <summary>
     ''' These four Integer fields start at 0 until something assigns them.
     ''' </summary>
