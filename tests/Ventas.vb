@@ -252,7 +252,7 @@ Public Class Ventas
 
     ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro, cash) is kept in
     ''' VCobros and the sale leaves the customer's debts.</summary>
-    <Fact(Skip:="Not finished: with the receipt dialog now opening (ZOrdencobro.3.vb:60 mended), the UI thread stays stuck after ZOCCarga's Pagar (not yet diagnosed)")>
+    <Fact(Skip:="Not finished: under Mono the UI thread stays stuck inside ZOrdencobro.ShowDialog (called by ZOCCarga's Pagar): XplatUIX11.MapWindow waits for a MapNotify that never comes, before ZOrdencobro_Load starts (not yet diagnosed)")>
     Sub V22_V23_ReciboCancelaLaDeuda()
         Venta("0009-00000030", 300)
         UI(Sub()
