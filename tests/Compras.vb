@@ -25,22 +25,6 @@ Public Class Compras
         GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {New ComponentModel.CancelEventArgs()})
     End Sub
 
-    ''' <summary>A control of a form by its field name (the plain layouts name few controls).</summary>
-    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
-        Return F.GetType().GetField("_" & Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
-    End Function
-
-    ''' <summary>A menu item down its path of drop-downs (Mono's Items.Find does not look inside drop-downs).</summary>
-    Private Shared Function Item(P As Form, ParamArray Ruta() As String) As ToolStripItem
-        Dim I = Menu(P, Ruta(0))
-        For Each N In Ruta.Skip(1) : I = DirectCast(I, ToolStripMenuItem).DropDownItems(N) : Next
-        Return I
-    End Function
-
-    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
-        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
-    End Sub
-
     ''' <summary>Fills ComprasCarga with a Factura A of the test supplier for this net (no VAT detail).</summary>
     Private Shared Sub LlenaCompra(F As Form, Numero As String, Neto As Double)
         Dim MaskCuit = Campo(Of MaskedTextBox)(F, "MaskCuit")

@@ -20,20 +20,6 @@ Public Class Compras2
                   CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, Numero, Neto, Difiere)
     End Sub
 
-    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
-        Return F.GetType().GetField("_" & Nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
-    End Function
-
-    Private Shared Function Item(P As Form, ParamArray Ruta() As String) As ToolStripItem
-        Dim I = Menu(P, Ruta(0))
-        For Each N In Ruta.Skip(1) : I = DirectCast(I, ToolStripMenuItem).DropDownItems(N) : Next
-        Return I
-    End Function
-
-    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
-        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
-    End Sub
-
     Private Shared Function Fila(DGV As DataGridView, Columna As String, Valor As String) As DataGridViewRow
         Return DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells(Columna).Value) = Valor)
     End Function

@@ -153,10 +153,6 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    Private Shared Sub Elegir(Combo As ComboBox, Comienzo As String)
-        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
-    End Sub
-
     <Fact> Sub V32_CuitDesconocidoMuestraElMotivo()
         UI(Sub()
                Entrar()
@@ -211,13 +207,6 @@ Public Class FacturaElectronica
                Assert.Matches("^\d{14}$", Cae("019", "0001-00000001"))
            End Sub)
     End Sub
-
-    ''' <summary>A control of a form by its field name (some forms' controls have no Name).</summary>
-    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
-        Const Todo = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Dim P = F.GetType().GetProperty(Nombre, Todo)
-        Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
-    End Function
 
     <Fact>
     Sub V18_EmisionMasivaAutorizaAlEmitir()

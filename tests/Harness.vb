@@ -207,6 +207,25 @@ Public Module Harness
         Throw New ArgumentException("No menu item " & Nombre)
     End Function
 
+    ''' <summary>A menu item down its path of drop-downs (Mono's Items.Find does not look inside drop-downs).</summary>
+    Public Function Item(P As Form, ParamArray Ruta() As String) As ToolStripItem
+        Dim I = Menu(P, Ruta(0))
+        For Each N In Ruta.Skip(1) : I = DirectCast(I, ToolStripMenuItem).DropDownItems(N) : Next
+        Return I
+    End Function
+
+    ''' <summary>A control of a form by its field or property name (some forms' controls have no Name).</summary>
+    Public Function Campo(Of T)(F As Form, Nombre As String) As T
+        Const Todo = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim P = F.GetType().GetProperty(Nombre, Todo)
+        Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
+    End Function
+
+    ''' <summary>Chooses the first item of a combo that starts with Comienzo.</summary>
+    Public Sub Elegir(Combo As ComboBox, Comienzo As String)
+        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
+    End Sub
+
     Private Iterator Function Todos(C As Control) As IEnumerable(Of Control)
         For Each H As Control In C.Controls
             Yield H

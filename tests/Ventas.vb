@@ -13,13 +13,6 @@ Public Class Ventas
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
     End Sub
 
-    ''' <summary>A control of a form by its field name (some controls have no Name).</summary>
-    Private Shared Function Campo(Of T)(F As Form, Nombre As String) As T
-        Const Todo = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Dim P = F.GetType().GetProperty(Nombre, Todo)
-        Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
-    End Function
-
     Private Shared Sub Elegir(Combo As Object, Comienzo As String)
         Combo.SelectedIndex = CType(Combo.Items, IList).Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
     End Sub
