@@ -1,9 +1,7 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
-' Left untested: P-03 (re-opening) runs inline in the same handler as the supervisor's daily-code comparison
-' (MesActivoApertura.TextRango_TextChanged), so there is nothing after the check to call; the home-banking login itself
-' (F-09) needs Chromium and the bank's site, only its refusal without a web profile is tested; of F-04 only the opening
-' is tested (the cheque to reject is picked in the payments dialog, OrdenPago).
+' Left untested: the home-banking login itself (F-09) needs Chromium and the bank's site, only its refusal without a web
+' profile is tested; of F-04 only the opening is tested (the cheque to reject is picked in the payments dialog, OrdenPago).
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -217,6 +215,39 @@ Public Class Fondos
                Assert.Equal(CStr(Glob("Controlt")), Ctl(Of Control)(M, "Lblúltimo").Text)
                Assert.Equal(Color.Red, Menu(P, "TlbPeríodo").ForeColor) ' the active period shows as closed
            End Sub)
+    End Sub
+
+    ''' <summary>P-03: the reopening box takes the user's password as the daily code (no supervisor CUIT set, the program's
+    ''' own rule, as in Y-08); a wrong code reopens nothing. The total reopening takes the period and the VAT close of 01/2026
+    ''' back to 12/2025; with the VAT close ahead (a partial close) it takes back the period alone. The VAT book's reopening
+    ''' (CmReabreLibro) is left untested: Estado enables it only in a licensed copy.</summary>
+    <Fact> Sub P03_ReabrePeriodo()
+        Emp.Valor("Update FEmpres set subdiario=202601, CierreIVA=202601")
+        Try
+            UI(Sub()
+                   Dim P = Ingresar()
+                   Menu(P, "TlbPeríodo").PerformClick()
+                   Dim M = Forma("Mesactivo")
+                   Responder(Function(f) f.Name = "MesActivoApertura", Sub(f)
+                                                                          Ctl(Of TextBox)(f, "TextRango").Text = "otra"
+                                                                          Assert.Equal("202601|202601", Emp.Valor("Select subdiario||'|'||CierreIVA from FEmpres"))
+                                                                          Ctl(Of TextBox)(f, "TextRango").Text = "admin"
+                                                                      End Sub)
+                   Boton(M, "CmReapertura").PerformClick()
+                   Assert.Equal("202512|202512", Emp.Valor("Select subdiario||'|'||CierreIVA from FEmpres"))
+                   Assert.Equal("12/2025", Ctl(Of Control)(M, "Lblúltimo").Text)
+                   M.Close()
+               End Sub)
+            Emp.Valor("Update FEmpres set CierreIVA=202601")
+            UI(Sub()
+                   Menu(Ingresar(), "TlbPeríodo").PerformClick()
+                   Responder(Function(f) f.Name = "MesActivoApertura", Sub(f) Ctl(Of TextBox)(f, "TextRango").Text = "admin")
+                   Boton(Forma("Mesactivo"), "CmReapertura").PerformClick()
+               End Sub)
+            Assert.Equal("202511|202601", Emp.Valor("Select subdiario||'|'||CierreIVA from FEmpres"))
+        Finally
+            Emp.Valor("Update FEmpres set subdiario=200012, CierreIVA=200012")
+        End Try
     End Sub
 
     ''' <summary>A cheque received into the values account (as the entries form writes a 'Debe' line on a tipo '6' account).</summary>

@@ -1,6 +1,7 @@
-' Payroll (N-01, N-03, N-05) and VAT position (T-01, T-05, T-06) jobs of shared/jobs.md not covered in Herramientas.vb.
-' Y-11 (UpdateNA) is left untested: its Load reads the dollar rate from the bank's web page (ValorUSS), an outside address.
-' N-07 (SueldosNovedades "Visualiza"/print screen) is left untested: it only hands the form to the PrintForm stand-in.
+' Payroll (N-01, N-03, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
+' in Herramientas.vb.
+' N-07 (SueldosNovedades "Visualiza"/print screen) is left untested: no printer is installed here, and Mono's page settings
+' then throw InvalidPrinterException (No printers are installed) in the PrintForm stand-in, even for the preview.
 Public Class Sueldos2
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -148,5 +149,83 @@ Public Class ExportacionesIva
         Assert.Single(Lineas)
         Assert.StartsWith("00001,1,1,", Lineas(0))
         Assert.EndsWith(",1000.00,3.00,30.00,101,913", Lineas(0))
+    End Sub
+End Class
+
+''' <summary>The stand-in sites (stubs/Sitios) with a dollar rate of 1015 / 1065, and this process's http_proxy pointed at their
+''' plain-HTTP listener (Mono's WebRequest honours it), so the bank's page that ValorUSS reads comes from this machine.</summary>
+Public Class BancoLocal
+    Implements IDisposable
+    Private ReadOnly Datos As String = IO.Path.GetTempFileName(), Sitios As Process
+
+    Public Sub New()
+        IO.File.WriteAllText(Datos, "DOLAR;1015;1065")
+        Sitios = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Herramientas.Raiz(), "stubs", "Sitios", "bin", "Debug", "Sitios.exe") & """ """ & Datos & """ 0 0") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Environment.SetEnvironmentVariable("http_proxy", Sitios.StandardOutput.ReadLine().Replace("Proxy en ", ""))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sitios.Kill() : Sitios.WaitForExit() : IO.File.Delete(Datos)
+    End Sub
+End Class
+
+' Y-11, V-08: the dollar rate read from the bank's page (ValorUSS, http://www.bna.com.ar/Personas).
+Public Class Cotizacion
+    Implements IClassFixture(Of Empresa), IClassFixture(Of BancoLocal)
+
+    Sub New(e As Empresa, b As BancoLocal)
+    End Sub
+
+    ''' <summary>Y-11: the full-version window shows the buying rate served and, this terminal moved to the full version, its
+    ''' price in dollars (120 a year, for the days left of the licence), in pesos at that rate, and with VAT; the request to
+    ''' contract it goes to the licence server's stand-in (setting ServidorLicencias), which refuses it.</summary>
+    <Fact> Sub Y11_PrecioDeLaVersionFullAlCambioDelDia()
+        Dim L As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0), Tc As String = Nothing, Cifras As Double() = Nothing
+        L.Start() : Dim Puerto = CType(L.LocalEndpoint, Net.IPEndPoint).Port : L.Stop()
+        Using Servidor = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Herramientas.Raiz(), "stubs", "UpdateServer", "bin", "Debug", "UpdateServer.exe") & """ http://127.0.0.1:" & Puerto & "/ .") With {.UseShellExecute = False})
+            Try
+                Threading.Thread.Sleep(1500)
+                UI(Sub()
+                       SaveSetting("EC Gestión", "Settings", "ServidorLicencias", "http://127.0.0.1:" & Puerto)
+                       Dim P = Ingresar()
+                       Responder(Function(f) f.Name = "UpdateNA", Sub(f)
+                                                                     Tc = Ctl(Of TextBox)(f, "TxTC").Text
+                                                                     Dim G = Ctl(Of DataGridView)(f, "DGV")
+                                                                     G.CurrentCell = G("DGVPlan", 0) : G.BeginEdit(True)
+                                                                     Dim Cb = CType(G.EditingControl, ComboBox)
+                                                                     Cb.SelectedItem = "Versión Full!"
+                                                                     GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Cb, {EventArgs.Empty})
+                                                                     Cifras = {"TxNetoUSS", "TxNeto", "TxTotal"}.Select(Function(n) CDbl(Ctl(Of TextBox)(f, n).Text)).ToArray()
+                                                                     Responder(DialogResult.OK)
+                                                                     Boton(f, "BtConfirmaCambios").PerformClick()
+                                                                     f.Close()
+                                                                 End Sub)
+                       Herramientas.Item(P, "MVersiónPremium").PerformClick()
+                       Assert.Contains(Mensajes, Function(m) m.EndsWith(": Se han producido errores en la conexión con el servidor: NO"))
+                   End Sub)
+            Finally
+                Servidor.Kill()
+            End Try
+        End Using
+        Assert.Equal("1015,00", Tc)
+        Assert.Equal(Math.Round(120 / 180 * DateDiff(DateInterval.Day, Today, CDate(Glob("Caducadi"))), 2), Cifras(0))
+        Assert.Equal(Math.Round(1015 * Cifras(0), 2), Cifras(1))
+        Assert.Equal(Math.Round(Cifras(1) * 1.21, 2), Cifras(2), 2)
+    End Sub
+
+    ''' <summary>V-08: the invoice's dollar button shows the bank's buying and selling rates.</summary>
+    <Fact> Sub V08_CotizacionDelDolarEnLaFactura()
+        Dim Texto As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(f)
+                                                                 Campo(Of Button)(f, "CmPxUSS").PerformClick()
+                                                                 Dim Tip = Campo(Of ToolTip)(f, "ToolTip1")
+                                                                 Texto = CType(GetType(ToolTip).GetField("tooltip_window", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tip), Control).Text ' Mono's shown tip
+                                                                 f.Dispose() ' (Mono's Close validates every field of the blank voucher and refuses)
+                                                             End Sub)
+               Menu(P, "TSBVentasCarga").PerformClick()
+           End Sub)
+        Assert.StartsWith("Dolar 1015,00 1065,00 ", Texto)
     End Sub
 End Class

@@ -1,6 +1,6 @@
 ' Stand-in pages of the tax office's site (login with the fiscal key, "Comprobantes en línea", "Mis Comprobantes") and of
 ' the banks' logins, with the elements the program finds by name, id, text or onclick; the downloads are built from the
-' COMPROBANTE lines of the data file in the formats the program's imports read.
+' COMPROBANTE lines of the data file in the formats the program's imports read. Also the Banco Nación's page of rates.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Text
@@ -24,6 +24,7 @@ Module Paginas
 
     Friend Function Responder(Host As String, Ruta As String, P As Dictionary(Of String, String), Cookie As String) As Respuesta
         If Host = "auth.afip.gob.ar" Then Return Afip(Ruta, P, Cookie)
+        If Host = "www.bna.com.ar" AndAlso Ruta = "/Personas" Then Return Bna()
         If Host = "www.multipay.com.ar" AndAlso Ruta = "/" Then Return Html("Multipay", "<iframe src=""/acceso"" width=""600"" height=""400""></iframe>")
         Dim B = Bancos.FirstOrDefault(Function(x) x(0) = Host AndAlso x(1) = Ruta)
         If B Is Nothing Then Return New Respuesta With {.Estado = "404 Not Found", .Cuerpo = Encoding.UTF8.GetBytes("No encontrado")}
@@ -42,6 +43,13 @@ Module Paginas
             F &= "<p><input id=""" & Campos(i) & """ name=""" & Campos(i) & """" & If(Campos(i).ToLower.Contains("pass"), " type=""password""", "") & "></p>"
         Next
         Return Html("Home banking", F & "<button type=""submit"" id=""" & B(3) & """>Ingresar</button>" & If(Host = "www.multipay.com.ar", "</div>", "") & "</form>")
+    End Function
+
+    ''' <summary>The bank's page of rates: the dollar's row (DOLAR line: buying, selling) laid out as the program reads it.</summary>
+    Private Function Bna() As Respuesta
+        Dim Sangria = New String(" "c, 28)
+        Return Html("Cotizaciones", "<table><tr>" & vbCrLf & Sangria & "<td class=""tit"">Dolar U.S.A</td>" & vbCrLf & String.Concat(Fila("DOLAR").Skip(1).Select(
+                    Function(v) Sangria & "<td>" & Double.Parse(v, Globalization.CultureInfo.InvariantCulture).ToString("F2", AR) & "</td>" & vbCrLf)) & " </tr>" & vbCrLf & "</table>")
     End Function
 
     Private Function Afip(Ruta As String, P As Dictionary(Of String, String), Cookie As String) As Respuesta

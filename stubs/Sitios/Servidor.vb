@@ -3,7 +3,8 @@
 ' (Supervielle, Multipay, Zebra). One HTTPS listener on 127.0.0.1 with a certificate made at start; Chromium reaches it
 ' through --host-resolver-rules and accepts the certificate with --ignore-certificate-errors (chromium.d-sitios), so the
 ' program's addresses stay as they are. Pages and files are built from the data file (see sitios.txt), read afresh for each request.
-' Usage: mono Sitios.exe <data file> [port (8443)]. Each accepted login and each file served is written to stdout.
+' A plain-HTTP listener takes the requests of a program whose http_proxy points at it (the bank's page of rates, www.bna.com.ar).
+' Usage: mono Sitios.exe <data file> [port (8443)] [proxy port (a free one)]. Each accepted login and each file served is written to stdout.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Security
@@ -31,18 +32,26 @@ Module Servidor
         Certificado = New X509Certificate2(P12.GetBytes(), "sitios")
         Dim Oyente As New TcpListener(IPAddress.Loopback, If(args.Length > 1, CInt(args(1)), 8443))
         Oyente.Start()
+        Dim Proxy As New TcpListener(IPAddress.Loopback, If(args.Length > 2, CInt(args(2)), 0))
+        Proxy.Start()
+        Console.WriteLine("Proxy en http://127.0.0.1:" & CType(Proxy.LocalEndpoint, IPEndPoint).Port & "/")
         Console.WriteLine("Escuchando en https://127.0.0.1:" & CType(Oyente.LocalEndpoint, IPEndPoint).Port & "/")
+        Call New Threading.Thread(Sub() Escuchar(Proxy, False)).Start()
+        Escuchar(Oyente, True)
+    End Sub
+
+    Private Sub Escuchar(Oyente As TcpListener, Seguro As Boolean)
         Do
             Dim Cliente = Oyente.AcceptTcpClient()
-            Threading.ThreadPool.QueueUserWorkItem(Sub() Atender(Cliente))
+            Threading.ThreadPool.QueueUserWorkItem(Sub() Atender(Cliente, Seguro))
         Loop
     End Sub
 
     ''' <summary>One request a connection: reads it, answers it and closes.</summary>
-    Private Sub Atender(Cliente As TcpClient)
+    Private Sub Atender(Cliente As TcpClient, Seguro As Boolean)
         Try
-            Using Ssl As New SslStream(Cliente.GetStream(), False)
-                Ssl.AuthenticateAsServer(Certificado, False, System.Security.Authentication.SslProtocols.Tls12, False)
+            Using Ssl As Stream = If(Seguro, New SslStream(Cliente.GetStream(), False), CType(Cliente.GetStream(), Stream))
+                If Seguro Then CType(Ssl, SslStream).AuthenticateAsServer(Certificado, False, System.Security.Authentication.SslProtocols.Tls12, False)
                 Dim Lector As New StreamReader(Ssl, Encoding.UTF8)
                 Dim Linea = Lector.ReadLine()
                 If String.IsNullOrEmpty(Linea) Then Return
@@ -62,7 +71,9 @@ Module Servidor
                     Loop
                     Cuerpo = New String(B, 0, n)
                 End If
-                Dim Url = Linea.Split(" "c)(1), Ruta = Url.Split("?"c)(0)
+                Dim Url = Linea.Split(" "c)(1)
+                If Url.StartsWith("http://") Then Url = New Uri(Url).PathAndQuery ' a proxy's request
+                Dim Ruta = Url.Split("?"c)(0)
                 Dim P As New Dictionary(Of String, String)
                 For Each Par In ((If(Url.Contains("?"), Url.Substring(Url.IndexOf("?"c) + 1), "")) & "&" & Cuerpo).Split("&"c)
                     Dim kv = Par.Split({"="c}, 2)
