@@ -65,6 +65,7 @@ Public Class Navegador
     Sub New(e As Empresa, s As SitiosLocales)
         Emp = e : Sitios = s
         Emp.Vincular("001-Su empresa ")
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Navegador).Assembly.Location), "..", "..", "..", "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True)
         Emp.Valor("Update FEmpres set cuit='20-12345678-9', RECE=1")
         Emp.Valor("Insert or replace into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0003','001','01','RCEL','01',1)")
         UI(Sub()
@@ -91,8 +92,7 @@ Public Class Navegador
     ''' (the licence check stays in force), so the button stays disabled and no login reaches the site; enabled, it logs
     ''' in. ClaveFiscal's login itself is the first step of T-10, T-07, T-08 and T-09 below.</summary>
     <Fact> Sub Y03_IngresarAfipEsDeLaVersionFull()
-        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Navegador).Assembly.Location), "..", "..", "..", "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True)
-        Dim Habilitado As Boolean = True
+        Dim Habilitado As Boolean = True, Antes = Sitios.Registro.Length
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(f) f.Name = "Datosempresa", Sub(f)
@@ -103,7 +103,25 @@ Public Class Navegador
                CType(CallByName(P, "Empresa", CallType.Get), ToolStripMenuItem).PerformClick()
                Assert.Equal(Glob("Liberado"), Habilitado)
            End Sub)
-        Assert.Equal(Habilitado, Sitios.Registro.Replace(vbCr, "").Contains("AFIP ingreso 20123456789 " & vbLf))
+        Assert.Equal(Habilitado, Sitios.Registro.Substring(Antes).Replace(vbCr, "").Contains("AFIP ingreso 20123456789 " & vbLf))
+    End Sub
+
+    ''' <summary>Y-03 behind the licence check (Liberado set after login): Button5 of "Datos de la empresa" logs in to the tax office
+    ''' with the CUIT and fiscal key kept in the settings, to its portal (no service asked), and leaves the browser open for the user
+    ''' with no message. Only the program's unattended run (HayAutomatismo, never set in it) changes the key and writes its notices.</summary>
+    <Fact> Sub Y03_IngresaAfipConLaClaveFiscal()
+        Dim Antes = Sitios.Registro.Length
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Responder(Function(f) f.Name = "Datosempresa", Sub(f)
+                                                                 Boton(f, "Button5").PerformClick()
+                                                                 f.DialogResult = DialogResult.Cancel
+                                                             End Sub)
+               CType(CallByName(P, "Empresa", CallType.Get), ToolStripMenuItem).PerformClick()
+               Assert.EndsWith(": Datosempresa", Mensajes.Last())
+           End Sub)
+        Assert.Contains("AFIP ingreso 20123456789 " & vbLf, Sitios.Registro.Substring(Antes).Replace(vbCr, ""))
     End Sub
 
     <Fact> Sub T10_AbreFacturadorEnLinea()
