@@ -587,3 +587,76 @@ Public Class Sueldos
         Assert.Equal("0001", Emp.Valor("Select legajo from SLegajos where nombre='GOMEZ ANA'"))
     End Sub
 End Class
+
+' N-07 and N-01 to the printer: the default printer must be a cups-pdf queue whose PDFs land in /var/spool/cups-pdf/<user>
+' (README, "Printing"); each test waits for the PDF its job leaves there.
+Public Class Impresion
+    Implements IClassFixture(Of Empresa)
+
+    Sub New(e As Empresa)
+    End Sub
+
+    ''' <summary>Runs Imprime and returns the text of the PDF it leaves in the print-to-file queue's folder.</summary>
+    Private Shared Function Impreso(Imprime As Action) As String
+        Dim Carpeta = "/var/spool/cups-pdf/" & Environment.UserName, Antes = If(IO.Directory.Exists(Carpeta), IO.Directory.GetFiles(Carpeta), New String() {}), Pdf As String = Nothing
+        Assert.True(New Drawing.Printing.PrinterSettings().IsValid, "No default printer: install the cups-pdf queue (README, Printing)")
+        UI(Imprime)
+        Esperar(Function()
+                    Pdf = If(IO.Directory.Exists(Carpeta), IO.Directory.GetFiles(Carpeta).Except(Antes).FirstOrDefault(), Nothing)
+                    Return Pdf IsNot Nothing AndAlso IO.File.ReadAllText(Pdf).TrimEnd().EndsWith("%%EOF")
+                End Function, 60)
+        Return IO.File.ReadAllText(Pdf)
+    End Function
+
+    ''' <summary>Lets a form just opened reach the X screen (its messages handled), as it has before a user clicks.</summary>
+    Private Shared Sub EnPantalla()
+        Dim Hasta = Now.AddSeconds(1)
+        Esperar(Function() Now > Hasta)
+    End Sub
+
+    ''' <summary>N-07: "Impresión directa" of Sueldos > Novedades prints one page with the image of the form's client area.</summary>
+    <Fact> Sub N07_ImprimePantalla()
+        Dim Area As Drawing.Size
+        Dim Pdf = Impreso(Sub()
+                              Menu(Ingresar(), "TlbSueldosNov").PerformClick()
+                              Dim F = Forma("SueldosNovedades")
+                              EnPantalla()
+                              Area = F.ClientSize
+                              Boton(F, "Command3_1").PerformClick()
+                              F.Close()
+                          End Sub)
+        Assert.Single(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
+        Assert.Contains("/Width " & Area.Width & vbLf & "/Height " & Area.Height, Pdf)
+    End Sub
+
+    ''' <summary>N-01: "Impresión directa" of Sueldos > Planilla horaria prints the time sheets' report.</summary>
+    <Fact> Sub N01_ImprimePlanillasHorarias()
+        Dim Pdf = Impreso(Sub()
+                              Responder(Function(f) f.Name = "PlanillaHoraria",
+                                        Sub(f)
+                                            Boton(f, "_Imprimir_1").PerformClick()
+                                            f.Close()
+                                        End Sub)
+                              Herramientas.Item(Ingresar(), "MenuFormNotas").PerformClick()
+                          End Sub)
+        Assert.NotEmpty(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
+    End Sub
+
+    ''' <summary>N-01's "Pantalla a impresora" (ImprimePantalla, as STD-OUT's, which the free version disables in the lists):
+    ''' the whole window on a landscape page.</summary>
+    <Fact> Sub N01_PantallaAImpresora()
+        Dim Area As Drawing.Size
+        Dim Pdf = Impreso(Sub()
+                              Responder(Function(f) f.Name = "PlanillaHoraria",
+                                        Sub(f)
+                                            EnPantalla()
+                                            Area = f.Size
+                                            Boton(f, "Button8").PerformClick()
+                                            f.Close()
+                                        End Sub)
+                              Herramientas.Item(Ingresar(), "MenuFormNotas").PerformClick()
+                          End Sub)
+        Assert.Matches("/MediaBox\s*\[0 0 84\d 59\d\]", Pdf)
+        Assert.Contains("/Width " & Area.Width & vbLf & "/Height " & Area.Height, Pdf)
+    End Sub
+End Class

@@ -1,7 +1,5 @@
 ' Payroll (N-01, N-03, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
 ' in Herramientas.vb.
-' N-07 (SueldosNovedades "Visualiza"/print screen) is left untested: no printer is installed here, and Mono's page settings
-' then throw InvalidPrinterException (No printers are installed) in the PrintForm stand-in, even for the preview.
 Public Class Sueldos2
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa

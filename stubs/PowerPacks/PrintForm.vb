@@ -47,7 +47,8 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Dim Imagen As New Bitmap(Tamaño.Width, Tamaño.Height)
             printForm.Refresh()
             Using g = Graphics.FromImage(Imagen)
-                g.CopyFromScreen(Origen, Point.Empty, Tamaño)
+                Dim Visible As Rectangle = Rectangle.Intersect(New Rectangle(Origen, Tamaño), SystemInformation.VirtualScreen) ' Mono's copy fails on a part off the screen
+                g.CopyFromScreen(Visible.Location, New Point(Visible.X - Origen.X, Visible.Y - Origen.Y), Visible.Size)
             End Using
             Dim Doc As New PrintDocument With {.DocumentName = DocumentName, .PrinterSettings = Ajustes}
             Doc.DefaultPageSettings.Landscape = Ajustes.DefaultPageSettings.Landscape
