@@ -49,6 +49,32 @@ Public Class Compras
            End Sub)
     End Sub
 
+    ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, and come
+    ''' back when that supplier and type are chosen again.</summary>
+    <Fact> Sub C02_GuardaElCaiDelProveedor()
+        UI(Sub()
+               Dim P = Ingresar(), Leido As String = Nothing
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  LlenaCompra(f, "0003-00000001", 100)
+                                                                  Campo(Of MaskedTextBox)(f, "MaskCAI").Text = "12345678901234"
+                                                                  Dim Vto = Campo(Of MaskedTextBox)(f, "MaskVtoCAI")
+                                                                  Vto.Text = "31/12/2027" : Validar(Vto)
+                                                                  Campo(Of Button)(f, "Cancela").PerformClick()
+                                                              End Sub)
+               Responder(DialogResult.Yes)
+               Menu(P, "TSBComprasCarga").PerformClick()
+               Assert.Equal("12345678901234|0003", Emp.Valor("Select cai || '|' || pv from cai where cuit=@p0 and tipo_compr='001'", Cuit))
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  LlenaCompra(f, "    -", 0)
+                                                                  Leido = Campo(Of MaskedTextBox)(f, "MaskCAI").Text & "|" & Campo(Of MaskedTextBox)(f, "MaskVtoCAI").Text
+                                                                  Campo(Of Button)(f, "Cancela").PerformClick()
+                                                              End Sub)
+               Responder(DialogResult.Yes)
+               Menu(P, "TSBComprasCarga").PerformClick()
+               Assert.Equal("12345678901234|31/12/2027", Leido)
+           End Sub)
+    End Sub
+
     ''' <summary>C-14: the statement lists the month's purchase in Haber and ends with the balance owed.</summary>
     <Fact> Sub C14_ResumenDelProveedor()
         Compra("0001-00000021", 500)
@@ -176,7 +202,7 @@ Public Class Compras
     End Sub
 
     ''' <summary>C-01: a voucher already registered for the supplier (same type and number) is refused: the form stays open, nothing is added.</summary>
-    <Fact(Skip:="Mono: after the refusal a drop-down of ComprasCarga is created from the message queue once the form is closed (ObjectDisposedException in ToolStripDropDown.OnHandleCreated); so the refusal could not be checked here")> Sub C01_RechazaElComprobanteRepetido()
+    <Fact> Sub C01_RechazaElComprobanteRepetido()
         Compra("0001-00000051", 100)
         UI(Sub()
                Dim Abierta As Boolean
@@ -209,7 +235,7 @@ Public Class Compras
     End Sub
 
     ''' <summary>C-03: with the per-rate detail on, the net typed against 21% in the detail gives the VAT and is saved in CDetall.</summary>
-    <Fact(Skip:="Mono: the null-rate row (No gravado) of Comprascarga_Neto gives an empty FormattedValue for DGVTasa (its NullValue 0 not applied), so ComprasCarga.CambiaSigno multiplies by an empty string and throws when the type is chosen")> Sub C03_DetalleDeNetosPorAlicuota()
+    <Fact> Sub C03_DetalleDeNetosPorAlicuota()
         Emp.Valor("Update FEmpres set DetalleCompras=1")
         Try
             UI(Sub()

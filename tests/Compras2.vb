@@ -1,13 +1,14 @@
 ' Purchases, second part (jobs.md §3, issue 7): vouchers changed from the purchase register, orders changed from the
-' payments register, the PDF reports, deferred expenses and ITC, and the withholdings made from a payment order.
+' payments register, the PDF reports and an order's reprint, deferred expenses and ITC, the withholdings made from a
+' payment order, and the supplier's taxpayer lookup against the tax office's stand-in.
 Imports System.Reflection
 
 Public Class Compras2
-    Implements IClassFixture(Of Empresa)
+    Implements IClassFixture(Of Empresa), IClassFixture(Of ServidorAfip)
     Private ReadOnly Emp As Empresa
     Private Const Cuit = "20-22222222-3"
 
-    Sub New(e As Empresa)
+    Sub New(e As Empresa, s As ServidorAfip)
         Emp = e
         Emp.Vincular("001-Su empresa ")
         Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'S', 'RI', '01', '')", Cuit)
@@ -121,6 +122,57 @@ Public Class Compras2
                Menu(S, "_Tlb_B").PerformClick()
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
            End Sub)
+    End Sub
+
+    ''' <summary>C-12: an order chosen in the payments register, reprinted to PDF from its print dialog, lists the voucher it paid.</summary>
+    <Fact> Sub C12_ReimprimeLaOrdenDePago()
+        Compra("0001-00000191", 200)
+        UI(Sub()
+               Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+               Licenciada()
+               PagaEnCaja(P, "0001-00000191", 200)
+               Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
+               Menu(S, "_Tlb_OP").PerformClick()
+               Dim Nuevo = Assert.Single(IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes))
+               Assert.Contains("0001-00000191", IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591)))
+           End Sub)
+    End Sub
+
+    ''' <summary>C-22: with the padrón service on, the supplier's CUIT looked up from its alta fills name, address, town and
+    ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program.</summary>
+    <Fact> Sub C22_ConstanciaDelProveedor()
+        Emp.Valor("Update FEmpres set cuit='20-33333333-4', WSConsultaPadron=1")
+        Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key"), Mum = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mum.txt")
+        For Each Orden In {"genrsa -traditional -out """ & Clave & """ 2048", "req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Emp.Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba"}
+            Using P = Process.Start(New ProcessStartInfo("openssl", Orden) With {.UseShellExecute = False, .RedirectStandardError = True})
+                P.StandardError.ReadToEnd() : P.WaitForExit()
+            End Using
+        Next
+        IO.File.WriteAllText(Mum, Cuit & ";" & vbLf)
+        Try
+            UI(Sub()
+                   Dim Datos As String = Nothing
+                   Item(Ingresar(), "ModCompras", "ConfCompras", "Datosprove").PerformClick()
+                   Licenciada()
+                   Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
+                                                                          Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = Cuit
+                                                                          Boton(f, "CmAFIP").PerformClick()
+                                                                          Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "CbIVA"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
+                                                                          Responder(DialogResult.OK)
+                                                                          Boton(f, "CmATM").PerformClick()
+                                                                          f.DialogResult = DialogResult.Cancel
+                                                                      End Sub)
+                   Menu(Forma("Proveedores"), "_Tlb_A").PerformClick()
+                   Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
+                   Assert.Contains("Inscripción: Régimen simplificado", Mensajes.Last())
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set cuit='  -        - ', WSConsultaPadron=0")
+            IO.File.Delete(Mum)
+        End Try
     End Sub
 
     ''' <summary>C-18: a deferred expense of the month is split into before, this period and after, adding up to its net.</summary>

@@ -45,8 +45,8 @@ Partial Friend Class ComprasCarga
     End Sub
 
     Private Sub ComprasCarga_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Comprascarga_Neto.Dispose() : Comprascarga_IIBB.Dispose() ' before Me goes: under Mono a form made here asks the dialog being closed for its handle
         SaleForm(Me, True)
-        Comprascarga_Neto.Dispose() : Comprascarga_IIBB.Dispose()
     End Sub
 
     Private Sub Maskañodesp_Enter(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MaskDifiere.Enter, MaskFinDespacho.Enter, MaskDespacho.Enter, Maskañodesp.Enter,

@@ -47,7 +47,7 @@ Friend Class Comprascarga_Neto
         If sender.IscurrentCellInEditMode Then  'le cambiaron el valor
             Dim Neto As Double = 0
             Dim Fila As Integer = 0
-            If ComprasCarga.CmDetalleNeto.Enabled Then
+            If ComprasCarga.CmDetalleNeto.Enabled Or Modal Then ' shown by that button; Mono disables its form meanwhile
                 ' The net total is replaced by the column sum only while CmDetalleNeto is enabled;
                 ' an empty sum becomes 0.
                 ComprasCarga.TextNeto_0.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Importe)", ""), 0)
@@ -59,7 +59,7 @@ Friend Class Comprascarga_Neto
                     ' Tax per row is net × rate / 100 rounded to 2 decimals, then times TxCambio
                     ' rounded again; e.g. 100.00 at 21 gives 21.00, and at a rate of 1.5 gives
                     ' 31.50. Null or empty amounts are skipped.
-                    Neto += Math.Round(((Math.Round(((DGV("DGVImporte", Fila).FormattedValue * DGV("DGVTasa", Fila).FormattedValue) / 100), 2)) * ComprasCarga.TxCambio.Text), 2)
+                    Neto += Math.Round(((Math.Round(((DGV("DGVImporte", Fila).FormattedValue * Nulo(DGV("DGVTasa", Fila).Value, 0)) / 100), 2)) * ComprasCarga.TxCambio.Text), 2)
                 End If
                 Fila += 1
             Loop

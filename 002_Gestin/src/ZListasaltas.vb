@@ -78,6 +78,7 @@ Friend Class ZListasaltas
         ' record shows.
         ZListas.GetData(ZListas.SSTab1.SelectedIndex)
 
+        MaskCodigo.CausesValidation = False ' Mono's Close validates every control again, and the code just saved counts as used
         Close()
     End Sub
     ''' <summary>
