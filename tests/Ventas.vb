@@ -1,5 +1,6 @@
 ' Sales and customers (jobs.md §2, issue 6): a sale or quote typed in its form and registered shows in the register, the
-' customer's statement and debts; deleted, annulled, invoiced, collected; mass emission; customers; a report's file.
+' customer's statement and debts; deleted, annulled, invoiced, collected; the collections register and schedule; mass
+' emission; customers; reports' files.
 Imports System.Reflection
 
 Public Class Ventas
@@ -73,10 +74,10 @@ Public Class Ventas
     End Sub
 
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
-    Private Sub Venta(Numero As String, Neto As Double)
+    Private Sub Venta(Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
-                  "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
-                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21)
+                  "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', @p7, 0, @p8, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21, Cuotas, If(Cuotas > 1, 30, 0))
         Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('001', @p0, 1, 1, '9999999999', 'Servicio', @p1, @p1, 21, '01')", Numero, Neto)
     End Sub
 
@@ -105,8 +106,7 @@ Public Class Ventas
     End Sub
 
     ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
-    <Fact(Skip:="Mono: Form.Close validates every child (Form.WmClose -> ValidateChildren), so after the save MaskCuit_Validating finds the new CUIT used and cancels the close; the dialog stays open")>
-    Sub V31_AltaDeCliente()
+    <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
         UI(Sub()
                Menu(Ingresar(), "TlbClientes").PerformClick()
@@ -243,10 +243,9 @@ Public Class Ventas
            End Sub)
     End Sub
 
-    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro, cash) is kept in
-    ''' VCobros and the sale leaves the customer's debts.</summary>
-    <Fact(Skip:="Not finished: under Mono the UI thread stays stuck inside ZOrdencobro.ShowDialog (called by ZOCCarga's Pagar): XplatUIX11.MapWindow waits for a MapNotify that never comes, before ZOrdencobro_Load starts (not yet diagnosed)")>
-    Sub V22_V23_ReciboCancelaLaDeuda()
+    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with a
+    ''' third party's cheque, is kept in VCobros with the cheque in VValore, and the sale leaves the customer's debts.</summary>
+    <Fact> Sub V22_V23_ReciboCancelaLaDeuda()
         Venta("0009-00000030", 300)
         UI(Sub()
                Dim P = Ingresar()
@@ -257,18 +256,95 @@ Public Class Ventas
                                                              DGV.CurrentCell = DGV("DGVNumero", Fila)
                                                              GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New DataGridViewCellEventArgs(DGV.Columns("DGVNumero").Index, Fila)})
                                                              Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
-                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbImppag"), "10")
+                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
                                                                                                               Elegir(Campo(Of ComboBox)(O, "CbCobrador"), "01")
+                                                                                                              Dim G = Campo(Of DataGridView)(O, "DGV90")
+                                                                                                              G.CurrentCell = G("dgv90vto", 0) : G.BeginEdit(True) : G.EditingControl.Text = Today.ToString("dd/MM/yyyy") : G.EndEdit()
+                                                                                                              G.CurrentCell = G("DGV90detalle", 0) ' Mono moves the row just begun in the bound grid: found again by its date
+                                                                                                              Dim F9 = G.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells("dgv90vto").Value) <> "").Index
+                                                                                                              For Each C In {"DGV90valor=4711", "DGV90detalle=Banco Nación", "DGV90ingreso=363", "dgv90vto="}
+                                                                                                                  G.CurrentCell = G(C.Split("="c)(0), F9) : G.BeginEdit(True) ' each left in edit mode, as the user leaves it: the grid's validation totals it
+                                                                                                                  If C.Split("="c)(1) <> "" Then G.EditingControl.Text = C.Split("="c)(1)
+                                                                                                              Next
                                                                                                               Campo(Of Button)(O, "Registra").PerformClick()
                                                                                                           End Sub)
-                                                             Responder(DialogResult.OK)
                                                              Boton(F, "Pagar").PerformClick()
                                                              F.Close()
                                                          End Sub)
                Menu(P, "TSBOC").PerformClick()
-               Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030'")), 2)
+               Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030' and imputac='30'")), 2)
+               Assert.Equal("4711|363.0", Emp.Valor("Select valor || '|' || ingreso from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030')"))
                Menu(P, "TSBCxC").PerformClick()
                Assert.DoesNotContain("0009-00000030", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-22, V-24: a partly collected sale is offered in ZOCCarga for its balance; the report of the customer's vouchers
+    ''' to collect is saved as PDF (a licensed copy).</summary>
+    <Fact> Sub V24_SaldoYInformeDeComprobantesACobrarEnPdf()
+        Venta("0009-00000040", 80)
+        Cobro("0009-00000040", 40, 79)
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
+                                                             Dim DGV = Ctl(Of DataGridView)(F, "DGV")
+                                                             Assert.Equal(56.8, CDbl(DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000040").Cells("DGVBruto").Value), 2)
+                                                             Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
+                                                             F.Close()
+                                                         End Sub)
+               Menu(P, "TSBOC").PerformClick()
+               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+               Assert.Single(Nuevos)
+               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(Nuevos(0)))
+               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+           End Sub)
+    End Sub
+
+    ''' <summary>A receipt of this month for part of a sale, written as ZOrdencobro saves it (cash).</summary>
+    Private Sub Cobro(Numero As String, Pagos As Double, NumOp As Integer)
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
+                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, @p3, @p0, @p4, 0, 0, 0, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero, Pagos, NumOp)
+    End Sub
+
+    ''' <summary>V-25, V-27: a receipt shows in the collections register; modified there (its receipt number) and deleted, which
+    ''' leaves its sale owed again.</summary>
+    <Fact> Sub V25_SubdiarioDeCobranzas()
+        Venta("0009-00000050", 100)
+        Cobro("0009-00000050", 121, 77)
+        UI(Sub()
+               Dim P = Ingresar()
+               Menu(P, "TSBSubC").PerformClick()
+               Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 77).Cells("DGVNum_op")
+               Assert.Equal(121.0, CDbl(DGV.CurrentRow.Cells("DGVTotal").Value), 2)
+               Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                Campo(Of MaskedTextBox)(O, "MaskRecibo").Text = "     555"
+                                                                Campo(Of Button)(O, "Registra").PerformClick()
+                                                            End Sub)
+               Menu(S, "_Tlb_M").PerformClick()
+               Assert.Equal(555L, Emp.Valor("Select recibo from VCobros where num_op=77"))
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 77).Cells("DGVNum_op")
+               Responder(DialogResult.Yes)
+               Menu(S, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VCobros where num_op=77"))
+               Menu(P, "TSBCxC").PerformClick()
+               Assert.Contains("0009-00000050", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-28: a sale in three monthly instalments of 400 of which 500 is collected shows in the collections schedule
+    ''' its second instalment with 300 left and its third with 400; the first, paid, is gone.</summary>
+    <Fact> Sub V28_CronogramaDeCobranzas()
+        Venta("0009-00000060", 1200 / 1.21, 3)
+        Cobro("0009-00000060", 500, 78)
+        UI(Sub()
+               Menu(Ingresar(), "TSBCronCobro").PerformClick()
+               Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
+               Assert.Equal({"Cuota   2 de 3=300", "Cuota   3 de 3=400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").
+                            Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())
            End Sub)
     End Sub
 End Class

@@ -162,6 +162,7 @@ Friend Class ZClientesaltas
                 'Vuelvo a la pantalla PROVEEDORES
                 Gestión.ZClientes.GetData()
             End If
+            RemoveHandler MaskCuit.Validating, AddressOf MaskCuit_Validating ' saved: Mono's Close validates every control, and the CUIT is now in use
             Me.Close()
         End If
     End Sub

@@ -64,7 +64,7 @@ Partial Friend Class ZOrdencobro
         Dim Columna As Integer
         If Me.CanFocus And IsNothing(DGV90.CurrentRow) = False Then
             Columna = DGV90.CurrentRow.Index
-            If Trim(DGV90("dgv90vto", Columna).Value.ToString) = "" Then SendKeys.Send("{HOME}")
+            If Trim(Convert.ToString(DGV90("dgv90vto", Columna).Value)) = "" Then SendKeys.Send("{HOME}")
         End If
     End Sub   'DGV90_CurrentCellChanged
 

@@ -236,6 +236,7 @@ Partial Class ZOrdencobro
             ZImprimeFact.CmEMail.Enabled = Liberado
             ZImprimeFact.CmPDF.Enabled = Liberado
             ZImprimeFact.ShowDialog()
+            ZImprimeFact.Dispose() ' as ZIvaventas does: a closed dialog left owned by Principal breaks MueveForms
         End If
         PunteFondos = Strings.Left(CbImppag.Text, 2)
         Registra.Tag = "Salir sin controlar"

@@ -134,6 +134,7 @@ Friend Class ZSubdiarioCobros
                 .CmEMail.Enabled = Liberado
                 .CmPDF.Enabled = Liberado
                 .ShowDialog()
+                .Dispose() ' as ZIvaventas does: a closed dialog left owned by Principal breaks MueveForms
             End With
         End If
         HabilitaControles()
