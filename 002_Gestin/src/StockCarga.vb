@@ -844,6 +844,7 @@ Friend Class StockCarga
                         ZImprimeFact.LbDatos_2.Text = MaskNumero.Text
                         ZImprimeFact.LbDatos_3.Text = MaskCuit.Text
                         ZImprimeFact.ShowDialog()
+                        ZImprimeFact.Dispose()
                     End If
                     StockCargaConsulta.GetData()
                     Close()
@@ -868,6 +869,7 @@ Friend Class StockCarga
                         ZImprimeFact.LbDatos_2.Text = MaskNumero.Text
                         ZImprimeFact.LbDatos_3.Text = MaskCuit.Text
                         ZImprimeFact.ShowDialog()
+                        ZImprimeFact.Dispose()
                     End If
                     If CbPresup.Visible Then
                         ' The status is the first character of the combo text, e.g. "1- Aprobado

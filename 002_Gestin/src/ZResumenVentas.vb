@@ -55,7 +55,7 @@ Partial Friend Class ZResumenVentas
     ''' </summary>
     Private Direccion As Byte
     ''' <summary>
-    ''' Starts False until it is assigned.
+    ''' Starts True, so the first grouping option chosen already regroups the grid.
     ''' </summary>
-    Private ControlOption As Boolean
+    Private ControlOption As Boolean = True
 End Class

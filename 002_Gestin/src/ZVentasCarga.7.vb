@@ -108,7 +108,7 @@ Partial Friend Class ZVentascarga
             If Me.Tag = "Presup" Or CbPresup.Visible Then
                 If ZIvaventas2.IsHandleCreated Then ZIvaventas2.GetData()
             Else
-                If Me.Text = "Carga de comprobantes de emisión masiva" Then
+                If InStr(Me.Text, "emisión masiva") > 0 Then
                     ZVentasmasivas.GetData()
                 Else
                     If ZIvaventas.IsHandleCreated Then ZIvaventas.GetData()

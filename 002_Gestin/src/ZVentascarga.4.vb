@@ -104,7 +104,7 @@ Partial Friend Class ZVentascarga
         ' Every loaded row gets orden 0, so rows are ordered by remito among themselves.
         LlenaDGV(StrConexion, "Select cantidad, codigo, detalle, unitario, format(" & UID & ".iva,'Fixed') as iva, remito, importe, montoiva, montototal, orden, depósito from " & UID & " order by orden, remito", DGV, True)
         DGV.Focus()
-        If List1.Text <> "" Then Ubicarse(6, -1, True, DGV, Mid(List1.Text, 15, 13), 0, "", 0, "", 0, "")
+        If List1.Text <> "" Then Ubicarse(6, 0, True, DGV, Mid(List1.Text, 15, 13), 0, "", 0, "", 0, "")
         CalculaTotalesGrid()
     End Sub
 

@@ -167,7 +167,7 @@ Partial Friend Class ZVentascarga
         If Lista.Columns.Contains("DGVSubdiario") And Detalle = "VDetall" Then
             Dim Per As String = V("DGVSubdiario")
             If LbABM.Text = "Copia" Then
-                ComboMes.SelectedIndex = 0
+                ComboMes.Text = Controlt & "          " & Controli
             ElseIf Per <> "" Then
                 Dim Item As String = Strings.Right(Per, 2) & "/" & Strings.Left(Per, 4) & "          " & Per
                 If Not ComboMes.Items.Contains(Item) Then ComboMes.Items.Add(Item) : ComboMes.Enabled = False

@@ -1,0 +1,271 @@
+' Sales, second part (jobs.md §2, issue 6): a quote sent as a delivery note, the quote and sales summaries, delivery
+' notes brought into an invoice, a sale copied and modified from the register, a sale printed to PDF, the mass-emission
+' templates (add, modify, delete, adjustment, report).
+Imports System.Reflection
+
+Public Class Ventas2
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+    Private Const Cuit = "20-22222222-3"
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Vincular("001-Su empresa ")
+        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
+    End Sub
+
+    ''' <summary>Types a value in a cell of the grid through its editing control.</summary>
+    Private Shared Sub Celda(DGV As DataGridView, Col As String, Fila As Integer, Valor As String)
+        DGV.CurrentCell = DGV(Col, Fila) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
+    End Sub
+
+    ''' <summary>Fills the open ZVentascarga's header for the test customer (Factura A 0001), on account.</summary>
+    Private Shared Sub Cabecera(F As Form)
+        Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
+        Mc.Text = Cuit : CType(F, Object).MaskCuit_Validating(Mc, New ComponentModel.CancelEventArgs())
+        For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
+            Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
+        Next
+        Campo(Of RadioButton)(F, "OptionCC").Checked = True
+        Campo(Of Button)(F, "CmIr").PerformClick()
+    End Sub
+
+    ''' <summary>Types one line (unit price at 21%) in the open ZVentascarga and goes back to the header.</summary>
+    Private Shared Sub Linea(F As Form, Unitario As Double)
+        Dim DGV = Campo(Of DataGridView)(F, "DGV")
+        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
+            Celda(DGV, C.Split("="c)(0), 0, C.Split("="c)(1))
+        Next
+        DGV.CurrentCell = DGV("DGVDetalle", 0)
+        Campo(Of Button)(F, "CmVuelve").PerformClick()
+    End Sub
+
+    Private Sub Venta(Numero As String, Neto As Double)
+        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
+                  "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21)
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('001', @p0, 1, 1, '9999999999', 'Servicio', @p1, @p1, 21, '01')", Numero, Neto)
+    End Sub
+
+    Private Sub Presupuesto(Numero As String, Cantidad As Double, Unitario As Double)
+        Emp.Valor("Insert into VPresup (numero, dia, cuit, proveedor, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, moneda, status, DescCl, DescOp) " &
+                  "values (@p0, @p1, @p2, 'CLIENTE PRUEBA SA', '01', '01', '01', @p3, @p4, 0, 0, 0, 0, @p5, 0, 0, 0, 0)", Numero, Today.ToString("yyyy-MM-dd"), Cuit, Cantidad * Unitario, Cantidad * Unitario * 0.21, Cantidad * Unitario * 1.21)
+        Emp.Valor("Insert into VPresupDet (numero, orden, cantidad, codigo, detalle, unitario, importe, iva) values (@p0, 1, @p1, '9999999999', 'Flete', @p2, @p3, 21)", Numero, Cantidad, Unitario, Cantidad * Unitario)
+    End Sub
+
+    ''' <summary>Opens a register (sales, or quotes as ZIvaventas2), waits for its data and selects the row of this number.</summary>
+    Private Function Registro(P As Form, Boton As String, Numero As String) As Form
+        Menu(P, Boton).PerformClick()
+        Dim F As Form = If(Boton = "TlbPresupConsulta", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
+        DGV.CurrentCell = DGV("DGVNumero", Array.IndexOf(Columna(DGV, "DGVNumero"), Numero))
+        Return F
+    End Function
+
+    ''' <summary>Answers StockCarga (opened by TlbRemitir) once its Load has run (it pumps messages midway): number, Registrar.</summary>
+    Private Shared Sub Remitir(Numero As String)
+        Responder(Function(x) x.Name = "StockCarga", Sub(S)
+                                                        Dim T As New Timer With {.Interval = 50}
+                                                        AddHandler T.Tick, Sub()
+                                                                               If Campo(Of MaskedTextBox)(S, "MaskCuit").Text <> Cuit Then Return
+                                                                               T.Dispose()
+                                                                               Campo(Of MaskedTextBox)(S, "MaskNumero").Text = Numero
+                                                                               Campo(Of Button)(S, "Registra").PerformClick()
+                                                                           End Sub
+                                                        T.Start()
+                                                    End Sub)
+    End Sub
+
+    ''' <summary>V-04: a quote sent from the quotes' list becomes a delivery note: its lines go to SStock and the quote records it.</summary>
+    <Fact> Sub V04_RemitirPresupuesto()
+        Presupuesto("00000401", 2, 100)
+        UI(Sub()
+               Dim F = Registro(Ingresar(), "TlbPresupConsulta", "00000401")
+               Remitir("0001-00000077")
+               Menu(F, "TlbRemitir").PerformClick()
+               Assert.Equal("2.0|100.0|Flete|01", Emp.Valor("Select cantidad || '|' || importe || '|' || detalle || '|' || depósito from SStock where tipo=2 and numero='0001-00000077' and cuit=@p0", Cuit))
+               Assert.Equal(" R 0001-00000077", Emp.Valor("Select factura from VPresup where numero='00000401'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-05: the quotes' summary (Presupuestos > Resumen) totals the quotes of the period, not the sales.</summary>
+    <Fact> Sub V05_ResumenDePresupuestos()
+        Presupuesto("00000501", 1, 700)
+        Venta("0009-00000500", 90)
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.MPresup3.PerformClick()
+               Dim DGV = Ctl(Of DataGridView)(Programa.GetType("Gestión.Declaraciones").GetProperty("ZResumenVentas2").GetValue(Nothing), "DGV")
+               Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VPresup")), CDbl(DGV("DGVNeto", 0).Value), 2)
+           End Sub)
+    End Sub
+
+    ''' <summary>V-29: the sales summary totals the period's sales by account (tab 0), by VAT rate and, grouped by voucher at the
+    ''' first choice, per voucher (tab 2), and the collections by account (tab 4); every tab loads.</summary>
+    <Fact> Sub V29_ResumenDeImputaciones()
+        Venta("0009-00002901", 300)
+        Emp.Valor("Insert into VCobros (dia, fecha_pago, cuit, proveedor, tipo_compr, numero, num_op, imputac, pagos, iva, gcias, ibrutos, sijp) values (@p0, @p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002901', 5, '10', 363, 0, 0, 0, 0)", Today.ToString("yyyy-MM-dd"), Cuit)
+        UI(Sub()
+               Menu(Ingresar(), "TSBResVentas").PerformClick()
+               Dim F = Forma("ZResumenVentas"), Tab = Campo(Of Object)(F, "SSTab1")
+               Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VVentas")), CDbl(Ctl(Of DataGridView)(F, "DGV")("DGVNeto", 0).Value), 2)
+               For i = 1 To 4 : Tab.SelectedIndex = i : Next
+               Assert.Equal(CDbl(Emp.Valor("Select sum(pagos) from VCobros")), CDbl(Ctl(Of Control)(F, "Lb1_7").Text), 2)
+               Tab.SelectedIndex = 2
+               Assert.Equal(CDbl(Emp.Valor("Select sum(importe) from VDetall")), CDbl(Ctl(Of Control)(F, "Lb1_8").Text), 2)
+               Campo(Of ToolStripMenuItem)(F, "ChAgrupaNro").PerformClick()
+               Assert.Contains("0009-00002901", Columna(Ctl(Of DataGridView)(F, "DGVComp"), "DGVCompNumero"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-09: a delivery note of the customer chosen in the invoice's list brings its lines; registered, the invoice keeps
+    ''' them and the note records the invoice.</summary>
+    <Fact> Sub V09_RemitoEnLaFactura()
+        Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values (@p0, '0002-00000009', @p1, '9999999999', 3, 50, 2, 'Caja', '01')", Cuit, Today.ToString("yyyy-MM-dd"))
+        UI(Sub()
+               Dim P = Ingresar(), Numero As String = Nothing
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F)
+                                                                  Dim L = Campo(Of ListBox)(F, "List1")
+                                                                  L.SetSelected(0, True) : Application.DoEvents()
+                                                                  GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L, {EventArgs.Empty})
+                                                                  Assert.Equal("150", Columna(Campo(Of DataGridView)(F, "DGV"), "DGVImporte")(0).Split(","c)(0))
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(P, "TSBVentasCarga").PerformClick()
+               Assert.Equal("1|Caja|150.0", Emp.Valor("Select count(*) || '|' || max(detalle) || '|' || max(importe) from VDetall where tipo_compr='001' and numero=@p0", Numero))
+               Assert.Equal("001|" & Numero, Emp.Valor("Select tipo_compr || '|' || nrofact from SStock where numero='0002-00000009'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-11: from the register, a sale copied is saved with the next number of its point of sale; modified, it keeps its
+    ''' number with the new amount and lines.</summary>
+    <Fact> Sub V11_CopiaYModificacion()
+        Venta("0001-00001100", 100)
+        UI(Sub()
+               Dim P = Ingresar(), F = Registro(P, "TSBIvaV", "0001-00001100")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Registra").PerformClick())
+               Dim Copia = "0001-" & (CLng(Emp.Valor("Select max(cast(substr(numero, 6) as integer)) from VVentas where tipo_compr='001' and numero like '0001-%'")) + 1).ToString("D8")
+               Menu(F, "_Tlb_C").PerformClick()
+               Assert.Equal(121.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Copia)), 2)
+               Assert.Equal("Servicio", Emp.Valor("Select detalle from VDetall where tipo_compr='001' and numero=@p0", Copia))
+               F = Registro(P, "TSBIvaV", "0001-00001100")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
+                                                                  Campo(Of Button)(V, "CmIr").PerformClick()
+                                                                  Celda(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "200")
+                                                                  Campo(Of Button)(V, "CmVuelve").PerformClick()
+                                                                  Campo(Of Button)(V, "Registra").PerformClick()
+                                                              End Sub)
+               Menu(F, "_Tlb_M").PerformClick()
+               Assert.Equal(242.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero='0001-00001100'")), 2)
+               Assert.Equal("1|200.0", Emp.Valor("Select count(*) || '|' || max(importe) from VDetall where tipo_compr='001' and numero='0001-00001100'"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
+    <Fact> Sub V15_ComprobanteEnPdf()
+        Venta("0009-00001500", 80)
+        UI(Sub()
+               Dim P = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Dim F = Registro(P, "TSBIvaV", "0009-00001500")
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmPDF").PerformClick())
+               Menu(F, "_Tlb_SendFact").PerformClick()
+               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+               Assert.Single(Nuevos)
+               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(Nuevos(0)))
+               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-17: a mass-emission template added through ZVentascarga, modified (its line's price) and deleted.</summary>
+    <Fact> Sub V17_PlantillasAltaModificacionYBaja()
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.Menumasiva.PerformClick()
+               Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
+                                                                  Cabecera(V) : Linea(V, 1000)
+                                                                  Campo(Of Button)(V, "Agrega").PerformClick()
+                                                              End Sub)
+               Menu(F, "_Tlb_A").PerformClick()
+               Assert.Equal("1210.0|1000.0", Emp.Valor("Select bruto || '|' || importe from VMasiva, VMasivaDet where VMasiva.cuit=VMasivaDet.cuit and VMasiva.tipo_compr=VMasivaDet.tipo_compr and VMasiva.ciclo=VMasivaDet.ciclo and VMasiva.cuit=@p0 and VMasiva.tipo_compr='001'", Cuit))
+               DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
+                                                                  Campo(Of Button)(V, "CmIr").PerformClick()
+                                                                  Celda(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "2000")
+                                                                  Campo(Of Button)(V, "CmVuelve").PerformClick()
+                                                                  Campo(Of Button)(V, "Agrega").PerformClick()
+                                                              End Sub)
+               Menu(F, "_Tlb_M").PerformClick()
+               Assert.Equal("2420.0|1|2000.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VMasivaDet where cuit=@p0 and tipo_compr='001') from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
+               DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
+               Responder(DialogResult.Yes)
+               Menu(F, "_Tlb_B").PerformClick()
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VMasivaDet where cuit=@p0 and tipo_compr='001'", Cuit))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-17: a template copied is saved as the customer's next cycle with the same lines, and the list shows it.</summary>
+    <Fact> Sub V17_CopiaDePlantilla()
+        Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', '003', '0001', '01', '01', '01', 500, 105, 0, 0, 0, 0, 605, 1, 0, 0, 0, 1)", Cuit)
+        Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '003', 1, 1, 1, '9999999999', 'Abono', 500, 500, 21, '01')", Cuit)
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.Menumasiva.PerformClick()
+               Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "003"))
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Agrega").PerformClick())
+               Menu(F, "_Tlb_C").PerformClick()
+               Assert.Equal("605.0|500.0|Abono", Emp.Valor("Select bruto || '|' || importe || '|' || detalle from VMasiva, VMasivaDet where VMasiva.cuit=VMasivaDet.cuit and VMasiva.tipo_compr=VMasivaDet.tipo_compr and VMasiva.ciclo=VMasivaDet.ciclo and VMasiva.cuit=@p0 and VMasiva.tipo_compr='003' and VMasiva.ciclo=2", Cuit))
+               Assert.Contains("2", Columna(DGV, "DGVCiclo"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-20: the adjustment coefficient applies to the template's amounts and to each of its lines.</summary>
+    <Fact> Sub V20_AjusteDePlantillas()
+        Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', '002', '0001', '01', '01', '01', 500, 105, 0, 0, 0, 0, 605, 1, 0, 0, 0, 1)", Cuit)
+        Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '002', 1, 1, 1, '9999999999', 'Abono', 300, 300, 21, '01'), (@p0, '002', 1, 2, 1, '9999999999', 'Soporte', 200, 200, 21, '01')", Cuit)
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               P.Menumasiva.PerformClick()
+               Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
+                                                                               Todos(x).OfType(Of TextBox).First().Text = "1.10"
+                                                                               x.DialogResult = DialogResult.OK
+                                                                           End Sub)
+               Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "Tlb_AjustaValores").PerformClick()
+               Assert.Equal("550.0|115.5|665.5", Emp.Valor("Select neto || '|' || iva_ri || '|' || bruto from VMasiva where cuit=@p0 and tipo_compr='002'", Cuit))
+               Assert.Equal("330.0|220.0", Emp.Valor("Select group_concat(importe, '|') from (Select importe from VMasivaDet where cuit=@p0 and tipo_compr='002' order by orden)", Cuit))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-21: the mass-emission report saved as PDF (a licensed copy: begins behind the licence check).</summary>
+    <Fact> Sub V21_InformeEmisionMasivaEnPdf()
+        Emp.Valor("Insert or ignore into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', '006', '0001', '01', '01', '01', 100, 21, 0, 0, 0, 0, 121, 1, 0, 0, 0, 1)", Cuit)
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               P.Menumasiva.PerformClick()
+               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2").PerformClick()
+               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
+               Assert.Single(Nuevos)
+               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(Nuevos(0)))
+               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+           End Sub)
+    End Sub
+
+    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
+        For Each H As Control In C.Controls
+            Yield H
+            For Each N In Todos(H) : Yield N : Next
+        Next
+    End Function
+End Class
