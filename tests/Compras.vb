@@ -105,11 +105,6 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>Types a value into a grid cell as the user does (edit, value, leave the cell).</summary>
-    Private Shared Sub Tipear(DGV As DataGridView, Columna As String, Fila As Integer, Valor As String)
-        DGV.CurrentCell = DGV(Columna, Fila) : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
-    End Sub
-
     ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
     ''' from the cash account (10- Caja) and registers.</summary>
     Private Sub PagaEnCaja(P As Form, Numero As String, Importe As Double)

@@ -35,17 +35,8 @@ Public Class Compras2
 
     ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
     Private Shared Function Pdf(F As Form) As String
-        Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-        Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
-        Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-        Assert.Single(Nuevos)
-        Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
-        Return IO.Path.GetFileName(Nuevos(0))
+        Return IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()))
     End Function
-
-    Private Shared Sub Licenciada()
-        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
-    End Sub
 
     ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
     <Fact> Sub C05_ModificaYCopiaDesdeElRegistro()
@@ -80,11 +71,6 @@ Public Class Compras2
                Licenciada()
                Assert.StartsWith("Subdiario de compras", Pdf(Registro(P, "TSBIvaC", "Ivacompras")))
            End Sub)
-    End Sub
-
-    ''' <summary>Types a value into a grid cell as the user does.</summary>
-    Private Shared Sub Tipear(DGV As DataGridView, Columna As String, Fila As Integer, Valor As String)
-        DGV.CurrentCell = DGV(Columna, Fila) : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
     End Sub
 
     ''' <summary>A payment order for the voucher, paid from the cash account (as tests/Compras.vb does it).</summary>
@@ -133,10 +119,8 @@ Public Class Compras2
                PagaEnCaja(P, "0001-00000191", 200)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
                Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
-               Menu(S, "_Tlb_OP").PerformClick()
-               Dim Nuevo = Assert.Single(IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes))
+               Dim Nuevo = NuevoPdf(Sub() Menu(S, "_Tlb_OP").PerformClick())
                Assert.Contains("0001-00000191", IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591)))
            End Sub)
     End Sub

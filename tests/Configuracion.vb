@@ -127,7 +127,7 @@ Public Class Configuracion
     ''' <summary>Opens the price lists (toolbar), runs Pasos on ZListas, then closes it.</summary>
     Private Shared Sub Listas(Pasos As Action(Of Form))
         Dim P = Ingresar()
-        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True) ' the adjustment and the PDF are for licensed copies
+        Licenciada() ' the adjustment and the PDF are for licensed copies
         Responder(Function(f) f.Name = "ZListas", Sub(f)
                                                       Pasos(f)
                                                       f.Close()
@@ -200,9 +200,7 @@ Public Class Configuracion
         UI(Sub()
                Listas(Sub(f)
                           Articulos(f)
-                          Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-                          Campo(Of ToolStripItem)(f, "_Tlb_Impresion2").PerformClick()
-                          Dim Nuevo = Assert.Single(IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes))
+                          Dim Nuevo = NuevoPdf(Sub() Campo(Of ToolStripItem)(f, "_Tlb_Impresion2").PerformClick())
                           Assert.StartsWith("Lista de precios", IO.Path.GetFileName(Nuevo))
                           Dim Texto = IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591))
                           Assert.Matches("Agua .*100", Texto)

@@ -48,16 +48,18 @@ Public Class FacturaElectronica
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values ('20-22222222-3','EMPRESA PRUEBA SA','RI','01','01',0,0,'AV SIEMPRE VIVA 742','ROSARIO','','','','')")
         Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key")
         If Not IO.File.Exists(Clave) Then
-            Openssl("genrsa -traditional -out """ & Clave & """ 2048")
+            ' A key with a component below its full size is dropped by Mono's CopyWithPrivateKey (it re-encodes it as DER that BoringSSL refuses): take one without.
+            Do : Openssl("genrsa -traditional -out """ & Clave & """ 2048")
+            Loop Until Text.RegularExpressions.Regex.Matches(Openssl("asn1parse -in """ & Clave & """"), "l= *(12[89]|25[67]) prim").Count = 7
             Openssl("req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Emp.Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba")
         End If
     End Sub
 
-    Private Shared Sub Openssl(Argumentos As String)
-        Using P = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True})
-            P.StandardError.ReadToEnd() : P.WaitForExit()
+    Private Shared Function Openssl(Argumentos As String) As String
+        Using P = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+            Openssl = P.StandardOutput.ReadToEnd() : P.StandardError.ReadToEnd() : P.WaitForExit()
         End Using
-    End Sub
+    End Function
 
     ''' <summary>A sale of one line at 21% in this month, written as the sales form saves it.</summary>
     Private Sub Venta(Tipo As String, Numero As String, Neto As Double, Optional Dia As Date = Nothing)
@@ -72,7 +74,7 @@ Public Class FacturaElectronica
     ''' <summary>Logs in; the web-service buttons are for licensed copies (Liberado), so the test begins behind the licence check.</summary>
     Private Function Entrar() As Form
         Dim P = Ingresar()
-        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+        Licenciada()
         Return P
     End Function
 
@@ -94,7 +96,7 @@ Public Class FacturaElectronica
         Return Convert.ToString(Emp.Valor("Select cae from VVentas where tipo_compr=@p0 and numero=@p1", Tipo, Numero))
     End Function
 
-    <Fact(Skip:="ZIvaventas.4.vb:363 walks Mono's SelectedCells (row order) backwards and sends the higher number first")>
+    <Fact(Skip:="Mono difference: Mono lists DataGridView.SelectedCells in row order, .NET latest-selected first; ZIvaventas.4.vb:369 walks them last to first (the user's selection order on .NET), so under Mono the higher number of the number-ordered grid goes first and is refused, whatever a user selects")>
     Sub V14_AutorizaLosComprobantesElegidos()
         Venta("001", "0002-00000001", 1000)
         Venta("001", "0002-00000002", 500)
@@ -126,22 +128,12 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Under Mono the UI stays busy after the taxpayer lookup of the typed CUIT in ZVentascarga (not diagnosed); V-14 covers ProcesarCAE")>
+    <Fact(Skip:="Mono: the sale is saved and gets its CAE, but Registra_Click closes the modal ZVentascarga (ZVentascarga.5.vb:299) before RegistraE_Click shows the result (ZVentasCarga.7.vb:180); Mono raises FormClosed at once and SaleForm disposes the dialog, so that MsgBox never shows and ShowDialog never returns")>
     Sub V07_RegistraYSolicitaCAE()
         UI(Sub()
                Dim P As Object = Entrar()
                Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), Cuit = Campo(Of MaskedTextBox)(F, "MaskCuit")
-                                                                  Cuit.Text = "20-22222222-3" : CType(F, Object).MaskCuit_Validating(Cuit, New ComponentModel.CancelEventArgs())
-                                                                  For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
-                                                                      Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
-                                                                  Next
-                                                                  Campo(Of Button)(F, "CmIr").PerformClick()
-                                                                  For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVUnitario=1000"}
-                                                                      DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = C.Split("="c)(1) : DGV.EndEdit()
-                                                                  Next
-                                                                  DGV.CurrentCell = DGV("DGVDetalle", 0)
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Ventas.Cabecera(F) : Ventas.Linea(F, 1000)
                                                                   Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
                                                                   Campo(Of Button)(F, "RegistraE").PerformClick()
                                                               End Sub)
@@ -167,7 +159,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Intermittent: in the full run a call to the local services sometimes times out and leaves its dialog open (not diagnosed)")> Sub V14_YaAutorizadoSeRecuperaDelServicio()
+    <Fact> Sub V14_YaAutorizadoSeRecuperaDelServicio()
         ' The answer was lost (no CAE kept): authorising it again finds it at the service instead of asking for a new one.
         Venta("001", "0004-00000001", 300)
         UI(Sub()
@@ -182,7 +174,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Under Mono a dialog of the refused batch stays open with no text the harness can read (not diagnosed)")> Sub V14_RechazosMuestranElMotivo()
+    <Fact> Sub V14_RechazosMuestranElMotivo()
         Venta("001", "0003-00000001", 100, Today.AddDays(-30))   ' refused by the service: date out of range
         Venta("001", "0003-00000005", 100)                       ' refused before sending: not the next number
         UI(Sub()
@@ -194,7 +186,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Intermittent: in the full run a call to the local services sometimes times out and leaves its dialog open (not diagnosed)")> Sub V14_FacturaDeExportacion()
+    <Fact> Sub V14_FacturaDeExportacion()
         Venta("019", "0001-00000001", 2000)
         UI(Sub()
                Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
@@ -208,7 +200,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Intermittent: in the full run the first call of the mass emission to the local services sometimes times out (not diagnosed)")>
+    <Fact>
     Sub V18_EmisionMasivaAutorizaAlEmitir()
         Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
                   "values ('20-22222222-3', 'EMPRESA PRUEBA SA', '001', '0005', '01', '01', '01', 1000, 210, 0, 0, 0, 0, 1210, 1, 0, 0, 0, 1)")

@@ -87,8 +87,8 @@ Public Class Fondos
 
     ''' <summary>Transfers, rejected cheques, PDF reports and the reduced export are for licensed copies (Liberado): the
     ''' test begins behind the licence check, and the period's menus are set again as for a licensed copy.</summary>
-    Private Shared Sub Licenciada()
-        Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+    Private Shared Sub LicenciadaConPeriodo()
+        Licenciada()
         Llamar("ActualizaPeriodo")
     End Sub
 
@@ -103,7 +103,7 @@ Public Class Fondos
                       Boton(f, "Registra").PerformClick()
                       If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' if refused, the user gives up
                   End Sub)
-        Licenciada()
+        LicenciadaConPeriodo()
         Assert.True(Menu(P, "TSBTransf").Enabled) ' Mono's PerformClick does not look at it
         Menu(P, "TSBTransf").PerformClick()
     End Sub
@@ -140,7 +140,7 @@ Public Class Fondos
                              Abierta = f.Visible
                              f.DialogResult = DialogResult.Cancel
                          End Sub)
-               Licenciada()
+               LicenciadaConPeriodo()
                Menu(P, "TSBTransf").PerformClick()
                Assert.True(Abierta)
                Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
@@ -345,7 +345,7 @@ Public Class Fondos
         Dim Aviso As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Licenciada()
+               LicenciadaConPeriodo()
                Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
                                                                      Aviso = Ctl(Of Control)(f, "LbDetF1").Text
                                                                      f.DialogResult = DialogResult.Cancel
@@ -359,15 +359,10 @@ Public Class Fondos
     <Fact> Sub F06_InformeDeCajaEnPdf()
         UI(Sub()
                Dim P = Ingresar()
-               Licenciada()
+               LicenciadaConPeriodo()
                Transferir(P, "10- Caja", "20- Banco", "100")
                Dim C = AbrirCaja(P)
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-               Elemento(C, "_Tlb_Impresion2").PerformClick()
-               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-               Assert.Single(Nuevos)
-               Assert.StartsWith("Resumen de cuenta", IO.Path.GetFileName(Nuevos(0)))
-               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+               Assert.StartsWith("Resumen de cuenta", IO.Path.GetFileName(NuevoPdf(Sub() Elemento(C, "_Tlb_Impresion2").PerformClick())))
            End Sub)
     End Sub
 
@@ -433,7 +428,7 @@ Public Class Fondos
         IO.Directory.CreateDirectory(Destino)
         UI(Sub()
                Dim P = Ingresar()
-               Licenciada()
+               LicenciadaConPeriodo()
                Menu(P, "TlbPeríodo").PerformClick()
                Dim M = Forma("Mesactivo")
                Dim Ch = Ctl(Of CheckBox)(M, "ChCerrar")

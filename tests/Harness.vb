@@ -221,10 +221,29 @@ Public Module Harness
         Return If(P IsNot Nothing, P.GetValue(F), F.GetType().GetField(Nombre, Todo).GetValue(F))
     End Function
 
-    ''' <summary>Chooses the first item of a combo that starts with Comienzo.</summary>
-    Public Sub Elegir(Combo As ComboBox, Comienzo As String)
-        Combo.SelectedIndex = Combo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
+    ''' <summary>Chooses the first item of a combo (a ComboBox or a ToolStripComboBox) that starts with Comienzo.</summary>
+    Public Sub Elegir(Combo As Object, Comienzo As String)
+        Combo.SelectedIndex = CType(Combo.Items, IList).Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
     End Sub
+
+    ''' <summary>Types a value into a grid cell as the user does (edit, value, leave the cell); Mono needs the editing control.</summary>
+    Public Sub Tipear(DGV As DataGridView, Columna As String, Fila As Integer, Valor As String)
+        DGV.CurrentCell = DGV(Columna, Fila) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
+    End Sub
+
+    ''' <summary>A test of a full-version function begins behind the licence check: the in-memory Liberado of a licensed copy.</summary>
+    Public Sub Licenciada()
+        Modulo.GetField("Liberado").SetValue(Nothing, True)
+    End Sub
+
+    ''' <summary>Runs Accion and returns the path of the one PDF file it wrote in the program's folder for documents (MiEscPath).</summary>
+    Public Function NuevoPdf(Accion As Action) As String
+        Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+        Accion()
+        Dim Nuevo = Assert.Single(IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes))
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevo))
+        Return Nuevo
+    End Function
 
     Private Iterator Function Todos(C As Control) As IEnumerable(Of Control)
         For Each H As Control In C.Controls

@@ -246,7 +246,7 @@ Public Class DatosDeLaEmpresa
         Dim Tamaño As Size
         UI(Sub()
                Dim P = Entrar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Responder(Function(f) f.Name = "Datosempresa",
                          Sub(f)
                              Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
@@ -277,7 +277,7 @@ Public Class Usuarios
     <Fact> Sub Y04_UsuarioAgregadoIngresaConSusPermisos()
         UI(Sub()
                Dim P = Entrar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Responder(Function(f) f.Name = "Datosempresa",
                          Sub(f)
                              Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"

@@ -113,7 +113,7 @@ Public Class Navegador
         Dim Antes = Sitios.Registro.Length
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Responder(Function(f) f.Name = "Datosempresa", Sub(f)
                                                                  Boton(f, "Button5").PerformClick()
                                                                  f.DialogResult = DialogResult.Cancel

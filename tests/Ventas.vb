@@ -14,24 +14,30 @@ Public Class Ventas
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
     End Sub
 
-    Private Shared Sub Elegir(Combo As Object, Comienzo As String)
-        Combo.SelectedIndex = CType(Combo.Items, IList).Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Comienzo))
-    End Sub
-
-    ''' <summary>Fills the open ZVentascarga with a Factura A 0001 for the test customer: one line of this unit price at 21%.</summary>
-    Private Shared Sub Llenar(F As Form, Unitario As Double, Optional Contado As Boolean = False)
-        Dim DGV = Campo(Of DataGridView)(F, "DGV"), Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
+    ''' <summary>Fills the open ZVentascarga's header: a Factura A 0001 for the test customer, on account or cash.</summary>
+    Friend Shared Sub Cabecera(F As Form, Optional Contado As Boolean = False)
+        Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
         Mc.Text = Cuit : CType(F, Object).MaskCuit_Validating(Mc, New ComponentModel.CancelEventArgs())
         For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
             Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
         Next
         Campo(Of RadioButton)(F, If(Contado, "OptionOP", "OptionCC")).Checked = True
         Campo(Of Button)(F, "CmIr").PerformClick()
+    End Sub
+
+    ''' <summary>Types one line (this unit price at 21%) in the open ZVentascarga and goes back to the header.</summary>
+    Friend Shared Sub Linea(F As Form, Unitario As Double)
+        Dim DGV = Campo(Of DataGridView)(F, "DGV")
         For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
-            DGV.CurrentCell = DGV(C.Split("="c)(0), 0) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = C.Split("="c)(1) : DGV.EndEdit()
+            Tipear(DGV, C.Split("="c)(0), 0, C.Split("="c)(1))
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
         Campo(Of Button)(F, "CmVuelve").PerformClick()
+    End Sub
+
+    ''' <summary>Fills the open ZVentascarga with a Factura A 0001 for the test customer: one line of this unit price at 21%.</summary>
+    Private Shared Sub Llenar(F As Form, Unitario As Double, Optional Contado As Boolean = False)
+        Cabecera(F, Contado) : Linea(F, Unitario)
         Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
     End Sub
 
@@ -151,14 +157,9 @@ Public Class Ventas
         Venta("0009-00000020", 70)
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Registro(P)
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-               Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2").PerformClick()
-               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-               Assert.Single(Nuevos)
-               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(Nuevos(0)))
-               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2").PerformClick())))
            End Sub)
     End Sub
 
@@ -286,8 +287,7 @@ Public Class Ventas
         Cobro("0009-00000040", 40, 79)
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
+               Licenciada()
                Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
                                                              Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
                                                              Dim DGV = Ctl(Of DataGridView)(F, "DGV")
@@ -295,11 +295,7 @@ Public Class Ventas
                                                              Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
                                                              F.Close()
                                                          End Sub)
-               Menu(P, "TSBOC").PerformClick()
-               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-               Assert.Single(Nuevos)
-               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(Nuevos(0)))
-               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(NuevoPdf(Sub() Menu(P, "TSBOC").PerformClick())))
            End Sub)
     End Sub
 

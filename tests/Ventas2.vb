@@ -14,32 +14,6 @@ Public Class Ventas2
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
     End Sub
 
-    ''' <summary>Types a value in a cell of the grid through its editing control.</summary>
-    Private Shared Sub Celda(DGV As DataGridView, Col As String, Fila As Integer, Valor As String)
-        DGV.CurrentCell = DGV(Col, Fila) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
-    End Sub
-
-    ''' <summary>Fills the open ZVentascarga's header for the test customer (Factura A 0001), on account.</summary>
-    Private Shared Sub Cabecera(F As Form)
-        Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
-        Mc.Text = Cuit : CType(F, Object).MaskCuit_Validating(Mc, New ComponentModel.CancelEventArgs())
-        For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
-            Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
-        Next
-        Campo(Of RadioButton)(F, "OptionCC").Checked = True
-        Campo(Of Button)(F, "CmIr").PerformClick()
-    End Sub
-
-    ''' <summary>Types one line (unit price at 21%) in the open ZVentascarga and goes back to the header.</summary>
-    Private Shared Sub Linea(F As Form, Unitario As Double)
-        Dim DGV = Campo(Of DataGridView)(F, "DGV")
-        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
-            Celda(DGV, C.Split("="c)(0), 0, C.Split("="c)(1))
-        Next
-        DGV.CurrentCell = DGV("DGVDetalle", 0)
-        Campo(Of Button)(F, "CmVuelve").PerformClick()
-    End Sub
-
     Private Sub Venta(Numero As String, Neto As Double)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
                   "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
@@ -125,7 +99,7 @@ Public Class Ventas2
         UI(Sub()
                Dim P = Ingresar(), Numero As String = Nothing
                Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
-                                                                  Cabecera(F)
+                                                                  Ventas.Cabecera(F)
                                                                   Dim L = Campo(Of ListBox)(F, "List1")
                                                                   L.SetSelected(0, True) : Application.DoEvents()
                                                                   GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L, {EventArgs.Empty})
@@ -154,7 +128,7 @@ Public Class Ventas2
                F = Registro(P, "TSBIvaV", "0001-00001100")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
                                                                   Campo(Of Button)(V, "CmIr").PerformClick()
-                                                                  Celda(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "200")
+                                                                  Tipear(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "200")
                                                                   Campo(Of Button)(V, "CmVuelve").PerformClick()
                                                                   Campo(Of Button)(V, "Registra").PerformClick()
                                                               End Sub)
@@ -169,15 +143,10 @@ Public Class Ventas2
         Venta("0009-00001500", 80)
         UI(Sub()
                Dim P = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                Dim F = Registro(P, "TSBIvaV", "0009-00001500")
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
                Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmPDF").PerformClick())
-               Menu(F, "_Tlb_SendFact").PerformClick()
-               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-               Assert.Single(Nuevos)
-               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(Nuevos(0)))
-               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(NuevoPdf(Sub() Menu(F, "_Tlb_SendFact").PerformClick())))
            End Sub)
     End Sub
 
@@ -188,7 +157,7 @@ Public Class Ventas2
                P.Menumasiva.PerformClick()
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
-                                                                  Cabecera(V) : Linea(V, 1000)
+                                                                  Ventas.Cabecera(V) : Ventas.Linea(V, 1000)
                                                                   Campo(Of Button)(V, "Agrega").PerformClick()
                                                               End Sub)
                Menu(F, "_Tlb_A").PerformClick()
@@ -196,7 +165,7 @@ Public Class Ventas2
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
                                                                   Campo(Of Button)(V, "CmIr").PerformClick()
-                                                                  Celda(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "2000")
+                                                                  Tipear(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "2000")
                                                                   Campo(Of Button)(V, "CmVuelve").PerformClick()
                                                                   Campo(Of Button)(V, "Agrega").PerformClick()
                                                               End Sub)
@@ -251,14 +220,9 @@ Public Class Ventas2
                   "values (@p0, 'CLIENTE PRUEBA SA', '006', '0001', '01', '01', '01', 100, 21, 0, 0, 0, 0, 121, 1, 0, 0, 0, 1)", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
-               Programa.GetType("Gestión.Declaraciones").GetField("Liberado").SetValue(Nothing, True)
+               Licenciada()
                P.Menumasiva.PerformClick()
-               Dim Antes = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf")
-               Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2").PerformClick()
-               Dim Nuevos = IO.Directory.GetFiles(CStr(Glob("MiEscPath")), "*.pdf").Except(Antes).ToArray()
-               Assert.Single(Nuevos)
-               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(Nuevos(0)))
-               Assert.StartsWith("%PDF", IO.File.ReadAllText(Nuevos(0)))
+               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2").PerformClick())))
            End Sub)
     End Sub
 

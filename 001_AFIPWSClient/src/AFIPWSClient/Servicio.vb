@@ -29,6 +29,9 @@ Namespace AFIPWSClient
             Dim Cpadron As New ConsultaPadrón
             ' SecurityProtocol applies to the whole process and must be set before the first web
             ' request. It also affects other connections made in the same process.
+            ' Under Mono the service client may finish a call through the caller's synchronization context: on the UI thread, blocked in the call, it hangs.
+            Dim Contexto As Threading.SynchronizationContext = Threading.SynchronizationContext.Current : Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             ' When the server is unavailable, the caller gets an empty personaReturn, and only the
             ' log records the failure.
@@ -42,6 +45,7 @@ Namespace AFIPWSClient
             Else
                 Persistencia.EscribirLog("Error en Servidor AFIP", "NO DISPONIBLE")
             End If
+            Finally : Threading.SynchronizationContext.SetSynchronizationContext(Contexto) : End Try
             Return caResponse
         End Function
 
@@ -66,6 +70,9 @@ Namespace AFIPWSClient
             Dim UltimoCbteAutorizado As Integer
             Dim caResponse As New SolicitarCAEResponse
             Dim FEW As New FacturaElectronica
+            ' Under Mono the service client may finish a call through the caller's synchronization context: on the UI thread, blocked in the call, it hangs.
+            Dim Contexto As Threading.SynchronizationContext = Threading.SynchronizationContext.Current : Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             If FEW.ServerAFIPDisponible Then
                 Dim MiTicketAccesoLocal As New TicketAcceso
@@ -166,6 +173,7 @@ Namespace AFIPWSClient
                 ' Code 103 means the server check failed before any ticket was read.
                 caResponse.SetMessage(103, "El servidor de AFIP no está disponible en este momento")
             End If
+            Finally : Threading.SynchronizationContext.SetSynchronizationContext(Contexto) : End Try
             Return caResponse
         End Function
 
@@ -189,6 +197,9 @@ Namespace AFIPWSClient
             Dim FEWExportacion As New FacturaElectronicaExpo
             'Foro: Facturas electrónicas - Errores de envío al webservice
             'Viernes, Julio 16, 2021 12:58
+            ' Under Mono the service client may finish a call through the caller's synchronization context: on the UI thread, blocked in the call, it hangs.
+            Dim Contexto As Threading.SynchronizationContext = Threading.SynchronizationContext.Current : Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             If FEWExportacion.ServerAFIPDisponible Then
                 Dim MiTicketAccesoLocal As New TicketAcceso
@@ -279,6 +290,7 @@ Namespace AFIPWSClient
                 Persistencia.EscribirLog("Error en Servidor AFIP", "NO DISPONIBLE") 'Grabamos el error
                 caResponse.msgs = "El servidor de AFIP no está disponible en este momento"
             End If
+            Finally : Threading.SynchronizationContext.SetSynchronizationContext(Contexto) : End Try
             Return caResponse
         End Function
 
