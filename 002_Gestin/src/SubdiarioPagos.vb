@@ -339,6 +339,7 @@ Friend Class SubdiarioPagos
                     .CmEMail.Enabled = Liberado
                     .CmPDF.Enabled = Liberado
                     .ShowDialog()
+                    .Dispose()
                 End With
         End Select
         ' Each action may add or remove rows, so button states are recomputed afterwards.

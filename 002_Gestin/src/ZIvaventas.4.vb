@@ -277,6 +277,7 @@ Partial Friend Class ZIvaventas
                     ZImprimeFact.CmEMail.Enabled = Liberado
                     ZImprimeFact.CmPDF.Enabled = Liberado
                     ZImprimeFact.ShowDialog()
+                    ZImprimeFact.Dispose()
                 Else
                     ' Voided rows show "*** ANULADO ***" as the customer and cannot be printed.
                     If DGV.Item("DGVProveedor", DGV.CurrentRow.Index).Value <> "*** ANULADO ***" Then
