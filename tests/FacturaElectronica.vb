@@ -128,7 +128,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Mono: the sale is saved and gets its CAE, but Registra_Click closes the modal ZVentascarga (ZVentascarga.5.vb:299) before RegistraE_Click shows the result (ZVentasCarga.7.vb:180); Mono raises FormClosed at once and SaleForm disposes the dialog, so that MsgBox never shows and ShowDialog never returns")>
+    <Fact(Skip:="Mono: the sale is saved and gets its CAE, but the result box of RegistraE_Click (ZVentasCarga.7.vb:180) returns without showing, and the dialog stays open; keeping the form open or deferring its close did not change it (not diagnosed further)")>
     Sub V07_RegistraYSolicitaCAE()
         UI(Sub()
                Dim P As Object = Entrar()
