@@ -128,7 +128,7 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
-    <Fact(Skip:="Mono: the sale is saved and gets its CAE, but the result box of RegistraE_Click (ZVentasCarga.7.vb:180) returns without showing, and the dialog stays open; keeping the form open or deferring its close did not change it (not diagnosed further)")>
+    <Fact>
     Sub V07_RegistraYSolicitaCAE()
         UI(Sub()
                Dim P As Object = Entrar()
