@@ -96,7 +96,7 @@ Public Class FacturaElectronica
         Return Convert.ToString(Emp.Valor("Select cae from VVentas where tipo_compr=@p0 and numero=@p1", Tipo, Numero))
     End Function
 
-    <Fact(Skip:="Mono difference: Mono lists DataGridView.SelectedCells in row order, .NET latest-selected first; ZIvaventas.4.vb:369 walks them last to first (the user's selection order on .NET), so under Mono the higher number of the number-ordered grid goes first and is refused, whatever a user selects")>
+    <Fact>
     Sub V14_AutorizaLosComprobantesElegidos()
         Venta("001", "0002-00000001", 1000)
         Venta("001", "0002-00000002", 500)

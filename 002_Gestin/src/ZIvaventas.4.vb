@@ -367,7 +367,10 @@ Partial Friend Class ZIvaventas
                     End If
                 Next
                 If CantRel > 1 Then Barra(0)
-                For i As Integer = Controla To 0 Step -1
+                ' In the order of selection: .NET lists the latest selected cell first, Mono lists them in row order.
+                Dim EnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+                For k As Integer = Controla To 0 Step -1
+                    Dim i As Integer = If(EnMono, Controla - k, k)
                     If MiCol = DGV.SelectedCells(i).ColumnIndex Then
                         Text = "Autorizando " & DGV.Item("DGVTipoCompr", DGV.SelectedCells(i).RowIndex).Value & " " & DGV.Item("DGVNumero", DGV.SelectedCells(i).RowIndex).Value & " ..."
                         ' Each result is appended with Chr(13), so every authorized row adds at
