@@ -129,12 +129,8 @@ Public Class Compras2
     ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program.</summary>
     <Fact> Sub C22_ConstanciaDelProveedor()
         Emp.Valor("Update FEmpres set cuit='20-33333333-4', WSConsultaPadron=1")
-        Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key"), Mum = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mum.txt")
-        For Each Orden In {"genrsa -traditional -out """ & Clave & """ 2048", "req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Emp.Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba"}
-            Using P = Process.Start(New ProcessStartInfo("openssl", Orden) With {.UseShellExecute = False, .RedirectStandardError = True})
-                P.StandardError.ReadToEnd() : P.WaitForExit()
-            End Using
-        Next
+        Dim Mum = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mum.txt")
+        Emp.Certificado()
         IO.File.WriteAllText(Mum, Cuit & ";" & vbLf)
         Try
             UI(Sub()

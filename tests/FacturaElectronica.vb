@@ -46,20 +46,8 @@ Public Class FacturaElectronica
         Emp.Valor("Update VPVtas set detalle='RECE' where codigo='0001'")
         Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0001','019','','RECE','01',1), ('0002','001','','RECE','01',1), ('0003','001','','RECE','01',1), ('0004','001','','RECE','01',1)")
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values ('20-22222222-3','EMPRESA PRUEBA SA','RI','01','01',0,0,'AV SIEMPRE VIVA 742','ROSARIO','','','','')")
-        Dim Clave = IO.Path.Combine(Emp.Carpeta, "ECPrivada.key")
-        If Not IO.File.Exists(Clave) Then
-            ' A key with a component below its full size is dropped by Mono's CopyWithPrivateKey (it re-encodes it as DER that BoringSSL refuses): take one without.
-            Do : Openssl("genrsa -traditional -out """ & Clave & """ 2048")
-            Loop Until Text.RegularExpressions.Regex.Matches(Openssl("asn1parse -in """ & Clave & """"), "l= *(12[89]|25[67]) prim").Count = 7
-            Openssl("req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Emp.Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba")
-        End If
+        Emp.Certificado()
     End Sub
-
-    Private Shared Function Openssl(Argumentos As String) As String
-        Using P = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
-            Openssl = P.StandardOutput.ReadToEnd() : P.StandardError.ReadToEnd() : P.WaitForExit()
-        End Using
-    End Function
 
     ''' <summary>A sale of one line at 21% in this month, written as the sales form saves it.</summary>
     Private Sub Venta(Tipo As String, Numero As String, Neto As Double, Optional Dia As Date = Nothing)

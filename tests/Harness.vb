@@ -71,6 +71,23 @@ Public Class Empresa
         End Using
     End Function
 
+    ''' <summary>The company's certificate and key for the tax office's services (ECProducción.crt, ECPrivada.key), made with
+    ''' openssl as the README says. A key with a component below its full size is dropped by Mono's CopyWithPrivateKey (it
+    ''' re-encodes it as DER that BoringSSL refuses): one without is taken.</summary>
+    Public Sub Certificado()
+        Dim Clave = IO.Path.Combine(Carpeta, "ECPrivada.key")
+        If IO.File.Exists(Clave) Then Return
+        Do : Openssl("genrsa -traditional -out """ & Clave & """ 2048")
+        Loop Until Text.RegularExpressions.Regex.Matches(Openssl("asn1parse -in """ & Clave & """"), "l= *(12[89]|25[67]) prim").Count = 7
+        Openssl("req -new -x509 -key """ & Clave & """ -out """ & IO.Path.Combine(Carpeta, "ECProducción.crt") & """ -days 730 -subj /CN=prueba")
+    End Sub
+
+    Private Shared Function Openssl(Argumentos As String) As String
+        Using P = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+            Openssl = P.StandardOutput.ReadToEnd() : P.StandardError.ReadToEnd() : P.WaitForExit()
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         UI(Sub()
                For Each F In Application.OpenForms.Cast(Of Form).ToList() : F.Dispose() : Next

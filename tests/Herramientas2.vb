@@ -220,7 +220,7 @@ Public Class Cotizacion
                                                                  Campo(Of Button)(f, "CmPxUSS").PerformClick()
                                                                  Dim Tip = Campo(Of ToolTip)(f, "ToolTip1")
                                                                  Texto = CType(GetType(ToolTip).GetField("tooltip_window", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tip), Control).Text ' Mono's shown tip
-                                                                 f.Dispose() ' (Mono's Close validates every field of the blank voucher and refuses)
+                                                                 f.Hide() ' ends the dialog (Mono's Close validates every field of the blank voucher and refuses)
                                                              End Sub)
                Menu(P, "TSBVentasCarga").PerformClick()
            End Sub)
