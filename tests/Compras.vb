@@ -97,7 +97,7 @@ Public Class Compras
                Dim P = Ingresar()
                Menu(P, "TSBCxP").PerformClick()
                Dim D = Ctl(Of DataGridView)(Forma("CxP"), "DGV")
-               Assert.Equal(700.0, CDbl(D.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000031").Cells("DGVBruto").Value))
+               Assert.Equal(700.0, CDbl(Fila(D, "DGVNumero", "0001-00000031").Cells("DGVBruto").Value))
                Menu(P, "TSBCronPagos").PerformClick()
                Dim Cr = Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV")
                Assert.Equal({300.0, 300.0, 300.0}, Cr.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000032").Select(Function(x) CDbl(x.Cells("DGVMontocuota").Value)))
@@ -106,17 +106,20 @@ Public Class Compras
     End Sub
 
     ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
-    ''' from the cash account (10- Caja) and registers.</summary>
-    Private Sub PagaEnCaja(P As Form, Numero As String, Importe As Double)
+    ''' from the cash account (10- Caja) and registers. A withholding form (Retencion) gets Responde: as the order offers it
+    ''' when registered, or, with Boton, opened first by that button of the order.</summary>
+    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing)
         Responder(Function(f) f.Name = "OPCarga", Sub(f)
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                      Tipear(DGV, "DGVPago", DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Index, Importe.ToString())
+                                                      Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", Numero).Index, Importe.ToString())
                                                       Campo(Of Button)(f, "Pagar").PerformClick()
                                                       f.Close()
                                                   End Sub)
+        If Retencion IsNot Nothing And Boton Is Nothing Then Responder(Function(r) r.Name = Retencion, Responde)
         Responder(Function(f) f.Name = "OrdenPago", Sub(f)
                                                         Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                                        If Boton IsNot Nothing Then Responder(Function(r) r.Name = Retencion, Responde) : Campo(Of Button)(f, Boton).PerformClick()
                                                         Campo(Of Button)(f, "Registra").PerformClick()
                                                     End Sub)
         Menu(P, "TSBOP").PerformClick()
@@ -156,7 +159,7 @@ Public Class Compras
                Menu(Pr, "_Tlb_A").PerformClick()
                Assert.Equal("02", Emp.Valor("Select imputacion from CCuit where cuit=@p0 and proveedor='NUEVO PROVEEDOR SRL'", Nuevo))
                Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (202601, '2026-01-05', @p0, 'NUEVO PROVEEDOR SRL', '001', '0009-00000001', 10)", Nuevo)
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCuit").Value) = Nuevo).Cells("DGVProveedor")
+               DGV.CurrentCell = Fila(DGV, "DGVCuit", Nuevo).Cells("DGVProveedor")
                Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
                                                                       Ctl(Of TextBox)(f, "TxNombre").Text = "NUEVO NOMBRE SRL"
                                                                       Ctl(Of Button)(f, "Acepta").PerformClick()
@@ -165,7 +168,7 @@ Public Class Compras
                Assert.Equal("NUEVO NOMBRE SRL", Emp.Valor("Select proveedor from CCuit where cuit=@p0", Nuevo))
                Assert.Equal("NUEVO NOMBRE SRL", Emp.Valor("Select proveedor from CCompras where cuit=@p0", Nuevo))
                Emp.Valor("Delete from CCompras where cuit=@p0", Nuevo)
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCuit").Value) = Nuevo).Cells("DGVProveedor")
+               DGV.CurrentCell = Fila(DGV, "DGVCuit", Nuevo).Cells("DGVProveedor")
                Responder(DialogResult.Yes)
                Menu(Pr, "_Tlb_B").PerformClick()
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCuit where cuit=@p0", Nuevo))
@@ -184,7 +187,7 @@ Public Class Compras
                                                                                                                           End Sub)
                                                                     Menu(f, "_Tlb_A").PerformClick()
                                                                     For Each Codigo In {"01", "77"}
-                                                                        DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCodigo").Value) = Codigo).Cells("DGVCodigo")
+                                                                        DGV.CurrentCell = Fila(DGV, "DGVCodigo", Codigo).Cells("DGVCodigo")
                                                                         Menu(f, "_Tlb_B").PerformClick()
                                                                     Next
                                                                     f.Close()
@@ -222,7 +225,7 @@ Public Class Compras
                Menu(Ingresar(), "TSBIvaC").PerformClick()
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
                Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000061").Cells("DGVNumero")
+               DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000061").Cells("DGVNumero")
                Responder(DialogResult.Yes)
                Menu(Iv, "_Tlb_B").PerformClick()
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000061'"))

@@ -21,10 +21,6 @@ Public Class Compras2
                   CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, Numero, Neto, Difiere)
     End Sub
 
-    Private Shared Function Fila(DGV As DataGridView, Columna As String, Valor As String) As DataGridViewRow
-        Return DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells(Columna).Value) = Valor)
-    End Function
-
     ''' <summary>Opens a register (modeless, loaded in the background) and waits for its grid.</summary>
     Private Shared Function Registro(P As Form, Boton As String, Nombre As String) As Form
         Menu(P, Boton).PerformClick()
@@ -73,22 +69,6 @@ Public Class Compras2
            End Sub)
     End Sub
 
-    ''' <summary>A payment order for the voucher, paid from the cash account (as tests/Compras.vb does it).</summary>
-    Private Sub PagaEnCaja(P As Form, Numero As String, Importe As Double)
-        Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                      Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                      Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                      Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", Numero).Index, Importe.ToString())
-                                                      Campo(Of Button)(f, "Pagar").PerformClick()
-                                                      f.Close()
-                                                  End Sub)
-        Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                        Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                        Campo(Of Button)(f, "Registra").PerformClick()
-                                                    End Sub)
-        Menu(P, "TSBOP").PerformClick()
-    End Sub
-
     ''' <summary>C-11, C-13: an order opened from the payments register and registered again stays one order; the register's
     ''' report is saved as PDF; the order deleted from the register brings the debt back.</summary>
     <Fact> Sub C11_C13_OrdenDesdeElSubdiario()
@@ -96,7 +76,7 @@ Public Class Compras2
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
-               PagaEnCaja(P, "0001-00000121", 300)
+               Compras.PagaEnCaja(P, "0001-00000121", 300)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
@@ -116,7 +96,7 @@ Public Class Compras2
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
-               PagaEnCaja(P, "0001-00000191", 200)
+               Compras.PagaEnCaja(P, "0001-00000191", 200)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
@@ -178,135 +158,63 @@ Public Class Compras2
            End Sub)
     End Sub
 
+    ''' <summary>With the company a withholding agent (Agente, its flag in FEmpres), the supplier's voucher Numero of this net at
+    ''' 21% is paid whole by an order whose withholding form Retencion gets Responde (see Compras.PagaEnCaja). Returns the
+    ''' withholding saved with the order (the sum of Columna in CPagos).</summary>
+    Private Function Retenido(Agente As String, Numero As String, Neto As Double, Retencion As String, Responde As Action(Of Form), Columna As String, Optional Boton As String = Nothing) As Double
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', @p3, @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, Numero, Neto, Neto * 21 / 100, Neto * 121 / 100)
+        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
+        Emp.Valor("Update FEmpres set " & Agente & "=1")
+        Try
+            Return UI(Function()
+                          Dim P = Ingresar(), Orden = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+                          Compras.PagaEnCaja(P, Numero, Neto * 121 / 100, Retencion, Responde, Boton)
+                          Return CDbl(Emp.Valor("Select sum(" & Columna & ") from CPagos where num_op=@p0", Orden))
+                      End Function)
+        Finally
+            Emp.Valor("Update FEmpres set " & Agente & "=0")
+        End Try
+    End Function
+
     ''' <summary>T-14: with the company a VAT withholding agent, the withholding computed from the order (10.5% of the paid net) is
     ''' registered from the order and saved with it.</summary>
     <Fact> Sub T14_RetencionDeIVAEnLaOrden()
-        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000151', 10000, 2100, 0, 0, 0, 0, 12100, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
-        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
-        Emp.Valor("Update FEmpres set Ret_IVA=1")
-        Try
-            UI(Sub()
-                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
-                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000151").Index, "12100")
-                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
-                                                                 f.Close()
-                                                             End Sub)
-                   Responder(Function(r) r.Name = "RetIVA", Sub(r) Campo(Of Button)(r, "Registra").PerformClick()) ' offered by the order as it is registered
-                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                                   Campo(Of Button)(f, "Registra").PerformClick()
-                                                               End Sub)
-                   Menu(P, "TSBOP").PerformClick()
-                   Assert.Equal(1050.0, CDbl(Emp.Valor("Select sum(iva) from CPagos where num_op=@p0", Numero)))
-               End Sub)
-        Finally
-            Emp.Valor("Update FEmpres set Ret_IVA=0")
-        End Try
+        Assert.Equal(1050.0, Retenido("Ret_IVA", "0001-00000151", 10000, "RetIVA", Sub(r) Campo(Of Button)(r, "Registra").PerformClick(), "iva"))
     End Sub
 
     ''' <summary>T-15: with the company a SUSS withholding agent, the general regime (1% of the paid net) chosen in the order's
     ''' SUSS withholding is registered and saved with the order.</summary>
     <Fact> Sub T15_RetencionSUSSEnLaOrden()
-        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000161', 100000, 21000, 0, 0, 0, 0, 121000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
-        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
-        Emp.Valor("Update FEmpres set Ret_SUSS=1")
-        Try
-            UI(Sub()
-                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
-                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000161").Index, "121000")
-                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
-                                                                 f.Close()
-                                                             End Sub)
-                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                                   Responder(Function(r) r.Name = "RetSUSS", Sub(r)
-                                                                                                                 Campo(Of RadioButton)(r, "Option1_0").PerformClick()
-                                                                                                                 Campo(Of Button)(r, "Registra").PerformClick()
-                                                                                                             End Sub)
-                                                                   Campo(Of Button)(f, "CmRetSUSS").PerformClick()
-                                                                   Campo(Of Button)(f, "Registra").PerformClick()
-                                                               End Sub)
-                   Menu(P, "TSBOP").PerformClick()
-                   Assert.Equal(1000.0, CDbl(Emp.Valor("Select sum(sijp) from CPagos where num_op=@p0", Numero)))
-               End Sub)
-        Finally
-            Emp.Valor("Update FEmpres set Ret_SUSS=0")
-        End Try
+        Assert.Equal(1000.0, Retenido("Ret_SUSS", "0001-00000161", 100000, "RetSUSS", Sub(r)
+                                                                                         Campo(Of RadioButton)(r, "Option1_0").PerformClick()
+                                                                                         Campo(Of Button)(r, "Registra").PerformClick()
+                                                                                     End Sub, "sijp", "CmRetSUSS"))
     End Sub
+
+    ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted.</summary>
+    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Double()
+        Dim Propuesta As Double
+        Dim Guardada = Retenido(Agente, Numero, 1000000, Retencion, Sub(r)
+                                                                        Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
+                                                                        Campo(Of Button)(r, "Registra").PerformClick()
+                                                                    End Sub, Columna)
+        Return {Propuesta, Guardada}
+    End Function
 
     ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding computed for the
     ''' supplier's regime when the order is registered; accepted, it is saved with the order.</summary>
     <Fact> Sub T12_RetencionDeGananciasEnLaOrden()
-        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000171', 1000000, 210000, 0, 0, 0, 0, 1210000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
-        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
-        Emp.Valor("Update FEmpres set RetGcias=1")
-        Try
-            UI(Sub()
-                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1, Propuesta As Double
-                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000171").Index, "1210000")
-                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
-                                                                 f.Close()
-                                                             End Sub)
-                   Responder(Function(r) r.Name = "RetGanancias", Sub(r) ' offered by the order as it is registered
-                                                                      Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
-                                                                      Campo(Of Button)(r, "Registra").PerformClick()
-                                                                  End Sub)
-                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                                   Campo(Of Button)(f, "Registra").PerformClick()
-                                                               End Sub)
-                   Menu(P, "TSBOP").PerformClick()
-                   Assert.True(Propuesta > 0)
-                   Assert.Equal(Propuesta, CDbl(Emp.Valor("Select sum(gcias) from CPagos where num_op=@p0", Numero)), 2)
-               End Sub)
-        Finally
-            Emp.Valor("Update FEmpres set RetGcias=0")
-        End Try
+        Dim R = Ofrecida("RetGcias", "0001-00000171", "RetGanancias", "gcias")
+        Assert.True(R(0) > 0)
+        Assert.Equal(R(0), R(1), 2)
     End Sub
 
     ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent, the order offers the withholding computed for the
     ''' supplier's rate when the order is registered; accepted, it is saved with the order.</summary>
     <Fact> Sub T13_RetencionDeIngresosBrutosEnLaOrden()
-        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', '0001-00000181', 1000000, 210000, 0, 0, 0, 0, 1210000, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
-        Emp.Valor("Update CCuit set domicilio='Calle 1', ciudad='Rosario' where cuit=@p0", Cuit)
-        Emp.Valor("Update FEmpres set RetIB=1")
-        Try
-            UI(Sub()
-                   Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1, Propuesta As Double
-                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                                 Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                 Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000181").Index, "1210000")
-                                                                 Campo(Of Button)(f, "Pagar").PerformClick()
-                                                                 f.Close()
-                                                             End Sub)
-                   Responder(Function(r) r.Name = "RetIBrutos", Sub(r) ' offered by the order as it is registered
-                                                                      Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
-                                                                      Campo(Of Button)(r, "Registra").PerformClick()
-                                                                  End Sub)
-                   Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                                   Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                                   Campo(Of Button)(f, "Registra").PerformClick()
-                                                               End Sub)
-                   Menu(P, "TSBOP").PerformClick()
-                   Assert.True(Propuesta > 0)
-                   Assert.Equal(Propuesta, CDbl(Emp.Valor("Select sum(ibrutos) from CPagos where num_op=@p0", Numero)), 2)
-               End Sub)
-        Finally
-            Emp.Valor("Update FEmpres set RetIB=0")
-        End Try
+        Dim R = Ofrecida("RetIB", "0001-00000181", "RetIBrutos", "ibrutos")
+        Assert.True(R(0) > 0)
+        Assert.Equal(R(0), R(1), 2)
     End Sub
 End Class

@@ -11,10 +11,6 @@ Public Class Configuracion
         Emp.Vincular("001-Su empresa ")
     End Sub
 
-    Private Shared Function Fila(DGV As DataGridView, Columna As String, Valor As String) As DataGridViewRow
-        Return DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) Convert.ToString(x.Cells(Columna).Value) = Valor)
-    End Function
-
     ''' <summary>Opens a list of Ventas > Configuración (a modal Cuentascompras) and runs Pasos on it, then closes it.</summary>
     Private Shared Sub Lista(Nombre As String, Pasos As Action(Of Form, DataGridView))
         Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
@@ -114,7 +110,7 @@ Public Class Configuracion
                                                          Menu(f, "_Tlb_A").PerformClick()
                                                          Assert.Equal("RECE|01", Emp.Valor("Select detalle || '|' || imputacion from VPVtas where codigo='0002' and tipocomp='006'"))
                                                          Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                         DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCodigo").Value) = "0002").Cells("DGVDetalle")
+                                                         DGV.CurrentCell = Fila(DGV, "DGVCodigo", "0002").Cells("DGVDetalle")
                                                          Responder(DialogResult.Yes)
                                                          Menu(f, "_Tlb_B").PerformClick()
                                                          f.Close()

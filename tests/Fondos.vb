@@ -380,7 +380,7 @@ Public Class Fondos
                                                                                   Ctl(Of MaskedTextBox)(f, "MaskCodigo").Text = Datos(0)
                                                                                   Ctl(Of TextBox)(f, "TxNombre").Text = Datos(1)
                                                                                   Dim Tipo = Ctl(Of ComboBox)(f, "Cbtipo")
-                                                                                  Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith(Datos(2)))
+                                                                                  Elegir(Tipo, Datos(2))
                                                                                   Boton(f, "Acepta").PerformClick()
                                                                                   If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' refused: the user gives up
                                                                               End Sub)

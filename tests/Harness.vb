@@ -211,6 +211,11 @@ Public Module Harness
         Return Enumerable.Range(0, Grilla.RowCount).Select(Function(i) CStr(Grilla(Nombre, i).FormattedValue)).ToArray()
     End Function
 
+    ''' <summary>The one row of the grid whose cell of that column holds Valor.</summary>
+    Public Function Fila(Grilla As DataGridView, Nombre As String, Valor As String) As DataGridViewRow
+        Return Grilla.Rows.Cast(Of DataGridViewRow).Single(Function(x) Convert.ToString(x.Cells(Nombre).Value) = Valor)
+    End Function
+
     Public Function Boton(Padre As Control, Nombre As String) As Button
         Return Ctl(Of Button)(Padre, Nombre)
     End Function

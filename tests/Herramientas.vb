@@ -398,7 +398,7 @@ Public Class Stock
                Dim P = Ingresar()
                Item(P, "Menust5").PerformClick()
                Dim F = Forma("SResumenArticulos"), Art = CType(Menu(F, "CbArt"), ToolStripComboBox)
-               Art.SelectedIndex = Art.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().StartsWith("0100000044"))
+               Elegir(Art, "0100000044")
                Dim G = Ctl(Of DataGridView)(F, "DGV")
                Detalles = Columna(G, "DGVResCDetalle") : Debe = Columna(G, "DGVResCDebe")
                F.Close()

@@ -75,7 +75,7 @@ Public Class Ventas
                Assert.Equal(1210.0, CDbl(Fila.Cells("DGVResCdebe").Value), 2)
                Menu(P, "TSBCxC").PerformClick()
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
-               Assert.Equal(1210.0, CDbl(D.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVNumero").Value) = Numero).Cells("DGVBruto").Value), 2)
+               Assert.Equal(1210.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
            End Sub)
     End Sub
 
@@ -89,7 +89,7 @@ Public Class Ventas
 
     ''' <summary>Selects the register's row of this number and presses the toolbar button.</summary>
     Private Sub Pulsar(F As Form, DGV As DataGridView, Numero As String, Boton As String)
-        DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = Numero).Cells("DGVNumero")
+        DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
         Menu(F, Boton).PerformClick()
     End Sub
 
@@ -136,7 +136,7 @@ Public Class Ventas
         UI(Sub()
                Menu(Ingresar(), "TlbClientes").PerformClick()
                Dim F = Forma("ZClientes"), DGV = Ctl(Of DataGridView)(F, "DGV")
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVCuit").Value) = Cuit).Cells("DGVCuit")
+               DGV.CurrentCell = Fila(DGV, "DGVCuit", Cuit).Cells("DGVCuit")
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
                                                                    Campo(Of TextBox)(A, "TxNombre").Text = "CLIENTE RENOMBRADO SA"
                                                                    Campo(Of Button)(A, "Acepta").PerformClick()
@@ -145,7 +145,7 @@ Public Class Ventas
                Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VVentas where numero='0009-00000010'"))
                Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VCuit where cuit=@p0", Cuit))
                Emp.Valor("Update VCuit set proveedor='CLIENTE PRUEBA SA' where cuit=@p0", Cuit)
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVCuit").Value) = Otro).Cells("DGVCuit")
+               DGV.CurrentCell = Fila(DGV, "DGVCuit", Otro).Cells("DGVCuit")
                Responder(DialogResult.Yes)
                Menu(F, "_Tlb_B").PerformClick()
                Assert.Equal(0L, Emp.Valor("Select count(*) from VCuit where cuit=@p0", Otro))
@@ -237,7 +237,7 @@ Public Class Ventas
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
                Dim DGV = Registro(P, "ZIvaventas2", "TlbPresupConsulta")
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = Numero).Cells("DGVNumero")
+               DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
                Menu(DGV.FindForm(), "TlbFacturar").PerformClick()
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
                Assert.Equal("001 " & Factura, Emp.Valor("Select factura from VPresup where numero=@p0", Numero))
@@ -291,7 +291,7 @@ Public Class Ventas
                Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
                                                              Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
                                                              Dim DGV = Ctl(Of DataGridView)(F, "DGV")
-                                                             Assert.Equal(56.8, CDbl(DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000040").Cells("DGVBruto").Value), 2)
+                                                             Assert.Equal(56.8, CDbl(Fila(DGV, "DGVNumero", "0009-00000040").Cells("DGVBruto").Value), 2)
                                                              Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
                                                              F.Close()
                                                          End Sub)
