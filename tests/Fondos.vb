@@ -41,13 +41,6 @@ Public Class Fondos
         Return C
     End Function
 
-    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
-        For Each H As Control In C.Controls
-            Yield H
-            For Each N In Todos(H) : Yield N : Next
-        Next
-    End Function
-
     ''' <summary>A menu item below the top level (Mono's ToolStrip.Items.Find does not reach it), by its field.</summary>
     Private Shared Function Elemento(P As Form, Nombre As String) As ToolStripItem
         Return P.GetType().GetProperty(Nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(P)

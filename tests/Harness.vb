@@ -267,7 +267,8 @@ Public Module Harness
         Return Nuevo
     End Function
 
-    Private Iterator Function Todos(C As Control) As IEnumerable(Of Control)
+    ''' <summary>Every control inside C, at any depth.</summary>
+    Public Iterator Function Todos(C As Control) As IEnumerable(Of Control)
         For Each H As Control In C.Controls
             Yield H
             For Each N In Todos(H) : Yield N : Next

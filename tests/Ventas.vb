@@ -71,8 +71,8 @@ Public Class Ventas
                Menu(P, "TSBRC").PerformClick()
                Dim R = Forma("ZResumenCliente"), DGV = Ctl(Of DataGridView)(R, "DGV")
                Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
-               Dim Fila = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
-               Assert.Equal(1210.0, CDbl(Fila.Cells("DGVResCdebe").Value), 2)
+               Dim Renglon = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
+               Assert.Equal(1210.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
                Menu(P, "TSBCxC").PerformClick()
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
                Assert.Equal(1210.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
@@ -207,13 +207,6 @@ Public Class Ventas
                Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where numero='0008-00000002'"))
            End Sub)
     End Sub
-
-    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
-        For Each H As Control In C.Controls
-            Yield H
-            For Each N In Todos(H) : Yield N : Next
-        Next
-    End Function
 
     ''' <summary>V-01, V-02, V-03: a quote typed and registered is kept in VPresup with its lines; invoiced from the quotes'
     ''' list it becomes a Factura A with the quote's amounts, and the quote records that invoice.</summary>

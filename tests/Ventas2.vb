@@ -225,11 +225,4 @@ Public Class Ventas2
                Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2").PerformClick())))
            End Sub)
     End Sub
-
-    Private Shared Iterator Function Todos(C As Control) As IEnumerable(Of Control)
-        For Each H As Control In C.Controls
-            Yield H
-            For Each N In Todos(H) : Yield N : Next
-        Next
-    End Function
 End Class
