@@ -5,19 +5,24 @@ Imports System.Reflection
 Public Class Compras
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
-    Private Const Cuit = "20-22222222-3"
+    Friend Const Cuit = "20-22222222-3"
 
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
+        Proveedor(Emp)
+    End Sub
+
+    ''' <summary>The test supplier, registered in VAT, purchase account 01.</summary>
+    Friend Shared Sub Proveedor(Emp As Empresa)
         Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'S', 'RI', '01', '')", Cuit)
     End Sub
 
     ''' <summary>A purchase of this month, written as ComprasCarga's Registra saves it.</summary>
-    Private Sub Compra(Numero As String, Bruto As Double, Optional Cuotas As Integer = 1)
+    Friend Shared Sub Compra(Emp As Empresa, Numero As String, Bruto As Double, Optional Cuotas As Integer = 1, Optional Difiere As Integer = 0)
         Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', @p3, @p4, @p5, 0, 0, 0, 0, 0, @p5, '01', '01', @p6, 0, @p7, 0, 1, 0, 0)",
-                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, "001", Numero, Bruto, Cuotas, If(Cuotas > 1, 30, 0))
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', @p3, @p4, @p5, 0, 0, 0, 0, 0, @p5, '01', '01', @p6, 0, @p7, 0, 1, @p8, 0)",
+                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, "001", Numero, Bruto, Cuotas, If(Cuotas > 1, 30, 0), Difiere)
     End Sub
 
     ''' <summary>Raises a control's Validating as leaving it does.</summary>
@@ -77,7 +82,7 @@ Public Class Compras
 
     ''' <summary>C-14: the statement lists the month's purchase in Haber and ends with the balance owed.</summary>
     <Fact> Sub C14_ResumenDelProveedor()
-        Compra("0001-00000021", 500)
+        Compra(Emp, "0001-00000021", 500)
         UI(Sub()
                Menu(Ingresar(), "TSBRP").PerformClick()
                Dim R = Forma("Resumenproveedor"), DGV = Ctl(Of DataGridView)(R, "DGVResC")
@@ -90,8 +95,8 @@ Public Class Compras
 
     ''' <summary>C-15, C-16: an unpaid purchase shows in the debts; one in three instalments shows three times in the payment schedule.</summary>
     <Fact> Sub C15_C16_DeudaYCronograma()
-        Compra("0001-00000031", 700)
-        Compra("0001-00000032", 900, 3)
+        Compra(Emp, "0001-00000031", 700)
+        Compra(Emp, "0001-00000032", 900, 3)
         UI(Sub()
                Dim P = Ingresar()
                Menu(P, "TSBCxP").PerformClick()
@@ -127,7 +132,7 @@ Public Class Compras
     ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher is saved in CPagos with the next order number, cancels
     ''' the debt and shows in the payments register.</summary>
     <Fact> Sub C08_C09_C10_OrdenDePagoCancelaLaCompra()
-        Compra("0001-00000041", 400)
+        Compra(Emp, "0001-00000041", 400)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                PagaEnCaja(P, "0001-00000041", 400)
@@ -200,7 +205,7 @@ Public Class Compras
 
     ''' <summary>C-01: a voucher already registered for the supplier (same type and number) is refused: the form stays open, nothing is added.</summary>
     <Fact> Sub C01_RechazaElComprobanteRepetido()
-        Compra("0001-00000051", 100)
+        Compra(Emp, "0001-00000051", 100)
         UI(Sub()
                Dim Abierta As Boolean
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
@@ -219,7 +224,7 @@ Public Class Compras
 
     ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation.</summary>
     <Fact> Sub C06_EliminaLaCompraDesdeElRegistro()
-        Compra("0001-00000061", 100)
+        Compra(Emp, "0001-00000061", 100)
         UI(Sub()
                Menu(Ingresar(), "TSBIvaC").PerformClick()
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
@@ -258,7 +263,7 @@ Public Class Compras
 
     ''' <summary>C-17: the summary by account adds the month's purchases of account 01.</summary>
     <Fact> Sub C17_ResumenDeImputaciones()
-        Compra("0001-00000081", 250)
+        Compra(Emp, "0001-00000081", 250)
         UI(Sub()
                Menu(Ingresar(), "TSBResCompras").PerformClick()
                Dim DGV = Ctl(Of DataGridView)(Forma("ResumenCompras"), "DGV")

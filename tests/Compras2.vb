@@ -6,19 +6,12 @@ Imports System.Reflection
 Public Class Compras2
     Implements IClassFixture(Of Empresa), IClassFixture(Of ServidorAfip)
     Private ReadOnly Emp As Empresa
-    Private Const Cuit = "20-22222222-3"
+    Private Const Cuit = Compras.Cuit
 
     Sub New(e As Empresa, s As ServidorAfip)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values (@p0, 'PROVEEDOR PRUEBA SA', '5', 'S', 'RI', '01', '')", Cuit)
-    End Sub
-
-    ''' <summary>A purchase of this month, written as ComprasCarga's Registra saves it.</summary>
-    Private Sub Compra(Numero As String, Neto As Double, Optional Difiere As Integer = 0)
-        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
-                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '001', @p3, @p4, 0, 0, 0, 0, 0, @p4, '01', '01', 1, 0, 0, 0, 1, @p5, 0)",
-                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit, Numero, Neto, Difiere)
+        Compras.Proveedor(Emp)
     End Sub
 
     ''' <summary>Opens a register (modeless, loaded in the background) and waits for its grid.</summary>
@@ -36,7 +29,7 @@ Public Class Compras2
 
     ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
     <Fact> Sub C05_ModificaYCopiaDesdeElRegistro()
-        Compra("0001-00000101", 100)
+        Compras.Compra(Emp, "0001-00000101", 100)
         UI(Sub()
                Dim Iv = Registro(Ingresar(), "TSBIvaC", "Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
@@ -61,7 +54,7 @@ Public Class Compras2
 
     ''' <summary>C-07: the purchase register's report saved as PDF.</summary>
     <Fact> Sub C07_InformeDelRegistroEnPdf()
-        Compra("0001-00000111", 80)
+        Compras.Compra(Emp, "0001-00000111", 80)
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
@@ -72,18 +65,18 @@ Public Class Compras2
     ''' <summary>C-11, C-13: an order opened from the payments register and registered again stays one order; the register's
     ''' report is saved as PDF; the order deleted from the register brings the debt back.</summary>
     <Fact> Sub C11_C13_OrdenDesdeElSubdiario()
-        Compra("0001-00000121", 300)
+        Compras.Compra(Emp, "0001-00000121", 300)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
                Compras.PagaEnCaja(P, "0001-00000121", 300)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
                Menu(S, "_Tlb_M").PerformClick()
                Assert.Equal(300.0, CDbl(Emp.Valor("Select sum(pagos) from CPagos where num_op=@p0", Numero)))
                Assert.StartsWith("Subdiario de pagos", Pdf(S))
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(DialogResult.Yes)
                Menu(S, "_Tlb_B").PerformClick()
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
@@ -92,13 +85,13 @@ Public Class Compras2
 
     ''' <summary>C-12: an order chosen in the payments register, reprinted to PDF from its print dialog, lists the voucher it paid.</summary>
     <Fact> Sub C12_ReimprimeLaOrdenDePago()
-        Compra("0001-00000191", 200)
+        Compras.Compra(Emp, "0001-00000191", 200)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
                Compras.PagaEnCaja(P, "0001-00000191", 200)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("DGVNum_op").Value) = Numero).Cells("DGVNum_op")
+               DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
                Dim Nuevo = NuevoPdf(Sub() Menu(S, "_Tlb_OP").PerformClick())
                Assert.Contains("0001-00000191", IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591)))
@@ -137,7 +130,7 @@ Public Class Compras2
 
     ''' <summary>C-18: a deferred expense of the month is split into before, this period and after, adding up to its net.</summary>
     <Fact> Sub C18_GastosDiferidos()
-        Compra("0001-00000131", 3650, 365)
+        Compras.Compra(Emp, "0001-00000131", 3650, Difiere:=365)
         UI(Sub()
                Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos").PerformClick()
                Dim R = Fila(Ctl(Of DataGridView)(Forma("GastoDiferido"), "DGV"), "DGVNumero", "0001-00000131")
@@ -148,7 +141,7 @@ Public Class Compras2
 
     ''' <summary>C-19: ITC splits the net into the part not taxed (detail without a rate) and the taxed rest.</summary>
     <Fact> Sub C19_ITC()
-        Compra("0001-00000141", 1000)
+        Compras.Compra(Emp, "0001-00000141", 1000)
         Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '001', '0001-00000141', null, 200)", Cuit)
         UI(Sub()
                Item(Ingresar(), "ModCompras", "Procesacompras", "TsmITCPagoACuentaIVA").PerformClick()

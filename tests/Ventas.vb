@@ -6,11 +6,16 @@ Imports System.Reflection
 Public Class Ventas
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
-    Private Const Cuit = "20-22222222-3"
+    Friend Const Cuit = "20-22222222-3"
 
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
+        Cliente(Emp)
+    End Sub
+
+    ''' <summary>The test customer, on account, list 01.</summary>
+    Friend Shared Sub Cliente(Emp As Empresa)
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
     End Sub
 
@@ -80,7 +85,7 @@ Public Class Ventas
     End Sub
 
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
-    Private Sub Venta(Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
+    Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
                   "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', @p7, 0, @p8, 0)",
                   CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21, Cuotas, If(Cuotas > 1, 30, 0))
@@ -95,8 +100,8 @@ Public Class Ventas
 
     ''' <summary>V-12, V-13: from the register, a deleted sale is gone with its lines; an annulled one stays, "*** ANULADO ***" at 0, lines gone.</summary>
     <Fact> Sub V12_V13_EliminaYAnula()
-        Venta("0009-00000001", 100)
-        Venta("0009-00000002", 200)
+        Venta(Emp, "0009-00000001", 100)
+        Venta(Emp, "0009-00000002", 200)
         UI(Sub()
                Dim DGV = Registro(Ingresar()), F = Forma("ZIvaventas")
                Responder(DialogResult.Yes)
@@ -131,7 +136,7 @@ Public Class Ventas
     ''' <summary>V-30, V-31: a customer renamed through the list (the name follows into its sales), another deleted.</summary>
     <Fact> Sub V30_V31_ModificacionYBajaDeCliente()
         Const Otro = "27-44444444-0"
-        Venta("0009-00000010", 50)
+        Venta(Emp, "0009-00000010", 50)
         Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values (@p0, 'OTRO CLIENTE', 'CF', '01', 0, 0)", Otro)
         UI(Sub()
                Menu(Ingresar(), "TlbClientes").PerformClick()
@@ -154,7 +159,7 @@ Public Class Ventas
 
     ''' <summary>V-16: the sales register's report saved as PDF (a licensed copy: the test begins behind the licence check).</summary>
     <Fact> Sub V16_InformeDelRegistroEnPdf()
-        Venta("0009-00000020", 70)
+        Venta(Emp, "0009-00000020", 70)
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
@@ -191,7 +196,7 @@ Public Class Ventas
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
                   "values (@p0, @p1, '006', @p2, @p3, 'CLIENTE PRUEBA SA', 500, 105, 0, 0, 0, 0, 605, '01', '01', '01', 1, 0, 0, 0)", CInt(Today.ToString("yyyyMM")), Dia.ToString("yyyy-MM-dd"), "0008-00000001", Cuit)
         Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('006', '0008-00000001', 1, 1, '9999999999', 'Abono mensual', 500, 500, 21, '01')")
-        Venta("0008-00000002", 500)
+        Venta(Emp, "0008-00000002", 500)
         UI(Sub()
                Dim P As Object = Ingresar()
                P.Menumasiva.PerformClick()
@@ -240,7 +245,7 @@ Public Class Ventas
     ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with a
     ''' third party's cheque, is kept in VCobros with the cheque in VValore, and the sale leaves the customer's debts.</summary>
     <Fact> Sub V22_V23_ReciboCancelaLaDeuda()
-        Venta("0009-00000030", 300)
+        Venta(Emp, "0009-00000030", 300)
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
@@ -276,7 +281,7 @@ Public Class Ventas
     ''' <summary>V-22, V-24: a partly collected sale is offered in ZOCCarga for its balance; the report of the customer's vouchers
     ''' to collect is saved as PDF (a licensed copy).</summary>
     <Fact> Sub V24_SaldoYInformeDeComprobantesACobrarEnPdf()
-        Venta("0009-00000040", 80)
+        Venta(Emp, "0009-00000040", 80)
         Cobro("0009-00000040", 40, 79)
         UI(Sub()
                Dim P = Ingresar()
@@ -301,7 +306,7 @@ Public Class Ventas
     ''' <summary>V-25, V-27: a receipt shows in the collections register; modified there (its receipt number) and deleted, which
     ''' leaves its sale owed again.</summary>
     <Fact> Sub V25_SubdiarioDeCobranzas()
-        Venta("0009-00000050", 100)
+        Venta(Emp, "0009-00000050", 100)
         Cobro("0009-00000050", 121, 77)
         UI(Sub()
                Dim P = Ingresar()
@@ -327,7 +332,7 @@ Public Class Ventas
     ''' <summary>V-28: a sale in three monthly instalments of 400 of which 500 is collected shows in the collections schedule
     ''' its second instalment with 300 left and its third with 400; the first, paid, is gone.</summary>
     <Fact> Sub V28_CronogramaDeCobranzas()
-        Venta("0009-00000060", 1200 / 1.21, 3)
+        Venta(Emp, "0009-00000060", 1200 / 1.21, 3)
         Cobro("0009-00000060", 500, 78)
         UI(Sub()
                Menu(Ingresar(), "TSBCronCobro").PerformClick()

@@ -6,19 +6,20 @@ Imports System.Reflection
 Public Class Ventas2
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
-    Private Const Cuit = "20-22222222-3"
+    Private Const Cuit = Ventas.Cuit
 
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
+        Ventas.Cliente(Emp)
     End Sub
 
-    Private Sub Venta(Numero As String, Neto As Double)
-        Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
-                  "values (@p0, @p1, '001', @p2, @p3, 'CLIENTE PRUEBA SA', @p4, @p5, 0, 0, 0, 0, @p6, '01', '01', '01', 1, 0, 0, 0)",
-                  CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Numero, Cuit, Neto, Neto * 0.21, Neto * 1.21)
-        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values ('001', @p0, 1, 1, '9999999999', 'Servicio', @p1, @p1, 21, '01')", Numero, Neto)
+    ''' <summary>In the open ZVentascarga: the first line's unit price changed, back to the header, kept with that button.</summary>
+    Private Shared Sub Reprecia(V As Form, Unitario As String, Boton As String)
+        Campo(Of Button)(V, "CmIr").PerformClick()
+        Tipear(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, Unitario)
+        Campo(Of Button)(V, "CmVuelve").PerformClick()
+        Campo(Of Button)(V, Boton).PerformClick()
     End Sub
 
     Private Sub Presupuesto(Numero As String, Cantidad As Double, Unitario As Double)
@@ -65,7 +66,7 @@ Public Class Ventas2
     ''' <summary>V-05: the quotes' summary (Presupuestos > Resumen) totals the quotes of the period, not the sales.</summary>
     <Fact> Sub V05_ResumenDePresupuestos()
         Presupuesto("00000501", 1, 700)
-        Venta("0009-00000500", 90)
+        Ventas.Venta(Emp, "0009-00000500", 90)
         UI(Sub()
                Dim P As Object = Ingresar()
                P.MPresup3.PerformClick()
@@ -77,7 +78,7 @@ Public Class Ventas2
     ''' <summary>V-29: the sales summary totals the period's sales by account (tab 0), by VAT rate and, grouped by voucher at the
     ''' first choice, per voucher (tab 2), and the collections by account (tab 4); every tab loads.</summary>
     <Fact> Sub V29_ResumenDeImputaciones()
-        Venta("0009-00002901", 300)
+        Ventas.Venta(Emp, "0009-00002901", 300)
         Emp.Valor("Insert into VCobros (dia, fecha_pago, cuit, proveedor, tipo_compr, numero, num_op, imputac, pagos, iva, gcias, ibrutos, sijp) values (@p0, @p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002901', 5, '10', 363, 0, 0, 0, 0)", Today.ToString("yyyy-MM-dd"), Cuit)
         UI(Sub()
                Menu(Ingresar(), "TSBResVentas").PerformClick()
@@ -117,7 +118,7 @@ Public Class Ventas2
     ''' <summary>V-11: from the register, a sale copied is saved with the next number of its point of sale; modified, it keeps its
     ''' number with the new amount and lines.</summary>
     <Fact> Sub V11_CopiaYModificacion()
-        Venta("0001-00001100", 100)
+        Ventas.Venta(Emp, "0001-00001100", 100)
         UI(Sub()
                Dim P = Ingresar(), F = Registro(P, "TSBIvaV", "0001-00001100")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Registra").PerformClick())
@@ -126,12 +127,7 @@ Public Class Ventas2
                Assert.Equal(121.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Copia)), 2)
                Assert.Equal("Servicio", Emp.Valor("Select detalle from VDetall where tipo_compr='001' and numero=@p0", Copia))
                F = Registro(P, "TSBIvaV", "0001-00001100")
-               Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
-                                                                  Campo(Of Button)(V, "CmIr").PerformClick()
-                                                                  Tipear(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "200")
-                                                                  Campo(Of Button)(V, "CmVuelve").PerformClick()
-                                                                  Campo(Of Button)(V, "Registra").PerformClick()
-                                                              End Sub)
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "200", "Registra"))
                Menu(F, "_Tlb_M").PerformClick()
                Assert.Equal(242.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero='0001-00001100'")), 2)
                Assert.Equal("1|200.0", Emp.Valor("Select count(*) || '|' || max(importe) from VDetall where tipo_compr='001' and numero='0001-00001100'"))
@@ -140,7 +136,7 @@ Public Class Ventas2
 
     ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
     <Fact> Sub V15_ComprobanteEnPdf()
-        Venta("0009-00001500", 80)
+        Ventas.Venta(Emp, "0009-00001500", 80)
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
@@ -163,12 +159,7 @@ Public Class Ventas2
                Menu(F, "_Tlb_A").PerformClick()
                Assert.Equal("1210.0|1000.0", Emp.Valor("Select bruto || '|' || importe from VMasiva, VMasivaDet where VMasiva.cuit=VMasivaDet.cuit and VMasiva.tipo_compr=VMasivaDet.tipo_compr and VMasiva.ciclo=VMasivaDet.ciclo and VMasiva.cuit=@p0 and VMasiva.tipo_compr='001'", Cuit))
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
-               Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
-                                                                  Campo(Of Button)(V, "CmIr").PerformClick()
-                                                                  Tipear(Campo(Of DataGridView)(V, "DGV"), "DGVUnitario", 0, "2000")
-                                                                  Campo(Of Button)(V, "CmVuelve").PerformClick()
-                                                                  Campo(Of Button)(V, "Agrega").PerformClick()
-                                                              End Sub)
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "2000", "Agrega"))
                Menu(F, "_Tlb_M").PerformClick()
                Assert.Equal("2420.0|1|2000.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VMasivaDet where cuit=@p0 and tipo_compr='001') from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
