@@ -16,7 +16,7 @@ Public Class Compras2
 
     ''' <summary>Opens a register (modeless, loaded in the background) and waits for its grid.</summary>
     Private Shared Function Registro(P As Form, Boton As String, Nombre As String) As Form
-        Menu(P, Boton).PerformClick()
+        Pulsar(Menu(P, Boton))
         Dim F = Forma(Nombre), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
         Return F
@@ -24,7 +24,7 @@ Public Class Compras2
 
     ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
     Private Shared Function Pdf(F As Form) As String
-        Return IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()))
+        Return IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))))
     End Function
 
     ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
@@ -37,7 +37,7 @@ Public Class Compras2
                                                                   Campo(Of TextBox)(f, "TextNeto_0").Text = "150"
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
-               Menu(Iv, "_Tlb_M").PerformClick()
+               Pulsar(Menu(Iv, "_Tlb_M"))
                Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000101'")))
                Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso Columna(DGV, "DGVNumero").Contains("0001-00000101"))
                DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
@@ -46,7 +46,7 @@ Public Class Compras2
                                                                   Elegir(Campo(Of ComboBox)(f, "ComboMes"), Today.ToString("MM/yyyy")) ' a copy starts on the first period listed
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
-               Menu(Iv, "_Tlb_C").PerformClick()
+               Pulsar(Menu(Iv, "_Tlb_C"))
                Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0", Cuit)))
                Assert.Equal(1L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000101'"))
            End Sub)
@@ -73,12 +73,12 @@ Public Class Compras2
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
-               Menu(S, "_Tlb_M").PerformClick()
+               Pulsar(Menu(S, "_Tlb_M"))
                Assert.Equal(300.0, CDbl(Emp.Valor("Select sum(pagos) from CPagos where num_op=@p0", Numero)))
                Assert.StartsWith("Subdiario de pagos", Pdf(S))
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(DialogResult.Yes)
-               Menu(S, "_Tlb_B").PerformClick()
+               Pulsar(Menu(S, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
            End Sub)
     End Sub
@@ -93,7 +93,7 @@ Public Class Compras2
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
-               Dim Nuevo = NuevoPdf(Sub() Menu(S, "_Tlb_OP").PerformClick())
+               Dim Nuevo = NuevoPdf(Sub() Pulsar(Menu(S, "_Tlb_OP")))
                Assert.Contains("0001-00000191", IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591)))
            End Sub)
     End Sub
@@ -108,7 +108,7 @@ Public Class Compras2
         Try
             UI(Sub()
                    Dim Datos As String = Nothing
-                   Item(Ingresar(), "ModCompras", "ConfCompras", "Datosprove").PerformClick()
+                   Pulsar(Item(Ingresar(), "ModCompras", "ConfCompras", "Datosprove"))
                    Licenciada()
                    Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
                                                                           Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = Cuit
@@ -118,7 +118,7 @@ Public Class Compras2
                                                                           Boton(f, "CmATM").PerformClick()
                                                                           f.DialogResult = DialogResult.Cancel
                                                                       End Sub)
-                   Menu(Forma("Proveedores"), "_Tlb_A").PerformClick()
+                   Pulsar(Menu(Forma("Proveedores"), "_Tlb_A"))
                    Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
                    Assert.Contains("Inscripción: Régimen simplificado", Mensajes.Last())
                End Sub)
@@ -132,7 +132,7 @@ Public Class Compras2
     <Fact> Sub C18_GastosDiferidos()
         Compras.Compra(Emp, "0001-00000131", 3650, Difiere:=365)
         UI(Sub()
-               Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos").PerformClick()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos"))
                Dim R = Fila(Ctl(Of DataGridView)(Forma("GastoDiferido"), "DGV"), "DGVNumero", "0001-00000131")
                Assert.Equal(3650.0, CDbl(R.Cells("DGVAnterior").Value) + CDbl(R.Cells("DGVActual").Value) + CDbl(R.Cells("DGVFuturo").Value), 2)
                Assert.True(CDbl(R.Cells("DGVActual").Value) > 0)
@@ -144,7 +144,7 @@ Public Class Compras2
         Compras.Compra(Emp, "0001-00000141", 1000)
         Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '001', '0001-00000141', null, 200)", Cuit)
         UI(Sub()
-               Item(Ingresar(), "ModCompras", "Procesacompras", "TsmITCPagoACuentaIVA").PerformClick()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmITCPagoACuentaIVA"))
                Dim R = Fila(Ctl(Of DataGridView)(Forma("ITC"), "DGV"), "DGVNumero", "0001-00000141")
                Assert.Equal(200.0, CDbl(R.Cells("DGVNoG").Value))
                Assert.Equal(800.0, CDbl(R.Cells("DGVG").Value))

@@ -68,7 +68,7 @@ Public Class FacturaElectronica
 
     ''' <summary>Opens the sales register (Registro de ventas), selects the rows of these numbers and presses "Autoriza el comprobante electrónico en AFIP".</summary>
     Private Function Autorizar(ParamArray Numeros() As String) As DataGridView
-        Menu(Entrar(), "TSBIvaV").PerformClick()
+        Pulsar(Menu(Entrar(), "TSBIvaV"))
         Dim F = Forma("ZIvaventas"), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
         DGV.ClearSelection()
@@ -127,7 +127,7 @@ Public Class FacturaElectronica
                                                               End Sub)
                Responder(DialogResult.OK)   ' the customer's registration record, shown when its due date is not kept
                Responder(DialogResult.OK)   ' the result of the request
-               Menu(P, "TSBVentasCarga").PerformClick()
+               Pulsar(Menu(P, "TSBVentasCarga"))
                Assert.Matches("^\d{14}$", Cae("001", "0001-00000001"))
                Assert.Contains("CAE--> " & Cae("001", "0001-00000001"), Mensajes.Last())
            End Sub)
@@ -202,7 +202,7 @@ Public Class FacturaElectronica
                                                                         End Sub)
                Responder(DialogResult.OK)
                P.Menumasiva.PerformClick()
-               Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").PerformClick()
+               Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Emite"))
                Assert.Matches("^\d{14}$", Cae("001", "0005-00000001"))
                Assert.Contains("CAE--> " & Cae("001", "0005-00000001"), Mensajes.Last())
            End Sub)

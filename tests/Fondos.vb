@@ -19,9 +19,9 @@ Public Class Fondos
     ''' row), with the type "Normal" the grid gives a cash or bank account; editing the last amount then runs the
     ''' grid's own validation, which totals the columns.</summary>
     Private Shared Function Lineas(P As Form, Debe As String, ImporteDebe As Double, Haber As String, ImporteHaber As Double, Detalle As String) As Form
-        Menu(P, "TSBAsientos").PerformClick()
+        Pulsar(Menu(P, "TSBAsientos"))
         Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
-        Menu(F, "_Tlb_A").PerformClick()
+        Pulsar(Menu(F, "_Tlb_A"))
         Dim T = CType(G.DataSource, DataSet).Tables(G.DataMember)
         For Each L In {New Object() {Debe, "debe", ImporteDebe}, New Object() {Haber, "haber", ImporteHaber}}
             Dim R = T.NewRow()
@@ -35,7 +35,7 @@ Public Class Fondos
 
     ''' <summary>Opens the cash accounts (Caja, toolbar TSBCaja) on the main cash and waits for its account grid.</summary>
     Private Shared Function AbrirCaja(P As Form) As Form
-        Menu(P, "TSBCaja").PerformClick()
+        Pulsar(Menu(P, "TSBCaja"))
         Dim C = Forma("Caja")
         Esperar(Function() Not Ctl(Of Control)(C, "PicLoading").Visible)
         Return C
@@ -98,7 +98,7 @@ Public Class Fondos
                   End Sub)
         LicenciadaConPeriodo()
         Assert.True(Menu(P, "TSBTransf").Enabled) ' Mono's PerformClick does not look at it
-        Menu(P, "TSBTransf").PerformClick()
+        Pulsar(Menu(P, "TSBTransf"))
     End Sub
 
     ''' <summary>F-01 and F-05: a transfer from the main cash to the bank goes out of the cash account and its daily sheet.</summary>
@@ -134,7 +134,7 @@ Public Class Fondos
                              f.DialogResult = DialogResult.Cancel
                          End Sub)
                LicenciadaConPeriodo()
-               Menu(P, "TSBTransf").PerformClick()
+               Pulsar(Menu(P, "TSBTransf"))
                Assert.True(Abierta)
                Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
                Assert.Equal(0L, Emp.Valor("Select num_fo from FEmpres"))
@@ -147,7 +147,7 @@ Public Class Fondos
         UI(Sub()
                Dim P = Ingresar()
                Transferir(P, "10- Caja", "20- Banco", "100")
-               Menu(P, "TSBBancos").PerformClick()
+               Pulsar(Menu(P, "TSBBancos"))
                Dim C = Forma("Conciliación"), Tabs = Ctl(Of TabControl)(C, "SSMovimfondos")
                Assert.StartsWith("20- Banco", CType(Menu(C, "DbCuentas"), ToolStripComboBox).Text)
                Assert.Contains("Rg   1|Transferencia de Caja a Banco|100,00", Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DGVResCModulo", "DGVResCDetalle", "DGVCDebe"))
@@ -159,7 +159,7 @@ Public Class Fondos
                    R("fecha") = New Date(Today.Year, Today.Month, L(0)) : R("banco") = "20" : R("ID") = 999999999 : R("detalle") = L(1) : R(L(2)) = L(3)
                    T.Rows.Add(R)
                Next
-               Menu(P, "TsButtonNoBorrar").PerformClick() ' commits the statement being edited
+               Pulsar(Menu(P, "TsButtonNoBorrar")) ' commits the statement being edited
                Assert.Equal("Comisión|7.0|;Depósito||100.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where banco='20' and detalle<>'Saldo inicial' order by detalle)"))
                Tabs.SelectedIndex = 2
                Boton(C, "Conciliar").PerformClick()
@@ -176,12 +176,12 @@ Public Class Fondos
                Dim P = Ingresar()
                Transferir(P, "10- Caja", "20- Banco", "100")
                Dim C = AbrirCaja(P), Antes = CStr(Glob("Controlt"))
-               Menu(P, "TsButtonMas").PerformClick()
+               Pulsar(Menu(P, "TsButtonMas"))
                Assert.Equal(Today.AddMonths(1).ToString("MM/yyyy"), Glob("Controlt"))
                Esperar(Function() Not Ctl(Of Control)(C, "PicLoading").Visible)
                Assert.DoesNotContain(Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DetalleC"), Function(x) x.StartsWith("Transferencia"))
                Assert.Equal("-100,00", Ctl(Of Control)(C, "LbT_2").Text)
-               Menu(P, "TsButtonMenos").PerformClick()
+               Pulsar(Menu(P, "TsButtonMenos"))
                Assert.Equal(Antes, Glob("Controlt"))
            End Sub)
     End Sub
@@ -193,7 +193,7 @@ Public Class Fondos
         IO.Directory.CreateDirectory(Destino)
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbPeríodo").PerformClick()
+               Pulsar(Menu(P, "TlbPeríodo"))
                Dim M = Forma("Mesactivo")
                Ctl(Of CheckBox)(M, "ChCerrar").Checked = True
                Ctl(Of ComboBox)(M, "CbTipo").SelectedIndex = 0  ' local folder
@@ -219,7 +219,7 @@ Public Class Fondos
         Try
             UI(Sub()
                    Dim P = Ingresar()
-                   Menu(P, "TlbPeríodo").PerformClick()
+                   Pulsar(Menu(P, "TlbPeríodo"))
                    Dim M = Forma("Mesactivo")
                    Responder(Function(f) f.Name = "MesActivoApertura", Sub(f)
                                                                           Ctl(Of TextBox)(f, "TextRango").Text = "otra"
@@ -233,7 +233,7 @@ Public Class Fondos
                End Sub)
             Emp.Valor("Update FEmpres set CierreIVA=202601")
             UI(Sub()
-                   Menu(Ingresar(), "TlbPeríodo").PerformClick()
+                   Pulsar(Menu(Ingresar(), "TlbPeríodo"))
                    Responder(Function(f) f.Name = "MesActivoApertura", Sub(f) Ctl(Of TextBox)(f, "TextRango").Text = "admin")
                    Boton(Forma("Mesactivo"), "CmReapertura").PerformClick()
                End Sub)
@@ -253,7 +253,7 @@ Public Class Fondos
     <Fact> Sub F10_InventarioDeValores()
         Cheque(New Date(Today.Year, Today.Month, 3), Today.AddDays(20))
         UI(Sub()
-               Menu(Ingresar(), "TSBValores").PerformClick()
+               Pulsar(Menu(Ingresar(), "TSBValores"))
                Dim I = Forma("Inventario")
                Assert.Equal({"123|Banco Nación|Juan Pérez|500,00"}, Filas(Ctl(Of DataGridView)(I, "DGV90"), "DGV90valor", "DGV90detalle", "DGV90endosante", "DGV90ingreso"))
                Assert.Equal("500,00", Ctl(Of Control)(I, "Lb1").Text)
@@ -272,7 +272,7 @@ Public Class Fondos
                                                                   Saldo = Ctl(Of Control)(f, "Label11").Text
                                                                   f.Close()
                                                               End Sub)
-               Menu(Ingresar(), "TSBPresup").PerformClick()
+               Pulsar(Menu(Ingresar(), "TSBPresup"))
            End Sub)
         Assert.Equal("-500,00", Saldo)
         Assert.Equal({Vto.ToString("MM/yyyy") & "|500,00|0,00"}, Flujo)
@@ -300,7 +300,7 @@ Public Class Fondos
         UI(Sub()
                Dim P = Forma("Principal")
                Transferir(P, "20- Banco", "10- Caja", "40", "06")
-               Menu(P, "TSBAsientos").PerformClick()
+               Pulsar(Menu(P, "TSBAsientos"))
                Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
                Assert.Equal({"20- Banco||40,00", "10- Caja|40,00|"}, Filas(G, "DGVCuenta", "DGVDebe", "DGVHaber")) ' the main cash balances it
                Assert.Equal("Registro 2 de 2", Ctl(Of Control)(F, "LbAsiento").Text)
@@ -317,7 +317,7 @@ Public Class Fondos
         Dim Texto As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbPeríodo").PerformClick()
+               Pulsar(Menu(P, "TlbPeríodo"))
                Dim M = Forma("Mesactivo")
                Responder(Function(f) f.Name = "Verificaciones", Sub(f)
                                                                    Texto = Ctl(Of TextBox)(f, "Text1").Text
@@ -388,7 +388,7 @@ Public Class Fondos
     <Fact> Sub F09_HomeBankingSinPerfil()
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBBancos").PerformClick()
+               Pulsar(Menu(P, "TSBBancos"))
                Responder(DialogResult.OK)
                Elemento(Forma("Conciliación"), "_Tlb_Link").PerformClick()
                Assert.Contains(Mensajes, Function(m) m.Contains("No ha definido un perfil de conexión a una web para esta cuenta."))
@@ -400,7 +400,7 @@ Public Class Fondos
     <Fact> Sub F08_PartidaPendienteAgregadaTrasLaClave()
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBBancos").PerformClick()
+               Pulsar(Menu(P, "TSBBancos"))
                Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVConc")
                Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 2
                C.GetType().GetMethod("AjustaConciliación", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, Nothing)
@@ -422,7 +422,7 @@ Public Class Fondos
         UI(Sub()
                Dim P = Ingresar()
                LicenciadaConPeriodo()
-               Menu(P, "TlbPeríodo").PerformClick()
+               Pulsar(Menu(P, "TlbPeríodo"))
                Dim M = Forma("Mesactivo")
                Dim Ch = Ctl(Of CheckBox)(M, "ChCerrar")
                GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ch, {EventArgs.Empty}) ' a click

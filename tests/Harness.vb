@@ -9,7 +9,7 @@
 '                 Responder(Function(f) f.Name = "MiForm",                 '   ArrancaSistema run: logged in
 '                           Sub(f) Boton(f, "Aceptar").PerformClick())     ' queued BEFORE the step that opens the modal
 '                 Responder(DialogResult.Yes)                              ' the next MsgBox/MessageBox answered Yes
-'                 Menu(P, "MiMenu").PerformClick()                         ' menu item / toolbar button, as the user does
+'                 Pulsar(Menu(P, "MiMenu"))                         ' menu item / toolbar button, as the user does
 '                 Assert.Contains(Mensajes, Function(m) m.EndsWith(": texto"))  ' "title: text" of each modal seen
 '                 Assert.Equal(1L, Emp.Valor("Select count(*) from T where a=@p0", "x"))  ' the db, read with SQLite
 '             End Sub)
@@ -253,9 +253,18 @@ Public Module Harness
         DGV.CurrentCell = DGV(Columna, Fila) : Application.DoEvents() : DGV.BeginEdit(True) : DGV.EditingControl.Text = Valor : DGV.EndEdit()
     End Sub
 
-    ''' <summary>A test of a full-version function begins behind the licence check: the in-memory Liberado of a licensed copy.</summary>
+    ''' <summary>A test of a full-version function begins behind the licence check: the in-memory Liberado of a licensed copy,
+    ''' then the program's own ActualizaPeriodo enables the main window's menus as it does for a licensed copy.</summary>
     Public Sub Licenciada()
         Modulo.GetField("Liberado").SetValue(Nothing, True)
+        Llamar("ActualizaPeriodo")
+    End Sub
+
+    ''' <summary>Clicks a menu item or toolbar button as the user can: a disabled one fails the test (Mono's PerformClick
+    ''' does not look at Enabled).</summary>
+    Public Sub Pulsar(I As ToolStripItem)
+        Assert.True(I.Enabled, I.Name & " is disabled")
+        I.PerformClick()
     End Sub
 
     ''' <summary>Runs Accion and returns the path of the one PDF file it wrote in the program's folder for documents (MiEscPath).</summary>

@@ -29,7 +29,7 @@ Public Class Herramientas
     <Fact> Sub E02_PrestamoFrances()
         UI(Sub()
                Dim P = Ingresar()
-               Item(P, "MCalculosFinancieros").PerformClick()
+               Pulsar(Item(P, "MCalculosFinancieros"))
                Dim F = Forma("TareasFinancieras")
                Ctl(Of TextBox)(F, "Text16").Text = "5" : Ctl(Of TextBox)(F, "Text12").Text = "12" : Ctl(Of TextBox)(F, "Text14").Text = "1000"
                Boton(F, "Command9").PerformClick()
@@ -47,7 +47,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "Sicore" & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -71,7 +71,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "rr" & Replace(Glob("Cuit"), "-", "") & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -93,7 +93,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "pp" & Replace(Glob("Cuit"), "-", "") & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -121,7 +121,7 @@ Public Class Herramientas
                Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Nombre & ".zip", Carpeta, False, "\.csv$")
                IO.File.Delete(Nombre & " (montos expresados en pesos).csv")
                ClaveFiscal()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Responder(Function(d) d.Text = "Seleccione un archivo 'Mis Comprobantes Emitidos' válido.",
@@ -147,7 +147,7 @@ Public Class Herramientas
         UI(Sub()
                Dim P = Ingresar()
                ClaveFiscal()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
@@ -184,7 +184,7 @@ Public Class Herramientas
                              Boton(f, "Registra").PerformClick()
                              f.Close()
                          End Sub)
-               Item(P, "MenuCommando").PerformClick()
+               Pulsar(Item(P, "MenuCommando"))
            End Sub)
         Assert.Equal(1, Filas)
         Assert.NotEqual("Otro", Emp.Valor("Select nombre from FEmpres"))
@@ -231,7 +231,7 @@ Public Class DatosDeLaEmpresa
                              Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com" ' required (Mono validates every field on close)
                              Boton(f, "Acepta").PerformClick()
                          End Sub)
-               Herramientas.Item(P, "Empresa").PerformClick()
+               Pulsar(Herramientas.Item(P, "Empresa"))
                Entrar()
                Assert.Equal("Calle Falsa 123", Glob("Domicilio"))
                Assert.Equal("4444-5555", Glob("Telefonos"))
@@ -259,7 +259,7 @@ Public Class DatosDeLaEmpresa
                              Tamaño = Ctl(Of PictureBox)(f, "PicDestino").Image.Size
                              Boton(f, "Cancela").PerformClick()
                          End Sub)
-               Herramientas.Item(P, "Empresa").PerformClick()
+               Pulsar(Herramientas.Item(P, "Empresa"))
            End Sub)
         Assert.Equal(New Size(3, 2), Tamaño)
         Assert.Equal(IO.File.ReadAllBytes(Nuevo), IO.File.ReadAllBytes(IO.Path.Combine(Emp.Carpeta, "Logo.jpg")))
@@ -293,7 +293,7 @@ Public Class Usuarios
                              G("DGVPermisosPTipo", Array.IndexOf(Columna(G, "DGVPermisosPModulo"), "VentasVenta")).Value = "C"
                              Boton(f, "Acepta").PerformClick()
                          End Sub)
-               Herramientas.Item(P, "Empresa").PerformClick()
+               Pulsar(Herramientas.Item(P, "Empresa"))
                Assert.Contains(Mensajes, Function(m) m.EndsWith(": Las nuevas configuraciones de seguridad tendrán efecto cuando se reinicie su EC-Gestión."))
                P = Entrar("clave2")
                Assert.EndsWith("Usuario: Pedro", Ctl(Of StatusStrip)(P, "StatusBar1_AE").Items(1).Text)
@@ -316,16 +316,16 @@ Public Class Datos
     <Fact> Sub Y05_Y06_CopiaYRestauracion()
         UI(Sub()
                Dim P = Ingresar()
-               Herramientas.Item(P, "Restore").PerformClick()
+               Pulsar(Herramientas.Item(P, "Restore"))
                Assert.Contains(Mensajes, Function(m) m.EndsWith(": No hay ninguna copia de seguridad de su sistema."))
                Emp.Valor("Update FEmpres set direccion='Antes 1'")
                Responder(DialogResult.Yes) : Responder(DialogResult.No)
-               Herramientas.Item(P, "Backup").PerformClick()
+               Pulsar(Herramientas.Item(P, "Backup"))
                Assert.Contains(Mensajes, Function(m) m.Contains(": Backup finalizado exitosamente."))
                Assert.True(IO.File.Exists(IO.Path.Combine(Emp.Carpeta, "Backup.mdb")))
                Emp.Valor("Update FEmpres set direccion='Después 2'")
                Responder(DialogResult.Yes)
-               Herramientas.Item(P, "Restore").PerformClick()
+               Pulsar(Herramientas.Item(P, "Restore"))
                Assert.Contains(Mensajes, Function(m) m.EndsWith(": Base de datos restaurada."))
            End Sub)
         Assert.Equal("Antes 1", Emp.Valor("Select direccion from FEmpres"))
@@ -336,7 +336,7 @@ Public Class Datos
         Emp.Valor("Update FEmpres set telefonos='111'")
         UI(Sub()
                Dim P = Ingresar()
-               Herramientas.Item(P, "Repararycompactar").PerformClick()
+               Pulsar(Herramientas.Item(P, "Repararycompactar"))
                Assert.Contains(Mensajes, Function(m) m.EndsWith(": Las bases de datos del sistema han sido compactadas."))
            End Sub)
         Assert.Equal("111", Emp.Valor("Select telefonos from FEmpres"))
@@ -377,8 +377,8 @@ Public Class Stock
                        End Try
                        F.Close()
                    End Sub))
-               Item(P, "Menust2").PerformClick()
-               Item(P, "Menust3").PerformClick()
+               Pulsar(Item(P, "Menust2"))
+               Pulsar(Item(P, "Menust3"))
                Dim C = Forma("StockCargaConsulta")
                Esperar(Function() Ctl(Of DataGridView)(C, "DGV").RowCount > 0) ' the query loads in the background
                Filas = Columna(Ctl(Of DataGridView)(C, "DGV"), "DGVNumero")
@@ -396,7 +396,7 @@ Public Class Stock
         Dim Detalles, Debe As String()
         UI(Sub()
                Dim P = Ingresar()
-               Item(P, "Menust5").PerformClick()
+               Pulsar(Item(P, "Menust5"))
                Dim F = Forma("SResumenArticulos"), Art = CType(Menu(F, "CbArt"), ToolStripComboBox)
                Elegir(Art, "0100000044")
                Dim G = Ctl(Of DataGridView)(F, "DGV")
@@ -416,7 +416,7 @@ Public Class Stock
         Dim Codigos, Finales As String()
         UI(Sub()
                Dim P = Ingresar()
-               Item(P, "MenuSt6").PerformClick()
+               Pulsar(Item(P, "MenuSt6"))
                Dim G = Ctl(Of DataGridView)(Forma("StockInventario"), "DGV")
                Codigos = Columna(G, "DGVCodigo") : Finales = Columna(G, "DGVFinal")
                Forma("StockInventario").Close()
@@ -431,7 +431,7 @@ Public Class Stock
         Dim Codigos, Stocks As String()
         UI(Sub()
                Dim P = Ingresar()
-               Item(P, "MenuMargenes").PerformClick()
+               Pulsar(Item(P, "MenuMargenes"))
                Dim G = Ctl(Of DataGridView)(Forma("StockMargenes"), "DGV")
                Codigos = Columna(G, "DGVCodigo") : Stocks = Columna(G, "DGVI")
                Forma("StockMargenes").Close()
@@ -471,7 +471,7 @@ Public Class Estadisticas
                              Despues = {CDbl(Ctl(Of Label)(f, "LbEst_0").Text), CDbl(Ctl(Of Label)(f, "LbEst_2").Text)}
                              f.Close()
                          End Sub)
-               Menu(P, "TSBEstadisticas").PerformClick()
+               Pulsar(Menu(P, "TSBEstadisticas"))
                Assert.Equal({1815.0, 2.0}, Antes)
                Assert.Equal({"001- Factura A"}, Tipos)
                Assert.Equal({1210.0, 1.0}, Despues)
@@ -506,7 +506,7 @@ Public Class Actualizacion
                                      f.Close()
                                  End Sub)
                        For i = 1 To 20 : Responder(DialogResult.OK) : Next ' the files the stand-in lacks: "Ha ocurrido un error al intentar bajar el archivo"
-                       Menu(P, "TlbUpdate").PerformClick()
+                       Pulsar(Menu(P, "TlbUpdate"))
                        Liberado = CBool(Glob("Liberado"))
                    End Sub)
                 Assert.Contains("Licencia Free", Texto)
@@ -535,7 +535,7 @@ Public Class Sueldos
     <Fact> Sub N02_AltaDeEmpleado()
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbSueldosNov").PerformClick()
+               Pulsar(Menu(P, "TlbSueldosNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 0 ' Altas
                For Each C In {({"TextNombre", "PEREZ JUAN"}), ({"TxDomicilio", "Calle 1"}), ({"TxCategoria", "Vendedor"}), ({"TxSueldo", "500000"})}
@@ -552,7 +552,7 @@ Public Class Sueldos
     <Fact> Sub N04_NovedadDelMes()
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbSueldosNov").PerformClick()
+               Pulsar(Menu(P, "TlbSueldosNov"))
                Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Dim T = DirectCast(G.DataSource, DataTable), R = T.NewRow() ' the line goes into the grid's rows (Mono's grid takes no typing into its new row)
@@ -574,7 +574,7 @@ Public Class Sueldos
                Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Archivo), Cmd = Cn.CreateCommand()
                    Cn.Open() : Cmd.CommandText = "Insert into Legajos (legajo, nombre, cuil) values ('0001', 'GOMEZ ANA', '27-22222222-4')" : Cmd.ExecuteNonQuery()
                End Using
-               Menu(P, "TlbSueldosNov").PerformClick()
+               Pulsar(Menu(P, "TlbSueldosNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
                Responder(DialogResult.Yes)
@@ -618,7 +618,7 @@ Public Class Impresion
     <Fact> Sub N07_ImprimePantalla()
         Dim Area As Drawing.Size
         Dim Pdf = Impreso(Sub()
-                              Menu(Ingresar(), "TlbSueldosNov").PerformClick()
+                              Pulsar(Menu(Ingresar(), "TlbSueldosNov"))
                               Dim F = Forma("SueldosNovedades")
                               EnPantalla()
                               Area = F.ClientSize
@@ -637,7 +637,7 @@ Public Class Impresion
                                             Boton(f, "_Imprimir_1").PerformClick()
                                             f.Close()
                                         End Sub)
-                              Herramientas.Item(Ingresar(), "MenuFormNotas").PerformClick()
+                              Pulsar(Herramientas.Item(Ingresar(), "MenuFormNotas"))
                           End Sub)
         Assert.NotEmpty(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
     End Sub
@@ -654,7 +654,7 @@ Public Class Impresion
                                             Boton(f, "Button8").PerformClick()
                                             f.Close()
                                         End Sub)
-                              Herramientas.Item(Ingresar(), "MenuFormNotas").PerformClick()
+                              Pulsar(Herramientas.Item(Ingresar(), "MenuFormNotas"))
                           End Sub)
         Assert.Matches("/MediaBox\s*\[0 0 84\d 59\d\]", Pdf)
         Assert.Contains("/Width " & Area.Width & vbLf & "/Height " & Area.Height, Pdf)

@@ -29,7 +29,7 @@ Public Class Sueldos2
                              Siguiente = Ctl(Of TextBox)(F, "Text1").Text
                              F.Close()
                          End Sub)
-               Herramientas.Item(P, "MenuFormNotas").PerformClick() ' a modal form
+               Pulsar(Herramientas.Item(P, "MenuFormNotas")) ' a modal form
            End Sub)
         Assert.Equal(186, Filas)
         Assert.Equal("8", Siguiente)
@@ -41,7 +41,7 @@ Public Class Sueldos2
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0007', 'LOPEZ LUIS', '20-22222222-3')")
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbSueldosNov").PerformClick()
+               Pulsar(Menu(P, "TlbSueldosNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 1 ' Bajas
                Dim C = Ctl(Of ComboBox)(F, "Combo3")
@@ -59,7 +59,7 @@ Public Class Sueldos2
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0003', 'DIAZ EVA', '27-22222222-4')")
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TlbSueldosNov").PerformClick()
+               Pulsar(Menu(P, "TlbSueldosNov"))
                Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGV")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
                Dim i = Array.IndexOf(Columna(G, "DGVNombre"), "DIAZ EVA")
@@ -91,7 +91,7 @@ Public Class PosicionDeIva
         Dim Cifras As Double() = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Dim F = Forma("PosicionIva")
                Cifras = {"LbIvaDF", "LbIvaCF", "LbIvaPerc", "LbSaldoTec", "TextIvaTant"}.Select(Function(n) CDbl(Ctl(Of Control)(F, n).Text)).ToArray()
                F.Close()
@@ -114,7 +114,7 @@ Public Class ExportacionesIva
         Dim Ruta As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBPosicionIva").PerformClick()
+               Pulsar(Menu(P, "TSBPosicionIva"))
                Ruta = IO.Path.Combine(Emp.Carpeta, Archivo() & ".txt")
                Responder(DialogResult.No)
                Dim F = Forma("PosicionIva")
@@ -198,7 +198,7 @@ Public Class Cotizacion
                                                                      Boton(f, "BtConfirmaCambios").PerformClick()
                                                                      f.Close()
                                                                  End Sub)
-                       Herramientas.Item(P, "MVersiónPremium").PerformClick()
+                       Pulsar(Herramientas.Item(P, "MVersiónPremium"))
                        Assert.Contains(Mensajes, Function(m) m.EndsWith(": Se han producido errores en la conexión con el servidor: NO"))
                    End Sub)
             Finally
@@ -222,7 +222,7 @@ Public Class Cotizacion
                                                                  Texto = CType(GetType(ToolTip).GetField("tooltip_window", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tip), Control).Text ' Mono's shown tip
                                                                  f.Hide() ' ends the dialog (Mono's Close validates every field of the blank voucher and refuses)
                                                              End Sub)
-               Menu(P, "TSBVentasCarga").PerformClick()
+               Pulsar(Menu(P, "TSBVentasCarga"))
            End Sub)
         Assert.StartsWith("Dolar 1015,00 1065,00 ", Texto)
     End Sub

@@ -81,7 +81,7 @@ Public Class Navegador
 
     ''' <summary>Opens PosicionIva on its AFIP tab with the RCEL point of sale chosen, as the user does.</summary>
     Private Function PosicionIva(P As Form) As Form
-        Menu(P, "TSBPosicionIva").PerformClick()
+        Pulsar(Menu(P, "TSBPosicionIva"))
         Dim F = Forma("PosicionIva")
         Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
         Ctl(Of ComboBox)(F, "CbPV").SelectedIndex = 0
@@ -176,11 +176,11 @@ Public Class Navegador
                Dim P = Ingresar()
                Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, CnWeb, Clave1, Clave2, Clave3) values ('05', 'Banco Zebra', '3', 1, 'Zebra', @p0, @p1, '')",
                          Llamar("Encriptacion", "usuario1", "SISTEMAS INFORMACION"), Llamar("Encriptacion", "secreto1", "SISTEMAS INFORMACION"))
-               Menu(P, "TSBBancos").PerformClick()
+               Pulsar(Menu(P, "TSBBancos"))
                Dim F = Forma("Conciliación")
                Dim Cuentas = CType(Menu(F, "DbCuentas"), ToolStripComboBox)
                Cuentas.SelectedIndex = Cuentas.FindString("05")
-               Menu(F, "_Tlb_Link").PerformClick()
+               Pulsar(Menu(F, "_Tlb_Link"))
                Esperar(Function() Sitios.Registro.Contains("BANCO zebra.creditomagico.com.ar ingreso usuario1"), 60)
            End Sub)
     End Sub

@@ -54,12 +54,12 @@ Public Class Ventas
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                            Campo(Of Button)(F, "Registra").PerformClick()
                                                        End Sub)
-        Menu(P, "TSBVentasCarga").PerformClick()
+        Pulsar(Menu(P, "TSBVentasCarga"))
         Return Numero
     End Function
 
     Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As String = "TSBIvaV") As DataGridView
-        Menu(P, Boton).PerformClick()
+        Pulsar(Menu(P, Boton))
         Dim F As Form = If(Nombre = "ZIvaventas2", Programa.GetType("Gestión.Declaraciones").GetProperty(Nombre).GetValue(Nothing), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         Return DGV
@@ -73,12 +73,12 @@ Public Class Ventas
                Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
                Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from VDetall where tipo_compr='001' and numero=@p0", Numero)), 2)
                Assert.Contains(Numero, Columna(Registro(P), "DGVNumero"))
-               Menu(P, "TSBRC").PerformClick()
+               Pulsar(Menu(P, "TSBRC"))
                Dim R = Forma("ZResumenCliente"), DGV = Ctl(Of DataGridView)(R, "DGV")
                Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
                Dim Renglon = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
                Assert.Equal(1210.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
-               Menu(P, "TSBCxC").PerformClick()
+               Pulsar(Menu(P, "TSBCxC"))
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
                Assert.Equal(1210.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
            End Sub)
@@ -93,9 +93,9 @@ Public Class Ventas
     End Sub
 
     ''' <summary>Selects the register's row of this number and presses the toolbar button.</summary>
-    Private Sub Pulsar(F As Form, DGV As DataGridView, Numero As String, Boton As String)
+    Private Sub PulsarEn(F As Form, DGV As DataGridView, Numero As String, Boton As String)
         DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
-        Menu(F, Boton).PerformClick()
+        Pulsar(Menu(F, Boton))
     End Sub
 
     ''' <summary>V-12, V-13: from the register, a deleted sale is gone with its lines; an annulled one stays, "*** ANULADO ***" at 0, lines gone.</summary>
@@ -105,12 +105,12 @@ Public Class Ventas
         UI(Sub()
                Dim DGV = Registro(Ingresar()), F = Forma("ZIvaventas")
                Responder(DialogResult.Yes)
-               Pulsar(F, DGV, "0009-00000001", "_Tlb_B")
+               PulsarEn(F, DGV, "0009-00000001", "_Tlb_B")
                Assert.Contains("¿Desea eliminar este comprobante no cobrado?", Mensajes.Last())
                Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0009-00000001'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000001'"))
                Responder(DialogResult.Yes)
-               Pulsar(F, DGV, "0009-00000002", "_Tlb_Anula")
+               PulsarEn(F, DGV, "0009-00000002", "_Tlb_Anula")
                Assert.Equal("*** ANULADO ***|0.0", Emp.Valor("Select proveedor || '|' || bruto from VVentas where numero='0009-00000002'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000002'"))
            End Sub)
@@ -120,7 +120,7 @@ Public Class Ventas
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
         UI(Sub()
-               Menu(Ingresar(), "TlbClientes").PerformClick()
+               Pulsar(Menu(Ingresar(), "TlbClientes"))
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
                                                                    Campo(Of MaskedTextBox)(A, "MaskCuit").Text = Otro
                                                                    Campo(Of TextBox)(A, "TxNombre").Text = "NUEVO CLIENTE SRL"
@@ -128,7 +128,7 @@ Public Class Ventas
                                                                    Elegir(Campo(Of ComboBox)(A, "CbImp"), "01")
                                                                    Campo(Of Button)(A, "Acepta").PerformClick()
                                                                End Sub)
-               Menu(Forma("ZClientes"), "_Tlb_A").PerformClick()
+               Pulsar(Menu(Forma("ZClientes"), "_Tlb_A"))
                Assert.Equal("NUEVO CLIENTE SRL|RI|01", Emp.Valor("Select proveedor || '|' || tipo_prove || '|' || lista from VCuit where cuit=@p0", Otro))
            End Sub)
     End Sub
@@ -139,20 +139,20 @@ Public Class Ventas
         Venta(Emp, "0009-00000010", 50)
         Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values (@p0, 'OTRO CLIENTE', 'CF', '01', 0, 0)", Otro)
         UI(Sub()
-               Menu(Ingresar(), "TlbClientes").PerformClick()
+               Pulsar(Menu(Ingresar(), "TlbClientes"))
                Dim F = Forma("ZClientes"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVCuit", Cuit).Cells("DGVCuit")
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
                                                                    Campo(Of TextBox)(A, "TxNombre").Text = "CLIENTE RENOMBRADO SA"
                                                                    Campo(Of Button)(A, "Acepta").PerformClick()
                                                                End Sub)
-               Menu(F, "_Tlb_M").PerformClick()
+               Pulsar(Menu(F, "_Tlb_M"))
                Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VVentas where numero='0009-00000010'"))
                Assert.Equal("CLIENTE RENOMBRADO SA", Emp.Valor("Select proveedor from VCuit where cuit=@p0", Cuit))
                Emp.Valor("Update VCuit set proveedor='CLIENTE PRUEBA SA' where cuit=@p0", Cuit)
                DGV.CurrentCell = Fila(DGV, "DGVCuit", Otro).Cells("DGVCuit")
                Responder(DialogResult.Yes)
-               Menu(F, "_Tlb_B").PerformClick()
+               Pulsar(Menu(F, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VCuit where cuit=@p0", Otro))
            End Sub)
     End Sub
@@ -164,7 +164,7 @@ Public Class Ventas
                Dim P = Ingresar()
                Licenciada()
                Registro(P)
-               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2").PerformClick())))
+               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2")))))
            End Sub)
     End Sub
 
@@ -183,7 +183,7 @@ Public Class Ventas
                P.Menumasiva.PerformClick()
                Responder(Function(x) x.Name = "ZVentasmasivasemision", Sub(x) Boton(x, "Acepta").PerformClick())
                Responder(DialogResult.OK)
-               Menu(Forma("ZVentasmasivas"), "_Tlb_Emite").PerformClick()
+               Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Emite"))
                Assert.Equal(605.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero='0007-00000001' and cuit=@p0", Cuit)), 2)
                Assert.Equal("Abono mensual", Emp.Valor("Select detalle from VDetall where tipo_compr='001' and numero='0007-00000001'"))
            End Sub)
@@ -205,7 +205,7 @@ Public Class Ventas
                                                                                x.DialogResult = DialogResult.OK
                                                                            End Sub)
                Responder(DialogResult.OK)
-               Menu(Forma("ZVentasmasivas"), "_Tlb_Borra").PerformClick()
+               Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Borra"))
                Assert.Contains("Se han eliminado 1 comprobante/s", Mensajes.Last())
                Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0008-00000001'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0008-00000001'"))
@@ -224,7 +224,7 @@ Public Class Ventas
                                                                   Numero = Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
-               Menu(P, "TlbPresupAltas").PerformClick()
+               Pulsar(Menu(P, "TlbPresupAltas"))
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VPresup where numero=@p0 and cuit=@p1", Numero, Cuit)), 2)
                Assert.Equal("Servicio", Emp.Valor("Select detalle from VPresupDet where numero=@p0", Numero))
                Dim Factura As String = Nothing
@@ -236,7 +236,7 @@ Public Class Ventas
                                                               End Sub)
                Dim DGV = Registro(P, "ZIvaventas2", "TlbPresupConsulta")
                DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
-               Menu(DGV.FindForm(), "TlbFacturar").PerformClick()
+               Pulsar(Menu(DGV.FindForm(), "TlbFacturar"))
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
                Assert.Equal("001 " & Factura, Emp.Valor("Select factura from VPresup where numero=@p0", Numero))
            End Sub)
@@ -270,10 +270,10 @@ Public Class Ventas
                                                              Boton(F, "Pagar").PerformClick()
                                                              F.Close()
                                                          End Sub)
-               Menu(P, "TSBOC").PerformClick()
+               Pulsar(Menu(P, "TSBOC"))
                Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030' and imputac='30'")), 2)
                Assert.Equal("4711|363.0", Emp.Valor("Select valor || '|' || ingreso from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030')"))
-               Menu(P, "TSBCxC").PerformClick()
+               Pulsar(Menu(P, "TSBCxC"))
                Assert.DoesNotContain("0009-00000030", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
            End Sub)
     End Sub
@@ -290,10 +290,10 @@ Public Class Ventas
                                                              Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
                                                              Dim DGV = Ctl(Of DataGridView)(F, "DGV")
                                                              Assert.Equal(56.8, CDbl(Fila(DGV, "DGVNumero", "0009-00000040").Cells("DGVBruto").Value), 2)
-                                                             Campo(Of ToolStripItem)(F, "_Tlb_Impresion2").PerformClick()
+                                                             Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))
                                                              F.Close()
                                                          End Sub)
-               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(NuevoPdf(Sub() Menu(P, "TSBOC").PerformClick())))
+               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(P, "TSBOC")))))
            End Sub)
     End Sub
 
@@ -310,7 +310,7 @@ Public Class Ventas
         Cobro("0009-00000050", 121, 77)
         UI(Sub()
                Dim P = Ingresar()
-               Menu(P, "TSBSubC").PerformClick()
+               Pulsar(Menu(P, "TSBSubC"))
                Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 77).Cells("DGVNum_op")
                Assert.Equal(121.0, CDbl(DGV.CurrentRow.Cells("DGVTotal").Value), 2)
@@ -318,13 +318,13 @@ Public Class Ventas
                                                                 Campo(Of MaskedTextBox)(O, "MaskRecibo").Text = "     555"
                                                                 Campo(Of Button)(O, "Registra").PerformClick()
                                                             End Sub)
-               Menu(S, "_Tlb_M").PerformClick()
+               Pulsar(Menu(S, "_Tlb_M"))
                Assert.Equal(555L, Emp.Valor("Select recibo from VCobros where num_op=77"))
                DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 77).Cells("DGVNum_op")
                Responder(DialogResult.Yes)
-               Menu(S, "_Tlb_B").PerformClick()
+               Pulsar(Menu(S, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VCobros where num_op=77"))
-               Menu(P, "TSBCxC").PerformClick()
+               Pulsar(Menu(P, "TSBCxC"))
                Assert.Contains("0009-00000050", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
            End Sub)
     End Sub
@@ -335,7 +335,7 @@ Public Class Ventas
         Venta(Emp, "0009-00000060", 1200 / 1.21, 3)
         Cobro("0009-00000060", 500, 78)
         UI(Sub()
-               Menu(Ingresar(), "TSBCronCobro").PerformClick()
+               Pulsar(Menu(Ingresar(), "TSBCronCobro"))
                Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
                Assert.Equal({"Cuota   2 de 3=300", "Cuota   3 de 3=400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").
                             Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())

@@ -30,7 +30,7 @@ Public Class Ventas2
 
     ''' <summary>Opens a register (sales, or quotes as ZIvaventas2), waits for its data and selects the row of this number.</summary>
     Private Function Registro(P As Form, Boton As String, Numero As String) As Form
-        Menu(P, Boton).PerformClick()
+        Pulsar(Menu(P, Boton))
         Dim F As Form = If(Boton = "TlbPresupConsulta", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         DGV.CurrentCell = DGV("DGVNumero", Array.IndexOf(Columna(DGV, "DGVNumero"), Numero))
@@ -57,7 +57,7 @@ Public Class Ventas2
         UI(Sub()
                Dim F = Registro(Ingresar(), "TlbPresupConsulta", "00000401")
                Remitir("0001-00000077")
-               Menu(F, "TlbRemitir").PerformClick()
+               Pulsar(Menu(F, "TlbRemitir"))
                Assert.Equal("2.0|100.0|Flete|01", Emp.Valor("Select cantidad || '|' || importe || '|' || detalle || '|' || depósito from SStock where tipo=2 and numero='0001-00000077' and cuit=@p0", Cuit))
                Assert.Equal(" R 0001-00000077", Emp.Valor("Select factura from VPresup where numero='00000401'"))
            End Sub)
@@ -81,14 +81,14 @@ Public Class Ventas2
         Ventas.Venta(Emp, "0009-00002901", 300)
         Emp.Valor("Insert into VCobros (dia, fecha_pago, cuit, proveedor, tipo_compr, numero, num_op, imputac, pagos, iva, gcias, ibrutos, sijp) values (@p0, @p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002901', 5, '10', 363, 0, 0, 0, 0)", Today.ToString("yyyy-MM-dd"), Cuit)
         UI(Sub()
-               Menu(Ingresar(), "TSBResVentas").PerformClick()
+               Pulsar(Menu(Ingresar(), "TSBResVentas"))
                Dim F = Forma("ZResumenVentas"), Tab = Campo(Of Object)(F, "SSTab1")
                Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VVentas")), CDbl(Ctl(Of DataGridView)(F, "DGV")("DGVNeto", 0).Value), 2)
                For i = 1 To 4 : Tab.SelectedIndex = i : Next
                Assert.Equal(CDbl(Emp.Valor("Select sum(pagos) from VCobros")), CDbl(Ctl(Of Control)(F, "Lb1_7").Text), 2)
                Tab.SelectedIndex = 2
                Assert.Equal(CDbl(Emp.Valor("Select sum(importe) from VDetall")), CDbl(Ctl(Of Control)(F, "Lb1_8").Text), 2)
-               Campo(Of ToolStripMenuItem)(F, "ChAgrupaNro").PerformClick()
+               Pulsar(Campo(Of ToolStripMenuItem)(F, "ChAgrupaNro"))
                Assert.Contains("0009-00002901", Columna(Ctl(Of DataGridView)(F, "DGVComp"), "DGVCompNumero"))
            End Sub)
     End Sub
@@ -109,7 +109,7 @@ Public Class Ventas2
                                                                   Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
-               Menu(P, "TSBVentasCarga").PerformClick()
+               Pulsar(Menu(P, "TSBVentasCarga"))
                Assert.Equal("1|Caja|150.0", Emp.Valor("Select count(*) || '|' || max(detalle) || '|' || max(importe) from VDetall where tipo_compr='001' and numero=@p0", Numero))
                Assert.Equal("001|" & Numero, Emp.Valor("Select tipo_compr || '|' || nrofact from SStock where numero='0002-00000009'"))
            End Sub)
@@ -123,12 +123,12 @@ Public Class Ventas2
                Dim P = Ingresar(), F = Registro(P, "TSBIvaV", "0001-00001100")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Registra").PerformClick())
                Dim Copia = "0001-" & (CLng(Emp.Valor("Select max(cast(substr(numero, 6) as integer)) from VVentas where tipo_compr='001' and numero like '0001-%'")) + 1).ToString("D8")
-               Menu(F, "_Tlb_C").PerformClick()
+               Pulsar(Menu(F, "_Tlb_C"))
                Assert.Equal(121.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Copia)), 2)
                Assert.Equal("Servicio", Emp.Valor("Select detalle from VDetall where tipo_compr='001' and numero=@p0", Copia))
                F = Registro(P, "TSBIvaV", "0001-00001100")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "200", "Registra"))
-               Menu(F, "_Tlb_M").PerformClick()
+               Pulsar(Menu(F, "_Tlb_M"))
                Assert.Equal(242.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero='0001-00001100'")), 2)
                Assert.Equal("1|200.0", Emp.Valor("Select count(*) || '|' || max(importe) from VDetall where tipo_compr='001' and numero='0001-00001100'"))
            End Sub)
@@ -142,7 +142,7 @@ Public Class Ventas2
                Licenciada()
                Dim F = Registro(P, "TSBIvaV", "0009-00001500")
                Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmPDF").PerformClick())
-               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(NuevoPdf(Sub() Menu(F, "_Tlb_SendFact").PerformClick())))
+               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(F, "_Tlb_SendFact")))))
            End Sub)
     End Sub
 
@@ -156,15 +156,15 @@ Public Class Ventas2
                                                                   Ventas.Cabecera(V) : Ventas.Linea(V, 1000)
                                                                   Campo(Of Button)(V, "Agrega").PerformClick()
                                                               End Sub)
-               Menu(F, "_Tlb_A").PerformClick()
+               Pulsar(Menu(F, "_Tlb_A"))
                Assert.Equal("1210.0|1000.0", Emp.Valor("Select bruto || '|' || importe from VMasiva, VMasivaDet where VMasiva.cuit=VMasivaDet.cuit and VMasiva.tipo_compr=VMasivaDet.tipo_compr and VMasiva.ciclo=VMasivaDet.ciclo and VMasiva.cuit=@p0 and VMasiva.tipo_compr='001'", Cuit))
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "2000", "Agrega"))
-               Menu(F, "_Tlb_M").PerformClick()
+               Pulsar(Menu(F, "_Tlb_M"))
                Assert.Equal("2420.0|1|2000.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VMasivaDet where cuit=@p0 and tipo_compr='001') from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
                Responder(DialogResult.Yes)
-               Menu(F, "_Tlb_B").PerformClick()
+               Pulsar(Menu(F, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasivaDet where cuit=@p0 and tipo_compr='001'", Cuit))
            End Sub)
@@ -181,7 +181,7 @@ Public Class Ventas2
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "003"))
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Agrega").PerformClick())
-               Menu(F, "_Tlb_C").PerformClick()
+               Pulsar(Menu(F, "_Tlb_C"))
                Assert.Equal("605.0|500.0|Abono", Emp.Valor("Select bruto || '|' || importe || '|' || detalle from VMasiva, VMasivaDet where VMasiva.cuit=VMasivaDet.cuit and VMasiva.tipo_compr=VMasivaDet.tipo_compr and VMasiva.ciclo=VMasivaDet.ciclo and VMasiva.cuit=@p0 and VMasiva.tipo_compr='003' and VMasiva.ciclo=2", Cuit))
                Assert.Contains("2", Columna(DGV, "DGVCiclo"))
            End Sub)
@@ -199,7 +199,7 @@ Public Class Ventas2
                                                                                Todos(x).OfType(Of TextBox).First().Text = "1.10"
                                                                                x.DialogResult = DialogResult.OK
                                                                            End Sub)
-               Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "Tlb_AjustaValores").PerformClick()
+               Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "Tlb_AjustaValores"))
                Assert.Equal("550.0|115.5|665.5", Emp.Valor("Select neto || '|' || iva_ri || '|' || bruto from VMasiva where cuit=@p0 and tipo_compr='002'", Cuit))
                Assert.Equal("330.0|220.0", Emp.Valor("Select group_concat(importe, '|') from (Select importe from VMasivaDet where cuit=@p0 and tipo_compr='002' order by orden)", Cuit))
            End Sub)
@@ -213,7 +213,7 @@ Public Class Ventas2
                Dim P As Object = Ingresar()
                Licenciada()
                P.Menumasiva.PerformClick()
-               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2").PerformClick())))
+               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))))
            End Sub)
     End Sub
 End Class
