@@ -20,7 +20,7 @@ Partial Class InfoCompras
         Me.ToolTip1 = New ToolTip(Me.components)
         Me.SSResumen = New Dotnetrix.Controls.TabControl
         Me._SSResumen_TabPage0 = New TabPage("Remitos") : Me._SSResumen_TabPage1 = New TabPage("Comprobante") : Me._SSResumen_TabPage2 = New TabPage("Pagos") : Me._SSResumen_TabPage3 = New TabPage("Valores")
-        Me.Label1 = New Label : Me.Label2 = New Label : Me.Label3 = New Label : Me.Label4 = New Label : Me.Label5 = New Label : Me.Label6 = New Label : Me.Label7 = New Label
+        Me.Label1 = New Label With {.Text = "Imputación:"} : Me.Label2 = New Label With {.Text = "Sucursal:"} : Me.Label3 = New Label : Me.Label4 = New Label : Me.Label5 = New Label : Me.Label6 = New Label : Me.Label7 = New Label
         Me.Label8 = New Label : Me.Label9 = New Label : Me.Label10 = New Label : Me.Label11 = New Label : Me.LbMoneda = New Label
         Me.Frame1 = New GroupBox : Me.CommandAnticipos = New Button : Me.Button1 = New Button : Me.BtProveedor = New Button : Me.Tx5 = New TextBox : Me.TxObsPago = New TextBox
         Me.ContextMenuStrip1 = New ContextMenuStrip(Me.components) : Me.CopiarTSM = New ToolStripMenuItem("Copiar") : Me.CortarTSM = New ToolStripMenuItem("Cortar") : Me.PegarTSM = New ToolStripMenuItem("Pegar")

@@ -137,12 +137,15 @@ Friend Partial Class ZVentascarga
         Button1.Text = "Salir" : BtPercIB.Text = "Perc. IB" : CmPxUSS.Text = "U$S" : Button8.Text = "Imprimir" : Button2.Text = "Copiar"
         Check1.Text = "Anulado" : ChDesc.Text = "Descuento al pie" : ChDesc.Width = 130 : OptionCC.Text = "Cuenta corriente" : OptionOP.Text = "Contado" : OptionCC.Width = 130
         Label3.Text = "Fecha:" : Label27.Text = "Período:" : Label23.Text = "Número:" : Label13.Text = "Vencimiento:" : Label14.Text = "Cuotas:" : Label15.Text = "Gracia:" : Label16.Text = "Lapso:"
+        Label2.Text = "Cliente:" : Label4.Text = "Comprobante:" : Label5.Text = "Punto de venta:" : Label31.Text = "Presupuesto:" : Label6.Text = "CAE y vto.:" : Label7.Text = "Imputación:" : Label8.Text = "Sucursal:"
+        Label9.Text = "Vendedor:" : Label10.Text = "Alícuota IVA:" : Label11.Text = "Neto:" : Label12.Text = "IVA:" : Label17.Text = "Perc. IVA:" : Label18.Text = "Perc. IIBB:" : Label19.Text = "Perc. Ganancias:"
+        Label22.Text = "Otras perc.:" : Label24.Text = "Total:" : Label36.Text = "Descuento %:" : Label28.Text = "Desc. cliente %:" : Label32.Text = "Totales:" : Label34.Text = "Lista de precios:" : Label35.Text = "Depósito:"
         For Each l As Label In {Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9, Label10, Label11, Label12, Label13, Label14, Label15, Label16, Label17, Label18, Label19,
                                 Label21, Label22, Label23, Label24, Label25, Label27, Label28, Label29, Label30, Label31, Label32, Label33, Label34, Label35, Label36, Label37, LbTP, LbDescCl, LbPercIB, LbCiclo, LbABM, LbEdicion}
             l.AutoSize = True
         Next
         LbABM.Visible = False : LbEdicion.Visible = False : LbCiclo.Visible = False : Agrega.Visible = False : RegistraE.Visible = False : Command6.Visible = False
-        BtPercIB.Visible = False : LbMoneda.Visible = False : Framevtos.Visible = False : CbPresup.Visible = False : Image1.Visible = False : Image2.Visible = False
+        BtPercIB.Visible = False : LbMoneda.Visible = False : Framevtos.Visible = False : CbPresup.Visible = False : Label31.Visible = False : Image1.Visible = False : Image2.Visible = False
         Ubica(Frame1, OptionCC, OptionOP) : Frame1.Size = New Size(280, 50)
         Ubica(Framevtos, Label14, MaskCuotas, Label15, MaskGracia, Label16, MaskLapso, Label13, MaskVto, Command2, Label21) : Framevtos.Size = New Size(770, 50)
         Ubica(FrameDesc, Label36, TxDescOp, ChDesc, Label28, LbDescCl) : FrameDesc.Size = New Size(450, 30)
