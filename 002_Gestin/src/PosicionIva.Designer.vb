@@ -22,9 +22,11 @@
         CbSuc = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList} : CbPV = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
         LbSaldo = New Label : LbSaldoDisp = New Label : LbRetCob = New Label : LbIvaPerc = New Label : LbIvaCF = New Label : LbSaldoTec = New Label : LbIvaDF = New Label
         LbSaldoIB = New Label : LbIBRet = New Label : LbIBPerc = New Label : LbVentas = New Label : Label13 = New Label : Label33 = New Label : Label60 = New Label : Label62 = New Label : Label64 = New Label
-        Label14 = New Label : Label15 = New Label : Label16 = New Label : Label17 = New Label : Label18 = New Label : Label19 = New Label : Label20 = New Label : Label22 = New Label : Label23 = New Label : Label24 = New Label
-        Label26 = New Label : Label27 = New Label : Label28 = New Label : Label29 = New Label : Label30 = New Label : Label35 = New Label : Label49 = New Label : Label58 = New Label : Label59 = New Label : Label61 = New Label
-        Label63 = New Label : Label65 = New Label
+        Label14 = New Label With {.Text = "Débito fiscal:"} : Label15 = New Label With {.Text = "Crédito fiscal:"} : Label16 = New Label With {.Text = "Saldo técnico anterior:"} : Label22 = New Label With {.Text = "Saldo técnico:"}
+        Label23 = New Label With {.Text = "Percepciones de IVA:"} : Label24 = New Label With {.Text = "Retenciones de IVA:"} : Label26 = New Label With {.Text = "Saldo libre disp. anterior:"} : Label27 = New Label With {.Text = "Saldo de libre disponibilidad:"} : Label28 = New Label With {.Text = "Saldo:"}
+        Label58 = New Label With {.Text = "Base imponible:"} : Label59 = New Label With {.Text = "Exportaciones:"} : Label61 = New Label With {.Text = "Bienes de uso:"} : Label63 = New Label With {.Text = "En estudio:"} : Label65 = New Label With {.Text = "No gravado:"}
+        Label29 = New Label With {.Text = "Alícuota de IIBB (%):"} : Label30 = New Label With {.Text = "IIBB determinado:"} : Label35 = New Label With {.Text = "Retenciones de IIBB:"} : Label49 = New Label With {.Text = "Percepciones de IIBB:"} : Label19 = New Label With {.Text = "Saldo de IIBB:"}
+        Label20 = New Label With {.Text = "Sucursal:"} : Label17 = New Label With {.Text = "Punto de venta:"} : Label18 = New Label
         For Each Importe As Label In {LbSaldo, LbSaldoDisp, LbRetCob, LbIvaPerc, LbIvaCF, LbSaldoTec, LbIvaDF, LbSaldoIB, LbIBRet, LbIBPerc, LbVentas, Label13, Label33, Label60, Label62, Label64}
             Importe.Text = Format(0, "Fixed") : Importe.TextAlign = ContentAlignment.MiddleRight
         Next
@@ -38,13 +40,13 @@
         BtnConsultarR = New Button With {.Text = "Mis comprobantes recibidos"} : Button5 = New Button With {.Text = "Importar zip recibidos"} : BtnConsultarE = New Button With {.Text = "Mis comprobantes emitidos"} : Button3 = New Button With {.Text = "Importar zip emitidos"}
         BtParámetrosImpoC = New Button With {.Text = "Parámetros compras"} : BtParámetrosImpoV = New Button With {.Text = "Parámetros ventas"}
 
-        GroupBox1.SetBounds(4, 4, 760, Ubica(GroupBox1, 20, LbIvaDF, BtDetalleIVADF, LbIvaCF, BtDetalleIVACF, TextIvaTant, LbSaldoTec, LbIvaPerc, LbRetCob, TextIvaDant, LbSaldoDisp, LbSaldo, Button8, Button9, Label14, Label15, Label16))
-        GroupBox2.SetBounds(4, GroupBox1.Bottom + 4, 760, Ubica(GroupBox2, 20, LbVentas, Label33, Label60, Label62, Label64, TxAlicuotaIB, Label13, LbIBRet, LbIBPerc, LbSaldoIB, Button2, Button10, Button12, Button13, Button14, Button15, Label58, Label59, Label61, Label63, Label65))
+        GroupBox1.SetBounds(4, 4, 760, Ubica(GroupBox1, 20, Label14, LbIvaDF, Label15, LbIvaCF, Label16, TextIvaTant, Label22, LbSaldoTec, Label23, LbIvaPerc, Label24, LbRetCob, Label26, TextIvaDant, Label27, LbSaldoDisp, Label28, LbSaldo, BtDetalleIVADF, BtDetalleIVACF, Button8, Button9))
+        GroupBox2.SetBounds(4, GroupBox1.Bottom + 4, 760, Ubica(GroupBox2, 20, Label58, LbVentas, Label59, Label33, Label61, Label60, Label63, Label62, Label65, Label64, Label29, TxAlicuotaIB, Label30, Label13, Label35, LbIBRet, Label49, LbIBPerc, Label19, LbSaldoIB, Button2, Button10, Button12, Button13, Button14, Button15))
         _SSTab1_TabPage0.Controls.AddRange(New Control() {GroupBox1, GroupBox2})
-        Frame4.SetBounds(4, 40, 760, Ubica(Frame4, 20, Command10, Command3, Button4, Command4, Label49, Label22, Label23, Label24))
-        Frame5.SetBounds(4, Frame4.Bottom + 4, 760, Ubica(Frame5, 20, CommandExporta2, Button18, Button17, Label26, Label27, Label28, Label29, Label30, Label35))
-        Ubica(TabPage1, 8, CbSuc) : TabPage1.Controls.AddRange(New Control() {Frame4, Frame5})
-        Label57.SetBounds(8, Ubica(_SSTab1_TabPage2, 8, CbPV, BtnConsultar, Button1, BtnFacturar, BtnConsultarR, Button5, BtnConsultarE, Button3, BtParámetrosImpoC, BtParámetrosImpoV, Label17, Label18, Label19, Label20), 740, 200)
+        Frame4.SetBounds(4, 40, 760, Ubica(Frame4, 20, Command10, Command3, Button4, Command4))
+        Frame5.SetBounds(4, Frame4.Bottom + 4, 760, Ubica(Frame5, 20, CommandExporta2, Button18, Button17))
+        Ubica(TabPage1, 8, Label20, CbSuc) : TabPage1.Controls.AddRange(New Control() {Frame4, Frame5})
+        Label57.SetBounds(8, Ubica(_SSTab1_TabPage2, 8, Label17, CbPV, BtnConsultar, Button1, BtnFacturar, BtnConsultarR, Button5, BtnConsultarE, Button3, BtParámetrosImpoC, BtParámetrosImpoV, Label18), 740, 200)
         _SSTab1_TabPage2.Controls.Add(Label57)
         SSTab1.TabPages.AddRange(New TabPage() {_SSTab1_TabPage0, TabPage1, _SSTab1_TabPage2})
         SSTab1.SetBounds(0, 0, 780, 500)

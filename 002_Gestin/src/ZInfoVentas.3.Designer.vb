@@ -31,6 +31,7 @@ Partial Class ZInfoVentas
         Info = New Button With {.Text = "Cuenta del cliente", .Dock = DockStyle.Bottom} : CmEstadística = New Button With {.Text = "Estadísticas", .Dock = DockStyle.Bottom}
         Command2 = New Button With {.Text = "Salir", .Dock = DockStyle.Bottom}
         TxObsPago = New TextBox With {.Multiline = True, .ReadOnly = True, .Height = 40} : Label18.Text = "Observaciones"
+        Label1.Text = "Imputación:" : Label2.Text = "Sucursal:" : Label6.Text = "Vendedor:" : Label8.Text = "Moneda:" : Label17.Text = "Moneda:"
         ContextMenuStrip1 = New ContextMenuStrip(components) : CopiarTSM = New ToolStripMenuItem("Copiar") : CortarTSM = New ToolStripMenuItem("Cortar") : PegarTSM = New ToolStripMenuItem("Pegar")
         ToolStripMenuItem1 = New ToolStripSeparator : EliminarFilaTSM = New ToolStripMenuItem("Eliminar fila")
         ContextMenuStrip1.Items.AddRange(New ToolStripItem() {CopiarTSM, CortarTSM, PegarTSM, ToolStripMenuItem1, EliminarFilaTSM})
@@ -55,7 +56,7 @@ Partial Class ZInfoVentas
         Next
         Apila(_SSResumen_TabPage0, DGVPr1, DGVPr2, Label13, Label16, Label17, Label9)
         Apila(_SSResumen_TabPage1, DGVR1, DGVR2)
-        Apila(_SSResumen_TabPage2, DGVIva, DGVC2, Label3, Label4, Label5, LbMoneda, Label1, Label2, Label6, Label8)
+        DGVIva.Height = 150 : Apila(_SSResumen_TabPage2, DGVIva, DGVC2, Label1, Label3, Label2, Label4, Label6, Label5, Label8, LbMoneda)
         Apila(_SSResumen_TabPage3, DGVPagos, DGVP2, Label18, TxObsPago, Frame1, Label7, Label11, Label10, Label12, Label14, Label15)
         Apila(_SSResumen_TabPage4, DGV90)
         SSResumen.TabPages.AddRange(New TabPage() {_SSResumen_TabPage0, _SSResumen_TabPage1, _SSResumen_TabPage2, _SSResumen_TabPage3, _SSResumen_TabPage4})

@@ -129,8 +129,8 @@ Friend Partial Class ZVentascarga
         Next
         CbPresup.DropDownStyle = ComboBoxStyle.DropDownList
         CbPresup.Items.AddRange(New Object() {"0- No aprobado", "1- Aprobado sin cambios", "2- Aprobado en más", "3- Aprobado en menos"})
-        TextProveedor.Width = 260 : CbTC.Width = 260 : CbPV.Width = 330 : CbImp.Width = 200 : CbSuc.Width = 200 : CbVen.Width = 200 : ComboMes.Width = 160
-        ComboIva.Width = 200 : CbLista.Width = 330 : CbMoneda.Width = 200 : CbDepósito.Width = 200 : List1.Size = New Size(250, 80) : List1.SelectionMode = SelectionMode.MultiSimple
+        TextProveedor.Width = 260 : CbTC.Width = 220 : CbPV.Width = 220 : CbImp.Width = 180 : CbSuc.Width = 180 : CbVen.Width = 180 : ComboMes.Width = 160
+        ComboIva.Width = 200 : CbLista.Width = 220 : CbMoneda.Width = 150 : CbDepósito.Width = 150 : List1.Size = New Size(190, 80) : List1.SelectionMode = SelectionMode.MultiSimple
         LbObs.Width = 300 : LbMoneda.Width = 500 : LbVto.Width = 140
         Agrega.Text = "Agregar" : Registra.Text = "Registrar" : RegistraE.Text = "Registrar y solicitar CAE" : RegistraE.Width = 160 : Cancela.Text = "Cancelar"
         CmIr.Text = "Detalle >>" : Command6.Text = "Cliente..." : Command4.Text = "Calcular Neto" : Command4.Width = 100 : Command2.Text = "Cuotas..." : CmVuelve.Text = "<< Volver"
