@@ -71,7 +71,7 @@
         SSTab1.TabPages.AddRange(New TabPage() {_SSTab1_TabPage0, _SSTab1_TabPage1, TabPage2, TabPage3, TabPage1})
         SSTab1.SetBounds(0, 0, 780, 500)
         Me.Controls.Add(SSTab1) : Ubica(Me, 510, Acepta, Cancela, Button2, Button8)
-        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.StartPosition = FormStartPosition.CenterParent : Me.Name = "Datosempresa" : Me.Text = "Datos de la empresa"
+        Me.ClientSize = New Size(780, 545) : Me.KeyPreview = True : Me.CancelButton = Cancela : Me.StartPosition = FormStartPosition.CenterParent : Me.Name = "Datosempresa" : Me.Text = "Datos de la empresa"
         For Each Campo In GetType(Datosempresa).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) ' cada control lleva el nombre de su campo
             If TypeOf Campo.GetValue(Me) Is Control AndAlso Campo.Name.StartsWith("_") AndAlso CType(Campo.GetValue(Me), Control).Name = "" Then CType(Campo.GetValue(Me), Control).Name = Campo.Name.Substring(1)
         Next
