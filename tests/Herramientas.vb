@@ -228,9 +228,9 @@ Public Class DatosDeLaEmpresa
                          Sub(f)
                              Ctl(Of TextBox)(f, "TxDomicilio").Text = "Calle Falsa 123"
                              Ctl(Of TextBox)(f, "TxTelefono").Text = "4444-5555"
-                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com" ' required (Mono validates every field on close)
-                             Boton(f, "Acepta").PerformClick()
+                             Boton(f, "Acepta").PerformClick() ' the accountant's mails, disabled in the free version, are not asked for
                          End Sub)
+               Pulsar(Menu(P, "TSBCalc")) ' the chart stays open, owned by the main window
                Pulsar(Herramientas.Item(P, "Empresa"))
                Entrar()
                Assert.Equal("Calle Falsa 123", Glob("Domicilio"))

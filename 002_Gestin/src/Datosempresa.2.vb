@@ -392,7 +392,7 @@ Partial Friend Class Datosempresa
 
     Private Sub TxMail_0_Validating(Sender As Object, e As CancelEventArgs) Handles TxMail_1.Validating, TxMail_0.Validating
 
-        If Trim(Sender.Text) = "" Then e.Cancel = Obligatorio(TxMail_0, ToolTip1)
+        If Trim(Sender.Text) = "" And Sender.Enabled Then e.Cancel = Obligatorio(TxMail_0, ToolTip1) ' a disabled box (free version) is not asked for: Mono's Close validates it too
 
     End Sub
 

@@ -274,7 +274,7 @@ Partial Module Declaraciones
                         MiForm.Owner.Location = New Point(IIf(FPos(IndiceP).X < -BordeAProp, -BordeAProp, IIf(FPos(IndiceP).X + MiForm.Owner.Width - BordeAProp > Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Width - MiForm.Owner.Width + BordeAProp, FPos(IndiceP).X)), IIf(FPos(IndiceP).Y < 0, 0, IIf(FPos(IndiceP).Y + MiForm.Owner.Height > Screen.PrimaryScreen.Bounds.Height, Screen.PrimaryScreen.Bounds.Height - MiForm.Owner.Height, FPos(IndiceP).Y)))
 
                         For i As Integer = 0 To MiForm.Owner.OwnedForms.Length - 1
-                            If MiForm.Owner.OwnedForms(i).Name <> MiForm.Name Then
+                            If MiForm.Owner.OwnedForms(i).Name <> MiForm.Name And Array.IndexOf(FName, MiForm.Owner.OwnedForms(i).Name) > -1 Then
                                 Dim IndiceF As Integer = Array.IndexOf(FName, MiForm.Owner.OwnedForms(i).Name)
                                 FPos(IndiceF) = New Point(FPos(IndiceF).X + MiForm.Location.X - FPos(IndiceM).X, FPos(IndiceF).Y + MiForm.Location.Y - FPos(IndiceM).Y)
                                 BordeAProp = (MiForm.Owner.OwnedForms(i).Width - MiForm.Owner.OwnedForms(i).ClientRectangle.Width) / 2
