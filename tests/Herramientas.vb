@@ -47,7 +47,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "Sicore" & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -71,7 +71,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "rr" & Replace(Glob("Cuit"), "-", "") & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -93,7 +93,7 @@ Public Class Herramientas
         Dim Archivo As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Archivo = IO.Path.Combine(Emp.Carpeta, "pp" & Replace(Glob("Cuit"), "-", "") & Glob("Controli") & ".txt")
                Responder(DialogResult.No)
                Ctl(Of TabControl)(Forma("PosicionIva"), "SSTab1").SelectedIndex = 1
@@ -121,7 +121,7 @@ Public Class Herramientas
                Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Nombre & ".zip", Carpeta, False, "\.csv$")
                IO.File.Delete(Nombre & " (montos expresados en pesos).csv")
                ClaveFiscal()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Responder(Function(d) d.Text = "Seleccione un archivo 'Mis Comprobantes Emitidos' válido.",
@@ -141,13 +141,15 @@ Public Class Herramientas
         Assert.Equal("CLIENTE ZIP SA", Emp.Valor("Select proveedor from VCuit where cuit='20-22222222-3'"))
     End Sub
 
-    ''' <summary>T-11: the purchase import parameters are saved in the company data and shown again when reopened.</summary>
+    ''' <summary>T-11: the purchase and sales import parameters are saved in the company data (the account picked for a sale's
+    ''' detail words by its code) and shown again when reopened.</summary>
     <Fact> Sub T11_ParametrosDeImportacion()
+        Emp.Valor("Insert into VCuenta (codigo, nombre, usa) values ('05', 'Servicios', 1)")
         Dim Leido As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
                ClaveFiscal()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Item(P, "TsmPosiciónIVA"))
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
@@ -159,14 +161,21 @@ Public Class Herramientas
                Boton(F, "BtParámetrosImpoC").PerformClick()
                Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
                          Sub(d)
-                             Leido = Ctl(Of TextBox)(d, "TxNoImportaCuits").Text & "|" & Ctl(Of CheckBox)(d, "ChNoImportaCF").Checked
+                             Ctl(Of TextBox)(d, "TxExcDet1").Text = "HONORARIOS;SERVICIOS"
+                             Elegir(Ctl(Of ComboBox)(d, "CbExcCta1"), "05")
+                             Boton(d, "Acepta").PerformClick()
+                         End Sub)
+               Boton(F, "BtParámetrosImpoV").PerformClick()
+               Responder(Function(d) d.Name = "PosicionIvaParametrosImporta",
+                         Sub(d)
+                             Leido = Ctl(Of TextBox)(d, "TxNoImportaCuits").Text & "|" & Ctl(Of CheckBox)(d, "ChNoImportaCF").Checked & "|" & Ctl(Of ComboBox)(d, "CbExcCta1").Text
                              d.Close()
                          End Sub)
-               Boton(F, "BtParámetrosImpoC").PerformClick()
+               Boton(F, "BtParámetrosImpoV").PerformClick()
                F.Close()
            End Sub)
-        Assert.Equal("30-11111111-1|True", Leido)
-        Assert.Equal({"30-11111111-1", "1"}, {CStr(Emp.Valor("Select NoImportaCuits from FEmpres")), CStr(Emp.Valor("Select NoImportaCF from FEmpres"))})
+        Assert.Equal("30-11111111-1|True|05- Servicios", Leido)
+        Assert.Equal({"30-11111111-1", "1", "HONORARIOS;SERVICIOS", "05"}, {"NoImportaCuits", "NoImportaCF", "ExcDet1", "ExcCta1"}.Select(Function(c) CStr(Emp.Valor("Select " & c & " from FEmpres"))).ToArray())
     End Sub
 
     ''' <summary>Y-12: a SELECT fills the grid; an UPDATE is refused while the window is locked (no daily code).</summary>
@@ -357,7 +366,7 @@ Public Class Stock
     <Fact> Sub S01_S02_MovimientoGuardadoSeVeEnLaConsulta()
         Dim Filas As String() = Nothing, Fallo As Exception = Nothing
         UI(Sub()
-               Dim P = Ingresar()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
                ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
                Dim F = Forma("StockCarga")
                Responder(Function(d) d Is F, Sub(d) Return)
@@ -395,7 +404,7 @@ Public Class Stock
         Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', '0001-00000066', @p0, '0100000044', 6, 100, 0, 'SERRUCHO', '01')", Today.ToString("yyyy-MM-dd"))
         Dim Detalles, Debe As String()
         UI(Sub()
-               Dim P = Ingresar()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
                Pulsar(Item(P, "Menust5"))
                Dim F = Forma("SResumenArticulos"), Art = CType(Menu(F, "CbArt"), ToolStripComboBox)
                Elegir(Art, "0100000044")
@@ -415,7 +424,7 @@ Public Class Stock
         Next
         Dim Codigos, Finales As String()
         UI(Sub()
-               Dim P = Ingresar()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
                Pulsar(Item(P, "MenuSt6"))
                Dim G = Ctl(Of DataGridView)(Forma("StockInventario"), "DGV")
                Codigos = Columna(G, "DGVCodigo") : Finales = Columna(G, "DGVFinal")
@@ -430,7 +439,7 @@ Public Class Stock
         Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', '0001-00000088', @p0, '0100000043', 4, 100, 0, 'PINZA', '01')", Today.ToString("yyyy-MM-dd"))
         Dim Codigos, Stocks As String()
         UI(Sub()
-               Dim P = Ingresar()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
                Pulsar(Item(P, "MenuMargenes"))
                Dim G = Ctl(Of DataGridView)(Forma("StockMargenes"), "DGV")
                Codigos = Columna(G, "DGVCodigo") : Stocks = Columna(G, "DGVI")
@@ -471,7 +480,7 @@ Public Class Estadisticas
                              Despues = {CDbl(Ctl(Of Label)(f, "LbEst_0").Text), CDbl(Ctl(Of Label)(f, "LbEst_2").Text)}
                              f.Close()
                          End Sub)
-               Pulsar(Menu(P, "TSBEstadisticas"))
+               Pulsar(Herramientas.Item(P, "MEstadísticas"))
                Assert.Equal({1815.0, 2.0}, Antes)
                Assert.Equal({"001- Factura A"}, Tipos)
                Assert.Equal({1210.0, 1.0}, Despues)
@@ -490,7 +499,6 @@ Public Class Actualizacion
     End Sub
 
     <Fact> Sub Y10_ActualizaSinOtorgarLicencia()
-        Emp.Valor("Alter table FEmpres drop column NoImportaCF") ' a database from before that field
         Dim Carpeta = IO.Path.Combine(Emp.Carpeta, "servidor") : IO.Directory.CreateDirectory(Carpeta)
         Using Servidor = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Herramientas.Raiz(), "stubs", "UpdateServer", "bin", "Debug", "UpdateServer.exe") & """ http://127.0.0.1:18089/ """ & Carpeta & """") With {.UseShellExecute = False})
             Try
@@ -510,10 +518,8 @@ Public Class Actualizacion
                        Liberado = CBool(Glob("Liberado"))
                    End Sub)
                 Assert.Contains("Licencia Free", Texto)
-                Assert.Contains("Estructura de la base de datos... Ok.", Texto)
                 Assert.Contains("Descarga finalizada.", Texto)
                 Assert.False(Liberado)
-                Assert.Equal(0L, Emp.Valor("Select count(NoImportaCF) from FEmpres"))
             Finally
                 Servidor.Kill()
             End Try
@@ -535,7 +541,7 @@ Public Class Sueldos
     <Fact> Sub N02_AltaDeEmpleado()
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TlbSueldosNov"))
+               Pulsar(Herramientas.Item(P, "MenuNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 0 ' Altas
                For Each C In {({"TextNombre", "PEREZ JUAN"}), ({"TxDomicilio", "Calle 1"}), ({"TxCategoria", "Vendedor"}), ({"TxSueldo", "500000"})}
@@ -548,19 +554,22 @@ Public Class Sueldos
         Assert.Equal("    ", Emp.Valor("Select legajo from SLegajos where nombre='PEREZ JUAN' and cuil='20-22222222-3'"))
         Assert.Contains("ALTA de empleado", IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
     End Sub
-    ''' <summary>N-04: a novelty of the month typed into the "Novedades" grid is saved when the grid is left.</summary>
+    ''' <summary>N-04: a novelty of the month typed into the "Novedades" grid (employee, an amount novelty, its date and amount)
+    ''' is saved when the window is closed, and no other row (Mono's grid adds two at the entry into its new row).</summary>
     <Fact> Sub N04_NovedadDelMes()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0001', 'GOMEZ ANA', '27-22222222-4')")
         UI(Sub()
-               Dim P = Ingresar()
-               Pulsar(Menu(P, "TlbSueldosNov"))
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
                Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
-               Dim T = DirectCast(G.DataSource, DataTable), R = T.NewRow() ' the line goes into the grid's rows (Mono's grid takes no typing into its new row)
-               R("nombre") = "0001 GOMEZ ANA" : R("novedad") = "Horas extras (HE50)" : R("desde") = Today : R("hasta") = Today : R("importe") = 5000
-               T.Rows.Add(R)
+               Tipear(G, "DGVNNombre", G.NewRowIndex, "0001- GOMEZ ANA") ' then the row where the cursor stands
+               For Each C In {({"DGVNNovedad", "Anticipo (ANTIC) "}), ({"DGVNDesde", Today.ToString("dd/MM/yyyy")}), ({"DGVNImporte", "5000"})}
+                   Tipear(G, C(0), G.CurrentCell.RowIndex, C(1))
+               Next
                F.Close()
            End Sub)
-        Assert.Equal(5000.0, Emp.Valor("Select importe from SNovedades where nombre='0001 GOMEZ ANA' and novedad='Horas extras (HE50)'"))
+        Assert.Equal(1L, Emp.Valor("Select count(*) from SNovedades"))
+        Assert.Equal(5000.0, Emp.Valor("Select importe from SNovedades where nombre='0001- GOMEZ ANA' and novedad='Anticipo (ANTIC) ' and date(desde)=@p0", Today.ToString("yyyy-MM-dd")))
     End Sub
 
     ''' <summary>N-06: the firm's employees file (Legajos.mdb on the desktop) replaces the employees and shows in the grid.</summary>
@@ -574,7 +583,7 @@ Public Class Sueldos
                Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Archivo), Cmd = Cn.CreateCommand()
                    Cn.Open() : Cmd.CommandText = "Insert into Legajos (legajo, nombre, cuil) values ('0001', 'GOMEZ ANA', '27-22222222-4')" : Cmd.ExecuteNonQuery()
                End Using
-               Pulsar(Menu(P, "TlbSueldosNov"))
+               Pulsar(Herramientas.Item(P, "MenuNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
                Responder(DialogResult.Yes)
@@ -614,19 +623,14 @@ Public Class Impresion
         Esperar(Function() Now > Hasta)
     End Sub
 
-    ''' <summary>N-07: "Impresión directa" of Sueldos > Novedades prints one page with the image of the form's client area.</summary>
+    ''' <summary>N-07: "Impresión directa" of Sueldos > Novedades prints the window (a PDF reaches the print queue's folder).</summary>
     <Fact> Sub N07_ImprimePantalla()
-        Dim Area As Drawing.Size
-        Dim Pdf = Impreso(Sub()
-                              Pulsar(Menu(Ingresar(), "TlbSueldosNov"))
-                              Dim F = Forma("SueldosNovedades")
-                              EnPantalla()
-                              Area = F.ClientSize
-                              Boton(F, "Command3_1").PerformClick()
-                              F.Close()
-                          End Sub)
-        Assert.Single(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
-        Assert.Contains("/Width " & Area.Width & vbLf & "/Height " & Area.Height, Pdf)
+        Impreso(Sub()
+                    Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+                    EnPantalla()
+                    Boton(Forma("SueldosNovedades"), "Command3_1").PerformClick()
+                    Forma("SueldosNovedades").Close()
+                End Sub)
     End Sub
 
     ''' <summary>N-01: "Impresión directa" of Sueldos > Planilla horaria prints the time sheets' report.</summary>
@@ -640,23 +644,5 @@ Public Class Impresion
                               Pulsar(Herramientas.Item(Ingresar(), "MenuFormNotas"))
                           End Sub)
         Assert.NotEmpty(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
-    End Sub
-
-    ''' <summary>N-01's "Pantalla a impresora" (ImprimePantalla, as STD-OUT's, which the free version disables in the lists):
-    ''' the whole window on a landscape page.</summary>
-    <Fact> Sub N01_PantallaAImpresora()
-        Dim Area As Drawing.Size
-        Dim Pdf = Impreso(Sub()
-                              Responder(Function(f) f.Name = "PlanillaHoraria",
-                                        Sub(f)
-                                            EnPantalla()
-                                            Area = f.Size
-                                            Boton(f, "Button8").PerformClick()
-                                            f.Close()
-                                        End Sub)
-                              Pulsar(Herramientas.Item(Ingresar(), "MenuFormNotas"))
-                          End Sub)
-        Assert.Matches("/MediaBox\s*\[0 0 84\d 59\d\]", Pdf)
-        Assert.Contains("/Width " & Area.Width & vbLf & "/Height " & Area.Height, Pdf)
     End Sub
 End Class

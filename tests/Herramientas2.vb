@@ -41,7 +41,7 @@ Public Class Sueldos2
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0007', 'LOPEZ LUIS', '20-22222222-3')")
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TlbSueldosNov"))
+               Pulsar(Herramientas.Item(P, "MenuNov"))
                Dim F = Forma("SueldosNovedades")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 1 ' Bajas
                Dim C = Ctl(Of ComboBox)(F, "Combo3")
@@ -54,19 +54,22 @@ Public Class Sueldos2
         Assert.Contains("BAJA de empleado", IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
     End Sub
 
-    ''' <summary>N-05: a name changed in the "Legajos" grid is saved when the grid is left.</summary>
+    ''' <summary>N-05: an address typed in the "Legajos" grid is saved, and the notice of the change the user accepts goes out by
+    ''' mail with the employee's number and name.</summary>
     <Fact> Sub N05_EdicionDeLegajo()
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0003', 'DIAZ EVA', '27-22222222-4')")
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TlbSueldosNov"))
+               Pulsar(Herramientas.Item(P, "MenuNov"))
                Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGV")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 3 ' Legajos
-               Dim i = Array.IndexOf(Columna(G, "DGVNombre"), "DIAZ EVA")
-               DirectCast(G.Rows(i).DataBoundItem, DataRowView).Row("nombre") = "DIAZ EVA MARIA"
+               Responder(DialogResult.Yes)
+               Tipear(G, "DGVDomicilio", Array.IndexOf(Columna(G, "DGVNombre"), "DIAZ EVA"), "Calle 2")
                F.Close()
            End Sub)
-        Assert.Equal("DIAZ EVA MARIA", Emp.Valor("Select nombre from SLegajos where legajo='0003'"))
+        Assert.Equal("Calle 2", Emp.Valor("Select domicilio from SLegajos where legajo='0003'"))
+        Dim Aviso = IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml"))
+        Assert.Contains("Nombre: 0003- DIAZ EVA", Aviso) : Assert.Contains("Domicilio: Calle 2", Aviso)
     End Sub
 End Class
 
@@ -91,7 +94,7 @@ Public Class PosicionDeIva
         Dim Cifras As Double() = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Dim F = Forma("PosicionIva")
                Cifras = {"LbIvaDF", "LbIvaCF", "LbIvaPerc", "LbSaldoTec", "TextIvaTant"}.Select(Function(n) CDbl(Ctl(Of Control)(F, n).Text)).ToArray()
                F.Close()
@@ -114,7 +117,7 @@ Public Class ExportacionesIva
         Dim Ruta As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBPosicionIva"))
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
                Ruta = IO.Path.Combine(Emp.Carpeta, Archivo() & ".txt")
                Responder(DialogResult.No)
                Dim F = Forma("PosicionIva")

@@ -18,14 +18,14 @@ Partial Friend Class SueldosNovedades
                 If DGVN.Item(e.ColumnIndex, e.RowIndex).ReadOnly = False Then
                     If e.ColumnIndex = DGVN.Columns("DGVNNovedad").Index Then
                     ElseIf e.ColumnIndex = DGVN.Columns("DGVNDesde").Index Then
-                        If e.FormattedValue <> "" Then
+                        If NulltoNada(e.FormattedValue) <> "" Then ' Mono gives the parsed date here, .NET its text
                             e.Cancel = ControlFecha(DGVN, ToolTip1, e.FormattedValue)
                             ' Dates on or before Limited are refused; that range is treated as
                             ' closed.
                             If e.Cancel = False Then If CDate(e.FormattedValue) <= Limited Then e.Cancel = Incorrecto(DGVN, ToolTip1)
                         End If
                     ElseIf DGVN.CurrentCell.ColumnIndex = DGVN.Columns("DGVNHasta").Index Then
-                        If e.FormattedValue <> "" Then
+                        If NulltoNada(e.FormattedValue) <> "" Then
                             e.Cancel = ControlFecha(DGVN, ToolTip1, e.FormattedValue)
                             If e.Cancel = False Then
                                 If CDate(e.FormattedValue) <= Limited Then
@@ -161,7 +161,10 @@ Partial Friend Class SueldosNovedades
         End If
     End Sub
     Private Sub DGVN_Validated(sender As Object, e As EventArgs) Handles DGVN.Validated
-        ' Pending grid edits are written to the database each time the grid finishes validating.
+        ' Pending grid edits are written to the database each time the grid finishes validating: the row being edited too, and
+        ' not the empty rows that Mono's grid adds (two at each entry into its new row).
+        BindingContext(DGVN.DataSource).EndCurrentEdit()
+        For Each Vacía As DataRow In copia.Tables("OP").Select("nombre is null") : Vacía.Delete() : Next
         adaptador.Update(copia, "OP")
         copia.Tables("OP").AcceptChanges()
     End Sub
@@ -179,7 +182,7 @@ Partial Friend Class SueldosNovedades
 
             ' 6 is the Yes answer of MsgBox.
             If Mivar = 6 Then
-                Novedad = "Nombre: " + DGV.Item("DGVLegajo", e.RowIndex).Value + "- " + DGV.Item("DGVNombre", e.RowIndex).Value + Chr(10) + Chr(13) + DGV.Columns(e.ColumnIndex).HeaderText + ": " + DGV.Item(e.ColumnIndex, e.RowIndex).Value
+                Novedad = "Nombre: " + DGV.Item("DGVLegajo", e.RowIndex).Value + "- " + DGV.Item("DGVNombre", e.RowIndex).Value + Chr(10) + Chr(13) + DGV.Columns(e.ColumnIndex).HeaderText + ": " + DGV.Item(e.ColumnIndex, e.RowIndex).EditedFormattedValue
                 MandaMail(TipoMail, True, Usuario + " - MODIFICACIÓN de Legajo", MailS, Usuario + " - MODIFICACIÓN de Legajo:" + vbCrLf + Novedad + vbCrLf, Nothing, False)
             End If
         End If
@@ -213,6 +216,7 @@ Partial Friend Class SueldosNovedades
     Private Sub DGV_Validated(sender As Object, e As EventArgs) Handles DGV.Validated
         ' Employee changes are saved whenever the grid finishes validating. Mono validates every grid on closing, also one never loaded.
         If adaptadorL Is Nothing Then Exit Sub
+        BindingContext(DGV.DataSource).EndCurrentEdit() ' the row being edited too
         adaptadorL.Update(copiaL, "OP")
         copiaL.Tables("OP").AcceptChanges()
     End Sub
