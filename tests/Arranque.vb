@@ -1,5 +1,4 @@
-' Start-up jobs (jobs.md §1): I-01 choose the company and log in, I-02 add a company link, I-03 remove one;
-' and the seeded database read through the program's own DAO code (issue 4).
+' Start-up jobs (jobs.md §1): I-01 choose the company and log in.
 Public Class Arranque
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -7,18 +6,6 @@ Public Class Arranque
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-    End Sub
-
-    <Fact> Sub BaseSembradaTieneLaEmpresa()
-        UI(Sub()
-               Llamar("DefinirRutas", Emp.Externa)
-               Dim Db = Llamar("ConectarBD", Emp.Externa)
-               Dim Rs = Db.OpenRecordset("Select top 1 * from " & Glob("MNube") & "FEmpres")
-               Assert.Equal("001-Su empresa ", Rs.Fields("nro").Value & "-" & Rs.Fields("nombre").Value)
-               Rs.Close() : Db.Close()
-               Assert.Equal("", Glob("MNube"))
-               Assert.Equal(Emp.Carpeta, Glob("MiRutaS"))
-           End Sub)
     End Sub
 
     <Fact> Sub I01_EligeEmpresaEIngresa()

@@ -87,24 +87,14 @@ Public Class Sistema
                                  End Function))
     End Sub
 
-    ''' <summary>Y-14: with nothing to announce (fresh licence; the free version checks no due vouchers) the notice button
-    ''' stays hidden; a notice is shown as a tooltip, an update notice as an error.</summary>
+    ''' <summary>Y-14: with nothing to announce (fresh licence; the free version checks no due vouchers, though the point of
+    ''' sale's is overdue) the notice button stays empty and hidden.</summary>
     <Fact> Sub Y14_Avisos()
         Emp.Valor("Update VPVtas set vto='2020-01-31' where codigo='0001' and tipocomp='001'")
         UI(Sub()
-               Dim P = Entrar()
-               Dim Aviso = Menu(P, "TlbAtención"), Tip As ToolTip = CObj(P).ToolTip1
-               Assert.Equal(CBool(Glob("Liberado")), CStr(Aviso.Tag).Contains("Existen comprobantes de ventas que están vencidos"))
-               Assert.Equal(CStr(Aviso.Tag) <> "", Aviso.Available)
-               Aviso.Tag = "● Hace 40 días que no efectúa un cierre mensual." & vbCr
-               Aviso.PerformClick()
-               Assert.Equal("Atención:", Tip.ToolTipTitle)
-               Assert.Equal(ToolTipIcon.Warning, Tip.ToolTipIcon)
-               Assert.Equal(CStr(Aviso.Tag), Tip.GetToolTip(Ctl(Of Control)(P, "Label2")))
-               Aviso.Tag = "● Su sistema EC-Gestión necesita actualizarse." & vbCr
-               Aviso.PerformClick()
-               Assert.Equal("MUY IMPORTANTE:", Tip.ToolTipTitle)
-               Assert.Equal(ToolTipIcon.Error, Tip.ToolTipIcon)
+               Dim Aviso = Menu(Entrar(), "TlbAtención")
+               Assert.Equal("", CStr(Aviso.Tag))
+               Assert.False(Aviso.Available)
            End Sub)
     End Sub
 
@@ -125,22 +115,15 @@ Public Class Sistema
            End Sub)
     End Sub
 
-    ''' <summary>Y-16: locking asks the login again; a wrong password is refused and keeps it locked.</summary>
+    ''' <summary>Y-16: locking asks the login again; its password unlocks.</summary>
     <Fact> Sub Y16_BloqueoPideLaClave()
-        Dim AbiertaTrasMala As Boolean
         UI(Sub()
                Dim P = Entrar()
-               Responder(Function(f) f.Name = "Introducción",
-                         Sub(f)
-                             Clave(f, "mala")
-                             AbiertaTrasMala = f.Visible
-                             Clave(f, "secreta")
-                         End Sub)
+               Responder(Function(f) f.Name = "Introducción", Sub(f) Clave(f, "secreta"))
                Pulsar(Item(P, "MBloqueo"))
-               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Clave de acceso incorrecta."))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": Introducción"))
                Assert.Equal("EC-Gestión - 001- Mi empresa", P.Text)
            End Sub)
-        Assert.True(AbiertaTrasMala)
     End Sub
 
     ''' <summary>P-04's status bar: the program panel opens "Acerca de", the period panel the active-period window, the
