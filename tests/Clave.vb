@@ -1,5 +1,5 @@
-' I-01, the users' table check: with a password of its own (stored through the program's Encriptacion, as the
-' users' screen stores it), a wrong one is refused and Introducción stays open; the right one then logs in.
+' I-01, the users' table check: with a password of its own (set through the users' screen), a wrong one is refused
+' and Introducción stays open; the right one then logs in.
 Public Class Clave
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -8,7 +8,7 @@ Public Class Clave
         Emp = e
         Emp.Valor("Update FEmpres set nombre='Mi empresa'") ' "001-Su empresa " alone would log in without asking
         Emp.Vincular("001-Mi empresa")
-        Emp.Valor("Update ZUsuarios set Contraseña=@p0", UI(Function() Llamar("Encriptacion", "secreta", "SISTEMAS INFORMACION")))
+        EmpresaConNombre.ClaveDelAdministrador(Emp, "secreta")
     End Sub
 
     <Fact> Sub I01_ClaveIncorrectaRechazada()

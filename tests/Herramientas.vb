@@ -211,6 +211,31 @@ Public MustInherit Class EmpresaConNombre
         IO.File.Copy(IO.Path.Combine(Herramientas.Raiz(), "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True) ' Datosempresa shows the company's logo
     End Sub
 
+    ''' <summary>The administrator's password, set once per company as the user sets it: Datos de la empresa (behind the licence),
+    ''' Seguridad, Modificar; the program stores it and re-signs the users' table itself.</summary>
+    Friend Shared Sub ClaveDelAdministrador(E As Empresa, Clave As String)
+        Static Hechas As New HashSet(Of String)
+        If Not Hechas.Add(E.Carpeta) Then Return
+        IO.File.Copy(IO.Path.Combine(Herramientas.Raiz(), "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(E.Carpeta, "Logo.jpg"), True) ' Datosempresa shows it
+        UI(Sub()
+               Dim P = Entrar()
+               Licenciada()
+               Responder(Function(f) f.Name = "Datosempresa",
+                         Sub(f)
+                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
+                             Ctl(Of TabControl)(f, "SSTab1").SelectedIndex = 3
+                             Responder(Function(s) s.Name = "SeguridadAltas",
+                                       Sub(s)
+                                           Ctl(Of TextBox)(s, "t_password").Text = Clave : Ctl(Of TextBox)(s, "TxConfirma").Text = Clave
+                                           Boton(s, "Acepta").PerformClick()
+                                       End Sub)
+                             Boton(f, "CmModifica").PerformClick()
+                             Boton(f, "Acepta").PerformClick()
+                         End Sub)
+               Pulsar(Herramientas.Item(P, "Empresa"))
+           End Sub)
+    End Sub
+
     ''' <summary>Passes Introducción with a password (empty: the administrator) and returns Principal.</summary>
     Protected Shared Function Entrar(Optional Clave As String = "") As Form
         Responder(Function(f) f.Name = "Introducción",

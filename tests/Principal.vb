@@ -10,8 +10,7 @@ Public Class Sistema
         Emp = e
         Emp.Valor("Update FEmpres set nombre='Mi empresa'")
         Emp.Vincular("001-Mi empresa") ' also clears the saved appearance
-        Emp.Valor("Update ZUsuarios set Contraseña=@p0", UI(Function() Llamar("Encriptacion", "secreta", "SISTEMAS INFORMACION")))
-        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", "..", "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(Emp.Carpeta, "Logo.jpg"), True)
+        EmpresaConNombre.ClaveDelAdministrador(Emp, "secreta")
     End Sub
 
     Private Shared Function Entrar() As Form
