@@ -579,22 +579,24 @@ Public Class Sueldos
         Assert.Equal("    ", Emp.Valor("Select legajo from SLegajos where nombre='PEREZ JUAN' and cuil='20-22222222-3'"))
         Assert.Contains("ALTA de empleado", IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
     End Sub
-    ''' <summary>N-04: a novelty of the month typed into the "Novedades" grid (employee, an amount novelty, its date and amount)
-    ''' is saved when the window is closed, and no other row (Mono's grid adds two at the entry into its new row).</summary>
+    ''' <summary>N-04: a novelty of the month typed into the "Novedades" grid (employee, a novelty of days, its first and last
+    ''' day) is saved with the days the program counts when the window is closed, and no other row (Mono's grid adds two at the
+    ''' entry into its new row).</summary>
     <Fact> Sub N04_NovedadDelMes()
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0001', 'GOMEZ ANA', '27-22222222-4')")
+        Dim Desde = New Date(Today.Year, Today.Month, 1)
         UI(Sub()
                Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
                Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
                Tipear(G, "DGVNNombre", G.NewRowIndex, "0001- GOMEZ ANA") ' then the row where the cursor stands
-               For Each C In {({"DGVNNovedad", "Anticipo (ANTIC) "}), ({"DGVNDesde", Today.ToString("dd/MM/yyyy")}), ({"DGVNImporte", "5000"})}
+               For Each C In {({"DGVNNovedad", "Enfermedad (DIENF)"}), ({"DGVNDesde", Desde.ToString("dd/MM/yyyy")}), ({"DGVNHasta", Desde.AddDays(2).ToString("dd/MM/yyyy")})}
                    Tipear(G, C(0), G.CurrentCell.RowIndex, C(1))
                Next
                F.Close()
            End Sub)
         Assert.Equal(1L, Emp.Valor("Select count(*) from SNovedades"))
-        Assert.Equal(5000.0, Emp.Valor("Select importe from SNovedades where nombre='0001- GOMEZ ANA' and novedad='Anticipo (ANTIC) ' and date(desde)=@p0", Today.ToString("yyyy-MM-dd")))
+        Assert.Equal(3L, Emp.Valor("Select días from SNovedades where nombre='0001- GOMEZ ANA' and novedad='Enfermedad (DIENF)' and date(desde)=@p0 and date(hasta)=@p1", Desde.ToString("yyyy-MM-dd"), Desde.AddDays(2).ToString("yyyy-MM-dd")))
     End Sub
 
     ''' <summary>N-06: the firm's employees file (Legajos.mdb on the desktop) replaces the employees and shows in the grid.</summary>

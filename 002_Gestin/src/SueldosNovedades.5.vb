@@ -48,6 +48,8 @@ Partial Friend Class SueldosNovedades
                         DGVN.Item("DGVNImporte", e.RowIndex).Value = Convierte(e.FormattedValue, 0)
                         DGVN_CellValidated(sender, New DataGridViewCellEventArgs(DGVN.CurrentCell.ColumnIndex, DGVN.CurrentCell.RowIndex))
                     End If
+                    ' Mono raises CellValidated before it sets the value: set here, CellValidated works from it as on .NET.
+                    If Not e.Cancel And NulltoNada(e.FormattedValue) <> "" And e.ColumnIndex <> DGVN.Columns("DGVNImporte").Index Then DGVN.Item(e.ColumnIndex, e.RowIndex).Value = e.FormattedValue
                 Else
                 End If
             Else
