@@ -628,8 +628,10 @@ End Class
 ' (README, "Printing"); each test waits for the PDF its job leaves there.
 Public Class Impresion
     Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
 
     Sub New(e As Empresa)
+        Emp = e
     End Sub
 
     ''' <summary>Runs Imprime and returns the text of the PDF it leaves in the print-to-file queue's folder.</summary>
@@ -660,16 +662,19 @@ Public Class Impresion
                 End Sub)
     End Sub
 
-    ''' <summary>N-01: "Impresión directa" of Sueldos > Planilla horaria prints the time sheets' report.</summary>
+    ''' <summary>N-01: "Impresión directa" of Sueldos > Planilla horaria prints the time sheets asked for (5 and 6) and stores the
+    ''' next sheet's number.</summary>
     <Fact> Sub N01_ImprimePlanillasHorarias()
         Dim Pdf = Impreso(Sub()
                               Responder(Function(f) f.Name = "PlanillaHoraria",
                                         Sub(f)
+                                            Ctl(Of TextBox)(f, "Text1").Text = "5" : Ctl(Of TextBox)(f, "Text2").Text = "6"
                                             Boton(f, "_Imprimir_1").PerformClick()
                                             f.Close()
                                         End Sub)
                               Pulsar(Herramientas.Item(Ingresar(), "MenuFormNotas"))
                           End Sub)
-        Assert.NotEmpty(Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b"))
+        Assert.Equal(3, Text.RegularExpressions.Regex.Matches(Pdf, "/Type\s*/Page\b").Count) ' 2 sheets x 31 days x 2 copies: 124 rows of the report
+        Assert.Equal(7.0, CDbl(Emp.Valor("Select PH from FEmpres")))
     End Sub
 End Class
