@@ -1,5 +1,5 @@
-' I-02 add a company link (CmAdd, through its OpenFileDialog), I-03 remove one (CmDel); Introducción is held open
-' by a company named other than the first-run "001-Su empresa ".
+' I-02 add a company link (CmAdd, through its OpenFileDialog), I-03 remove one (CmDel), I-04 open its folder; Introducción
+' is held open by a company named other than the first-run "001-Su empresa ".
 Public Class Vinculos
     Implements IClassFixture(Of Empresa), IDisposable
     Private ReadOnly Emp As Empresa, Otra As Empresa
@@ -91,6 +91,32 @@ Public Class Vinculos
                Assert.Equal({"001-Mi empresa=" & Emp.Externa, "002-Otra=" & Otra.Externa}, Vinculos())
                Assert.Equal("EC-Gestión - 002- Otra", P.Text)
            End Sub)
+    End Sub
+
+    ''' <summary>I-04: the folder button hands the chosen company's folder to Explorer.exe, whose stand-in (stubs/Escritorio)
+    ''' passes it to the desktop's opener: here a recording xdg-open put first on the PATH.</summary>
+    <Fact> Sub I04_AbreLaCarpetaDeLaEmpresa()
+        Dim Abrir = IO.Path.Combine(Otra.Carpeta, "xdg-open"), Abierta = IO.Path.Combine(Otra.Carpeta, "abierta"), Ruta = Environment.GetEnvironmentVariable("PATH")
+        IO.File.WriteAllText(Abrir, "#!/bin/sh" & vbLf & "echo ""$@"" > '" & Abierta & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Abrir & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Otra.Carpeta & ":" & Ruta)
+        Try
+            UI(Sub()
+                   Responder(Function(f) f.Name = "Introducción",
+                             Sub(f)
+                                 Try
+                                     Boton(f, "CmVerCarpeta").PerformClick()
+                                 Finally
+                                     Boton(f, "cmdOK").PerformClick()
+                                 End Try
+                             End Sub)
+                   Ingresar()
+                   Esperar(Function() IO.File.Exists(Abierta))
+               End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Ruta)
+        End Try
+        Assert.Equal(Emp.Carpeta & vbLf, IO.File.ReadAllText(Abierta))
     End Sub
 
     <Fact> Sub I03_QuitaVinculo()
