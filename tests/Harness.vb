@@ -1,4 +1,5 @@
-' Test harness: the program's own start-up and forms, run on one UI thread (es-AR) on a fresh company folder.
+' Test harness: the program's own start-up and forms, run on one UI thread on a fresh company folder (LANG es_AR, whose
+' short date the program's Principal_Load sets as it runs).
 '
 '  Public Class MisTests : Implements IClassFixture(Of Empresa)          ' a fresh company folder per class:
 '      Private ReadOnly Emp As Empresa                                   ' *.mdb made by sqlite3 from the SQL files,
@@ -23,7 +24,8 @@
 '  Ctl(Of T)(form, "Nombre") finds a control, Boton a button, Columna(grid, "Col") a column's shown values;
 '  Glob("Nombre") reads and Llamar("Función", args) calls the module Declaraciones (ConectarBD, Encriptacion...).
 '  Emp.Vincular("nnn-Nombre") relinks the company; a name other than "001-Su empresa " keeps Introducción open.
-'  tests/run runs the runner from beside Gestión.exe, with its date, in a HOME of its own (Mono's registry).
+'  tests/run runs the runner from beside Gestión.exe, with its date, in a HOME of its own (Mono's registry); stubs/Escritorio
+'  (Calc.exe, Explorer.exe) is on the PATH, as `bash start` puts it; Ajuste sets a setting of the program's config.
 '  The program's `End` (users' table adulterated, a wrong password outside Ingresar, no company left) ends the run.
 Imports System.Reflection
 Imports System.Threading
@@ -40,6 +42,10 @@ Public Class Empresa
             Return IO.Path.Combine(Carpeta, "Externa.mdb")
         End Get
     End Property
+
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", "..", "stubs", "Escritorio")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
 
     Public Sub New()
         Dim Raiz = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Empresa).Assembly.Location), "..", "..", ".."))
@@ -107,7 +113,7 @@ Public Module Harness
     Public ReadOnly Mensajes As New List(Of String)
     Public ReadOnly Programa As Assembly = Assembly.Load("Gestión")
 
-    ''' <summary>Runs the action on the one UI thread (es-AR) and waits; its exception is thrown here.</summary>
+    ''' <summary>Runs the action on the one UI thread and waits; its exception is thrown here.</summary>
     Public Sub UI(Accion As Action)
         If Thread.CurrentThread Is HiloUI Then Accion() : Return
         If Atascado IsNot Nothing Then Throw New TimeoutException("UI thread stuck since: " & Atascado) ' Mono's X11 layer is stuck with it
@@ -116,8 +122,6 @@ Public Module Harness
                 Dim Cola As New Concurrent.BlockingCollection(Of Action)
                 Trabajos = Cola
                 HiloUI = New Thread(Sub()
-                                        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-AR")
-                                        Thread.CurrentThread.CurrentUICulture = Thread.CurrentThread.CurrentCulture
                                         ' An exception the program leaves in an event fails the test (Mono would show a dialog).
                                         AddHandler Application.ThreadException, Sub(s, e) Fallos.Add(e.Exception)
                                         Reloj = New Windows.Forms.Timer With {.Interval = 100}
@@ -265,6 +269,13 @@ Public Module Harness
     Public Sub Pulsar(I As ToolStripItem)
         Assert.True(I.Enabled, I.Name & " is disabled")
         I.PerformClick()
+    End Sub
+
+    ''' <summary>Sets a setting of the program's config (appSettings: ServidorActualizaciones...) as the program then reads it.</summary>
+    Public Sub Ajuste(Clave As String, Valor As String)
+        Dim C = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.None)
+        C.AppSettings.Settings.Remove(Clave) : C.AppSettings.Settings.Add(Clave, Valor) : C.Save()
+        Configuration.ConfigurationManager.RefreshSection("appSettings")
     End Sub
 
     ''' <summary>Runs Accion and returns the path of the one PDF file it wrote in the program's folder for documents (MiEscPath).</summary>

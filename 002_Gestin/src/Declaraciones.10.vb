@@ -229,8 +229,8 @@ Siguiente:
 
                 smtpClient = New System.Net.Mail.SmtpClient()
                 With smtpClient
-                    .Host = "smtp.remitente.example"
-                    .Port = 587
+                    .Host = If(System.Configuration.ConfigurationManager.AppSettings("ServidorSMTP"), "smtp.remitente.example")
+                    .Port = If(System.Configuration.ConfigurationManager.AppSettings("PuertoSMTP"), "587")
                     .Credentials = New System.Net.NetworkCredential(MailE, "<SMTP_PASSWORD>")
                     .Send(Mensaje)
                 End With

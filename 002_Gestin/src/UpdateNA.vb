@@ -217,7 +217,7 @@ Friend Class UpdateNA
         xTitulo &= vbCrLf & LbSubTUSS.Text & " " & TxNetoUSS.Text & " " & CmPxUSS.Text & " " & TxTC.Text & " " & LbNeto.Text & " " & TxNeto.Text & " " & LbIVA.Text & " " & TxIVA.Text & " " & LbTotal.Text & " " & TxTotal.Text
         For i = 1 To 5
             Try
-                Dim client As WebRequest = WebRequest.Create(New Uri(GetSetting("EC Gestión", "Settings", "ServidorLicencias", "https://www.vendor.example") & "/" & "UpdateFull.asp?IdRed=" & Mid(UID, 3) & "&IdPc=" & IdBloqueoPuro & "&CuitE=" & CuitE & "&Cuit=" & Cuit & " | " & Usuario & " | " & Domicilio & "&Tipo=Upgrade&Terminales=" & xTitulo))
+                Dim client As WebRequest = WebRequest.Create(New Uri(If(System.Configuration.ConfigurationManager.AppSettings("ServidorLicencias"), "https://www.vendor.example") & "/" & "UpdateFull.asp?IdRed=" & Mid(UID, 3) & "&IdPc=" & IdBloqueoPuro & "&CuitE=" & CuitE & "&Cuit=" & Cuit & " | " & Usuario & " | " & Domicilio & "&Tipo=Upgrade&Terminales=" & xTitulo))
                 Dim response = client.GetResponse()
                 Dim stream = New StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
                 xHola = stream.ReadToEnd()

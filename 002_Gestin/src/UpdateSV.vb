@@ -20,7 +20,7 @@ Friend Class UpdateSV
   Private WhereToSave, FileToDownload, FileToReplace As String
   Private CancelAll As Boolean
   'Servidor de actualizaciones; la configuración permite usar otro.
-  Private ReadOnly Servidor As String = GetSetting("EC Gestión", "Settings", "ServidorActualizaciones", "https://www.updates.example")
+  Private ReadOnly Servidor As String = If(System.Configuration.ConfigurationManager.AppSettings("ServidorActualizaciones"), "https://www.updates.example")
 
   Private Sub Command1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
     'Cancelar descarga de un solo archivo

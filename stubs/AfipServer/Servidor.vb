@@ -1,8 +1,9 @@
 ' Stand-in for the tax office's (AFIP) web services, for tries and tests on this machine: one
 ' HttpListener on 127.0.0.1 answers SOAP 1.1 for the authentication service (WSAA, /wsaa), the
 ' electronic invoice services (WSFEv1, /wsfev1, and WSFEXv1, /wsfexv1) and the taxpayer lookup
-' (PersonaServiceA5, /padron); a UDP listener on 127.0.0.1:123 stands in for the time server.
-' Usage: mono AfipServer.exe [port (8780)] [taxpayer file (padron.txt)]
+' (PersonaServiceA5, /padron); a UDP listener on 127.0.0.1 stands in for the time server (port 8123, as the
+' program's PuertoHoraAFIP, so that no root is needed).
+' Usage: mono AfipServer.exe [port (8780)] [taxpayer file (padron.txt)] [time server's port (8123)]
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Xml
@@ -15,7 +16,7 @@ Module Servidor
         Dim puerto As String = If(args.Length > 0, args(0), "8780")
         Padron.Cargar(If(args.Length > 1, args(1), "padron.txt"))
         Dim hora As New Threading.Thread(AddressOf ServidorHora) With {.IsBackground = True}
-        hora.Start()
+        hora.Start(If(args.Length > 2, args(2), "8123"))
         Dim oyente As New HttpListener
         oyente.Prefixes.Add("http://127.0.0.1:" & puerto & "/")
         oyente.Start()
@@ -29,9 +30,9 @@ Module Servidor
     ''' <summary>
     ''' Answers each 48-byte request with the current UTC time in the transmit timestamp.
     ''' </summary>
-    Private Sub ServidorHora()
+    Private Sub ServidorHora(ByVal puerto As Object)
         Try
-            Dim udp As New UdpClient(New IPEndPoint(IPAddress.Loopback, 123))
+            Dim udp As New UdpClient(New IPEndPoint(IPAddress.Loopback, CInt(puerto)))
             Do
                 Dim remoto As New IPEndPoint(IPAddress.Any, 0)
                 Dim pedido As Byte() = udp.Receive(remoto)

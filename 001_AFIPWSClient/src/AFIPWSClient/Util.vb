@@ -29,7 +29,7 @@ Namespace AFIPWSClient
             Dim addresses = System.Net.Dns.GetHostEntry(If(System.Configuration.ConfigurationManager.AppSettings("ServidorHoraAFIP"), "time.afip.gov.ar")).AddressList
 
             'The UDP port number assigned to NTP is 123
-            Dim ipEndPoint = New System.Net.IPEndPoint(addresses(0), 123)
+            Dim ipEndPoint = New System.Net.IPEndPoint(addresses(0), If(System.Configuration.ConfigurationManager.AppSettings("PuertoHoraAFIP"), "123"))
             'NTP uses UDP
             Dim socket = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Dgram, System.Net.Sockets.ProtocolType.Udp)
 
