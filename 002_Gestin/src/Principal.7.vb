@@ -8,12 +8,16 @@ Partial Friend Class Principal
         ' Registers the main window, the owner of the other forms, while it is not yet shown.
         MueveForms(Me, 1)
         MiCommand = Command()
+        ' The date boxes (00/00/0000) take Windows' es-AR short date, dd/MM/yyyy; Mono's is d/M/yyyy.
+        Dim Cultura = CType(Application.CurrentCulture.Clone(), Globalization.CultureInfo)
+        Cultura.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        Application.CurrentCulture = Cultura : Globalization.CultureInfo.DefaultThreadCurrentCulture = Cultura
         Sep = Application.CurrentCulture.NumberFormat.NumberDecimalSeparator
         ' Mid(UID, 3) is the machine key; prefix and letters-only name keep the scratch table names valid.
         UID = "ID" & System.Text.RegularExpressions.Regex.Replace(Environment.MachineName, "\W", "")
         IdBloqueoPuro = (From Placa In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
                          Where Placa.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback
-                         Select Mac = Placa.GetPhysicalAddress.ToString).FirstOrDefault
+                         Select Mac = Placa.GetPhysicalAddress.ToString Where Mac <> "").DefaultIfEmpty(Mid(UID, 3)).First ' a machine with no card's address: its name
         IdBloqueo = IdBloqueoPuro
         ' This version of the program may be used for six months from its build; then it must be updated.
         Caducadi = DateAdd(DateInterval.Month, 6, FileDateTime(Application.ExecutablePath).Date)

@@ -183,11 +183,11 @@ Friend Class UpdateNA
         End If
     End Function
     Private Sub CmPxUSS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CmPxUSS.Click
-        Process.Start("https://www.bna.com.ar/Personas")
+        Process.Start("xdg-open", "https://www.bna.com.ar/Personas") ' Mono opens no URL by itself: the desktop's opener does
     End Sub
     Private Sub BtAbreWs_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtAbreWs.Click
-        Process.Start("https://wa.me/5491155550000?text=Hola!%0aSoy " & Usuario & " (" & Cuit & ").%0aQuiero contratar la " & _
-            "Versión Full! de EC-Gestión. Les envío copia de la transferencia bancaria:")
+        Process.Start("xdg-open", """https://wa.me/5491155550000?text=Hola!%0aSoy " & Usuario & " (" & Cuit & ").%0aQuiero contratar la " & _
+            "Versión Full! de EC-Gestión. Les envío copia de la transferencia bancaria:""")
     End Sub
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtDatosCuenta.Click
         MuestraTooltip(ToolTip1.GetToolTip(BtDatosCuenta), BtDatosCuenta, 0)
