@@ -12,6 +12,8 @@ Public Class SitiosLocales
     Private ReadOnly Marca As String = Guid.NewGuid().ToString("N")
 
     Public Sub New()
+        ' Without Chromium's host rules the browser would reach the real sites: the tests fail instead.
+        If Not IO.File.Exists("/etc/chromium.d/gestion-sitios") Then Throw New InvalidOperationException("/etc/chromium.d/gestion-sitios is missing (README, Packages)")
         Dim Raiz = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SitiosLocales).Assembly.Location), "..", "..", ".."))
         ' The README's step: a copy of Debian's chromedriver beside the program, which Selenium runs and which then starts the
         ' chromium launcher (not the binary beside /usr/lib/chromium/chromedriver), and chromedriver.exe, which the program checks.
@@ -81,7 +83,7 @@ Public Class Navegador
 
     ''' <summary>Opens PosicionIva on its AFIP tab with the RCEL point of sale chosen, as the user does.</summary>
     Private Function PosicionIva(P As Form) As Form
-        Pulsar(Menu(P, "TSBPosicionIva"))
+        Pulsar(Item(P, "Herramientasfondos", "TsmPosiciónIVA"))
         Dim F = Forma("PosicionIva")
         Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
         Ctl(Of ComboBox)(F, "CbPV").SelectedIndex = 0
@@ -101,9 +103,9 @@ Public Class Navegador
                                                                  f.DialogResult = DialogResult.Cancel
                                                              End Sub)
                CType(CallByName(P, "Empresa", CallType.Get), ToolStripMenuItem).PerformClick()
-               Assert.Equal(Glob("Liberado"), Habilitado)
            End Sub)
-        Assert.Equal(Habilitado, Sitios.Registro.Substring(Antes).Replace(vbCr, "").Contains("AFIP ingreso 20123456789 " & vbLf))
+        Assert.False(Habilitado)
+        Assert.DoesNotContain("AFIP ingreso", Sitios.Registro.Substring(Antes))
     End Sub
 
     ''' <summary>Y-03 behind the licence check (Liberado set after login): Button5 of "Datos de la empresa" logs in to the tax office
@@ -181,7 +183,8 @@ Public Class Navegador
                Dim Cuentas = CType(Menu(F, "DbCuentas"), ToolStripComboBox)
                Cuentas.SelectedIndex = Cuentas.FindString("05")
                Pulsar(Menu(F, "_Tlb_Link"))
-               Esperar(Function() Sitios.Registro.Contains("BANCO zebra.creditomagico.com.ar ingreso usuario1"), 60)
+               Esperar(Function() Sitios.Registro.Contains("BANCO "), 60)
            End Sub)
+        Assert.Contains("BANCO zebra.creditomagico.com.ar ingreso usuario1", Sitios.Registro) ' the site took the user and password the program decrypted
     End Sub
 End Class
