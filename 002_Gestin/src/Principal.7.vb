@@ -9,9 +9,9 @@ Partial Friend Class Principal
         MueveForms(Me, 1)
         MiCommand = Command()
         ' The date boxes (00/00/0000) take Windows' es-AR short date, dd/MM/yyyy; Mono's is d/M/yyyy.
-        Dim Cultura = CType(Application.CurrentCulture.Clone(), Globalization.CultureInfo)
+        Dim Cultura = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
         Cultura.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
-        Application.CurrentCulture = Cultura : Globalization.CultureInfo.DefaultThreadCurrentCulture = Cultura
+        Threading.Thread.CurrentThread.CurrentCulture = Cultura : Globalization.CultureInfo.DefaultThreadCurrentCulture = Cultura
         Sep = Application.CurrentCulture.NumberFormat.NumberDecimalSeparator
         ' Mid(UID, 3) is the machine key; prefix and letters-only name keep the scratch table names valid.
         UID = "ID" & System.Text.RegularExpressions.Regex.Replace(Environment.MachineName, "\W", "")
