@@ -273,9 +273,9 @@ Public Module Harness
 
     ''' <summary>Sets a setting of the program's config (appSettings: ServidorActualizaciones...) as the program then reads it.</summary>
     Public Sub Ajuste(Clave As String, Valor As String)
-        Dim C = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.None)
-        C.AppSettings.Settings.Remove(Clave) : C.AppSettings.Settings.Add(Clave, Valor) : C.Save()
-        Configuration.ConfigurationManager.RefreshSection("appSettings")
+        Dim Sistema = GetType(Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim C As Configuration.Configuration = Sistema.GetType().GetProperty("Configuration", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Sistema) ' Mono's, in memory
+        C.AppSettings.Settings.Remove(Clave) : C.AppSettings.Settings.Add(Clave, Valor)
     End Sub
 
     ''' <summary>Runs Accion and returns the path of the one PDF file it wrote in the program's folder for documents (MiEscPath).</summary>
