@@ -29,9 +29,6 @@ Namespace DAO.OleDb
                 _tabla = r.Tabla
                 Dim dt = If(dataSet.Tables.Contains(srcTable), dataSet.Tables(srcTable), dataSet.Tables.Add(srcTable))
                 For i = 0 To r.Nombres.Count - 1
-                    ' Jet names a column as the query writes it, SQLite as its table declares it (Mono's BindingSource.Sort tells them apart).
-                    Dim Escrito = Text.RegularExpressions.Regex.Match(_sql, "\b" & Text.RegularExpressions.Regex.Escape(r.Nombres(i)) & "\b", Text.RegularExpressions.RegexOptions.IgnoreCase)
-                    If Escrito.Success Then r.Nombres(i) = Escrito.Value
                     If Not dt.Columns.Contains(r.Nombres(i)) Then dt.Columns.Add(r.Nombres(i), If(r.Tipos(i), GetType(Double)))
                 Next
                 For k = 0 To r.Filas.Count - 1
