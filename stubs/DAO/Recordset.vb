@@ -155,11 +155,11 @@ Namespace DAO
             _modo = 2
             ' Jet gives an AutoNumber field (here SQLite's AUTOINCREMENT key) its value at AddNew.
             Using cmd = _conn.CreateCommand()
-                cmd.CommandText = "SELECT p.name FROM pragma_table_info(@t) p, sqlite_master m WHERE p.pk = 1 AND m.type = 'table' AND m.name = @t AND m.sql LIKE '%AUTOINCREMENT%'"
+                cmd.CommandText = "SELECT p.name FROM pragma_table_info(@t) p, sqlite_master m WHERE p.pk = 1 AND m.type = 'table' AND m.name = @t COLLATE NOCASE AND m.sql LIKE '%AUTOINCREMENT%'"
                 cmd.Parameters.AddWithValue("@t", _res.Tabla)
                 Dim Auto = Convert.ToString(cmd.ExecuteScalar()), i = _res.Nombres.FindIndex(Function(n) n.Equals(Auto, StringComparison.OrdinalIgnoreCase))
                 If i < 0 Then Return
-                cmd.CommandText = "SELECT max(coalesce((SELECT seq FROM sqlite_sequence WHERE name = @t), 0), coalesce(max(rowid), 0)) + 1 FROM " & Jet.Cita(_res.Tabla)
+                cmd.CommandText = "SELECT max(coalesce((SELECT seq FROM sqlite_sequence WHERE name = @t COLLATE NOCASE), 0), coalesce(max(rowid), 0)) + 1 FROM " & Jet.Cita(_res.Tabla)
                 _buffer(i) = Jet.ComoTipo(cmd.ExecuteScalar(), _res.Tipos(i)) : _cambios(i) = True
             End Using
         End Sub
