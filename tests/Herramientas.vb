@@ -530,7 +530,7 @@ Public Class Actualizacion
                 Threading.Thread.Sleep(1500)
                 Dim Texto As String = Nothing, Liberado As Boolean
                 UI(Sub()
-                       SaveSetting("EC Gestión", "Settings", "ServidorActualizaciones", "http://127.0.0.1:18089")
+                       Ajuste("ServidorActualizaciones", "http://127.0.0.1:18089")
                        Dim P = Ingresar()
                        Responder(Function(f) f.Name = "UpdateSV",
                                  Sub(f)

@@ -187,7 +187,7 @@ Public Class Cotizacion
             Try
                 Threading.Thread.Sleep(1500)
                 UI(Sub()
-                       SaveSetting("EC Gestión", "Settings", "ServidorLicencias", "http://127.0.0.1:" & Puerto)
+                       Ajuste("ServidorLicencias", "http://127.0.0.1:" & Puerto)
                        Dim P = Ingresar()
                        Responder(Function(f) f.Name = "UpdateNA", Sub(f)
                                                                      Tc = Ctl(Of TextBox)(f, "TxTC").Text

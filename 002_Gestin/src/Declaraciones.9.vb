@@ -30,7 +30,7 @@ Partial Module Declaraciones
             End If
             .ClientesBindingSource.DataSource = Data
             ' Only DireccionOrden = 2 sorts descending, and any other value sorts ascending.
-            If CampoOrden <> "" Then .ClientesBindingSource.Sort = CampoOrden & IIf(DireccionOrden = 2, " DESC", "")
+            If CampoOrden <> "" Then .ClientesBindingSource.Sort = Data.Tables("Clientes").Columns(CampoOrden).ColumnName & IIf(DireccionOrden = 2, " DESC", "")
             .ReportViewer1.LocalReport.DisplayName = Titulo
             If Pie Then
                 .ReportViewer1.LocalReport.SetParameters(New ReportParameter("RPL1", L1))

@@ -308,7 +308,7 @@ Friend Class Introducción
         Me.Dispose()
     End Sub
     Private Sub Label17_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
-        System.Diagnostics.Process.Start("https://www.sistemas-contables.example/pagina_41.htm")
+        System.Diagnostics.Process.Start("xdg-open", "https://www.sistemas-contables.example/pagina_41.htm")
     End Sub
 
     Dim Step1, MsgCount As Integer
