@@ -125,6 +125,7 @@ Friend Class CuentasComprasAltasFondos
         Bases.Close()
         ' The grid is reloaded first, then repositioned on the saved code.
         Cuentascompras.GetData() : Ubicarse(Cuentascompras.Tlb.Tag, -1, True, Cuentascompras.DGV, MaskCodigo.Text, 0, "", 0, "", 0, "")
+        RemoveHandler MaskCodigo.Validating, AddressOf MaskCodigo_Validating ' saved: Mono's Close validates every control, and the code is now in use
         Me.Close()
     End Sub
 

@@ -715,7 +715,6 @@ Partial Class TareasAsientos
         Me.DGVCuenta.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.DGVCuenta.HeaderText = "Cuenta"
         Me.DGVCuenta.Name = "DGVCuenta"
-        Me.DGVCuenta.ReadOnly = True
         Me.DGVCuenta.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGVCuenta.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.DGVCuenta.Width = 190
