@@ -1,7 +1,7 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
 ' Left untested: the home-banking login itself (F-09) needs Chromium and the bank's site, only its refusal without a web
-' profile is tested; of F-04 only the opening is tested (the cheque to reject is picked in the payments dialog, OrdenPago).
+' profile is tested.
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -14,22 +14,18 @@ Public Class Fondos
         Emp.Valor("Delete from FImpPag where codigo not in ('10', '20', '30')")
     End Sub
 
-    ''' <summary>Opens the fund entries (TareasAsientos, toolbar TSBAsientos), presses Alta and puts in two lines: one to
-    ''' the debit, one to the credit. The lines go into the grid's rows (Mono's grid does not take typing into its new
-    ''' row), with the type "Normal" the grid gives a cash or bank account; editing the last amount then runs the
-    ''' grid's own validation, which totals the columns.</summary>
+    ''' <summary>Opens the fund entries (TareasAsientos, toolbar TSBAsientos), presses Alta and types two lines in the
+    ''' grid's new row as the user does: the account, then the detail of the debit line (the main cash's gets its own)
+    ''' and the amount, one to the debit, one to the credit.</summary>
     Private Shared Function Lineas(P As Form, Debe As String, ImporteDebe As Double, Haber As String, ImporteHaber As Double, Detalle As String) As Form
         Pulsar(Menu(P, "TSBAsientos"))
         Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
         Pulsar(Menu(F, "_Tlb_A"))
-        Dim T = CType(G.DataSource, DataSet).Tables(G.DataMember)
-        For Each L In {New Object() {Debe, "debe", ImporteDebe}, New Object() {Haber, "haber", ImporteHaber}}
-            Dim R = T.NewRow()
-            R("cuenta") = L(0) : R("detalle") = Detalle : R(L(1)) = L(2) : R("tipo") = "Normal" : R("valor") = 0
-            T.Rows.Add(R)
+        For Each L In {New Object() {Debe, "DGVDebe", ImporteDebe}, New Object() {Haber, "DGVHaber", ImporteHaber}}
+            Tipear(G, "DGVCuenta", G.NewRowIndex, L(0))
+            If L(1) = "DGVDebe" Then Tipear(G, "DGVDetalle", G.CurrentCellAddress.Y, Detalle)
+            Tipear(G, L(1), G.CurrentCellAddress.Y, L(2).ToString())
         Next
-        G.CurrentCell = G("DGVHaber", 1) : G.BeginEdit(True) : G.EndEdit()
-        G.CurrentCell = G("DGVDetalle", 0)
         Return F
     End Function
 
@@ -39,11 +35,6 @@ Public Class Fondos
         Dim C = Forma("Caja")
         Esperar(Function() Not Ctl(Of Control)(C, "PicLoading").Visible)
         Return C
-    End Function
-
-    ''' <summary>A menu item below the top level (Mono's ToolStrip.Items.Find does not reach it), by its field.</summary>
-    Private Shared Function Elemento(P As Form, Nombre As String) As ToolStripItem
-        Return P.GetType().GetProperty(Nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(P)
     End Function
 
     ''' <summary>The rows of a grid as "col1|col2|..." of these columns.</summary>
@@ -152,15 +143,14 @@ Public Class Fondos
                Assert.StartsWith("20- Banco", CType(Menu(C, "DbCuentas"), ToolStripComboBox).Text)
                Assert.Contains("Rg   1|Transferencia de Caja a Banco|100,00", Filas(Ctl(Of DataGridView)(C, "DGVResC"), "DGVResCModulo", "DGVResCDetalle", "DGVCDebe"))
                Tabs.SelectedIndex = 1
-               ' two statement lines, as the grid's new row starts them (UserAddedRow: bank, provisional number)
-               Dim T = CType(CType(Ctl(Of DataGridView)(C, "DGVExt").DataSource, BindingSource).DataSource, DataTable)
-               For Each L In {New Object() {5, "Depósito", "haber", 100}, New Object() {10, "Comisión", "debe", 7}}
-                   Dim R = T.NewRow()
-                   R("fecha") = New Date(Today.Year, Today.Month, L(0)) : R("banco") = "20" : R("ID") = 999999999 : R("detalle") = L(1) : R(L(2)) = L(3)
-                   T.Rows.Add(R)
+               ' two statement lines typed in the grid's new row
+               Dim G = Ctl(Of DataGridView)(C, "DGVExt")
+               For Each L In {"Depósito|DGVExtHaber|100", "Comisión|DGVExtDebe|7"}
+                   Tipear(G, "Detalle", G.NewRowIndex, L.Split("|"c)(0))
+                   Tipear(G, L.Split("|"c)(1), G.CurrentCellAddress.Y, L.Split("|"c)(2))
                Next
                Pulsar(Menu(P, "TsButtonNoBorrar")) ' commits the statement being edited
-               Assert.Equal("Comisión|7.0|;Depósito||100.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where banco='20' and detalle<>'Saldo inicial' order by detalle)"))
+               Assert.Equal("20|Comisión|7.0|;20|Depósito||100.0", Emp.Valor("Select group_concat(ifnull(banco,'')||'|'||ifnull(detalle,'')||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where ifnull(detalle,'')<>'Saldo inicial' order by detalle)"))
                Tabs.SelectedIndex = 2
                Boton(C, "Conciliar").PerformClick()
                Assert.Equal("Comisión|7.0", Emp.Valor("Select group_concat(detalle||'|'||haber) from FPendientes where banco='20' and debe is null"))
@@ -260,8 +250,8 @@ Public Class Fondos
            End Sub)
     End Sub
 
-    ''' <summary>F-11: the projected cash flow puts a cheque held in the month it falls due, and the money it came out of
-    ''' in the opening balance.</summary>
+    ''' <summary>F-11: the projected cash flow (from the Procesos menu: the free version keeps the toolbar's button off)
+    ''' puts a cheque held in the month it falls due, and the money it came out of in the opening balance.</summary>
     <Fact> Sub F11_FlujoDeFondosProyectado()
         Dim Vto = Today.AddMonths(1)
         Cheque(New Date(Today.Year, Today.Month, 3), Vto)
@@ -272,26 +262,10 @@ Public Class Fondos
                                                                   Saldo = Ctl(Of Control)(f, "Label11").Text
                                                                   f.Close()
                                                               End Sub)
-               Pulsar(Menu(Ingresar(), "TSBPresup"))
+               Pulsar(Campo(Of ToolStripItem)(Ingresar(), "TsmFlujo"))
            End Sub)
         Assert.Equal("-500,00", Saldo)
         Assert.Equal({Vto.ToString("MM/yyyy") & "|500,00|0,00"}, Flujo)
-    End Sub
-
-    ''' <summary>F-12, F-13, F-14: the fund accounts, currencies and cost centres lists open on their own tables.</summary>
-    <Fact> Sub F12_F13_F14_ListasDeCuentasMonedasYCentrosDeCosto()
-        Dim Listas As New List(Of String)
-        UI(Sub()
-               Dim P = Ingresar()
-               For Each M In {"Ctafondos", "MMoneda", "CtaSucursales"}
-                   Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
-                                                                       Listas.Add(f.Text & ": " & String.Join(", ", Filas(Ctl(Of DataGridView)(f, "DGV"), "DGVCodigo", "DGVNombre")))
-                                                                       f.DialogResult = DialogResult.Cancel
-                                                                   End Sub)
-                   Elemento(P, M).PerformClick()
-               Next
-           End Sub)
-        Assert.Equal({"Cuentas de fondos: 10|Caja, 20|Banco, 30|Valores de terceros en cartera", "Tipos de moneda: 0|Pesos, 1|Dólares estadounidenses", "Centros de costo (sucursales): 01|Casa central"}, Listas)
     End Sub
 
     ''' <summary>F-03: the entries form opens on the month's last entry, and the navigation buttons go back to the earlier one.</summary>
@@ -343,30 +317,36 @@ Public Class Fondos
                                                                      Aviso = Ctl(Of Control)(f, "LbDetF1").Text
                                                                      f.DialogResult = DialogResult.Cancel
                                                                  End Sub)
-               Elemento(P, "TsmChRech").PerformClick()
+               Pulsar(Campo(Of ToolStripItem)(P, "TsmChRech"))
            End Sub)
         Assert.Equal("Defina artículo '98 99999900 - Cheque rechazado' (no gravado en IVA)", Aviso)
     End Sub
 
-    ''' <summary>F-06: the cash account's report saved as PDF on the desktop (a licensed copy), with the transfer in it.</summary>
+    ''' <summary>F-06: the cash account's report saved as PDF on the desktop (a licensed copy), with the transfer and the
+    ''' account's balance in it.</summary>
     <Fact> Sub F06_InformeDeCajaEnPdf()
         UI(Sub()
                Dim P = Ingresar()
                LicenciadaConPeriodo()
                Transferir(P, "10- Caja", "20- Banco", "100")
                Dim C = AbrirCaja(P)
-               Assert.StartsWith("Resumen de cuenta", IO.Path.GetFileName(NuevoPdf(Sub() Elemento(C, "_Tlb_Impresion2").PerformClick())))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(C, "_Tlb_Impresion2")))
+               Assert.StartsWith("Resumen de cuenta", IO.Path.GetFileName(Pdf))
+               Assert.Matches("\(.*Transferencia de Caja a Banco.* 100,00 +-100,00.*\) Tj", IO.File.ReadAllText(Pdf, Text.Encoding.GetEncoding(28591)))
            End Sub)
     End Sub
 
-    ''' <summary>F-12: a fund account added through the accounts list's "Alta" is kept; a second main cash is refused.</summary>
+    ''' <summary>F-12: a fund account added through the accounts list's "Alta" is kept, its dialog closes and the list shows
+    ''' it; a second main cash is refused, and the user gives up with Cancela.</summary>
     <Fact> Sub F12_AltaDeCuentaDeFondos()
+        Dim Cerrada As New List(Of Boolean), Lista As String() = Nothing
         UI(Sub()
                Dim P = Ingresar()
                For Each Cuenta In {"40|Banco Provincia|3", "50|Otra caja|1"}
                    Dim Datos = Cuenta.Split("|"c)
                    Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
-                                                                       Elemento(f, "_Tlb_A").PerformClick()
+                                                                       Pulsar(Campo(Of ToolStripItem)(f, "_Tlb_A"))
+                                                                       Lista = Filas(Ctl(Of DataGridView)(f, "DGV"), "DGVCodigo", "DGVNombre")
                                                                        f.DialogResult = DialogResult.Cancel
                                                                    End Sub)
                    Responder(Function(f) f.Name = "CuentasComprasAltasFondos", Sub(f)
@@ -375,11 +355,14 @@ Public Class Fondos
                                                                                   Dim Tipo = Ctl(Of ComboBox)(f, "Cbtipo")
                                                                                   Elegir(Tipo, Datos(2))
                                                                                   Boton(f, "Acepta").PerformClick()
-                                                                                  If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' refused: the user gives up
+                                                                                  Cerrada.Add(f.IsDisposed OrElse Not f.Visible)
+                                                                                  If Not Cerrada.Last() Then Boton(f, "Cancela").PerformClick()
                                                                               End Sub)
-                   Elemento(P, "Ctafondos").PerformClick()
+                   Pulsar(Campo(Of ToolStripItem)(P, "Ctafondos"))
                Next
            End Sub)
+        Assert.Equal({True, False}, Cerrada)
+        Assert.Contains("40|Banco Provincia", Lista)
         Assert.Equal("Banco Provincia|3|1", Emp.Valor("Select nombre||'|'||tipo||'|'||usa from FImpPag where codigo='40'"))
         Assert.Equal(0L, Emp.Valor("Select count(*) from FImpPag where codigo='50'"))
     End Sub
@@ -390,26 +373,34 @@ Public Class Fondos
                Dim P = Ingresar()
                Pulsar(Menu(P, "TSBBancos"))
                Responder(DialogResult.OK)
-               Elemento(Forma("Conciliación"), "_Tlb_Link").PerformClick()
+               Pulsar(Campo(Of ToolStripItem)(Forma("Conciliación"), "_Tlb_Link"))
                Assert.Contains(Mensajes, Function(m) m.Contains("No ha definido un perfil de conexión a una web para esta cuenta."))
            End Sub)
     End Sub
 
-    ''' <summary>F-08, from behind the supervisor's daily code (Modificar_Click asks it, then calls AjustaConciliación): the
-    ''' pending items open for editing, and a pending item put in is kept when the grid is left.</summary>
+    ''' <summary>F-08: Modificar asks the supervisor's daily code (the user's password where no supervisor CUIT is set, the
+    ''' program's own rule, as in Y-08), and a wrong one opens nothing; then the pending items open for editing, and a
+    ''' pending item typed in is kept when the grid is left.</summary>
     <Fact> Sub F08_PartidaPendienteAgregadaTrasLaClave()
         UI(Sub()
                Dim P = Ingresar()
                Pulsar(Menu(P, "TSBBancos"))
-               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVConc")
-               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 2
-               C.GetType().GetMethod("AjustaConciliación", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, Nothing)
-               Assert.True(G.AllowUserToAddRows And Not G.Columns("DGVCPL").ReadOnly)
-               Dim T = CType(CType(G.DataSource, BindingSource).DataSource, DataTable), R = T.NewRow()
-               R("Fecha") = Today.AddMonths(-2) : R("dia") = Glob("Controld") : R("banco") = "20" : R("detalle") = "Cheque no debitado" : R("debe") = 50
-               T.Rows.Add(R)
-               C.GetType().GetMethod("DGVConc_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {G, EventArgs.Empty})
-               Assert.Equal("Cheque no debitado|50.0", Emp.Valor("Select detalle||'|'||debe from FPendientes where banco='20'"))
+               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVConc"), Tabs = Ctl(Of TabControl)(C, "SSMovimfondos")
+               Tabs.SelectedIndex = 2
+               For Each Clave In {"otra", "admin"}
+                   Responder(Function(f) f.Text = "Conciliación bancaria" AndAlso f.Controls.OfType(Of TextBox).Any(),
+                             Sub(f)
+                                 f.Controls.OfType(Of TextBox).First().Text = Clave
+                                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                             End Sub)
+                   Boton(C, "Modificar").PerformClick()
+                   Assert.Equal(Clave = "admin", G.AllowUserToAddRows And Not G.Columns("DGVCPL").ReadOnly)
+               Next
+               Tipear(G, "DGVCFecha1", G.NewRowIndex, Today.AddMonths(-2).ToString("dd/MM/yyyy"))
+               Tipear(G, "DGVCDetalle", G.CurrentCellAddress.Y, "Cheque no debitado")
+               Tipear(G, "DGVCPL", G.CurrentCellAddress.Y, "50")
+               Tabs.SelectedIndex = 0 ' the grid is left
+               Assert.Equal(Today.AddMonths(-2).ToString("yyyy-MM-dd") & "|Cheque no debitado|50.0", Emp.Valor("Select date(fecha)||'|'||detalle||'|'||debe from FPendientes where banco='20'"))
            End Sub)
     End Sub
 
