@@ -1,7 +1,8 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
 ' Left untested: the home-banking login itself (F-09) needs Chromium and the bank's site, only its refusal without a web
-' profile is tested.
+' profile is tested; of F-04 only the opening is tested (the cheque to reject is picked in the payments dialog, OrdenPago,
+' whose "x RechValore" selection does not end under Mono yet).
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
