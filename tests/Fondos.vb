@@ -308,19 +308,23 @@ Public Class Fondos
         Assert.Equal(200012L, Emp.Valor("Select subdiario from FEmpres"))
     End Sub
 
-    ''' <summary>F-04: the rejected-cheques form opens from its menu (a licensed copy) and warns of the articles it needs.</summary>
+    ''' <summary>F-04: the rejected-cheques form opens from its menu (a licensed copy), warns of the articles it needs, and
+    ''' closes on Cancela though its day was mistyped.</summary>
     <Fact> Sub F04_ChequesRechazadosAbre()
-        Dim Aviso As String = Nothing
+        Dim Aviso As String = Nothing, Cerrada As Boolean
         UI(Sub()
                Dim P = Ingresar()
                LicenciadaConPeriodo()
                Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
                                                                      Aviso = Ctl(Of Control)(f, "LbDetF1").Text
-                                                                     f.DialogResult = DialogResult.Cancel
+                                                                     Ctl(Of Control)(f, "Maskdia").Text = "45"
+                                                                     Boton(f, "Cancela").PerformClick()
+                                                                     Cerrada = f.IsDisposed OrElse Not f.Visible
                                                                  End Sub)
                Pulsar(Campo(Of ToolStripItem)(P, "TsmChRech"))
            End Sub)
         Assert.Equal("Defina artículo '98 99999900 - Cheque rechazado' (no gravado en IVA)", Aviso)
+        Assert.True(Cerrada)
     End Sub
 
     ''' <summary>F-06: the cash account's report saved as PDF on the desktop (a licensed copy), with the transfer and the
@@ -338,12 +342,12 @@ Public Class Fondos
     End Sub
 
     ''' <summary>F-12: a fund account added through the accounts list's "Alta" is kept, its dialog closes and the list shows
-    ''' it; a second main cash is refused, and the user gives up with Cancela.</summary>
+    ''' it; a second main cash, typed with the main cash's code, is refused, and the dialog closes when the user gives up.</summary>
     <Fact> Sub F12_AltaDeCuentaDeFondos()
         Dim Cerrada As New List(Of Boolean), Lista As String() = Nothing
         UI(Sub()
                Dim P = Ingresar()
-               For Each Cuenta In {"40|Banco Provincia|3", "50|Otra caja|1"}
+               For Each Cuenta In {"40|Banco Provincia|3", "10|Otra caja|1"}
                    Dim Datos = Cuenta.Split("|"c)
                    Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
                                                                        Pulsar(Campo(Of ToolStripItem)(f, "_Tlb_A"))
@@ -357,15 +361,15 @@ Public Class Fondos
                                                                                   Elegir(Tipo, Datos(2))
                                                                                   Boton(f, "Acepta").PerformClick()
                                                                                   Cerrada.Add(f.IsDisposed OrElse Not f.Visible)
-                                                                                  If Not Cerrada.Last() Then Boton(f, "Cancela").PerformClick()
+                                                                                  If Not Cerrada.Last() Then Boton(f, "Cancela").PerformClick() : Cerrada.Add(f.IsDisposed OrElse Not f.Visible)
                                                                               End Sub)
                    Pulsar(Campo(Of ToolStripItem)(P, "Ctafondos"))
                Next
            End Sub)
-        Assert.Equal({True, False}, Cerrada)
+        Assert.Equal({True, False, True}, Cerrada)
         Assert.Contains("40|Banco Provincia", Lista)
         Assert.Equal("Banco Provincia|3|1", Emp.Valor("Select nombre||'|'||tipo||'|'||usa from FImpPag where codigo='40'"))
-        Assert.Equal(0L, Emp.Valor("Select count(*) from FImpPag where codigo='50'"))
+        Assert.Equal(0L, Emp.Valor("Select count(*) from FImpPag where nombre='Otra caja'"))
     End Sub
 
     ''' <summary>F-09: the home-banking button refuses an account with no web profile and says where to set one.</summary>
