@@ -284,6 +284,14 @@ Partial Friend Class Conciliación
         If Grilla.AllowUserToAddRows AndAlso Grilla.Rows(Grilla.NewRowIndex).DataBoundItem IsNot Nothing Then Grilla.AllowUserToAddRows = False : Grilla.AllowUserToAddRows = True
     End Sub
     ''' <summary>
+    ''' Under Mono a click on the new-row line goes first to the last line, so that the data's position is
+    ''' there when the new line is begun (begun from a line above, Mono drops it).
+    ''' </summary>
+    Private Sub DGVConc_MouseDown(sender As Object, e As MouseEventArgs) Handles DGVExt.MouseDown, DGVConc.MouseDown
+        Dim Grilla As DataGridView = sender, Celda As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
+        If Celda.RowIndex = Grilla.NewRowIndex AndAlso Celda.RowIndex > 0 AndAlso Celda.ColumnIndex >= 0 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Grilla.CurrentCell = Grilla(Celda.ColumnIndex, Celda.RowIndex - 1)
+    End Sub
+    ''' <summary>
     ''' Under Mono a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still
     ''' pending when the next one is begun), and the grid is then drawn again from its data, where Mono's
     ''' grid would show the kept line twice.

@@ -225,6 +225,14 @@ Partial Friend Class TareasAsientos
                                           End Sub))
         End If
     End Sub
+    ''' <summary>
+    ''' Under Mono a click on the new-row line goes first to the last line, so that the data's position is
+    ''' there when the new line is begun (begun from a line above, Mono drops it).
+    ''' </summary>
+    Private Sub DGV_MouseDown(sender As Object, e As MouseEventArgs) Handles DGV.MouseDown
+        Dim Celda As DataGridView.HitTestInfo = DGV.HitTest(e.X, e.Y)
+        If Celda.RowIndex = DGV.NewRowIndex AndAlso Celda.RowIndex > 0 AndAlso Celda.ColumnIndex >= 0 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then DGV.CurrentCell = DGV(Celda.ColumnIndex, Celda.RowIndex - 1)
+    End Sub
     Private Sub DGV_RowHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         DGV.CurrentCell = DGV.Item(1, e.RowIndex)
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
