@@ -203,10 +203,6 @@ Partial Friend Class TareasAsientos
         End If
     End Sub
     ''' <summary>
-    ''' Clicking a row header switches to whole-row, read-only selection. DGV_KeyDown deletes a row
-    ''' only in this mode, and DGV_CellEnter switches back to CellSelect while Maskdia is enabled.
-    ''' </summary>
-    ''' <summary>
     ''' Under Mono: CellValidated comes before the typed account is in its cell, so the account's type is
     ''' read here; a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still
     ''' pending when the next one is begun), and the grid is then drawn again from its data, where Mono's
@@ -233,6 +229,10 @@ Partial Friend Class TareasAsientos
         Dim Celda As DataGridView.HitTestInfo = DGV.HitTest(e.X, e.Y)
         If Celda.RowIndex = DGV.NewRowIndex AndAlso Celda.RowIndex > 0 AndAlso Celda.ColumnIndex >= 0 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then DGV.CurrentCell = DGV(Celda.ColumnIndex, Celda.RowIndex - 1)
     End Sub
+    ''' <summary>
+    ''' Clicking a row header switches to whole-row, read-only selection. DGV_KeyDown deletes a row
+    ''' only in this mode, and DGV_CellEnter switches back to CellSelect while Maskdia is enabled.
+    ''' </summary>
     Private Sub DGV_RowHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         DGV.CurrentCell = DGV.Item(1, e.RowIndex)
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
