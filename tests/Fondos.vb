@@ -1,8 +1,7 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
 ' Left untested: the home-banking login itself (F-09) needs Chromium and the bank's site, only its refusal without a web
-' profile is tested; of F-04 only the opening is tested (the cheque to reject is picked in the payments dialog, OrdenPago,
-' whose "x RechValore" selection does not end under Mono yet).
+' profile is tested; F-04's registration waits on the payments dialog (OrdenPago), where the cheque to reject is picked.
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -10,7 +9,7 @@ Public Class Fondos
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        For Each T In {"FIngegr", "FExtractos", "FPendientes", "VValore"} : Emp.Valor("Delete from " & T) : Next
+        For Each T In {"FIngegr", "FExtractos", "FPendientes", "VValore", "VCobros"} : Emp.Valor("Delete from " & T) : Next
         Emp.Valor("Update FEmpres set num_fo=0, subdiario=200012, CierreIVA=200012, mesactivo=null")
         Emp.Valor("Delete from FImpPag where codigo not in ('10', '20', '30')")
     End Sub
@@ -325,6 +324,37 @@ Public Class Fondos
            End Sub)
         Assert.Equal("Defina artículo '98 99999900 - Cheque rechazado' (no gravado en IVA)", Aviso)
         Assert.True(Cerrada)
+    End Sub
+
+    ''' <summary>F-04 (a licensed copy): a customer's cheque received in receipt 1 and held in the values account is picked
+    ''' in the values dialog and rejected with 100 of expenses (article 98 99999910 at 21 %): a debit note to the customer
+    ''' for the cheque and the expenses with their VAT, and the cheque leaves the account as entry 1.</summary>
+    <Fact(Skip:="OrdenPago (purchases) under Mono: Command1 reads DGV90(""DGV90Vto"") of a column named dgv90vto, and its Close validates the hidden empty MaskFecha")> Sub F04_ChequeRechazadoSeRegistra()
+        Emp.Valor("Insert or replace into VCodigo (grupo, codigo, nombre, iva) values ('98', '99999900', 'Cheque rechazado', 0), ('98', '99999910', 'Gasto por rechazo de valor', 21)")
+        Emp.Valor("Insert or replace into VCuenta (codigo, nombre) values ('99', 'A imputar en estudio')")
+        Dim Dia = New Date(Today.Year, Today.Month, 3).ToString("yyyy-MM-dd")
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, fecha_pago, num_op, pagos) values (@p0, '20-12345678-6', 'Juan Pérez', @p0, 1, 500)", Dia)
+        Emp.Valor("Insert into VValore (dia, modulo, vto, valor, detalle, endosante, ingreso, imputacion) values (@p0, 'OC   1', @p1, 123, 'Banco Nación', 'Juan Pérez', 500, '30')", Dia, Today.AddDays(20).ToString("yyyy-MM-dd"))
+        UI(Sub()
+               Dim P = Ingresar()
+               LicenciadaConPeriodo()
+               Responder(Function(f) f.Name = "OrdenPago", Sub(f)
+                                                             Dim G = Ctl(Of DataGridView)(f, "DGV90")
+                                                             G.CurrentCell = Fila(G, "DGV90Valor", "123").Cells("DGV90detalle")
+                                                             Boton(f, "Command1").PerformClick()
+                                                         End Sub)
+               Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
+                                                                     Boton(f, "Command2").PerformClick()
+                                                                     Elegir(Ctl(Of ComboBox)(f, "CbTC"), "0001-002")
+                                                                     Ctl(Of TextBox)(f, "TextNeto_0").Text = "100"
+                                                                     Responder(DialogResult.No) ' no printed copy
+                                                                     Boton(f, "Registra").PerformClick()
+                                                                 End Sub)
+               Pulsar(Campo(Of ToolStripItem)(P, "TsmChRech"))
+           End Sub)
+        Assert.Equal("20-12345678-6|002|600.0|21.0|621.0", Emp.Valor("Select cuit||'|'||tipo_compr||'|'||neto||'|'||iva_ri||'|'||bruto from VVentas"))
+        Assert.Equal("Rg   1", Emp.Valor("Select op from VValore where valor=123 and baja is not null"))
+        Assert.Equal("49|4|500.0", Emp.Valor("Select imputacion||'|'||zona||'|'||ingreso from FIngegr where modulo='Rg   1'"))
     End Sub
 
     ''' <summary>F-06: the cash account's report saved as PDF on the desktop (a licensed copy), with the transfer and the
