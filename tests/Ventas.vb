@@ -22,7 +22,7 @@ Public Class Ventas
     ''' <summary>Fills the open ZVentascarga's header: a Factura A 0001 for the test customer, on account or cash.</summary>
     Friend Shared Sub Cabecera(F As Form, Optional Contado As Boolean = False)
         Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
-        Mc.Text = Cuit : CType(F, Object).MaskCuit_Validating(Mc, New ComponentModel.CancelEventArgs())
+        Mc.Select() : Mc.Text = Cuit : F.SelectNextControl(Mc, True, True, True, True) ' typed, then Tab
         For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
             Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
         Next
@@ -30,27 +30,29 @@ Public Class Ventas
         Campo(Of Button)(F, "CmIr").PerformClick()
     End Sub
 
-    ''' <summary>Types one line (this unit price at 21%) in the open ZVentascarga and goes back to the header.</summary>
-    Friend Shared Sub Linea(F As Form, Unitario As Double)
+    ''' <summary>Types one line per unit price in the open ZVentascarga (its VAT rate left at the form's 21%) and goes back to the header.</summary>
+    Friend Shared Sub Linea(F As Form, ParamArray Unitarios() As Double)
         Dim DGV = Campo(Of DataGridView)(F, "DGV")
-        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
-            Tipear(DGV, C.Split("="c)(0), 0, C.Split("="c)(1))
+        For i = 0 To Unitarios.Length - 1
+            For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio" & If(i > 0, " " & i + 1, ""), "DGVUnitario=" & Unitarios(i)}
+                Tipear(DGV, C.Split("="c)(0), i, C.Split("="c)(1))
+            Next
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
         Campo(Of Button)(F, "CmVuelve").PerformClick()
     End Sub
 
     ''' <summary>Fills the open ZVentascarga with a Factura A 0001 for the test customer: one line of this unit price at 21%.</summary>
-    Private Shared Sub Llenar(F As Form, Unitario As Double, Optional Contado As Boolean = False)
-        Cabecera(F, Contado) : Linea(F, Unitario)
+    Private Shared Sub Llenar(F As Form, ParamArray Unitarios() As Double)
+        Cabecera(F) : Linea(F, Unitarios)
         Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
     End Sub
 
     ''' <summary>Opens Ventas > Carga from the toolbar, fills it and presses Registrar; returns the number given.</summary>
-    Private Function Vender(P As Form, Unitario As Double, Optional Contado As Boolean = False) As String
+    Private Function Vender(P As Form, ParamArray Unitarios() As Double) As String
         Dim Numero As String = Nothing
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                           Llenar(F, Unitario, Contado)
+                                                           Llenar(F, Unitarios)
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                            Campo(Of Button)(F, "Registra").PerformClick()
                                                        End Sub)
@@ -65,22 +67,23 @@ Public Class Ventas
         Return DGV
     End Function
 
-    ''' <summary>V-06, V-10, V-26, V-27: a sale on account shows in the register, the statement (Debe) and the debts.</summary>
+    ''' <summary>V-06, V-10, V-26, V-27: a sale on account of two typed lines is kept with each line's text, VAT rate, order and
+    ''' depot, and shows in the register, the statement (Debe) and the debts.</summary>
     <Fact> Sub V06_VentaEnRegistroResumenYDeuda()
         UI(Sub()
                Dim P = Ingresar()
-               Dim Numero = Vender(P, 1000)
-               Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
-               Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from VDetall where tipo_compr='001' and numero=@p0", Numero)), 2)
+               Dim Numero = Vender(P, 1000, 500)
+               Assert.Equal(1815.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
+               Assert.Equal("1|Servicio|21.0|01|1000.0;2|Servicio 2|21.0|01|500.0", Emp.Valor("Select group_concat(orden || '|' || detalle || '|' || iva || '|' || depósito || '|' || importe, ';') from (Select * from VDetall where tipo_compr='001' and numero=@p0 order by orden)", Numero))
                Assert.Contains(Numero, Columna(Registro(P), "DGVNumero"))
                Pulsar(Menu(P, "TSBRC"))
                Dim R = Forma("ZResumenCliente"), DGV = Ctl(Of DataGridView)(R, "DGV")
                Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
                Dim Renglon = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
-               Assert.Equal(1210.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
+               Assert.Equal(1815.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
                Pulsar(Menu(P, "TSBCxC"))
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
-               Assert.Equal(1210.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
+               Assert.Equal(1815.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
            End Sub)
     End Sub
 

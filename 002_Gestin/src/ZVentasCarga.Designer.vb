@@ -122,6 +122,7 @@ Friend Partial Class ZVentascarga
             Columnas(c).DataPropertyName = Campos(c) : Columnas(c).HeaderText = Títulos(c)
         Next
         DGVOrden.Visible = False : DGVIncompleta.Visible = False : DGVLista.Width = 40 : DGVDetalle.Width = 220
+        DGVCantidad.Width = 55 : DGVCodigo.Width = 80 : DGVUnitario.Width = 65 : DGVIva.Width = 55 : DGVRemito.Width = 60 : DGVImporte.Width = 65 : DGVMontoIva.Width = 55 : DGVMontoTotal.Width = 65 : DGVDepósito.Width = 50 ' the Detalle tab fills the grid with DGVDetalle
         DGVRemito.ReadOnly = True : DGVImporte.ReadOnly = True : DGVMontoIva.ReadOnly = True : DGVMontoTotal.ReadOnly = True
         DGV.Columns.AddRange(Columnas) : DGV.ContextMenuStrip = ContextMenuStrip1 : DGV.Size = New Size(770, 260)
         For Each o As Control In {LabelTotal, LbTotalIva, LbTotalDetalle, TxTotal}

@@ -320,7 +320,7 @@ Partial Friend Class ZVentascarga
     Private Sub DGV_Scroll(sender As Object, e As ScrollEventArgs) Handles DGV.Scroll
         If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then AjustaTx()
     End Sub
-    Private Sub DGV_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles DGV.RowsAdded
+    Private Sub DGV_RowsAdded(sender As Object, e As EventArgs) Handles DGV.RowsAdded, DGV.CellBeginEdit ' a bound grid raises no RowsAdded under Mono
         If Me.CanFocus Then
             If Not IsNothing(DGV.CurrentRow) Then
                 If IsDBNull(DGV("DGVUnitario", DGV.CurrentRow.Index).Value) Then

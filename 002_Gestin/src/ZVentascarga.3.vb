@@ -119,6 +119,7 @@ Partial Class ZVentascarga
             If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVLista").Index And (e.KeyCode = Keys.NumPad9 Or e.KeyCode = Keys.D9) Then
                 DGV.Item("DGVCodigo", DGV.CurrentRow.Index).Value = "9999999999"
                 DGV.CurrentCell = DGV("DGVDetalle", DGV.CurrentRow.Index)
+                e.SuppressKeyPress = True
             End If
         End If
 

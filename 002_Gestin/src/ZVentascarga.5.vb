@@ -99,7 +99,7 @@ Partial Friend Class ZVentascarga
         LbDescCl.Text = Format(0, "Fixed") : LbPercIB.Text = "0"
         CbTC.Enabled = False : CbPV.Enabled = False : CbSuc.Enabled = False : MaskNumero.Enabled = False
         CmIr.Enabled = False : TextProveedor.Enabled = False : SSTab1.TabPages(1).Enabled = False
-        TxCAE.Enabled = False : TxVtoCAE.Enabled = False
+        TxCAE.Enabled = False : TxVtoCAE.Enabled = False : TextIva_RI.Enabled = (Factura = 0)
         If Lector = 1 Then TextBarras.TabStop = True
 
         If Me.Tag = "Presup" Then
@@ -294,10 +294,10 @@ Partial Friend Class ZVentascarga
             ZOrdencobro.ShowDialog()
         End If
         SalgoForm()
-        ' A registered voucher needs no confirmation to close. Mono would raise a dialog's closing events (disposing it) at once,
-        ' and the next message box (RegistraE_Click) would take the quit message that posts: hidden, it ends as on Windows.
+        ' A registered voucher needs no confirmation to close. A dialog ends by its result once this click returns (RegistraE_Click
+        ' still shows its message box); Mono's Close would end it at once.
         MaskCuit.Text = "  -        - "
-        If Modal And Type.GetType("Mono.Runtime") IsNot Nothing Then Me.Hide() Else Me.Close()
+        If Modal Then DialogResult = DialogResult.Cancel Else Me.Close()
     End Sub
 
 End Class
