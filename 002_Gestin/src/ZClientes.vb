@@ -170,7 +170,7 @@ Friend Class ZClientes
                             MD.Execute("Delete from " & MNube & "VCuit where CUIT='" & Replace(DGV("DGVCuit", DGV.CurrentRow.Index).Value.ToString, "'", "''") & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                             ' After removal, the last row is selected if nothing is selected and
                             ' any rows remain.
-                            DGV.Rows.Remove(DGV.CurrentRow) : If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
+                            DGV.CurrentRow.DataBoundItem.Delete() : If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                             StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
                             MD.Close()
                         End If

@@ -163,7 +163,7 @@ Partial Friend Class ZListas
                     ' that case the user only hears a beep.
                     If DGVA.AllowUserToDeleteRows Then
                         CN.Execute("Delete from " & MNube & "VCodigo where grupo='" & SqlTexto(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value) & "' and codigo='" & SqlTexto(DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value) & "'", RecordsetOptionEnum.dbSeeChanges)
-                        DGVA.Rows.RemoveAt(i)
+                        DGVA.Rows(i).DataBoundItem.Delete()
                         ' The count leaves out the empty new-row placeholder when adding is
                         ' enabled.
                         StB.Items(2).Text = "Total: " & DGVA.RowCount - IIf(DGVA.AllowUserToAddRows, 1, 0) & " registros"

@@ -124,7 +124,7 @@ Friend Class ZPV
                         DB.Execute("Delete from " & MNube & "VPVtas where codigo='" & Replace(DGV("DGVCodigo", DGV.CurrentRow.Index).Value.ToString, "'", "''") & "' and tipocomp='" & Replace(DGV("DGVTipocomp", DGV.CurrentRow.Index).Value.ToString, "'", "''") & "'", RecordsetOptionEnum.dbSeeChanges)
                         ' The row is removed from the grid instead of reloading, which keeps the
                         ' scroll position.
-                        DGV.Rows.Remove(DGV.CurrentRow)
+                        DGV.CurrentRow.DataBoundItem.Delete()
                         If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                         StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
                         DB.Close()

@@ -175,7 +175,7 @@ Friend Class ZVentasmasivas
                             ConjuntoMD.Execute("Delete from " + MNube + "VMasivaDet where tipo_compr='" & SqlTexto(DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
                             ConjuntoMD.Execute("Delete from " + MNube + "VMasiva where tipo_compr='" & SqlTexto(DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value) & "' and cuit='" & SqlTexto(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and ciclo=" + DGV("DGVCiclo", DGV.CurrentRow.Index).Value.ToString, RecordsetOptionEnum.dbSeeChanges)
                             ConjuntoMD.Close()
-                            DGV.Rows.Remove(DGV.CurrentRow)
+                            DGV.CurrentRow.DataBoundItem.Delete()
                             ' After removing the row, the last row is selected if no cell is
                             ' selected, so CurrentRow stays usable for the next action.
                             If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then
