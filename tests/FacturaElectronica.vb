@@ -75,8 +75,7 @@ Public Class FacturaElectronica
         For Each Fila As DataGridViewRow In DGV.Rows
             If Numeros.Contains(CStr(Fila.Cells("DGVNumero").Value)) Then Fila.Cells("DGVNumero").Selected = True
         Next
-        ' The toolbar's handler with its item (the item's PerformClick does not reach it under Mono).
-        F.GetType().GetMethod("Tlb_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {Menu(F, "_Tlb_AfipFact"), EventArgs.Empty})
+        Pulsar(Menu(F, "_Tlb_AfipFact"))
         Return DGV
     End Function
 
@@ -109,11 +108,15 @@ Public Class FacturaElectronica
                                                                     Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "Combotipoprove"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
                                                                     f.DialogResult = DialogResult.Cancel
                                                                 End Sub)
-               Entrar()
-               ' As the customer list's "Alta" opens it (ZClientes.Tlb_ButtonClick case 0).
-               Dim A As Object = Forma("ZClientesaltas") : A.MaskCuit.Enabled = True : A.Lbmotivo.Text = "alta x proveedores" : A.ShowDialog()
+               AltaDeCliente()
                Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
            End Sub)
+    End Sub
+
+    ''' <summary>Logs in and presses "Alta" in the customers list (Ventas > Configuración > Clientes).</summary>
+    Private Sub AltaDeCliente()
+        Pulsar(Item(Entrar(), "ModVentas", "ConfVentas", "DatosClientes"))
+        Pulsar(Menu(Forma("ZClientes"), "_Tlb_A"))
     End Sub
 
     <Fact>
@@ -135,14 +138,13 @@ Public Class FacturaElectronica
 
     <Fact> Sub V32_CuitDesconocidoMuestraElMotivo()
         UI(Sub()
-               Entrar()
                Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
                                                                     Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = "20-11111111-2"
                                                                     Boton(f, "CmAFIP").PerformClick()
                                                                     f.DialogResult = DialogResult.Cancel
                                                                 End Sub)
                Responder(DialogResult.OK)
-               Dim A As Object = Forma("ZClientesaltas") : A.MaskCuit.Enabled = True : A.Lbmotivo.Text = "alta x proveedores" : A.ShowDialog()
+               AltaDeCliente()
                Assert.Contains("No existe persona con ese Id", Mensajes.Last())
            End Sub)
     End Sub
@@ -201,7 +203,7 @@ Public Class FacturaElectronica
                                                                             Boton(f, "Acepta").PerformClick()
                                                                         End Sub)
                Responder(DialogResult.OK)
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Emite"))
                Assert.Matches("^\d{14}$", Cae("001", "0005-00000001"))
                Assert.Contains("CAE--> " & Cae("001", "0005-00000001"), Mensajes.Last())

@@ -60,8 +60,8 @@ Public Class Ventas
         Return Numero
     End Function
 
-    Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As String = "TSBIvaV") As DataGridView
-        Pulsar(Menu(P, Boton))
+    Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As ToolStripItem = Nothing) As DataGridView
+        Pulsar(If(Boton, Menu(P, "TSBIvaV")))
         Dim F As Form = If(Nombre = "ZIvaventas2", Programa.GetType("Gestión.Declaraciones").GetProperty(Nombre).GetValue(Nothing), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         Return DGV
@@ -112,6 +112,8 @@ Public Class Ventas
                Assert.Contains("¿Desea eliminar este comprobante no cobrado?", Mensajes.Last())
                Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0009-00000001'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000001'"))
+               Assert.DoesNotContain("0009-00000001", Columna(DGV, "DGVNumero"))
+               Assert.Contains("0009-00000002", Columna(DGV, "DGVNumero"))
                Responder(DialogResult.Yes)
                PulsarEn(F, DGV, "0009-00000002", "_Tlb_Anula")
                Assert.Equal("*** ANULADO ***|0.0", Emp.Valor("Select proveedor || '|' || bruto from VVentas where numero='0009-00000002'"))
@@ -123,7 +125,7 @@ Public Class Ventas
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TlbClientes"))
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "DatosClientes")) ' the toolbar's shortcut is for licensed copies
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
                                                                    Campo(Of MaskedTextBox)(A, "MaskCuit").Text = Otro
                                                                    Campo(Of TextBox)(A, "TxNombre").Text = "NUEVO CLIENTE SRL"
@@ -142,7 +144,7 @@ Public Class Ventas
         Venta(Emp, "0009-00000010", 50)
         Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values (@p0, 'OTRO CLIENTE', 'CF', '01', 0, 0)", Otro)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TlbClientes"))
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "DatosClientes")) ' the toolbar's shortcut is for licensed copies
                Dim F = Forma("ZClientes"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVCuit", Cuit).Cells("DGVCuit")
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
@@ -183,7 +185,7 @@ Public Class Ventas
         Plantilla("001", "0007")
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.Name = "ZVentasmasivasemision", Sub(x) Boton(x, "Acepta").PerformClick())
                Responder(DialogResult.OK)
                Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Emite"))
@@ -202,7 +204,7 @@ Public Class Ventas
         Venta(Emp, "0008-00000002", 500)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
                                                                                Todos(x).OfType(Of TextBox).First().Text = CStr(Dia.Day)
                                                                                x.DialogResult = DialogResult.OK
@@ -221,9 +223,12 @@ Public Class Ventas
     <Fact> Sub V01_V03_PresupuestoYSuFacturacion()
         UI(Sub()
                Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Assert.True(Item(P, "ModVentas", "MPresup0").Enabled)
                Dim Numero As String = Nothing
                Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Llenar(F, 400)
+                                                                  Cabecera(F) : Tipear(Campo(Of DataGridView)(F, "DGV"), "DGVIva", 0, "21,00") ' a quote's line starts at 0%
+                                                                  Linea(F, 400)
                                                                   Numero = Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
@@ -237,7 +242,7 @@ Public Class Ventas
                                                                   Factura = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
-               Dim DGV = Registro(P, "ZIvaventas2", "TlbPresupConsulta")
+               Dim DGV = Registro(P, "ZIvaventas2", Item(P, "ModVentas", "MPresup0", "MPresup2"))
                DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
                Pulsar(Menu(DGV.FindForm(), "TlbFacturar"))
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
@@ -338,7 +343,7 @@ Public Class Ventas
         Venta(Emp, "0009-00000060", 1200 / 1.21, 3)
         Cobro("0009-00000060", 500, 78)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBCronCobro"))
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Cronocobros"))
                Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
                Assert.Equal({"Cuota   2 de 3=300", "Cuota   3 de 3=400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").
                             Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())

@@ -30,8 +30,8 @@ Public Class Ventas2
 
     ''' <summary>Opens a register (sales, or quotes as ZIvaventas2), waits for its data and selects the row of this number.</summary>
     Private Function Registro(P As Form, Boton As String, Numero As String) As Form
-        Pulsar(Menu(P, Boton))
-        Dim F As Form = If(Boton = "TlbPresupConsulta", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Pulsar(If(Boton = "MPresup2", Item(P, "ModVentas", "MPresup0", Boton), Menu(P, Boton)))
+        Dim F As Form = If(Boton = "MPresup2", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         DGV.CurrentCell = DGV("DGVNumero", Array.IndexOf(Columna(DGV, "DGVNumero"), Numero))
         Return F
@@ -55,7 +55,10 @@ Public Class Ventas2
     <Fact> Sub V04_RemitirPresupuesto()
         Presupuesto("00000401", 2, 100)
         UI(Sub()
-               Dim F = Registro(Ingresar(), "TlbPresupConsulta", "00000401")
+               Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Assert.True(Item(P, "ModVentas", "MPresup0").Enabled)
+               Dim F = Registro(P, "MPresup2", "00000401")
                Remitir("0001-00000077")
                Pulsar(Menu(F, "TlbRemitir"))
                Assert.Equal("2.0|100.0|Flete|01", Emp.Valor("Select cantidad || '|' || importe || '|' || detalle || '|' || depósito from SStock where tipo=2 and numero='0001-00000077' and cuit=@p0", Cuit))
@@ -69,7 +72,7 @@ Public Class Ventas2
         Ventas.Venta(Emp, "0009-00000500", 90)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.MPresup3.PerformClick()
+               Licenciada() : Assert.True(P.MPresup0.Enabled) : Pulsar(P.MPresup3) ' quotes are for licensed copies
                Dim DGV = Ctl(Of DataGridView)(Programa.GetType("Gestión.Declaraciones").GetProperty("ZResumenVentas2").GetValue(Nothing), "DGV")
                Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VPresup")), CDbl(DGV("DGVNeto", 0).Value), 2)
            End Sub)
@@ -81,7 +84,7 @@ Public Class Ventas2
         Ventas.Venta(Emp, "0009-00002901", 300)
         Emp.Valor("Insert into VCobros (dia, fecha_pago, cuit, proveedor, tipo_compr, numero, num_op, imputac, pagos, iva, gcias, ibrutos, sijp) values (@p0, @p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002901', 5, '10', 363, 0, 0, 0, 0)", Today.ToString("yyyy-MM-dd"), Cuit)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBResVentas"))
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Resumenimputacionesv")) ' the toolbar's shortcut is for licensed copies
                Dim F = Forma("ZResumenVentas"), Tab = Campo(Of Object)(F, "SSTab1")
                Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VVentas")), CDbl(Ctl(Of DataGridView)(F, "DGV")("DGVNeto", 0).Value), 2)
                For i = 1 To 4 : Tab.SelectedIndex = i : Next
@@ -150,7 +153,7 @@ Public Class Ventas2
     <Fact> Sub V17_PlantillasAltaModificacionYBaja()
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
                                                                   Ventas.Cabecera(V) : Ventas.Linea(V, 1000)
@@ -166,6 +169,7 @@ Public Class Ventas2
                Responder(DialogResult.Yes)
                Pulsar(Menu(F, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.DoesNotContain("001", Columna(DGV, "DGVTipoCompr"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasivaDet where cuit=@p0 and tipo_compr='001'", Cuit))
            End Sub)
     End Sub
@@ -177,7 +181,7 @@ Public Class Ventas2
         Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '003', 1, 1, 1, '9999999999', 'Abono', 500, 500, 21, '01')", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "003"))
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Agrega").PerformClick())
@@ -194,7 +198,7 @@ Public Class Ventas2
         Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '002', 1, 1, 1, '9999999999', 'Abono', 300, 300, 21, '01'), (@p0, '002', 1, 2, 1, '9999999999', 'Soporte', 200, 200, 21, '01')", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
                                                                                Todos(x).OfType(Of TextBox).First().Text = "1.10"
                                                                                x.DialogResult = DialogResult.OK
@@ -212,7 +216,7 @@ Public Class Ventas2
         UI(Sub()
                Dim P As Object = Ingresar()
                Licenciada()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))))
            End Sub)
     End Sub

@@ -11,6 +11,8 @@ Partial Friend Class ZVentascarga
                 Exit Sub
             End If
         End If
+        ' Mono raises FormClosed at the end of a hidden dialog (Registra_Click) only when it has a result.
+        If Modal And Type.GetType("Mono.Runtime") IsNot Nothing Then DialogResult = DialogResult.Cancel
         Cursor.Current = Cursors.WaitCursor
         Dim Bd As Database = ConectarBD(MiRuta)
         ' Detail rows with no voucher type are leftovers that belong to no voucher, so they are

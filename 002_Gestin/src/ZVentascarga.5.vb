@@ -294,10 +294,10 @@ Partial Friend Class ZVentascarga
             ZOrdencobro.ShowDialog()
         End If
         SalgoForm()
-        ' A registered voucher needs no confirmation to close. A dialog ends by its result once this click returns (RegistraE_Click
-        ' still shows its message box); Mono's Close would end it at once.
+        ' A registered voucher needs no confirmation to close. Mono would raise a dialog's closing events (disposing it) at once,
+        ' and the next message box (RegistraE_Click) would take the quit message that posts: hidden, it ends as on Windows.
         MaskCuit.Text = "  -        - "
-        If Modal Then DialogResult = DialogResult.Cancel Else Me.Close()
+        If Modal And Type.GetType("Mono.Runtime") IsNot Nothing Then Me.Hide() Else Me.Close()
     End Sub
 
 End Class
