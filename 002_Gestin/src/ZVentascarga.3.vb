@@ -118,8 +118,7 @@ Partial Class ZVentascarga
             ' description.
             If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVLista").Index And (e.KeyCode = Keys.NumPad9 Or e.KeyCode = Keys.D9) Then
                 DGV.Item("DGVCodigo", DGV.CurrentRow.Index).Value = "9999999999"
-                DGV.CurrentCell = DGV("DGVDetalle", DGV.CurrentRow.Index)
-                e.SuppressKeyPress = True
+                BeginInvoke(New MethodInvoker(Sub() DGV.CurrentCell = DGV("DGVDetalle", DGV.CurrentRow.Index))) ' after the key's 9, which the Lista cell drops
             End If
         End If
 
