@@ -181,7 +181,7 @@ Public Class FacturaElectronica
         UI(Sub()
                Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
                                                                          Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
-                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica" : Campo(Of ComboBox)(f, "CbMedida").SelectedIndex = 2
+                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica" ' Unidad left as it comes
                                                                          Campo(Of Button)(f, "Acepta").PerformClick()
                                                                      End Sub)
                Responder(DialogResult.OK)

@@ -32,6 +32,7 @@ Partial Friend Class ZDatosAdicionalesFE
         Label9 = New Label With {.Text = "Unidad:", .Location = New Point(170, 52), .AutoSize = True}
         CbMedida = New ComboBox With {.Location = New Point(230, 48), .Width = 200}
         CbMedida.Items.AddRange(New Object() {" 0- Sin unidad", " 1- Kilogramos", " 7- Unidades"})
+        CbMedida.SelectedIndex = 2 ' the unit is sent with every line (Pro_umed): units unless another is chosen
         CbPaísDestino = New ComboBox With {.Location = New Point(10, 78), .Width = 260}
         CbCUITDestino = New ComboBox With {.Location = New Point(280, 78), .Width = 270}
         Label10 = New Label With {.Text = "Permisos de embarque:", .Location = New Point(10, 108), .AutoSize = True}
