@@ -34,8 +34,9 @@ Public Class Ventas
     Friend Shared Sub Linea(F As Form, ParamArray Unitarios() As Double)
         Dim DGV = Campo(Of DataGridView)(F, "DGV")
         For i = 0 To Unitarios.Length - 1
+            Dim Fila = If(i = 0, DGV.CurrentCell.RowIndex, DGV.NewRowIndex) ' the line the form begins, then the new-row line
             For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio" & If(i > 0, " " & i + 1, ""), "DGVUnitario=" & Unitarios(i)}
-                Tipear(DGV, C.Split("="c)(0), i, C.Split("="c)(1))
+                Tipear(DGV, C.Split("="c)(0), Fila, C.Split("="c)(1))
             Next
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
