@@ -251,8 +251,8 @@ Public Class Ventas
            End Sub)
     End Sub
 
-    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with a
-    ''' third party's cheque, is kept in VCobros with the cheque in VValore, and the sale leaves the customer's debts.</summary>
+    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with two
+    ''' third party's cheques typed in the grid, is kept in VCobros with the cheques in VValore, and the sale leaves the customer's debts.</summary>
     <Fact> Sub V22_V23_ReciboCancelaLaDeuda()
         Venta(Emp, "0009-00000030", 300)
         UI(Sub()
@@ -267,12 +267,11 @@ Public Class Ventas
                                                                                                               Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
                                                                                                               Elegir(Campo(Of ComboBox)(O, "CbCobrador"), "01")
                                                                                                               Dim G = Campo(Of DataGridView)(O, "DGV90")
-                                                                                                              G.CurrentCell = G("dgv90vto", 0) : G.BeginEdit(True) : G.EditingControl.Text = Today.ToString("dd/MM/yyyy") : G.EndEdit()
-                                                                                                              G.CurrentCell = G("DGV90detalle", 0) ' Mono moves the row just begun in the bound grid: found again by its date
-                                                                                                              Dim F9 = G.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells("dgv90vto").Value) <> "").Index
-                                                                                                              For Each C In {"DGV90valor=4711", "DGV90detalle=Banco Nación", "DGV90ingreso=363", "dgv90vto="}
-                                                                                                                  G.CurrentCell = G(C.Split("="c)(0), F9) : G.BeginEdit(True) ' each left in edit mode, as the user leaves it: the grid's validation totals it
-                                                                                                                  If C.Split("="c)(1) <> "" Then G.EditingControl.Text = C.Split("="c)(1)
+                                                                                                              For Each Cheque In {"4711|Banco Nación|200", "4712|Banco Galicia|163"} ' each typed in the new-row line
+                                                                                                                  Dim F9 = G.NewRowIndex, Dato = Cheque.Split("|"c)
+                                                                                                                  For Each C In {"dgv90vto=" & Today.ToString("dd/MM/yyyy"), "DGV90valor=" & Dato(0), "DGV90detalle=" & Dato(1), "DGV90plaza=Rosario", "DGV90ingreso=" & Dato(2)}
+                                                                                                                      Tipear(G, C.Split("="c)(0), F9, C.Split("="c)(1))
+                                                                                                                  Next
                                                                                                               Next
                                                                                                               Campo(Of Button)(O, "Registra").PerformClick()
                                                                                                           End Sub)
@@ -281,7 +280,7 @@ Public Class Ventas
                                                          End Sub)
                Pulsar(Menu(P, "TSBOC"))
                Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030' and imputac='30'")), 2)
-               Assert.Equal("4711|363.0", Emp.Valor("Select valor || '|' || ingreso from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030')"))
+               Assert.Equal("4711|200.0;4712|163.0", Emp.Valor("Select group_concat(valor || '|' || ingreso, ';') from (Select * from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030') order by valor)"))
                Pulsar(Menu(P, "TSBCxC"))
                Assert.DoesNotContain("0009-00000030", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
            End Sub)
