@@ -137,6 +137,26 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>S-06, V-38: two articles typed in the new-row line of the price list's articles (group 01) are saved with their
+    ''' codes, names and the form's 21% rate.</summary>
+    <Fact(Skip:="Mono: needs the DAO stand-in's AutoNumber at AddNew (infra); then, typed in the grid, the second article's name is lost in Mono's new-row line and a code is kept unpadded (CellValidated comes before the typed value is set)")>
+    Sub V38_ArticulosTipeados()
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")
+                                                            Tab.SelectedIndex = 1 : G.CurrentCell = Fila(G, "DGVGCodigo", "01").Cells("DGVGCodigo") : Tab.SelectedIndex = 2
+                                                            For Each Articulo In {"1=Tornillo", "2=Arandela"}
+                                                                Dim F = If(Articulo.StartsWith("1"), 0, A.NewRowIndex) ' the first line, then the new-row line
+                                                                Tipear(A, "DGVACodigo", F, Articulo.Split("="c)(0)) : Tipear(A, "DGVANombre", F, Articulo.Split("="c)(1))
+                                                            Next
+                                                            A.CurrentCell = A("DGVACodigo", 0)
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+               Assert.Equal("00000001|Tornillo|21.0;00000002|Arandela|21.0", Emp.Valor("Select group_concat(codigo || '|' || nombre || '|' || iva, ';') from (Select * from VCodigo where grupo='01' order by codigo)"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
     <Fact> Sub V15_ComprobanteEnPdf()
         Ventas.Venta(Emp, "0009-00001500", 80)
