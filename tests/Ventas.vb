@@ -170,7 +170,9 @@ Public Class Ventas
                Dim P = Ingresar()
                Licenciada()
                Registro(P)
-               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2")))
+               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00000020 .* 70,00 +14,70 .* 84,70 ", Renglon(Pdf, "0009-00000020")) ' net, 21% VAT and total of the sale
            End Sub)
     End Sub
 
@@ -301,9 +303,16 @@ Public Class Ventas
                                                              Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))
                                                              F.Close()
                                                          End Sub)
-               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(P, "TSBOC")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Menu(P, "TSBOC")))
+               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00000040 +96,80 +56,80 .* 56,80 ", Renglon(Pdf, "0009-00000040")) ' 80 net at 21%, 40 collected
            End Sub)
     End Sub
+
+    ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
+    Friend Shared Function Renglon(Pdf As String, Texto As String) As String
+        Return Assert.Single(IO.File.ReadAllLines(Pdf, Text.Encoding.GetEncoding(28591)), Function(l) l.Contains(Texto))
+    End Function
 
     ''' <summary>A receipt of this month for part of a sale, written as ZOrdencobro saves it (cash).</summary>
     Private Sub Cobro(Numero As String, Pagos As Double, NumOp As Integer)

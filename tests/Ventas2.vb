@@ -68,13 +68,15 @@ Public Class Ventas2
 
     ''' <summary>V-05: the quotes' summary (Presupuestos > Resumen) totals the quotes of the period, not the sales.</summary>
     <Fact> Sub V05_ResumenDePresupuestos()
-        Presupuesto("00000501", 1, 700)
+        Emp.Valor("Delete from VPresup") ' the period's only quotes
+        Presupuesto("00000501", 2, 175)
+        Presupuesto("00000502", 1, 200)
         Ventas.Venta(Emp, "0009-00000500", 90)
         UI(Sub()
                Dim P As Object = Ingresar()
                Licenciada() : Assert.True(P.MPresup0.Enabled) : Pulsar(P.MPresup3) ' quotes are for licensed copies
                Dim DGV = Ctl(Of DataGridView)(Programa.GetType("Gestión.Declaraciones").GetProperty("ZResumenVentas2").GetValue(Nothing), "DGV")
-               Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VPresup")), CDbl(DGV("DGVNeto", 0).Value), 2)
+               Assert.Equal(550.0, CDbl(DGV("DGVNeto", 0).Value), 2) ' 2 x 175 + 200, and not the sale's 90
            End Sub)
     End Sub
 
@@ -165,7 +167,9 @@ Public Class Ventas2
                Licenciada()
                Dim F = Registro(P, "TSBIvaV", "0009-00001500")
                Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmPDF").PerformClick())
-               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(F, "_Tlb_SendFact")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Menu(F, "_Tlb_SendFact")))
+               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00001500 .* 80 +16,8 .* 96,8 .* Servicio +80 +80 +21 ", Ventas.Renglon(Pdf, "0009-00001500 20-22222222-3")) ' the voucher, its VAT, total and line
            End Sub)
     End Sub
 
@@ -237,7 +241,9 @@ Public Class Ventas2
                Dim P As Object = Ingresar()
                Licenciada()
                Pulsar(P.Menumasiva)
-               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))
+               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 006 +0001 .* 100,00 +21,00 .* 121,00 ", Ventas.Renglon(Pdf, "SA 006 ")) ' the template's row
            End Sub)
     End Sub
 End Class
