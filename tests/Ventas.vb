@@ -113,6 +113,7 @@ Public Class Ventas
                Assert.Contains("¿Desea eliminar este comprobante no cobrado?", Mensajes.Last())
                Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0009-00000001'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000001'"))
+               Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible) ' the list is read again
                Assert.DoesNotContain("0009-00000001", Columna(DGV, "DGVNumero"))
                Assert.Contains("0009-00000002", Columna(DGV, "DGVNumero"))
                Responder(DialogResult.Yes)

@@ -159,6 +159,32 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
+    ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
+    <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()
+        Presupuesto("00000601", 1, 100)
+        UI(Sub()
+               Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Dim F = Registro(P, "MPresup2", "00000601"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               Dim Copia = (CLng(Emp.Valor("Select max(cast(numero as integer)) from VPresup")) + 1).ToString("D8")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Registra").PerformClick())
+               Pulsar(Menu(F, "_Tlb_C"))
+               Assert.Equal("121.0|Flete", Emp.Valor("Select bruto || '|' || detalle from VPresup, VPresupDet where VPresup.numero=VPresupDet.numero and VPresup.numero=@p0", Copia))
+               F = Registro(P, "MPresup2", "00000601")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "150", "Registra"))
+               Pulsar(Menu(F, "_Tlb_M"))
+               Assert.Equal("181.5|1|150.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VPresupDet where numero='00000601') from VPresup where numero='00000601'"))
+               DGV = Ctl(Of DataGridView)(Registro(P, "MPresup2", Copia), "DGV")
+               Responder(DialogResult.Yes)
+               Pulsar(Menu(DGV.FindForm(), "_Tlb_B"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VPresup where numero=@p0", Copia))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VPresupDet where numero=@p0", Copia))
+               Esperar(Function() Not Ctl(Of Control)(DGV.FindForm(), "PicLoading").Visible)
+               Assert.DoesNotContain(Copia, Columna(DGV, "DGVNumero"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
     <Fact> Sub V15_ComprobanteEnPdf()
         Ventas.Venta(Emp, "0009-00001500", 80)

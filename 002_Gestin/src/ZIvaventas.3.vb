@@ -32,8 +32,8 @@ Partial Friend Class ZIvaventas
             EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VPresup where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and numero=[pNumero] and neto=" & Invierte(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value), RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
             D.Close()
 
-            DGV.CurrentRow.DataBoundItem.Delete()
-            ' Removing the current row can leave nothing selected. In that case the last row is
+            GetData()
+            ' The list is read again from the table. If nothing is left selected, the last row is
             ' selected so later actions still have a CurrentRow.
             If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
         Else
@@ -55,7 +55,7 @@ Partial Friend Class ZIvaventas
                 EjecutaConParametros(D, "PARAMETERS [pCuit] Text ( 255 ), [pTipo] Text ( 255 ), [pNumero] Text ( 255 ); Delete from " & MNube & "VVentas where dia=#" & AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and cuit=[pCuit] and tipo_compr=[pTipo] and numero=[pNumero] and round(neto,2)=" & Invierte(Math.Round(DGV.Item("DGVNeto", DGV.CurrentRow.Index).Value, 2)), RecordsetOptionEnum.dbSeeChanges, DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value, DGV.Item("DGVTipoCompr", DGV.CurrentRow.Index).Value, DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value)
                 D.Close()
 
-                DGV.CurrentRow.DataBoundItem.Delete()
+                GetData()
 
                 If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
             Else
