@@ -88,6 +88,24 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: with invoicing on (the factory's Factura), a net typed in the header and left with Tab twice keeps the VAT rate.</summary>
+    <Fact> Sub V06_NetoTipeadoConservaLaAlicuota()
+        UI(Sub()
+               Dim Tasa As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F) : Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Dim Neto = Campo(Of TextBox)(F, "TextNeto")
+                                                                  Neto.Select() : Neto.Text = "1000"
+                                                                  For i = 1 To 2 : F.SelectNextControl(F.ActiveControl, True, True, True, True) : Next ' Tab, Tab
+                                                                  Tasa = Campo(Of ComboBox)(F, "ComboIva").Text
+                                                                  F.DialogResult = DialogResult.Cancel
+                                                              End Sub)
+               Responder(DialogResult.Yes) ' leave the voucher
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.StartsWith("21%", Tasa)
+           End Sub)
+    End Sub
+
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
     Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
