@@ -22,7 +22,7 @@ Public Class Ventas
     ''' <summary>Fills the open ZVentascarga's header: a Factura A 0001 for the test customer, on account or cash.</summary>
     Friend Shared Sub Cabecera(F As Form, Optional Contado As Boolean = False)
         Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
-        Mc.Text = Cuit : CType(F, Object).MaskCuit_Validating(Mc, New ComponentModel.CancelEventArgs())
+        Mc.Select() : Mc.Text = Cuit : F.SelectNextControl(Mc, True, True, True, True) ' typed, then Tab
         For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
             Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
         Next
@@ -30,27 +30,30 @@ Public Class Ventas
         Campo(Of Button)(F, "CmIr").PerformClick()
     End Sub
 
-    ''' <summary>Types one line (this unit price at 21%) in the open ZVentascarga and goes back to the header.</summary>
-    Friend Shared Sub Linea(F As Form, Unitario As Double)
+    ''' <summary>Types one line per unit price in the open ZVentascarga (its VAT rate left at the form's 21%) and goes back to the header.</summary>
+    Friend Shared Sub Linea(F As Form, ParamArray Unitarios() As Double)
         Dim DGV = Campo(Of DataGridView)(F, "DGV")
-        For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio", "DGVIva=21,00", "DGVUnitario=" & Unitario}
-            Tipear(DGV, C.Split("="c)(0), 0, C.Split("="c)(1))
+        For i = 0 To Unitarios.Length - 1
+            Dim Fila = If(i = 0, DGV.CurrentCell.RowIndex, DGV.NewRowIndex) ' the line the form begins, then the new-row line
+            For Each C In {"DGVCantidad=1", "DGVCodigo=9999999999", "DGVDetalle=Servicio" & If(i > 0, " " & i + 1, ""), "DGVUnitario=" & Unitarios(i)}
+                Tipear(DGV, C.Split("="c)(0), Fila, C.Split("="c)(1))
+            Next
         Next
         DGV.CurrentCell = DGV("DGVDetalle", 0)
         Campo(Of Button)(F, "CmVuelve").PerformClick()
     End Sub
 
     ''' <summary>Fills the open ZVentascarga with a Factura A 0001 for the test customer: one line of this unit price at 21%.</summary>
-    Private Shared Sub Llenar(F As Form, Unitario As Double, Optional Contado As Boolean = False)
-        Cabecera(F, Contado) : Linea(F, Unitario)
+    Private Shared Sub Llenar(F As Form, ParamArray Unitarios() As Double)
+        Cabecera(F) : Linea(F, Unitarios)
         Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
     End Sub
 
     ''' <summary>Opens Ventas > Carga from the toolbar, fills it and presses Registrar; returns the number given.</summary>
-    Private Function Vender(P As Form, Unitario As Double, Optional Contado As Boolean = False) As String
+    Private Function Vender(P As Form, ParamArray Unitarios() As Double) As String
         Dim Numero As String = Nothing
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                           Llenar(F, Unitario, Contado)
+                                                           Llenar(F, Unitarios)
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                            Campo(Of Button)(F, "Registra").PerformClick()
                                                        End Sub)
@@ -58,29 +61,48 @@ Public Class Ventas
         Return Numero
     End Function
 
-    Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As String = "TSBIvaV") As DataGridView
-        Pulsar(Menu(P, Boton))
+    Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As ToolStripItem = Nothing) As DataGridView
+        Pulsar(If(Boton, Menu(P, "TSBIvaV")))
         Dim F As Form = If(Nombre = "ZIvaventas2", Programa.GetType("Gestión.Declaraciones").GetProperty(Nombre).GetValue(Nothing), Forma(Nombre)), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         Return DGV
     End Function
 
-    ''' <summary>V-06, V-10, V-26, V-27: a sale on account shows in the register, the statement (Debe) and the debts.</summary>
+    ''' <summary>V-06, V-10, V-26, V-27: a sale on account of two typed lines is kept with each line's text, VAT rate, order and
+    ''' depot, and shows in the register, the statement (Debe) and the debts.</summary>
     <Fact> Sub V06_VentaEnRegistroResumenYDeuda()
         UI(Sub()
                Dim P = Ingresar()
-               Dim Numero = Vender(P, 1000)
-               Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
-               Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from VDetall where tipo_compr='001' and numero=@p0", Numero)), 2)
+               Dim Numero = Vender(P, 1000, 500)
+               Assert.Equal(1815.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0", Numero)), 2)
+               Assert.Equal("1|Servicio|21.0|01|1000.0;2|Servicio 2|21.0|01|500.0", Emp.Valor("Select group_concat(orden || '|' || detalle || '|' || iva || '|' || depósito || '|' || importe, ';') from (Select * from VDetall where tipo_compr='001' and numero=@p0 order by orden)", Numero))
                Assert.Contains(Numero, Columna(Registro(P), "DGVNumero"))
                Pulsar(Menu(P, "TSBRC"))
                Dim R = Forma("ZResumenCliente"), DGV = Ctl(Of DataGridView)(R, "DGV")
                Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
                Dim Renglon = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVResCDetalle").Value).EndsWith(Numero))
-               Assert.Equal(1210.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
+               Assert.Equal(1815.0, CDbl(Renglon.Cells("DGVResCdebe").Value), 2)
                Pulsar(Menu(P, "TSBCxC"))
                Dim D = Ctl(Of DataGridView)(Forma("ZCxC"), "DGV")
-               Assert.Equal(1210.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
+               Assert.Equal(1815.0, CDbl(Fila(D, "DGVNumero", Numero).Cells("DGVBruto").Value), 2)
+           End Sub)
+    End Sub
+
+    ''' <summary>V-06: with invoicing on (the factory's Factura), a net typed in the header and left with Tab twice keeps the VAT rate.</summary>
+    <Fact> Sub V06_NetoTipeadoConservaLaAlicuota()
+        UI(Sub()
+               Dim Tasa As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F) : Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Dim Neto = Campo(Of TextBox)(F, "TextNeto")
+                                                                  Neto.Select() : Neto.Text = "1000"
+                                                                  For i = 1 To 2 : F.SelectNextControl(F.ActiveControl, True, True, True, True) : Next ' Tab, Tab
+                                                                  Tasa = Campo(Of ComboBox)(F, "ComboIva").Text
+                                                                  F.DialogResult = DialogResult.Cancel
+                                                              End Sub)
+               Responder(DialogResult.Yes) ' leave the voucher
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.StartsWith("21%", Tasa)
            End Sub)
     End Sub
 
@@ -109,6 +131,9 @@ Public Class Ventas
                Assert.Contains("¿Desea eliminar este comprobante no cobrado?", Mensajes.Last())
                Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0009-00000001'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where numero='0009-00000001'"))
+               Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible) ' the list is read again
+               Assert.DoesNotContain("0009-00000001", Columna(DGV, "DGVNumero"))
+               Assert.Contains("0009-00000002", Columna(DGV, "DGVNumero"))
                Responder(DialogResult.Yes)
                PulsarEn(F, DGV, "0009-00000002", "_Tlb_Anula")
                Assert.Equal("*** ANULADO ***|0.0", Emp.Valor("Select proveedor || '|' || bruto from VVentas where numero='0009-00000002'"))
@@ -120,7 +145,7 @@ Public Class Ventas
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TlbClientes"))
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "DatosClientes")) ' the toolbar's shortcut is for licensed copies
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
                                                                    Campo(Of MaskedTextBox)(A, "MaskCuit").Text = Otro
                                                                    Campo(Of TextBox)(A, "TxNombre").Text = "NUEVO CLIENTE SRL"
@@ -139,7 +164,7 @@ Public Class Ventas
         Venta(Emp, "0009-00000010", 50)
         Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values (@p0, 'OTRO CLIENTE', 'CF', '01', 0, 0)", Otro)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TlbClientes"))
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "DatosClientes")) ' the toolbar's shortcut is for licensed copies
                Dim F = Forma("ZClientes"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVCuit", Cuit).Cells("DGVCuit")
                Responder(Function(x) x.Name = "ZClientesaltas", Sub(A)
@@ -164,7 +189,9 @@ Public Class Ventas
                Dim P = Ingresar()
                Licenciada()
                Registro(P)
-               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Impresion2")))
+               Assert.StartsWith("Subdiario de ventas", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00000020 .* 70,00 +14,70 .* 84,70 ", Renglon(Pdf, "0009-00000020")) ' net, 21% VAT and total of the sale
            End Sub)
     End Sub
 
@@ -180,7 +207,7 @@ Public Class Ventas
         Plantilla("001", "0007")
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.Name = "ZVentasmasivasemision", Sub(x) Boton(x, "Acepta").PerformClick())
                Responder(DialogResult.OK)
                Pulsar(Menu(Forma("ZVentasmasivas"), "_Tlb_Emite"))
@@ -199,7 +226,7 @@ Public Class Ventas
         Venta(Emp, "0008-00000002", 500)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
                                                                                Todos(x).OfType(Of TextBox).First().Text = CStr(Dia.Day)
                                                                                x.DialogResult = DialogResult.OK
@@ -218,9 +245,12 @@ Public Class Ventas
     <Fact> Sub V01_V03_PresupuestoYSuFacturacion()
         UI(Sub()
                Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Assert.True(Item(P, "ModVentas", "MPresup0").Enabled)
                Dim Numero As String = Nothing
                Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Llenar(F, 400)
+                                                                  Cabecera(F) : Tipear(Campo(Of DataGridView)(F, "DGV"), "DGVIva", 0, "21,00") ' a quote's line starts at 0%
+                                                                  Linea(F, 400)
                                                                   Numero = Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
@@ -234,7 +264,7 @@ Public Class Ventas
                                                                   Factura = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
-               Dim DGV = Registro(P, "ZIvaventas2", "TlbPresupConsulta")
+               Dim DGV = Registro(P, "ZIvaventas2", Item(P, "ModVentas", "MPresup0", "MPresup2"))
                DGV.CurrentCell = Fila(DGV, "DGVNumero", Numero).Cells("DGVNumero")
                Pulsar(Menu(DGV.FindForm(), "TlbFacturar"))
                Assert.Equal(484.0, CDbl(Emp.Valor("Select bruto from VVentas where tipo_compr='001' and numero=@p0 and cuit=@p1", Factura, Cuit)), 2)
@@ -242,8 +272,8 @@ Public Class Ventas
            End Sub)
     End Sub
 
-    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with a
-    ''' third party's cheque, is kept in VCobros with the cheque in VValore, and the sale leaves the customer's debts.</summary>
+    ''' <summary>V-22, V-23, V-27: a receipt for the whole of an unpaid sale (ZOCCarga → "Emitir OC" → ZOrdencobro), paid with two
+    ''' third party's cheques typed in the grid, is kept in VCobros with the cheques in VValore, and the sale leaves the customer's debts.</summary>
     <Fact> Sub V22_V23_ReciboCancelaLaDeuda()
         Venta(Emp, "0009-00000030", 300)
         UI(Sub()
@@ -258,12 +288,11 @@ Public Class Ventas
                                                                                                               Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
                                                                                                               Elegir(Campo(Of ComboBox)(O, "CbCobrador"), "01")
                                                                                                               Dim G = Campo(Of DataGridView)(O, "DGV90")
-                                                                                                              G.CurrentCell = G("dgv90vto", 0) : G.BeginEdit(True) : G.EditingControl.Text = Today.ToString("dd/MM/yyyy") : G.EndEdit()
-                                                                                                              G.CurrentCell = G("DGV90detalle", 0) ' Mono moves the row just begun in the bound grid: found again by its date
-                                                                                                              Dim F9 = G.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells("dgv90vto").Value) <> "").Index
-                                                                                                              For Each C In {"DGV90valor=4711", "DGV90detalle=Banco Nación", "DGV90ingreso=363", "dgv90vto="}
-                                                                                                                  G.CurrentCell = G(C.Split("="c)(0), F9) : G.BeginEdit(True) ' each left in edit mode, as the user leaves it: the grid's validation totals it
-                                                                                                                  If C.Split("="c)(1) <> "" Then G.EditingControl.Text = C.Split("="c)(1)
+                                                                                                              For Each Cheque In {"4711|Banco Nación|200", "4712|Banco Galicia|163"} ' each typed in the new-row line
+                                                                                                                  Dim F9 = G.NewRowIndex, Dato = Cheque.Split("|"c)
+                                                                                                                  For Each C In {"dgv90vto=" & Today.ToString("dd/MM/yyyy"), "DGV90valor=" & Dato(0), "DGV90detalle=" & Dato(1), "DGV90plaza=Rosario", "DGV90ingreso=" & Dato(2)}
+                                                                                                                      Tipear(G, C.Split("="c)(0), F9, C.Split("="c)(1))
+                                                                                                                  Next
                                                                                                               Next
                                                                                                               Campo(Of Button)(O, "Registra").PerformClick()
                                                                                                           End Sub)
@@ -272,7 +301,7 @@ Public Class Ventas
                                                          End Sub)
                Pulsar(Menu(P, "TSBOC"))
                Assert.Equal(363.0, CDbl(Emp.Valor("Select sum(pagos) from VCobros where tipo_compr='001' and numero='0009-00000030' and imputac='30'")), 2)
-               Assert.Equal("4711|363.0", Emp.Valor("Select valor || '|' || ingreso from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030')"))
+               Assert.Equal("4711|200.0;4712|163.0", Emp.Valor("Select group_concat(valor || '|' || ingreso, ';') from (Select * from VValore where modulo=(Select 'OC' || substr('    ' || num_op, -4) from VCobros where numero='0009-00000030') order by valor)"))
                Pulsar(Menu(P, "TSBCxC"))
                Assert.DoesNotContain("0009-00000030", Columna(Ctl(Of DataGridView)(Forma("ZCxC"), "DGV"), "DGVNumero"))
            End Sub)
@@ -293,9 +322,16 @@ Public Class Ventas
                                                              Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))
                                                              F.Close()
                                                          End Sub)
-               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(P, "TSBOC")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Menu(P, "TSBOC")))
+               Assert.StartsWith("Comprobantes no cobrados", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00000040 +96,80 +56,80 .* 56,80 ", Renglon(Pdf, "0009-00000040")) ' 80 net at 21%, 40 collected
            End Sub)
     End Sub
+
+    ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
+    Friend Shared Function Renglon(Pdf As String, Texto As String) As String
+        Return Assert.Single(IO.File.ReadAllLines(Pdf, Text.Encoding.GetEncoding(28591)), Function(l) l.Contains(Texto))
+    End Function
 
     ''' <summary>A receipt of this month for part of a sale, written as ZOrdencobro saves it (cash).</summary>
     Private Sub Cobro(Numero As String, Pagos As Double, NumOp As Integer)
@@ -335,7 +371,7 @@ Public Class Ventas
         Venta(Emp, "0009-00000060", 1200 / 1.21, 3)
         Cobro("0009-00000060", 500, 78)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBCronCobro"))
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Cronocobros"))
                Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
                Assert.Equal({"Cuota   2 de 3=300", "Cuota   3 de 3=400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").
                             Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())

@@ -30,8 +30,8 @@ Public Class Ventas2
 
     ''' <summary>Opens a register (sales, or quotes as ZIvaventas2), waits for its data and selects the row of this number.</summary>
     Private Function Registro(P As Form, Boton As String, Numero As String) As Form
-        Pulsar(Menu(P, Boton))
-        Dim F As Form = If(Boton = "TlbPresupConsulta", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
+        Pulsar(If(Boton = "MPresup2", Item(P, "ModVentas", "MPresup0", Boton), Menu(P, Boton)))
+        Dim F As Form = If(Boton = "MPresup2", Programa.GetType("Gestión.Declaraciones").GetProperty("ZIvaventas2").GetValue(Nothing), Forma("ZIvaventas")), DGV = Ctl(Of DataGridView)(F, "DGV")
         Esperar(Function() Not Ctl(Of Control)(F, "PicLoading").Visible)
         DGV.CurrentCell = DGV("DGVNumero", Array.IndexOf(Columna(DGV, "DGVNumero"), Numero))
         Return F
@@ -55,7 +55,10 @@ Public Class Ventas2
     <Fact> Sub V04_RemitirPresupuesto()
         Presupuesto("00000401", 2, 100)
         UI(Sub()
-               Dim F = Registro(Ingresar(), "TlbPresupConsulta", "00000401")
+               Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Assert.True(Item(P, "ModVentas", "MPresup0").Enabled)
+               Dim F = Registro(P, "MPresup2", "00000401")
                Remitir("0001-00000077")
                Pulsar(Menu(F, "TlbRemitir"))
                Assert.Equal("2.0|100.0|Flete|01", Emp.Valor("Select cantidad || '|' || importe || '|' || detalle || '|' || depósito from SStock where tipo=2 and numero='0001-00000077' and cuit=@p0", Cuit))
@@ -65,13 +68,15 @@ Public Class Ventas2
 
     ''' <summary>V-05: the quotes' summary (Presupuestos > Resumen) totals the quotes of the period, not the sales.</summary>
     <Fact> Sub V05_ResumenDePresupuestos()
-        Presupuesto("00000501", 1, 700)
+        Emp.Valor("Delete from VPresup") ' the period's only quotes
+        Presupuesto("00000501", 2, 175)
+        Presupuesto("00000502", 1, 200)
         Ventas.Venta(Emp, "0009-00000500", 90)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.MPresup3.PerformClick()
+               Licenciada() : Assert.True(P.MPresup0.Enabled) : Pulsar(P.MPresup3) ' quotes are for licensed copies
                Dim DGV = Ctl(Of DataGridView)(Programa.GetType("Gestión.Declaraciones").GetProperty("ZResumenVentas2").GetValue(Nothing), "DGV")
-               Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VPresup")), CDbl(DGV("DGVNeto", 0).Value), 2)
+               Assert.Equal(550.0, CDbl(DGV("DGVNeto", 0).Value), 2) ' 2 x 175 + 200, and not the sale's 90
            End Sub)
     End Sub
 
@@ -81,7 +86,7 @@ Public Class Ventas2
         Ventas.Venta(Emp, "0009-00002901", 300)
         Emp.Valor("Insert into VCobros (dia, fecha_pago, cuit, proveedor, tipo_compr, numero, num_op, imputac, pagos, iva, gcias, ibrutos, sijp) values (@p0, @p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002901', 5, '10', 363, 0, 0, 0, 0)", Today.ToString("yyyy-MM-dd"), Cuit)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBResVentas"))
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Resumenimputacionesv")) ' the toolbar's shortcut is for licensed copies
                Dim F = Forma("ZResumenVentas"), Tab = Campo(Of Object)(F, "SSTab1")
                Assert.Equal(CDbl(Emp.Valor("Select sum(neto) from VVentas")), CDbl(Ctl(Of DataGridView)(F, "DGV")("DGVNeto", 0).Value), 2)
                For i = 1 To 4 : Tab.SelectedIndex = i : Next
@@ -134,6 +139,52 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>S-06, V-38: two articles typed in the new-row line of the price list's articles (group 01) are saved with their
+    ''' codes, names and the form's 21% rate.</summary>
+    <Fact(Skip:="Mono: needs the DAO stand-in's AutoNumber at AddNew (infra); then, typed in the grid, the second article's name is lost in Mono's new-row line and a code is kept unpadded (CellValidated comes before the typed value is set)")>
+    Sub V38_ArticulosTipeados()
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")
+                                                            Tab.SelectedIndex = 1 : G.CurrentCell = Fila(G, "DGVGCodigo", "01").Cells("DGVGCodigo") : Tab.SelectedIndex = 2
+                                                            For Each Articulo In {"1=Tornillo", "2=Arandela"}
+                                                                Dim F = If(Articulo.StartsWith("1"), 0, A.NewRowIndex) ' the first line, then the new-row line
+                                                                Tipear(A, "DGVACodigo", F, Articulo.Split("="c)(0)) : Tipear(A, "DGVANombre", F, Articulo.Split("="c)(1))
+                                                            Next
+                                                            A.CurrentCell = A("DGVACodigo", 0)
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+               Assert.Equal("00000001|Tornillo|21.0;00000002|Arandela|21.0", Emp.Valor("Select group_concat(codigo || '|' || nombre || '|' || iva, ';') from (Select * from VCodigo where grupo='01' order by codigo)"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
+    ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
+    <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()
+        Presupuesto("00000601", 1, 100)
+        UI(Sub()
+               Dim P = Ingresar()
+               Licenciada() ' quotes are for licensed copies
+               Dim F = Registro(P, "MPresup2", "00000601"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               Dim Copia = (CLng(Emp.Valor("Select max(cast(numero as integer)) from VPresup")) + 1).ToString("D8")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Registra").PerformClick())
+               Pulsar(Menu(F, "_Tlb_C"))
+               Assert.Equal("121.0|Flete", Emp.Valor("Select bruto || '|' || detalle from VPresup, VPresupDet where VPresup.numero=VPresupDet.numero and VPresup.numero=@p0", Copia))
+               F = Registro(P, "MPresup2", "00000601")
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "150", "Registra"))
+               Pulsar(Menu(F, "_Tlb_M"))
+               Assert.Equal("181.5|1|150.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VPresupDet where numero='00000601') from VPresup where numero='00000601'"))
+               DGV = Ctl(Of DataGridView)(Registro(P, "MPresup2", Copia), "DGV")
+               Responder(DialogResult.Yes)
+               Pulsar(Menu(DGV.FindForm(), "_Tlb_B"))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VPresup where numero=@p0", Copia))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from VPresupDet where numero=@p0", Copia))
+               Esperar(Function() Not Ctl(Of Control)(DGV.FindForm(), "PicLoading").Visible)
+               Assert.DoesNotContain(Copia, Columna(DGV, "DGVNumero"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
     <Fact> Sub V15_ComprobanteEnPdf()
         Ventas.Venta(Emp, "0009-00001500", 80)
@@ -142,7 +193,9 @@ Public Class Ventas2
                Licenciada()
                Dim F = Registro(P, "TSBIvaV", "0009-00001500")
                Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmPDF").PerformClick())
-               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Menu(F, "_Tlb_SendFact")))))
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Menu(F, "_Tlb_SendFact")))
+               Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 0009-00001500 .* 80 +16,8 .* 96,8 .* Servicio +80 +80 +21 ", Ventas.Renglon(Pdf, "0009-00001500 20-22222222-3")) ' the voucher, its VAT, total and line
            End Sub)
     End Sub
 
@@ -150,7 +203,7 @@ Public Class Ventas2
     <Fact> Sub V17_PlantillasAltaModificacionYBaja()
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V)
                                                                   Ventas.Cabecera(V) : Ventas.Linea(V, 1000)
@@ -166,6 +219,7 @@ Public Class Ventas2
                Responder(DialogResult.Yes)
                Pulsar(Menu(F, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.DoesNotContain("001", Columna(DGV, "DGVTipoCompr"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from VMasivaDet where cuit=@p0 and tipo_compr='001'", Cuit))
            End Sub)
     End Sub
@@ -177,7 +231,7 @@ Public Class Ventas2
         Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '003', 1, 1, 1, '9999999999', 'Abono', 500, 500, 21, '01')", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "003"))
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Campo(Of Button)(V, "Agrega").PerformClick())
@@ -194,7 +248,7 @@ Public Class Ventas2
         Emp.Valor("Insert into VMasivaDet (cuit, tipo_compr, ciclo, orden, cantidad, codigo, detalle, unitario, importe, iva, depósito) values (@p0, '002', 1, 1, 1, '9999999999', 'Abono', 300, 300, 21, '01'), (@p0, '002', 1, 2, 1, '9999999999', 'Soporte', 200, 200, 21, '01')", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
-               P.Menumasiva.PerformClick()
+               Pulsar(P.Menumasiva)
                Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
                                                                                Todos(x).OfType(Of TextBox).First().Text = "1.10"
                                                                                x.DialogResult = DialogResult.OK
@@ -212,8 +266,10 @@ Public Class Ventas2
         UI(Sub()
                Dim P As Object = Ingresar()
                Licenciada()
-               P.Menumasiva.PerformClick()
-               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))))
+               Pulsar(P.Menumasiva)
+               Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "_Tlb_Impresion2")))
+               Assert.StartsWith("Emisión automática de comprobantes", IO.Path.GetFileName(Pdf))
+               Assert.Matches(" 006 +0001 .* 100,00 +21,00 .* 121,00 ", Ventas.Renglon(Pdf, "SA 006 ")) ' the template's row
            End Sub)
     End Sub
 End Class

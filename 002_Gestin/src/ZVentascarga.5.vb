@@ -99,7 +99,7 @@ Partial Friend Class ZVentascarga
         LbDescCl.Text = Format(0, "Fixed") : LbPercIB.Text = "0"
         CbTC.Enabled = False : CbPV.Enabled = False : CbSuc.Enabled = False : MaskNumero.Enabled = False
         CmIr.Enabled = False : TextProveedor.Enabled = False : SSTab1.TabPages(1).Enabled = False
-        TxCAE.Enabled = False : TxVtoCAE.Enabled = False
+        TxCAE.Enabled = False : TxVtoCAE.Enabled = False : TextIva_RI.Enabled = (Factura = 0)
         If Lector = 1 Then TextBarras.TabStop = True
 
         If Me.Tag = "Presup" Then
