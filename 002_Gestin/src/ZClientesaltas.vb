@@ -189,7 +189,7 @@ Friend Class ZClientesaltas
             Clipboard.Clear()
             Clipboard.SetText(Replace(MaskCuit.Text, "-", ""))
 
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(MaskCuit.Text, "ZClientesaltas", "01/01/1900")
         End If
