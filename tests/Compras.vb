@@ -102,7 +102,7 @@ Public Class Compras
                Pulsar(Menu(P, "TSBCxP"))
                Dim D = Ctl(Of DataGridView)(Forma("CxP"), "DGV")
                Assert.Equal(700.0, CDbl(Fila(D, "DGVNumero", "0001-00000031").Cells("DGVBruto").Value))
-               Pulsar(Menu(P, "TSBCronPagos"))
+               Pulsar(Item(P, "ModCompras", "Procesacompras", "Cronopagos"))
                Dim Cr = Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV")
                Assert.Equal({300.0, 300.0, 300.0}, Cr.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000032").Select(Function(x) CDbl(x.Cells("DGVMontocuota").Value)))
                Assert.DoesNotContain("0001-00000031", Columna(Cr, "DGVNumero"))
@@ -261,14 +261,20 @@ Public Class Compras
         End Try
     End Sub
 
-    ''' <summary>C-17: the summary by account adds the month's purchases of account 01.</summary>
+    ''' <summary>C-17: the summary by account adds the month's purchases of account 01; its "Alícuotas IVA" tab gives the VAT of
+    ''' the 21% detail of Facturas A.</summary>
     <Fact> Sub C17_ResumenDeImputaciones()
         Compra(Emp, "0001-00000081", 250)
+        Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '001', '0001-00000081', 21, 250)", Cuit)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBResCompras"))
-               Dim DGV = Ctl(Of DataGridView)(Forma("ResumenCompras"), "DGV")
-               Dim Neto = CDbl(Emp.Valor("Select sum(neto) from CCompras where imputacion='01' and subdiario=@p0", CInt(Today.ToString("yyyyMM"))))
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "Resumenimputacionesc"))
+               Dim R = Forma("ResumenCompras"), DGV = Ctl(Of DataGridView)(R, "DGV"), Mes = CInt(Today.ToString("yyyyMM"))
+               Dim Neto = CDbl(Emp.Valor("Select sum(neto) from CCompras where imputacion='01' and subdiario=@p0", Mes))
                Assert.Equal(Neto, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVImputacion").Value) = "01").Sum(Function(x) CDbl(x.Cells("DGVNeto").Value)), 2)
+               Ctl(Of TabControl)(R, "SSTab1").SelectedIndex = 1
+               Dim Al = Ctl(Of DataGridView)(R, "DGVComp"), Base = CDbl(Emp.Valor("Select sum(d.importe) from CDetall d join CCompras c using (cuit, tipo_compr, numero) where d.tipo_compr='001' and alicuota=21 and subdiario=@p0", Mes))
+               Dim Fila21 = Al.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCompImputacion").Value) = "001" AndAlso Val(x.Cells("DGVCompSucursal").Value) = 21)
+               Assert.Equal(Base * 21 / 100, CDbl(Fila21.Cells("DGVCompTotal").Value), 2)
            End Sub)
     End Sub
 End Class

@@ -122,9 +122,9 @@ Partial Friend Class ResumenCompras
             Case 1
                 ' Same cache rule as the first tab, keyed on this tab's four grouping checkboxes
                 ' plus the period.
-                If UltimasCondiciones1 <> String.Concat(ChAgrupaTipo.Checked, ChAgrupaNro.Checked, ChAgrupaAlícuota.Checked, ChAgrupaAlícuotaDDJJ.Checked) + IIf(ChAño.Checked, CStr(Controla), Controlt) Then
+                If UltimasCondiciones1 <> String.Concat(CStr(ChAgrupaTipo.Checked), CStr(ChAgrupaNro.Checked), CStr(ChAgrupaAlícuota.Checked), CStr(ChAgrupaAlícuotaDDJJ.Checked)) + IIf(ChAño.Checked, CStr(Controla), Controlt) Then
                     GetData()
-                    UltimasCondiciones1 = String.Concat(ChAgrupaTipo.Checked, ChAgrupaNro.Checked, ChAgrupaAlícuota.Checked, ChAgrupaAlícuotaDDJJ.Checked) + IIf(ChAño.Checked, CStr(Controla), Controlt)
+                    UltimasCondiciones1 = String.Concat(CStr(ChAgrupaTipo.Checked), CStr(ChAgrupaNro.Checked), CStr(ChAgrupaAlícuota.Checked), CStr(ChAgrupaAlícuotaDDJJ.Checked)) + IIf(ChAño.Checked, CStr(Controla), Controlt)
                 End If
                 StB.Items(0).Text = MiFiltroN1.TextoFiltro
                 StB.Items(1).Text = "Orden: " & DGVComp.SortedColumn.HeaderText & IIf(DGVComp.SortOrder = SortOrder.Ascending, "", " (descendente)")
