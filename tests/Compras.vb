@@ -179,27 +179,35 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-23: a purchase account added through the code table; one that a supplier uses is not deleted, a free one is.</summary>
+    ''' <summary>C-23: a purchase account added through the code table, and a used code refused; one that a supplier uses is not
+    ''' deleted, a free one is, and the list then shows the table's codes.</summary>
     <Fact> Sub C23_CuentasDeCompras()
+        Dim Lista As String() = Nothing
         UI(Sub()
                Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
                                                                     Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                    Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
-                                                                                                                              Campo(Of TextBox)(a, "MaskCodigo").Text = "77"
-                                                                                                                              Campo(Of TextBox)(a, "TxNombre").Text = "Fletes"
-                                                                                                                              Campo(Of Button)(a, "Acepta").PerformClick()
-                                                                                                                          End Sub)
-                                                                    Pulsar(Menu(f, "_Tlb_A"))
+                                                                    For Each Codigo In {"77", "78", "01"}
+                                                                        Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
+                                                                                                                                  Campo(Of TextBox)(a, "MaskCodigo").Text = Codigo
+                                                                                                                                  Campo(Of TextBox)(a, "TxNombre").Text = "Fletes"
+                                                                                                                                  Campo(Of Button)(a, "Acepta").PerformClick()
+                                                                                                                                  If a.Visible Then Campo(Of Button)(a, "Cancela").PerformClick()
+                                                                                                                              End Sub)
+                                                                        Pulsar(Menu(f, "_Tlb_A"))
+                                                                    Next
                                                                     For Each Codigo In {"01", "77"}
                                                                         DGV.CurrentCell = Fila(DGV, "DGVCodigo", Codigo).Cells("DGVCodigo")
                                                                         Pulsar(Menu(f, "_Tlb_B"))
                                                                     Next
+                                                                    Lista = Columna(DGV, "DGVCodigo")
                                                                     f.Close()
                                                                 End Sub)
                Pulsar(Item(Ingresar(), "ModCompras", "ConfCompras", "Imputacionescompras"))
                Assert.Equal(1L, Emp.Valor("Select count(*) from CCuenta where codigo='01'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCuenta where codigo='77'"))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": El código ingresado ya se encuentra utilizado."))
                Assert.Contains(Mensajes, Function(m) m.EndsWith("utilizada como imputación predeterminada de un proveedor."))
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(codigo) from (Select codigo from CCuenta order by codigo)")), String.Join(",", Lista.OrderBy(Function(c) c)))
            End Sub)
     End Sub
 

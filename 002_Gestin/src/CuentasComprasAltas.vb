@@ -41,6 +41,15 @@ Friend Class CuentasComprasAltas
             Exit Sub
         End If
         Bases = ConectarBD(MiRuta)
+        If MaskCodigo.Enabled Then
+            ' A code the table holds is refused, as the other "Altas" dialogs refuse it; a modification keeps its own.
+            Dim Codigo As String = CStr(IIf(Principal.Tag = MNube & "VMonedas", Val(MaskCodigo.Text), Format(Val(MaskCodigo.Text), "00")))
+            Qd = Bases.CreateQueryDef("", "PARAMETERS p0 Text(255); Select * from " & Principal.Tag & " where cstr(codigo)=[p0]")
+            Qd.Parameters("p0").Value = Codigo
+            If Not Qd.OpenRecordset().EOF AndAlso (Microsoft.VisualBasic.Left(Text, 12) <> "Modificación" OrElse Codigo <> Convert.ToString(Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value)) Then
+                Bases.Close() : Utilizado() : Resaltar(MaskCodigo) : Exit Sub
+            End If
+        End If
         If Microsoft.VisualBasic.Left(Text, 12) = "Modificación" Then
             ' The row is found by the key the grid shows, the rate for VTasiva (-1 for its null rate).
             If MaskCodigo.Enabled Then
