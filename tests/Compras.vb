@@ -230,9 +230,11 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation.</summary>
+    ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation; the register then lists the
+    ''' month's vouchers that the database holds.</summary>
     <Fact> Sub C06_EliminaLaCompraDesdeElRegistro()
         Compra(Emp, "0001-00000061", 100)
+        Compra(Emp, "0001-00000062", 100)
         UI(Sub()
                Pulsar(Menu(Ingresar(), "TSBIvaC"))
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
@@ -241,6 +243,8 @@ Public Class Compras
                Responder(DialogResult.Yes)
                Pulsar(Menu(Iv, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000061'"))
+               Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible)
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(numero) from (Select numero from CCompras where subdiario=@p0 order by numero)", CInt(Today.ToString("yyyyMM")))), String.Join(",", Columna(DGV, "DGVNumero").OrderBy(Function(n) n)))
            End Sub)
     End Sub
 
