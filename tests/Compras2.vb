@@ -22,9 +22,16 @@ Public Class Compras2
         Return F
     End Function
 
-    ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
-    Private Shared Function Pdf(F As Form) As String
-        Return IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))))
+    ''' <summary>Saves the register's report as PDF (licensed copy), checks its name, and returns its text.</summary>
+    Private Shared Function Pdf(F As Form, Nombre As String) As String
+        Dim Nuevo = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2")))
+        Assert.StartsWith(Nombre, IO.Path.GetFileName(Nuevo))
+        Return IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591))
+    End Function
+
+    ''' <summary>The one line of a report's text (the stand-in writes a row as one line) that holds Clave.</summary>
+    Private Shared Function Linea(Texto As String, Clave As String) As String
+        Return Texto.Split(CChar(vbLf)).Single(Function(l) l.Contains(Clave))
     End Function
 
     ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
@@ -58,28 +65,33 @@ Public Class Compras2
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
-               Assert.StartsWith("Subdiario de compras", Pdf(Registro(P, "TSBIvaC", "Ivacompras")))
+               Assert.Contains(" 80,00 ", Linea(Pdf(Registro(P, "TSBIvaC", "Ivacompras"), "Subdiario de compras"), "0001-00000111"))
            End Sub)
     End Sub
 
     ''' <summary>C-11, C-13: an order opened from the payments register and registered again stays one order; the register's
-    ''' report is saved as PDF; the order deleted from the register brings the debt back.</summary>
+    ''' report is saved as PDF with the order's row; the order deleted from the register brings the debt back, and the
+    ''' register then lists the orders that the database holds.</summary>
     <Fact> Sub C11_C13_OrdenDesdeElSubdiario()
         Compras.Compra(Emp, "0001-00000121", 300)
+        Compras.Compra(Emp, "0001-00000122", 200)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
                Compras.PagaEnCaja(P, "0001-00000121", 300)
+               Compras.PagaEnCaja(P, "0001-00000122", 200)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
                Pulsar(Menu(S, "_Tlb_M"))
                Assert.Equal(300.0, CDbl(Emp.Valor("Select sum(pagos) from CPagos where num_op=@p0", Numero)))
-               Assert.StartsWith("Subdiario de pagos", Pdf(S))
+               Assert.Matches("^\(\s*" & Numero & " .* 300,00 ", Linea(Pdf(S, "Subdiario de pagos"), " 300,00 "))
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(DialogResult.Yes)
                Pulsar(Menu(S, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
+               Esperar(Function() Not Ctl(Of Control)(S, "PicLoading").Visible)
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(num_op) from (Select distinct num_op from CPagos order by num_op)")), String.Join(",", Columna(DGV, "DGVNum_op").Distinct()))
            End Sub)
     End Sub
 
