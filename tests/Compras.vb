@@ -54,8 +54,9 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, and come
-    ''' back when that supplier and type are chosen again.</summary>
+    ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, with the
+    ''' voucher's point of sale, and no other CAI row is left by the purchase; when that supplier and type are chosen again
+    ''' they come back, and the point of sale goes into Número.</summary>
     <Fact> Sub C02_GuardaElCaiDelProveedor()
         UI(Sub()
                Dim P = Ingresar(), Leido As String = Nothing
@@ -64,19 +65,21 @@ Public Class Compras
                                                                   Campo(Of MaskedTextBox)(f, "MaskCAI").Text = "12345678901234"
                                                                   Dim Vto = Campo(Of MaskedTextBox)(f, "MaskVtoCAI")
                                                                   Vto.Text = "31/12/2027" : Validar(Vto)
-                                                                  Campo(Of Button)(f, "Cancela").PerformClick()
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
-               Responder(DialogResult.Yes)
                Pulsar(Menu(P, "TSBComprasCarga"))
-               Assert.Equal("12345678901234|0003", Emp.Valor("Select cai || '|' || pv from cai where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal("12345678901234|0003", Emp.Valor("Select group_concat(cai || '|' || pv) from cai where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from cai where cuit<>@p0", Cuit))
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
-                                                                  LlenaCompra(f, "    -", 0)
-                                                                  Leido = Campo(Of MaskedTextBox)(f, "MaskCAI").Text & "|" & Campo(Of MaskedTextBox)(f, "MaskVtoCAI").Text
+                                                                  Dim MaskCuit = Campo(Of MaskedTextBox)(f, "MaskCuit")
+                                                                  MaskCuit.Text = Cuit : Validar(MaskCuit)
+                                                                  Elegir(Campo(Of ComboBox)(f, "CbTC"), "001")
+                                                                  Leido = String.Join("|", {"MaskNumero", "MaskCAI", "MaskVtoCAI"}.Select(Function(n) Campo(Of MaskedTextBox)(f, n).Text))
                                                                   Campo(Of Button)(f, "Cancela").PerformClick()
                                                               End Sub)
                Responder(DialogResult.Yes)
                Pulsar(Menu(P, "TSBComprasCarga"))
-               Assert.Equal("12345678901234|31/12/2027", Leido)
+               Assert.Equal("0003-00000000|12345678901234|31/12/2027", Leido)
            End Sub)
     End Sub
 

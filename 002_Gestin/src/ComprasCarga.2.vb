@@ -36,6 +36,7 @@ Partial Friend Class ComprasCarga
             md.Close()
         End If
 
+        Dim Numero As String = MaskNumero.Text ' Mono's Mask setter below drops the number, which .NET keeps
         ' Every amount field and detail button is disabled first, so each branch below enables
         ' only its own set and nothing stays enabled from the previous type.
         TextNeto_0.Enabled = False
@@ -107,6 +108,7 @@ Partial Friend Class ComprasCarga
             MaskNumero.Mask = "0000-00000000"
             MaskNumero.PromptChar = "0"
         End If
+        MaskNumero.Text = Numero
         ' Runs after the enabled fields are settled for the new type.
         CambiaSigno()
         ' CAI fields are switched only when RG1361 is 1; the listed types get PoneCAI(False), and

@@ -111,6 +111,9 @@ Partial Friend Class ComprasCarga
             MaskCuit.Text = "  -        - "
             If Application.OpenForms.OfType(Of Ivacompras)().Any() Then Ivacompras.GetData()
         End If
+        ' Saved: Mono's Close validates every control, and these would save the CAI again under the now blank CUIT.
+        RemoveHandler MaskCAI.Validating, AddressOf MaskCAI_Validating : RemoveHandler MaskVtoCAI.Validating, AddressOf MaskVtoCAI_Validating
+        RemoveHandler MaskNumero.Validating, AddressOf MaskNumero_Validating
         Me.Close()
     End Sub
 
