@@ -34,7 +34,8 @@ Public Class Compras2
         Return Texto.Split(CChar(vbLf)).Single(Function(l) l.Contains(Clave))
     End Function
 
-    ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
+    ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one
+    ''' in the active period.</summary>
     <Fact> Sub C05_ModificaYCopiaDesdeElRegistro()
         Compras.Compra(Emp, "0001-00000101", 100)
         UI(Sub()
@@ -50,11 +51,10 @@ Public Class Compras2
                DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   Campo(Of MaskedTextBox)(f, "MaskNumero").Text = "0001-00000102"
-                                                                  Elegir(Campo(Of ComboBox)(f, "ComboMes"), Today.ToString("MM/yyyy")) ' a copy starts on the first period listed
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(Iv, "_Tlb_C"))
-               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0", Cuit)))
+               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0 and subdiario=@p1", Cuit, CInt(Today.ToString("yyyyMM")))))
                Assert.Equal(1L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000101'"))
            End Sub)
     End Sub

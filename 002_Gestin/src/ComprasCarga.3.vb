@@ -126,10 +126,10 @@ Partial Class ComprasCarga
             If Rm1!usa = 0 Then CbSuc.Items.Add(Ivacompras.DGV.Item("DGVSucursal", Ivacompras.DGV.CurrentRow.Index).Value.ToString + "- " + Rm1!nombre)
             CbSuc.Text = Ivacompras.DGV.Item("DGVSucursal", Ivacompras.DGV.CurrentRow.Index).Value.ToString + "- " + Rm1!nombre
             Rm1.Close()
-            ' On a copy the first listed period is chosen. If selecting the period fails, the
-            ' catch adds the voucher's own period, selects it and locks the month.
+            ' A copy is registered in the active period, as a new voucher is. If selecting the period
+            ' fails, the catch adds the voucher's own period, selects it and locks the month.
             Try
-                If LbABM.Text = "Copia" Then ComboMes.SelectedIndex = 0 _
+                If LbABM.Text = "Copia" Then ComboMes.Text = Controlt & "          " & Controli _
                     Else ComboMes.Text = Strings.Right(Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString, 2) & "/" & Strings.Left(Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString, 4) & "          " & Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString
             Catch
                 ComboMes.Items.Add(Strings.Right(Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString, 2) & "/" & Strings.Left(Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString, 4) & "          " & Ivacompras.DGV.Item("DGVSubdiario", Ivacompras.DGV.CurrentRow.Index).Value.ToString)
