@@ -114,8 +114,8 @@ Public Class Compras
 
     ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
     ''' from the cash account (10- Caja) and registers. A withholding form (Retencion) gets Responde: as the order offers it
-    ''' when registered, or, with Boton, opened first by that button of the order.</summary>
-    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing)
+    ''' when registered, or, with Boton, opened first by that button of the order. Antes acts on the order before it is registered.</summary>
+    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing, Optional Antes As Action(Of Form) = Nothing)
         Responder(Function(f) f.Name = "OPCarga", Sub(f)
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
@@ -127,18 +127,22 @@ Public Class Compras
         Responder(Function(f) f.Name = "OrdenPago", Sub(f)
                                                         Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
                                                         If Boton IsNot Nothing Then Responder(Function(r) r.Name = Retencion, Responde) : Campo(Of Button)(f, Boton).PerformClick()
+                                                        If Antes IsNot Nothing Then Antes(f)
                                                         Campo(Of Button)(f, "Registra").PerformClick()
                                                     End Sub)
         Pulsar(Menu(P, "TSBOP"))
     End Sub
 
-    ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher is saved in CPagos with the next order number, cancels
-    ''' the debt and shows in the payments register.</summary>
+    ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher, registered after Esc was answered No to leaving it, is
+    ''' saved in CPagos with the next order number and closes; it cancels the debt and shows in the payments register.</summary>
     <Fact> Sub C08_C09_C10_OrdenDePagoCancelaLaCompra()
         Compra(Emp, "0001-00000041", 400)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
-               PagaEnCaja(P, "0001-00000041", 400)
+               PagaEnCaja(P, "0001-00000041", 400, Antes:=Sub(f)
+                                                              Responder(DialogResult.No) ' ¿Desea abandonar esta Orden de Pago?
+                                                              Campo(Of Button)(f, "Cancela").PerformClick() ' Esc
+                                                          End Sub)
                Assert.Equal(400.0, CDbl(Emp.Valor("Select pagos from CPagos where numero='0001-00000041' and num_op=@p0 and imputac='10'", Numero)))
                Assert.Equal(Numero, CInt(Emp.Valor("Select num_op from FEmpres")))
                Pulsar(Menu(P, "TSBCxP"))

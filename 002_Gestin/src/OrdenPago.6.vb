@@ -329,7 +329,8 @@ Partial Friend Class OrdenPago
             Case "9" : Actualiza88("Orden de pago " & Puntero & " - " & Proveedor)
         End Select
         If OPago >= 1 And Not ContinúaOP And Principal.Tag <> "x SubdiarioPagos" Then ImprimeOP(CDate(MaskFecha.Text), Puntero, OPago)
-        Registra.Tag = "Salir sin controlar"
+        ' A No to leaving answered before vetoes no close now (Mono closes before Cancela's question).
+        Registra.Tag = "Salir sin controlar" : Cancela.Tag = ""
         Me.Close()
         Select Case Principal.Tag
             Case "x OPCarga"
