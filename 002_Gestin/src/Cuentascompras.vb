@@ -262,10 +262,10 @@ Friend Class Cuentascompras
                                         Acceso.Execute("Delete from " & MNube & "CCuenta where codigo='" &
                                                                   MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                         Acceso.Close()
-                                        ' The list is reloaded from the table. If that leaves nothing
-                                        ' selected, the last row is selected so the toolbar actions
-                                        ' still have a target.
-                                        GetData()
+                                        ' The row is removed locally rather than reloaded. If that
+                                        ' leaves nothing selected, the last row is selected so the
+                                        ' toolbar actions still have a target.
+                                        DGV.CurrentRow.DataBoundItem.Delete()
                                         If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                     Else
                                         MiCta.Close()
@@ -294,7 +294,7 @@ Friend Class Cuentascompras
                                         Acceso.Execute("Delete from " & MNube & "VCuenta where codigo='" &
                                                                   MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                         Acceso.Close()
-                                        GetData()
+                                        DGV.CurrentRow.DataBoundItem.Delete()
                                         If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                     Else
                                         MiCta.Close()
@@ -344,7 +344,7 @@ Friend Class Cuentascompras
                                                             Acceso.Execute("Delete from " & MNube & "FImppag where codigo='" &
                                                                                       MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                                             Acceso.Close()
-                                                            GetData()
+                                                            DGV.CurrentRow.DataBoundItem.Delete()
                                                             If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
 
                                                         Else
@@ -404,7 +404,7 @@ Friend Class Cuentascompras
                                             Acceso.Execute("Delete from " & MNube & "FSucurs where codigo='" &
                                                            MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                             Acceso.Close()
-                                            GetData()
+                                            DGV.CurrentRow.DataBoundItem.Delete()
                                             If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                         Else
                                             MiCta.Close()
@@ -432,7 +432,7 @@ Friend Class Cuentascompras
                                     Acceso.Execute("Delete from " & MNube & "VCobra where codigo='" &
                                                    MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                     Acceso.Close()
-                                    GetData()
+                                    DGV.CurrentRow.DataBoundItem.Delete()
                                     If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                 Else
                                     MiCta.Close()
@@ -450,7 +450,7 @@ Friend Class Cuentascompras
                                     Acceso.Execute("Delete from " & MNube & "VVende where codigo='" &
                                                    MiCodigo & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
                                     Acceso.Close()
-                                    GetData()
+                                    DGV.CurrentRow.DataBoundItem.Delete()
                                     If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                 Else
                                     MiCta.Close()
@@ -467,7 +467,7 @@ Friend Class Cuentascompras
                                     Acceso.Execute("Delete from " & Principal.Tag & " where tasa=" & Invierte(DGV("DGVTasa", DGV.CurrentRow.Index).Value), DAO.RecordsetOptionEnum.dbSeeChanges)
                                 End If
                                 Acceso.Close()
-                                GetData()
+                                DGV.CurrentRow.DataBoundItem.Delete()
                                 If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
 
                             End If
@@ -486,7 +486,7 @@ Friend Class Cuentascompras
                                         Acceso.Execute("Delete from " & Principal.Tag & " where codigo=" &
                                                        DGV("DGVCodigo", DGV.CurrentRow.Index).Value, DAO.RecordsetOptionEnum.dbSeeChanges)
                                         Acceso.Close()
-                                        GetData()
+                                        DGV.CurrentRow.DataBoundItem.Delete()
                                         If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                                     Else
                                         MiCta.Close()

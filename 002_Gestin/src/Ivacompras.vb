@@ -149,8 +149,9 @@ Friend Class Ivacompras
         Bd.Execute("Delete from " & MNube & "CPercIIBB where cuit='" & EscapaSql(DGV("DGVCuit", DGV.CurrentRow.Index).Value) & "' and numero='" & EscapaSql(DGV("DGVNumero", DGV.CurrentRow.Index).Value) & "' and tipo_compr='" & EscapaSql(DGV("DGVTipocompr", DGV.CurrentRow.Index).Value) & "' ", DAO.RecordsetOptionEnum.dbSeeChanges)
         Bd.Close()
 
-        ' The list is reloaded; its load recomputes the totals from the bound table.
-        GetData()
+        ' The row is removed from the grid without a reload. The totals are then recomputed from
+        ' the bound table.
+        DGV.CurrentRow.DataBoundItem.Delete()
 
         ' If the last row was selected, nothing is left selected, so the new last row is selected
         ' to keep a current row for the toolbar.

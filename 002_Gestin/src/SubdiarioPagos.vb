@@ -292,8 +292,21 @@ Friend Class SubdiarioPagos
                         ' cleanup below.
                         Mi.Execute("Delete from " & MNube & "CPagos where fecha_pago=#" & AFechaServer(DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value) & "# and num_op=" & DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value, RecordsetOptionEnum.dbSeeChanges)
                         Mi.Close()
-                        ' The list is reloaded, so every row of the order (one per imputation) goes.
-                        GetData()
+                        ' These are read before the row is removed, because afterwards CurrentRow
+                        ' points at another order.
+                        Dim MiNumop As Short = DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value
+                        Dim MiFecha As Date = DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value
+                        ' An order with several imputations appears as several grid rows. The loop
+                        ' removes the rest, and y only advances when the row at y is kept.
+                        DGV.CurrentRow.DataBoundItem.Delete()
+                        Dim y As Integer = 0
+                        While y < DGV.Rows.Count
+                            If DGV.Item("DGVNum_op", y).Value = MiNumop And DGV.Item("DGVFecha_pago", y).Value = MiFecha Then
+                                DGV.Rows(y).DataBoundItem.Delete()
+                            Else
+                                y += 1
+                            End If
+                        End While
                         If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                         StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
                         CalculaTotales()
