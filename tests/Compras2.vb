@@ -111,7 +111,8 @@ Public Class Compras2
     End Sub
 
     ''' <summary>C-22: with the padrón service on, the supplier's CUIT looked up from its alta fills name, address, town and
-    ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program.</summary>
+    ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program, or
+    ''' says that it is missing.</summary>
     <Fact> Sub C22_ConstanciaDelProveedor()
         Emp.Valor("Update FEmpres set cuit='20-33333333-4', WSConsultaPadron=1")
         Dim Mum = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mum.txt")
@@ -128,11 +129,15 @@ Public Class Compras2
                                                                           Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "CbIVA"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
                                                                           Responder(DialogResult.OK)
                                                                           Boton(f, "CmATM").PerformClick()
+                                                                          IO.File.Delete(Mum) : Responder(DialogResult.OK)
+                                                                          Boton(f, "CmATM").PerformClick()
                                                                           f.DialogResult = DialogResult.Cancel
                                                                       End Sub)
                    Pulsar(Menu(Forma("Proveedores"), "_Tlb_A"))
                    Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
-                   Assert.Contains("Inscripción: Régimen simplificado", Mensajes.Last())
+                   Assert.Contains(Mensajes, Function(m) m.Contains("Inscripción: Régimen simplificado"))
+                   Assert.Contains("Faltan archivos para procesar la constancia (", Mensajes.Last())
+                   Assert.Contains("mum.txt)", Mensajes.Last())
                End Sub)
         Finally
             Emp.Valor("Update FEmpres set cuit='  -        - ', WSConsultaPadron=0")

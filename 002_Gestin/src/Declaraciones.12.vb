@@ -137,10 +137,11 @@ Partial Module Declaraciones
                     RetornoATM.ResumenATM = RetornoATM.ResumenATM & "Inscripción: No inscripto" & Chr(13) & Chr(10)
                 End If
             End If
-            ' DatosDevueltos is only assigned when mum.txt exists.
             DatosDevueltos = RetornoATM
         Else
-            MsgBox("Faltan archivos para procesar la constancia. Actualice su EC-Gestión.", vbInformation)
+            ' Without mum.txt the summary, which every caller shows, says what is missing.
+            RetornoATM.ResumenATM = "Faltan archivos para procesar la constancia (" & My.Application.Info.DirectoryPath & "\mum.txt). Actualice su EC-Gestión."
+            DatosDevueltos = RetornoATM
         End If
         Return DatosDevueltos
     End Function
