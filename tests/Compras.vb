@@ -39,11 +39,15 @@ Public Class Compras
         Campo(Of TextBox)(F, "TextNeto_0").Text = Neto.ToString()
     End Sub
 
+    ''' <summary>C-01, C-04: a Factura A with its VAT typed (no VAT detail) is saved with that VAT and its total, and shows in
+    ''' the purchase register.</summary>
     <Fact> Sub C01_C04_RegistraLaCompraYSeVeEnElRegistro()
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   LlenaCompra(f, "0001-00000011", 1000)
+                                                                  Dim Iva = Campo(Of TextBox)(f, "TextNeto_1")
+                                                                  Iva.Text = "210" : Validar(Iva)
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(P, "TSBComprasCarga"))
@@ -51,6 +55,7 @@ Public Class Compras
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
                Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
                Assert.Contains("0001-00000011", Columna(DGV, "DGVNumero"))
+               Assert.Equal("210.0|1210.0", Emp.Valor("Select iva_ri || '|' || bruto from CCompras where numero='0001-00000011'"))
            End Sub)
     End Sub
 
@@ -83,14 +88,16 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-14: the statement lists the month's purchase in Haber and ends with the balance owed.</summary>
+    ''' <summary>C-14: the statement's balance grows by the month's purchase, and ends with the balance owed.</summary>
     <Fact> Sub C14_ResumenDelProveedor()
         Compra(Emp, "0001-00000021", 500)
         UI(Sub()
                Pulsar(Menu(Ingresar(), "TSBRP"))
                Dim R = Forma("Resumenproveedor"), DGV = Ctl(Of DataGridView)(R, "DGVResC")
                Elegir(Campo(Of ComboBox)(R, "CbProv"), "PROVEEDOR PRUEBA SA")
-               Assert.Equal(500.0, CDbl(Fila(DGV, "DGVResCDetalle", "Factura A 0001-00000021").Cells("DGVResCHaber").Value))
+               Dim F = Fila(DGV, "DGVResCDetalle", "Factura A 0001-00000021")
+               Dim Antes = DGV.Rows.Cast(Of DataGridViewRow).Take(F.Index).LastOrDefault(Function(x) Not IsDBNull(x.Cells("DGVResCSaldo").Value))
+               Assert.Equal(-500.0, CDbl(F.Cells("DGVResCSaldo").Value) - If(Antes Is Nothing, 0, CDbl(Antes.Cells("DGVResCSaldo").Value)), 2)
                Dim Deuda = CDbl(Emp.Valor("Select sum(bruto) from CCompras where cuit=@p0", Cuit)) - CDbl(Emp.Valor("Select ifnull(sum(pagos),0) from CPagos where cuit=@p0", Cuit))
                Assert.Equal(-Deuda, CDbl(DGV.Rows(DGV.RowCount - 1).Cells("DGVResCSaldo").Value), 2)
            End Sub)

@@ -271,9 +271,10 @@ Partial Class ComprasCarga
             ' Example: 1000.55 at 21% gives 210.12, and at a rate of 2 that becomes 420.24.
             If Not IsDBNull(Comprascarga_Neto.DGV.Item("DGVImporte", N).Value) And NulltoNada(Comprascarga_Neto.DGV.Item("DGVImporte", N).Value) <> "" Then miTotal += Math.Round((Math.Round(Comprascarga_Neto.DGV.Item("DGVImporte", N).FormattedValue * Nulo(Comprascarga_Neto.DGV.Item("DGVTasa", N).Value, 0) / 100, 2) * TxCambio.Text), 2)
         Next
-        If InStr("'003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'", Microsoft.VisualBasic.Left(CbTC.Text, 3)) > 0 Then
-            ' TextNeto_1 is always overwritten with the grid total, so a typed value there does
-            ' not survive.
+        If DetalleCompras = 0 Then
+            ' Without the per-rate detail the VAT is typed in TextNeto_1 and kept.
+        ElseIf InStr("'003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'", Microsoft.VisualBasic.Left(CbTC.Text, 3)) > 0 Then
+            ' With the detail, TextNeto_1 is overwritten with the grid total.
             TextNeto_1.Text = Format(-miTotal, "Fixed")
         Else
             TextNeto_1.Text = Format(miTotal, "Fixed")
