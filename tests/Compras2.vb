@@ -202,29 +202,38 @@ Public Class Compras2
                                                                                      End Sub, "sijp", "CmRetSUSS"))
     End Sub
 
-    ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted.</summary>
-    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Double()
-        Dim Propuesta As Double
+    ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted: what it offered, what
+    ''' the order saved with it, and the type that its certificate prints.</summary>
+    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Object()
+        Dim Propuesta As Double, Tipo As String = Nothing
         Dim Guardada = Retenido(Agente, Numero, 1000000, Retencion, Sub(r)
                                                                         Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
+                                                                        Responder(Function(f) f.Name = "FrmReport", Sub(f)
+                                                                                                                       Tipo = CStr(CType(Campo(Of BindingSource)(f, "ClientesBindingSource").DataSource, DataSet).Tables(0).Rows(0)("PTipoRet"))
+                                                                                                                       f.Close()
+                                                                                                                   End Sub)
                                                                         Campo(Of Button)(r, "Registra").PerformClick()
                                                                     End Sub, Columna)
-        Return {Propuesta, Guardada}
+        Return {Propuesta, Guardada, Tipo}
     End Function
 
-    ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding computed for the
-    ''' supplier's regime when the order is registered; accepted, it is saved with the order.</summary>
+    ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding for the supplier's
+    ''' regime (type 5, R.830 goods: 2% of the month's net paid to it, this order's included, over 224,000, less the month's
+    ''' earlier withholdings) when the order is registered; accepted, it is saved with the order.</summary>
     <Fact> Sub T12_RetencionDeGananciasEnLaOrden()
+        Dim Pagado = CDbl(Emp.Valor("Select ifnull(sum(neto),0) from CPagos where cuit=@p0", Cuit)), Retenido = CDbl(Emp.Valor("Select ifnull(sum(gcias),0) from CPagos where cuit=@p0", Cuit))
         Dim R = Ofrecida("RetGcias", "0001-00000171", "RetGanancias", "gcias")
-        Assert.True(R(0) > 0)
-        Assert.Equal(R(0), R(1), 2)
+        Assert.Equal(Math.Round((Pagado + 1000000 - 224000) * 2 / 100, 2) - Retenido, CDbl(R(0)), 2)
+        Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
     End Sub
 
-    ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent, the order offers the withholding computed for the
-    ''' supplier's rate when the order is registered; accepted, it is saved with the order.</summary>
+    ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent and no ATM padrón beside the program, the order
+    ''' offers the withholding at the rate the form starts with (3% of the paid net, coefficient 1) when the order is
+    ''' registered; accepted, it is saved with the order, and its certificate prints no placeholder for the supplier's type.</summary>
     <Fact> Sub T13_RetencionDeIngresosBrutosEnLaOrden()
         Dim R = Ofrecida("RetIB", "0001-00000181", "RetIBrutos", "ibrutos")
-        Assert.True(R(0) > 0)
-        Assert.Equal(R(0), R(1), 2)
+        Assert.Equal(1000000 * 3 / 100, CDbl(R(0)), 2)
+        Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
+        Assert.DoesNotContain("Label1", CStr(R(2)))
     End Sub
 End Class

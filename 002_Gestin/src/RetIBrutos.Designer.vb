@@ -582,7 +582,7 @@ Partial Class RetIBrutos
         Me.LbCat.Name = "LbCat"
         Me.LbCat.Size = New System.Drawing.Size(32, 12)
         Me.LbCat.TabIndex = 240
-        Me.LbCat.Text = "Label1"
+        Me.LbCat.Text = ""
         Me.LbCat.Visible = False
         '
         'CmATM

@@ -276,6 +276,8 @@ Partial Class RetIBrutos
         ' The automatic lookup runs only when mum.txt is in the program folder.
         If IO.File.Exists(My.Application.Info.DirectoryPath + "\mum.txt") Then
             Dim WRATM As DatosATM = ProcesarConstanciaATM(OrdenPago.LbCuit.Text, DGV)
+            ' The padrón's summary is the supplier's category on the certificate, whatever it says.
+            LbCat.Text = WRATM.ResumenATM
             If WRATM.SimplificadoATM Then
                 ChSimplificado.Checked = True
                 ChNoInscripto.Checked = False
@@ -290,7 +292,6 @@ Partial Class RetIBrutos
                     wr.Close()
                     wk.Close()
                     DGV.Visible = True
-                    LbCat.Text = WRATM.ResumenATM
                     TxTasa.Visible = False
                     LbAlícuota.Visible = False
                     LbLocal.Text = WRATM.TipoATM
