@@ -145,14 +145,15 @@ Public Class Compras2
         End Try
     End Sub
 
-    ''' <summary>C-18: a deferred expense of the month is split into before, this period and after, adding up to its net.</summary>
+    ''' <summary>C-18: a deferred expense of the month (3650 over 365 days, 10 a day) gives this period the days from its date to
+    ''' the month's end, nothing before, and the rest after.</summary>
     <Fact> Sub C18_GastosDiferidos()
         Compras.Compra(Emp, "0001-00000131", 3650, Difiere:=365)
         UI(Sub()
                Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos"))
                Dim R = Fila(Ctl(Of DataGridView)(Forma("GastoDiferido"), "DGV"), "DGVNumero", "0001-00000131")
-               Assert.Equal(3650.0, CDbl(R.Cells("DGVAnterior").Value) + CDbl(R.Cells("DGVActual").Value) + CDbl(R.Cells("DGVFuturo").Value), 2)
-               Assert.True(CDbl(R.Cells("DGVActual").Value) > 0)
+               Dim Mes = 10.0 * (Date.DaysInMonth(Today.Year, Today.Month) - Today.Day + 1)
+               Assert.Equal({0, Mes, 3650 - Mes}, {"DGVAnterior", "DGVActual", "DGVFuturo"}.Select(Function(c) Math.Round(CDbl(R.Cells(c).Value), 2)))
            End Sub)
     End Sub
 
