@@ -169,7 +169,7 @@ Public Class Compras
                Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
                Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
                                                                       Dim Mk = Ctl(Of MaskedTextBox)(f, "MaskCuit")
-                                                                      Mk.Text = Nuevo : Validar(Mk) : Mk.CausesValidation = False ' left once; Mono validates it again when the save moves focus to the list
+                                                                      Mk.Text = Nuevo : Validar(Mk)
                                                                       Ctl(Of TextBox)(f, "TxNombre").Text = "NUEVO PROVEEDOR SRL"
                                                                       Elegir(Ctl(Of ComboBox)(f, "CbImp"), "02")
                                                                       Ctl(Of Button)(f, "Acepta").PerformClick()

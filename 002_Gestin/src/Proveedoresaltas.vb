@@ -120,6 +120,7 @@ Friend Class Proveedoresaltas
             End If
             ' The form closes only after a successful save. When data is missing it stays open
             ' with the tooltip.
+            RemoveHandler MaskCuit.Validating, AddressOf MaskCuit_Validating ' saved: Mono's Close validates every control, and the CUIT is now in use
             Close()
         End If
     End Sub
