@@ -14,6 +14,7 @@ Partial Friend Class OrdenPago
         Frame1.Visible = False
         Frame2.Visible = False
         MaskFecha.Visible = False
+        RemoveHandler MaskFecha.Validating, AddressOf MaskFecha_Validating ' no date here: Mono's Close validates the hidden box too
         Command1.Visible = True
         LbCuit.Visible = False
         CmTodo.Visible = True
