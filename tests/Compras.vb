@@ -39,11 +39,15 @@ Public Class Compras
         Campo(Of TextBox)(F, "TextNeto_0").Text = Neto.ToString()
     End Sub
 
+    ''' <summary>C-01, C-04: a Factura A with its VAT typed (no VAT detail) is saved with that VAT and its total, and shows in
+    ''' the purchase register.</summary>
     <Fact> Sub C01_C04_RegistraLaCompraYSeVeEnElRegistro()
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   LlenaCompra(f, "0001-00000011", 1000)
+                                                                  Dim Iva = Campo(Of TextBox)(f, "TextNeto_1")
+                                                                  Iva.Text = "210" : Validar(Iva)
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(P, "TSBComprasCarga"))
@@ -51,11 +55,13 @@ Public Class Compras
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
                Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
                Assert.Contains("0001-00000011", Columna(DGV, "DGVNumero"))
+               Assert.Equal("210.0|1210.0", Emp.Valor("Select iva_ri || '|' || bruto from CCompras where numero='0001-00000011'"))
            End Sub)
     End Sub
 
-    ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, and come
-    ''' back when that supplier and type are chosen again.</summary>
+    ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, with the
+    ''' voucher's point of sale, and no other CAI row is left by the purchase; when that supplier and type are chosen again
+    ''' they come back, and the point of sale goes into Número.</summary>
     <Fact> Sub C02_GuardaElCaiDelProveedor()
         UI(Sub()
                Dim P = Ingresar(), Leido As String = Nothing
@@ -64,30 +70,34 @@ Public Class Compras
                                                                   Campo(Of MaskedTextBox)(f, "MaskCAI").Text = "12345678901234"
                                                                   Dim Vto = Campo(Of MaskedTextBox)(f, "MaskVtoCAI")
                                                                   Vto.Text = "31/12/2027" : Validar(Vto)
-                                                                  Campo(Of Button)(f, "Cancela").PerformClick()
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
-               Responder(DialogResult.Yes)
                Pulsar(Menu(P, "TSBComprasCarga"))
-               Assert.Equal("12345678901234|0003", Emp.Valor("Select cai || '|' || pv from cai where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal("12345678901234|0003", Emp.Valor("Select group_concat(cai || '|' || pv) from cai where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal(0L, Emp.Valor("Select count(*) from cai where cuit<>@p0", Cuit))
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
-                                                                  LlenaCompra(f, "    -", 0)
-                                                                  Leido = Campo(Of MaskedTextBox)(f, "MaskCAI").Text & "|" & Campo(Of MaskedTextBox)(f, "MaskVtoCAI").Text
+                                                                  Dim MaskCuit = Campo(Of MaskedTextBox)(f, "MaskCuit")
+                                                                  MaskCuit.Text = Cuit : Validar(MaskCuit)
+                                                                  Elegir(Campo(Of ComboBox)(f, "CbTC"), "001")
+                                                                  Leido = String.Join("|", {"MaskNumero", "MaskCAI", "MaskVtoCAI"}.Select(Function(n) Campo(Of MaskedTextBox)(f, n).Text))
                                                                   Campo(Of Button)(f, "Cancela").PerformClick()
                                                               End Sub)
                Responder(DialogResult.Yes)
                Pulsar(Menu(P, "TSBComprasCarga"))
-               Assert.Equal("12345678901234|31/12/2027", Leido)
+               Assert.Equal("0003-00000000|12345678901234|31/12/2027", Leido)
            End Sub)
     End Sub
 
-    ''' <summary>C-14: the statement lists the month's purchase in Haber and ends with the balance owed.</summary>
+    ''' <summary>C-14: the statement's balance grows by the month's purchase, and ends with the balance owed.</summary>
     <Fact> Sub C14_ResumenDelProveedor()
         Compra(Emp, "0001-00000021", 500)
         UI(Sub()
                Pulsar(Menu(Ingresar(), "TSBRP"))
                Dim R = Forma("Resumenproveedor"), DGV = Ctl(Of DataGridView)(R, "DGVResC")
                Elegir(Campo(Of ComboBox)(R, "CbProv"), "PROVEEDOR PRUEBA SA")
-               Assert.Equal(500.0, CDbl(Fila(DGV, "DGVResCDetalle", "Factura A 0001-00000021").Cells("DGVResCHaber").Value))
+               Dim F = Fila(DGV, "DGVResCDetalle", "Factura A 0001-00000021")
+               Dim Antes = DGV.Rows.Cast(Of DataGridViewRow).Take(F.Index).LastOrDefault(Function(x) Not IsDBNull(x.Cells("DGVResCSaldo").Value))
+               Assert.Equal(-500.0, CDbl(F.Cells("DGVResCSaldo").Value) - If(Antes Is Nothing, 0, CDbl(Antes.Cells("DGVResCSaldo").Value)), 2)
                Dim Deuda = CDbl(Emp.Valor("Select sum(bruto) from CCompras where cuit=@p0", Cuit)) - CDbl(Emp.Valor("Select ifnull(sum(pagos),0) from CPagos where cuit=@p0", Cuit))
                Assert.Equal(-Deuda, CDbl(DGV.Rows(DGV.RowCount - 1).Cells("DGVResCSaldo").Value), 2)
            End Sub)
@@ -102,7 +112,7 @@ Public Class Compras
                Pulsar(Menu(P, "TSBCxP"))
                Dim D = Ctl(Of DataGridView)(Forma("CxP"), "DGV")
                Assert.Equal(700.0, CDbl(Fila(D, "DGVNumero", "0001-00000031").Cells("DGVBruto").Value))
-               Pulsar(Menu(P, "TSBCronPagos"))
+               Pulsar(Item(P, "ModCompras", "Procesacompras", "Cronopagos"))
                Dim Cr = Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV")
                Assert.Equal({300.0, 300.0, 300.0}, Cr.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVNumero").Value) = "0001-00000032").Select(Function(x) CDbl(x.Cells("DGVMontocuota").Value)))
                Assert.DoesNotContain("0001-00000031", Columna(Cr, "DGVNumero"))
@@ -111,8 +121,8 @@ Public Class Compras
 
     ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
     ''' from the cash account (10- Caja) and registers. A withholding form (Retencion) gets Responde: as the order offers it
-    ''' when registered, or, with Boton, opened first by that button of the order.</summary>
-    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing)
+    ''' when registered, or, with Boton, opened first by that button of the order. Antes acts on the order before it is registered.</summary>
+    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing, Optional Antes As Action(Of Form) = Nothing)
         Responder(Function(f) f.Name = "OPCarga", Sub(f)
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
@@ -124,18 +134,22 @@ Public Class Compras
         Responder(Function(f) f.Name = "OrdenPago", Sub(f)
                                                         Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
                                                         If Boton IsNot Nothing Then Responder(Function(r) r.Name = Retencion, Responde) : Campo(Of Button)(f, Boton).PerformClick()
+                                                        If Antes IsNot Nothing Then Antes(f)
                                                         Campo(Of Button)(f, "Registra").PerformClick()
                                                     End Sub)
         Pulsar(Menu(P, "TSBOP"))
     End Sub
 
-    ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher is saved in CPagos with the next order number, cancels
-    ''' the debt and shows in the payments register.</summary>
+    ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher, registered after Esc was answered No to leaving it, is
+    ''' saved in CPagos with the next order number and closes; it cancels the debt and shows in the payments register.</summary>
     <Fact> Sub C08_C09_C10_OrdenDePagoCancelaLaCompra()
         Compra(Emp, "0001-00000041", 400)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
-               PagaEnCaja(P, "0001-00000041", 400)
+               PagaEnCaja(P, "0001-00000041", 400, Antes:=Sub(f)
+                                                              Responder(DialogResult.No) ' ¿Desea abandonar esta Orden de Pago?
+                                                              Campo(Of Button)(f, "Cancela").PerformClick() ' Esc
+                                                          End Sub)
                Assert.Equal(400.0, CDbl(Emp.Valor("Select pagos from CPagos where numero='0001-00000041' and num_op=@p0 and imputac='10'", Numero)))
                Assert.Equal(Numero, CInt(Emp.Valor("Select num_op from FEmpres")))
                Pulsar(Menu(P, "TSBCxP"))
@@ -155,7 +169,7 @@ Public Class Compras
                Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
                Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
                                                                       Dim Mk = Ctl(Of MaskedTextBox)(f, "MaskCuit")
-                                                                      Mk.Text = Nuevo : Validar(Mk) : Mk.CausesValidation = False ' left once; Mono validates it again when the save moves focus to the list
+                                                                      Mk.Text = Nuevo : Validar(Mk)
                                                                       Ctl(Of TextBox)(f, "TxNombre").Text = "NUEVO PROVEEDOR SRL"
                                                                       Elegir(Ctl(Of ComboBox)(f, "CbImp"), "02")
                                                                       Ctl(Of Button)(f, "Acepta").PerformClick()
@@ -179,27 +193,35 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-23: a purchase account added through the code table; one that a supplier uses is not deleted, a free one is.</summary>
+    ''' <summary>C-23: a purchase account added through the code table, and a used code refused; one that a supplier uses is not
+    ''' deleted, a free one is, and the list then shows the table's codes.</summary>
     <Fact> Sub C23_CuentasDeCompras()
+        Dim Lista As String() = Nothing
         UI(Sub()
                Responder(Function(f) f.Name = "Cuentascompras", Sub(f)
                                                                     Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                    Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
-                                                                                                                              Campo(Of TextBox)(a, "MaskCodigo").Text = "77"
-                                                                                                                              Campo(Of TextBox)(a, "TxNombre").Text = "Fletes"
-                                                                                                                              Campo(Of Button)(a, "Acepta").PerformClick()
-                                                                                                                          End Sub)
-                                                                    Pulsar(Menu(f, "_Tlb_A"))
+                                                                    For Each Codigo In {"77", "78", "01"}
+                                                                        Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
+                                                                                                                                  Campo(Of TextBox)(a, "MaskCodigo").Text = Codigo
+                                                                                                                                  Campo(Of TextBox)(a, "TxNombre").Text = "Fletes"
+                                                                                                                                  Campo(Of Button)(a, "Acepta").PerformClick()
+                                                                                                                                  If a.Visible Then Campo(Of Button)(a, "Cancela").PerformClick()
+                                                                                                                              End Sub)
+                                                                        Pulsar(Menu(f, "_Tlb_A"))
+                                                                    Next
                                                                     For Each Codigo In {"01", "77"}
                                                                         DGV.CurrentCell = Fila(DGV, "DGVCodigo", Codigo).Cells("DGVCodigo")
                                                                         Pulsar(Menu(f, "_Tlb_B"))
                                                                     Next
+                                                                    Lista = Columna(DGV, "DGVCodigo")
                                                                     f.Close()
                                                                 End Sub)
                Pulsar(Item(Ingresar(), "ModCompras", "ConfCompras", "Imputacionescompras"))
                Assert.Equal(1L, Emp.Valor("Select count(*) from CCuenta where codigo='01'"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCuenta where codigo='77'"))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": El código ingresado ya se encuentra utilizado."))
                Assert.Contains(Mensajes, Function(m) m.EndsWith("utilizada como imputación predeterminada de un proveedor."))
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(codigo) from (Select codigo from CCuenta order by codigo)")), String.Join(",", Lista.OrderBy(Function(c) c)))
            End Sub)
     End Sub
 
@@ -222,9 +244,11 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation.</summary>
+    ''' <summary>C-06: an unpaid voucher deleted from the purchase register, after its confirmation; the register then lists the
+    ''' month's vouchers that the database holds.</summary>
     <Fact> Sub C06_EliminaLaCompraDesdeElRegistro()
         Compra(Emp, "0001-00000061", 100)
+        Compra(Emp, "0001-00000062", 100)
         UI(Sub()
                Pulsar(Menu(Ingresar(), "TSBIvaC"))
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
@@ -233,6 +257,8 @@ Public Class Compras
                Responder(DialogResult.Yes)
                Pulsar(Menu(Iv, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000061'"))
+               Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible)
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(numero) from (Select numero from CCompras where subdiario=@p0 order by numero)", CInt(Today.ToString("yyyyMM")))), String.Join(",", Columna(DGV, "DGVNumero").OrderBy(Function(n) n)))
            End Sub)
     End Sub
 
@@ -261,14 +287,20 @@ Public Class Compras
         End Try
     End Sub
 
-    ''' <summary>C-17: the summary by account adds the month's purchases of account 01.</summary>
+    ''' <summary>C-17: the summary by account adds the month's purchases of account 01; its "Alícuotas IVA" tab gives the VAT of
+    ''' the 21% detail of Facturas A.</summary>
     <Fact> Sub C17_ResumenDeImputaciones()
         Compra(Emp, "0001-00000081", 250)
+        Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '001', '0001-00000081', 21, 250)", Cuit)
         UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBResCompras"))
-               Dim DGV = Ctl(Of DataGridView)(Forma("ResumenCompras"), "DGV")
-               Dim Neto = CDbl(Emp.Valor("Select sum(neto) from CCompras where imputacion='01' and subdiario=@p0", CInt(Today.ToString("yyyyMM"))))
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "Resumenimputacionesc"))
+               Dim R = Forma("ResumenCompras"), DGV = Ctl(Of DataGridView)(R, "DGV"), Mes = CInt(Today.ToString("yyyyMM"))
+               Dim Neto = CDbl(Emp.Valor("Select sum(neto) from CCompras where imputacion='01' and subdiario=@p0", Mes))
                Assert.Equal(Neto, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("DGVImputacion").Value) = "01").Sum(Function(x) CDbl(x.Cells("DGVNeto").Value)), 2)
+               Ctl(Of TabControl)(R, "SSTab1").SelectedIndex = 1
+               Dim Al = Ctl(Of DataGridView)(R, "DGVComp"), Base = CDbl(Emp.Valor("Select sum(d.importe) from CDetall d join CCompras c using (cuit, tipo_compr, numero) where d.tipo_compr='001' and alicuota=21 and subdiario=@p0", Mes))
+               Dim Fila21 = Al.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("DGVCompImputacion").Value) = "001" AndAlso Val(x.Cells("DGVCompSucursal").Value) = 21)
+               Assert.Equal(Base * 21 / 100, CDbl(Fila21.Cells("DGVCompTotal").Value), 2)
            End Sub)
     End Sub
 End Class

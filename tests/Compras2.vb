@@ -22,12 +22,20 @@ Public Class Compras2
         Return F
     End Function
 
-    ''' <summary>Saves the register's report as PDF (licensed copy) and returns the new file.</summary>
-    Private Shared Function Pdf(F As Form) As String
-        Return IO.Path.GetFileName(NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2"))))
+    ''' <summary>Saves the register's report as PDF (licensed copy), checks its name, and returns its text.</summary>
+    Private Shared Function Pdf(F As Form, Nombre As String) As String
+        Dim Nuevo = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion2")))
+        Assert.StartsWith(Nombre, IO.Path.GetFileName(Nuevo))
+        Return IO.File.ReadAllText(Nuevo, Text.Encoding.GetEncoding(28591))
     End Function
 
-    ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one.</summary>
+    ''' <summary>The one line of a report's text (the stand-in writes a row as one line) that holds Clave.</summary>
+    Private Shared Function Linea(Texto As String, Clave As String) As String
+        Return Texto.Split(CChar(vbLf)).Single(Function(l) l.Contains(Clave))
+    End Function
+
+    ''' <summary>C-05: a voucher modified from the register keeps its row with the new net; copied with another number it adds one
+    ''' in the active period.</summary>
     <Fact> Sub C05_ModificaYCopiaDesdeElRegistro()
         Compras.Compra(Emp, "0001-00000101", 100)
         UI(Sub()
@@ -43,11 +51,10 @@ Public Class Compras2
                DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000101").Cells("DGVNumero")
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   Campo(Of MaskedTextBox)(f, "MaskNumero").Text = "0001-00000102"
-                                                                  Elegir(Campo(Of ComboBox)(f, "ComboMes"), Today.ToString("MM/yyyy")) ' a copy starts on the first period listed
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(Iv, "_Tlb_C"))
-               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0", Cuit)))
+               Assert.Equal(150.0, CDbl(Emp.Valor("Select sum(bruto) from CCompras where numero='0001-00000102' and cuit=@p0 and subdiario=@p1", Cuit, CInt(Today.ToString("yyyyMM")))))
                Assert.Equal(1L, Emp.Valor("Select count(*) from CCompras where numero='0001-00000101'"))
            End Sub)
     End Sub
@@ -58,28 +65,33 @@ Public Class Compras2
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
-               Assert.StartsWith("Subdiario de compras", Pdf(Registro(P, "TSBIvaC", "Ivacompras")))
+               Assert.Contains(" 80,00 ", Linea(Pdf(Registro(P, "TSBIvaC", "Ivacompras"), "Subdiario de compras"), "0001-00000111"))
            End Sub)
     End Sub
 
     ''' <summary>C-11, C-13: an order opened from the payments register and registered again stays one order; the register's
-    ''' report is saved as PDF; the order deleted from the register brings the debt back.</summary>
+    ''' report is saved as PDF with the order's row; the order deleted from the register brings the debt back, and the
+    ''' register then lists the orders that the database holds.</summary>
     <Fact> Sub C11_C13_OrdenDesdeElSubdiario()
         Compras.Compra(Emp, "0001-00000121", 300)
+        Compras.Compra(Emp, "0001-00000122", 200)
         UI(Sub()
                Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
                Licenciada()
                Compras.PagaEnCaja(P, "0001-00000121", 300)
+               Compras.PagaEnCaja(P, "0001-00000122", 200)
                Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
                Pulsar(Menu(S, "_Tlb_M"))
                Assert.Equal(300.0, CDbl(Emp.Valor("Select sum(pagos) from CPagos where num_op=@p0", Numero)))
-               Assert.StartsWith("Subdiario de pagos", Pdf(S))
+               Assert.Matches("^\(\s*" & Numero & " .* 300,00 ", Linea(Pdf(S, "Subdiario de pagos"), " 300,00 "))
                DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
                Responder(DialogResult.Yes)
                Pulsar(Menu(S, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where num_op=@p0", Numero))
+               Esperar(Function() Not Ctl(Of Control)(S, "PicLoading").Visible)
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(num_op) from (Select distinct num_op from CPagos order by num_op)")), String.Join(",", Columna(DGV, "DGVNum_op").Distinct()))
            End Sub)
     End Sub
 
@@ -99,7 +111,8 @@ Public Class Compras2
     End Sub
 
     ''' <summary>C-22: with the padrón service on, the supplier's CUIT looked up from its alta fills name, address, town and
-    ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program.</summary>
+    ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program, or
+    ''' says that it is missing.</summary>
     <Fact> Sub C22_ConstanciaDelProveedor()
         Emp.Valor("Update FEmpres set cuit='20-33333333-4', WSConsultaPadron=1")
         Dim Mum = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mum.txt")
@@ -116,11 +129,15 @@ Public Class Compras2
                                                                           Datos = String.Join("|", {"TxNombre", "TxDomicilio", "TxLocalidad", "CbIVA"}.Select(Function(n) Ctl(Of Control)(f, n).Text))
                                                                           Responder(DialogResult.OK)
                                                                           Boton(f, "CmATM").PerformClick()
+                                                                          IO.File.Delete(Mum) : Responder(DialogResult.OK)
+                                                                          Boton(f, "CmATM").PerformClick()
                                                                           f.DialogResult = DialogResult.Cancel
                                                                       End Sub)
                    Pulsar(Menu(Forma("Proveedores"), "_Tlb_A"))
                    Assert.Equal("EMPRESA PRUEBA SA|AV SIEMPRE VIVA 742|ROSARIO (2000) SANTA FE|RI- Responsable inscripto en Iva", Datos)
-                   Assert.Contains("Inscripción: Régimen simplificado", Mensajes.Last())
+                   Assert.Contains(Mensajes, Function(m) m.Contains("Inscripción: Régimen simplificado"))
+                   Assert.Contains("Faltan archivos para procesar la constancia (", Mensajes.Last())
+                   Assert.Contains("mum.txt)", Mensajes.Last())
                End Sub)
         Finally
             Emp.Valor("Update FEmpres set cuit='  -        - ', WSConsultaPadron=0")
@@ -128,14 +145,15 @@ Public Class Compras2
         End Try
     End Sub
 
-    ''' <summary>C-18: a deferred expense of the month is split into before, this period and after, adding up to its net.</summary>
+    ''' <summary>C-18: a deferred expense of the month (3650 over 365 days, 10 a day) gives this period the days from its date to
+    ''' the month's end, nothing before, and the rest after.</summary>
     <Fact> Sub C18_GastosDiferidos()
         Compras.Compra(Emp, "0001-00000131", 3650, Difiere:=365)
         UI(Sub()
                Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos"))
                Dim R = Fila(Ctl(Of DataGridView)(Forma("GastoDiferido"), "DGV"), "DGVNumero", "0001-00000131")
-               Assert.Equal(3650.0, CDbl(R.Cells("DGVAnterior").Value) + CDbl(R.Cells("DGVActual").Value) + CDbl(R.Cells("DGVFuturo").Value), 2)
-               Assert.True(CDbl(R.Cells("DGVActual").Value) > 0)
+               Dim Mes = 10.0 * (Date.DaysInMonth(Today.Year, Today.Month) - Today.Day + 1)
+               Assert.Equal({0, Mes, 3650 - Mes}, {"DGVAnterior", "DGVActual", "DGVFuturo"}.Select(Function(c) Math.Round(CDbl(R.Cells(c).Value), 2)))
            End Sub)
     End Sub
 
@@ -185,29 +203,38 @@ Public Class Compras2
                                                                                      End Sub, "sijp", "CmRetSUSS"))
     End Sub
 
-    ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted.</summary>
-    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Double()
-        Dim Propuesta As Double
+    ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted: what it offered, what
+    ''' the order saved with it, and the type that its certificate prints.</summary>
+    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Object()
+        Dim Propuesta As Double, Tipo As String = Nothing
         Dim Guardada = Retenido(Agente, Numero, 1000000, Retencion, Sub(r)
                                                                         Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
+                                                                        Responder(Function(f) f.Name = "FrmReport", Sub(f)
+                                                                                                                       Tipo = CStr(CType(Campo(Of BindingSource)(f, "ClientesBindingSource").DataSource, DataSet).Tables(0).Rows(0)("PTipoRet"))
+                                                                                                                       f.Close()
+                                                                                                                   End Sub)
                                                                         Campo(Of Button)(r, "Registra").PerformClick()
                                                                     End Sub, Columna)
-        Return {Propuesta, Guardada}
+        Return {Propuesta, Guardada, Tipo}
     End Function
 
-    ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding computed for the
-    ''' supplier's regime when the order is registered; accepted, it is saved with the order.</summary>
+    ''' <summary>T-12: with the company an income-tax withholding agent, the order offers the withholding for the supplier's
+    ''' regime (type 5, R.830 goods: 2% of the month's net paid to it, this order's included, over 224,000, less the month's
+    ''' earlier withholdings) when the order is registered; accepted, it is saved with the order.</summary>
     <Fact> Sub T12_RetencionDeGananciasEnLaOrden()
+        Dim Pagado = CDbl(Emp.Valor("Select ifnull(sum(neto),0) from CPagos where cuit=@p0", Cuit)), Retenido = CDbl(Emp.Valor("Select ifnull(sum(gcias),0) from CPagos where cuit=@p0", Cuit))
         Dim R = Ofrecida("RetGcias", "0001-00000171", "RetGanancias", "gcias")
-        Assert.True(R(0) > 0)
-        Assert.Equal(R(0), R(1), 2)
+        Assert.Equal(Math.Round((Pagado + 1000000 - 224000) * 2 / 100, 2) - Retenido, CDbl(R(0)), 2)
+        Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
     End Sub
 
-    ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent, the order offers the withholding computed for the
-    ''' supplier's rate when the order is registered; accepted, it is saved with the order.</summary>
+    ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent and no ATM padrón beside the program, the order
+    ''' offers the withholding at the rate the form starts with (3% of the paid net, coefficient 1) when the order is
+    ''' registered; accepted, it is saved with the order, and its certificate prints no placeholder for the supplier's type.</summary>
     <Fact> Sub T13_RetencionDeIngresosBrutosEnLaOrden()
         Dim R = Ofrecida("RetIB", "0001-00000181", "RetIBrutos", "ibrutos")
-        Assert.True(R(0) > 0)
-        Assert.Equal(R(0), R(1), 2)
+        Assert.Equal(1000000 * 3 / 100, CDbl(R(0)), 2)
+        Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
+        Assert.DoesNotContain("Label1", CStr(R(2)))
     End Sub
 End Class

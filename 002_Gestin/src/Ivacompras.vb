@@ -151,7 +151,7 @@ Friend Class Ivacompras
 
         ' The row is removed from the grid without a reload. The totals are then recomputed from
         ' the bound table.
-        DGV.Rows.Remove(DGV.CurrentRow)
+        DGV.CurrentRow.DataBoundItem.Delete()
 
         ' If the last row was selected, nothing is left selected, so the new last row is selected
         ' to keep a current row for the toolbar.

@@ -14,6 +14,7 @@ Partial Friend Class OrdenPago
         Frame1.Visible = False
         Frame2.Visible = False
         MaskFecha.Visible = False
+        RemoveHandler MaskFecha.Validating, AddressOf MaskFecha_Validating ' no date here: Mono's Close validates the hidden box too
         Command1.Visible = True
         LbCuit.Visible = False
         CmTodo.Visible = True
@@ -329,7 +330,8 @@ Partial Friend Class OrdenPago
             Case "9" : Actualiza88("Orden de pago " & Puntero & " - " & Proveedor)
         End Select
         If OPago >= 1 And Not ContinúaOP And Principal.Tag <> "x SubdiarioPagos" Then ImprimeOP(CDate(MaskFecha.Text), Puntero, OPago)
-        Registra.Tag = "Salir sin controlar"
+        ' A No to leaving answered before vetoes no close now (Mono closes before Cancela's question).
+        Registra.Tag = "Salir sin controlar" : Cancela.Tag = ""
         Me.Close()
         Select Case Principal.Tag
             Case "x OPCarga"

@@ -298,11 +298,11 @@ Friend Class SubdiarioPagos
                         Dim MiFecha As Date = DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value
                         ' An order with several imputations appears as several grid rows. The loop
                         ' removes the rest, and y only advances when the row at y is kept.
-                        DGV.Rows.Remove(DGV.CurrentRow)
+                        DGV.CurrentRow.DataBoundItem.Delete()
                         Dim y As Integer = 0
                         While y < DGV.Rows.Count
                             If DGV.Item("DGVNum_op", y).Value = MiNumop And DGV.Item("DGVFecha_pago", y).Value = MiFecha Then
-                                DGV.Rows.RemoveAt(y)
+                                DGV.Rows(y).DataBoundItem.Delete()
                             Else
                                 y += 1
                             End If
