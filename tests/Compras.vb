@@ -39,13 +39,17 @@ Public Class Compras
         Campo(Of TextBox)(F, "TextNeto_0").Text = Neto.ToString()
     End Sub
 
-    ''' <summary>C-01, C-04: a Factura A with its VAT typed (no VAT detail) is saved with that VAT and its total, and shows in
-    ''' the purchase register.</summary>
+    ''' <summary>C-01, C-04: a Factura A dated 05/12/2026 and due 15/01/2027 (one-digit day and month), with its VAT typed (no
+    ''' VAT detail), is saved with those dates, that VAT and its total, and shows in the purchase register.</summary>
     <Fact> Sub C01_C04_RegistraLaCompraYSeVeEnElRegistro()
+        Dim Fechas As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   LlenaCompra(f, "0001-00000011", 1000)
+                                                                  Dim Fecha = Campo(Of MaskedTextBox)(f, "MaskFecha"), Vto = Campo(Of MaskedTextBox)(f, "MaskVto")
+                                                                  Fecha.Text = "05/12/2026" : Validar(Fecha) : Vto.Text = "15/01/2027" : Validar(Vto)
+                                                                  Fechas = Fecha.Text & " " & Vto.Text
                                                                   Dim Iva = Campo(Of TextBox)(f, "TextNeto_1")
                                                                   Iva.Text = "210" : Validar(Iva)
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
@@ -55,8 +59,9 @@ Public Class Compras
                Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
                Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
                Assert.Contains("0001-00000011", Columna(DGV, "DGVNumero"))
-               Assert.Equal("210.0|1210.0", Emp.Valor("Select iva_ri || '|' || bruto from CCompras where numero='0001-00000011'"))
+               Assert.Equal("210.0|1210.0|2026-12-05", Emp.Valor("Select iva_ri || '|' || bruto || '|' || date(dia) from CCompras where numero='0001-00000011'"))
            End Sub)
+        Assert.Equal("05/12/2026 15/01/2027", Fechas)
     End Sub
 
     ''' <summary>C-02: the CAI and its expiry typed for the supplier's voucher type are saved on leaving the field, with the
@@ -161,12 +166,18 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-20, C-21: a supplier added from the suppliers list, renamed (the name follows into its purchases) and deleted.</summary>
+    ''' <summary>C-20, C-21: the suppliers list's preview report shows its suppliers; a supplier added from the list, renamed (the name follows into its purchases) and deleted.</summary>
     <Fact> Sub C20_C21_AltaModificacionYBajaDeProveedor()
         Const Nuevo = "20-33333333-4"
         UI(Sub()
                Pulsar(Item(Ingresar(), "ModCompras", "ConfCompras", "Datosprove"))
-               Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
+               Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV"), Nombres As String() = Nothing
+               Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                               Nombres = CType(CObj(d).ClientesBindingSource, BindingSource).Cast(Of Data.DataRowView).Select(Function(r) CStr(r("PROVEEDOR"))).ToArray()
+                                                               d.Close()
+                                                           End Sub)
+               Pulsar(CType(Menu(Pr, "_Tlb_Impresion"), ToolStripDropDownItem).DropDownItems("_Tlb_Impresion0"))
+               Assert.Equal(Columna(DGV, "DGVProveedor").OrderBy(Function(n) n), Nombres.OrderBy(Function(n) n))
                Responder(Function(f) f.Name = "Proveedoresaltas", Sub(f)
                                                                       Dim Mk = Ctl(Of MaskedTextBox)(f, "MaskCuit")
                                                                       Mk.Text = Nuevo : Validar(Mk)

@@ -1,7 +1,7 @@
 ' Funds, banks and the period (jobs.md §4 F-01…F-14, §8 P-01…P-04), through the program's forms on the seeded
 ' company: '10- Caja' (main cash), '20- Banco' (bank), '30- Valores de terceros en cartera'; the period is this month.
-' Left untested: the home-banking login itself (F-09) needs Chromium and the bank's site, only its refusal without a web
-' profile is tested; F-04's registration waits on the payments dialog (OrdenPago), where the cheque to reject is picked.
+' The home-banking login itself (F-09) is tested with the browser tests (NavegadorTests.vb); here, its refusal without a
+' web profile.
 Public Class Fondos
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -9,7 +9,7 @@ Public Class Fondos
     Sub New(e As Empresa)
         Emp = e
         Emp.Vincular("001-Su empresa ")
-        For Each T In {"FIngegr", "FExtractos", "FPendientes", "VValore", "VCobros"} : Emp.Valor("Delete from " & T) : Next
+        For Each T In {"FIngegr", "FExtractos", "FPendientes", "VValore", "VCobros", "VVentas", "VDetall", "VCodigo where grupo='98'"} : Emp.Valor("Delete from " & T) : Next
         Emp.Valor("Update FEmpres set num_fo=0, subdiario=200012, CierreIVA=200012, mesactivo=null")
         Emp.Valor("Delete from FImpPag where codigo not in ('10', '20', '30')")
     End Sub
@@ -329,7 +329,7 @@ Public Class Fondos
     ''' <summary>F-04 (a licensed copy): a customer's cheque received in receipt 1 and held in the values account is picked
     ''' in the values dialog and rejected with 100 of expenses (article 98 99999910 at 21 %): a debit note to the customer
     ''' for the cheque and the expenses with their VAT, and the cheque leaves the account as entry 1.</summary>
-    <Fact(Skip:="OrdenPago (purchases) under Mono: Command1 reads DGV90(""DGV90Vto"") of a column named dgv90vto, and its Close validates the hidden empty MaskFecha")> Sub F04_ChequeRechazadoSeRegistra()
+    <Fact> Sub F04_ChequeRechazadoSeRegistra()
         Emp.Valor("Insert or replace into VCodigo (grupo, codigo, nombre, iva) values ('98', '99999900', 'Cheque rechazado', 0), ('98', '99999910', 'Gasto por rechazo de valor', 21)")
         Emp.Valor("Insert or replace into VCuenta (codigo, nombre) values ('99', 'A imputar en estudio')")
         Dim Dia = New Date(Today.Year, Today.Month, 3).ToString("yyyy-MM-dd")

@@ -22,7 +22,7 @@ Partial Class ComprasCarga
         Me.OptionCC = New RadioButton : Me.OptionOP = New RadioButton : Me.Image1 = New PictureBox : Me.Image2 = New PictureBox
         Me.Registra = New Button : Me.Cancela = New Button : Me.Command1 = New Button : Me.Command2 = New Button : Me.Command3 = New Button
         Me.CmStock = New Button : Me.CmDetalleNeto = New Button : Me.CmDetalleIIBB = New Button : Me.Button2 = New Button : Me.Button8 = New Button
-        Me.ComboMes = New ComboBox : Me.CbTC = New ComboBox : Me.CbImp = New ComboBox : Me.CbSuc = New ComboBox : Me.ComboMoneda = New ComboBox
+        Me.ComboMes = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList} : Me.CbTC = New ComboBox : Me.CbImp = New ComboBox : Me.CbSuc = New ComboBox : Me.ComboMoneda = New ComboBox
         Me.CbAduana = New ComboBox : Me.CbDestinacion = New ComboBox
         Me.MaskFecha = New MaskedTextBox("00/00/0000") : Me.MaskCuit = New MaskedTextBox("00-00000000-0") : Me.MaskNumero = New MaskedTextBox("0000-00000000")
         Me.MaskCAI = New MaskedTextBox("00000000000000") : Me.MaskVtoCAI = New MaskedTextBox("00/00/0000") : Me.MaskVto = New MaskedTextBox("00/00/0000")

@@ -218,7 +218,7 @@ Partial Class OrdenPago
                 If Me.DGV90.Rows.Count > 0 Then
                     TareasRechazados.LbDesc.Text = Me.DGV90("DGV90detalle", Me.DGV90.CurrentRow.Index).Value
                     TareasRechazados.LbRecibido.Text = Me.DGV90("DGV90Dia", DGV90.CurrentRow.Index).Value
-                    TareasRechazados.LbVto.Text = Me.DGV90("DGV90Vto", DGV90.CurrentRow.Index).Value
+                    TareasRechazados.LbVto.Text = Me.DGV90("dgv90vto", DGV90.CurrentRow.Index).Value
                     TareasRechazados.LbNro.Text = Me.DGV90("DGV90Valor", DGV90.CurrentRow.Index).Value
                     TareasRechazados.LbImporte.Text = Format(Me.DGV90("DGV90ingreso", DGV90.CurrentRow.Index).Value, "Fixed")
                     TareasRechazados.LbOp.Text = NulltoNada(Me.DGV90("DGV90Op2", DGV90.CurrentRow.Index).Value)

@@ -37,7 +37,7 @@ Partial Class OrdenPago
                 ' The row is found by imputacion (first two characters of CbImppag, e.g. "05 Caja"
                 ' gives "05"), modulo, valor, ingreso, dia and vto. An empty mark writes Null, and
                 ' quotes are doubled, so a'b becomes a''b.
-                .Execute("Update " & MNube & "VValore set OP=" & IIf(DGV90("DGV90OP", e.RowIndex).Value.ToString = "", "Null", "'" & Replace(DGV90("DGV90OP", e.RowIndex).Value.ToString, "'", "''") & "'") & " where imputacion='" & Replace(Strings.Left(CbImppag.Text, 2), "'", "''") & "' and modulo='" & Replace(Convert.ToString(DGV90("DGV90Modulo", e.RowIndex).Value), "'", "''") & "' and valor=" & DGV90("DGV90Valor", e.RowIndex).FormattedValue & " and ingreso=" & Invierte(DGV90("DGV90ingreso", e.RowIndex).Value) & " and dia=#" & AFechaServer(DGV90("DGV90Dia", e.RowIndex).Value) & "# and vto=#" & AFechaServer(DGV90("DGV90Vto", e.RowIndex).Value) & "#")
+                .Execute("Update " & MNube & "VValore set OP=" & IIf(DGV90("DGV90OP", e.RowIndex).Value.ToString = "", "Null", "'" & Replace(DGV90("DGV90OP", e.RowIndex).Value.ToString, "'", "''") & "'") & " where imputacion='" & Replace(Strings.Left(CbImppag.Text, 2), "'", "''") & "' and modulo='" & Replace(Convert.ToString(DGV90("DGV90Modulo", e.RowIndex).Value), "'", "''") & "' and valor=" & DGV90("DGV90Valor", e.RowIndex).FormattedValue & " and ingreso=" & Invierte(DGV90("DGV90ingreso", e.RowIndex).Value) & " and dia=#" & AFechaServer(DGV90("DGV90Dia", e.RowIndex).Value) & "# and vto=#" & AFechaServer(DGV90("dgv90vto", e.RowIndex).Value) & "#")
                 .Close()
             End With
             ' Totals are recalculated after every write so they match the marks just stored.

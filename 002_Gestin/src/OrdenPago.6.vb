@@ -478,7 +478,7 @@ Partial Friend Class OrdenPago
 
     End Function
     Private Sub RichTextBox1_LinkClicked(sender As Object, e As LinkClickedEventArgs) Handles RichTextBox1.LinkClicked
-        System.Diagnostics.Process.Start(e.LinkText)
+        System.Diagnostics.Process.Start("xdg-open", e.LinkText)
     End Sub
     Private Sub CopiarTSM_Click(sender As System.Object, e As System.EventArgs) Handles CopiarTSM.Click
         CopiaCeldasDGV(Me.ActiveControl)

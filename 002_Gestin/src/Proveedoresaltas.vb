@@ -139,7 +139,7 @@ Friend Class Proveedoresaltas
         If WSConsultaPadron = 0 Then
             Clipboard.Clear()
             Clipboard.SetText(Replace(MaskCuit.Text, "-", ""))
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(MaskCuit.Text, "Proveedoresaltas", "01/01/1900")
         End If

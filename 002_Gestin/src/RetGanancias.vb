@@ -449,7 +449,7 @@ Friend Class RetGanancias
         If WSConsultaPadron = 0 Then
             Clipboard.Clear()
             Clipboard.SetText(Replace(OrdenPago.LbCuit.Text, "-", ""))
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(OrdenPago.LbCuit.Text, "RetGanancias", "01/01/1900")
         End If

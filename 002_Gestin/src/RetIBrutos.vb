@@ -101,17 +101,17 @@ Partial Class RetIBrutos
     End Sub
 
     Private Sub LbLinkConstancia_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles LbLinkConstancia.Click
-        Process.Start("https://atm.mendoza.gov.ar/ingresos-brutos/")
+        Process.Start("xdg-open", "https://atm.mendoza.gov.ar/ingresos-brutos/")
     End Sub
 
     Private Sub LbLinkRiesgo_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles LbLinkRiesgo.Click
-        Process.Start("https://atm.mendoza.gov.ar/riesgofiscal/")
+        Process.Start("xdg-open", "https://atm.mendoza.gov.ar/riesgofiscal/")
     End Sub
 
     Private Sub LbLinkAlícuota_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles LbLinkAlícuota.Click
-        If Not IO.File.Exists(MiDownPath + "\RG-5-2023-ALICUOTAS-A-RETENER.xls") Then Process.Start("https://atm.mendoza.gov.ar/wp-content/uploads/2023/02/RG-5-2023-ALICUOTAS-A-RETENER.xls")
+        If Not IO.File.Exists(MiDownPath + "\RG-5-2023-ALICUOTAS-A-RETENER.xls") Then Process.Start("xdg-open", "https://atm.mendoza.gov.ar/wp-content/uploads/2023/02/RG-5-2023-ALICUOTAS-A-RETENER.xls")
         Threading.Thread.Sleep(3)
-        Process.Start(MiDownPath + "\RG-5-2023-ALICUOTAS-A-RETENER.xls")
+        Process.Start("xdg-open", """" & IO.Path.Combine(MiDownPath, "RG-5-2023-ALICUOTAS-A-RETENER.xls") & """")
     End Sub
 
     ''' <summary>
@@ -359,7 +359,7 @@ Partial Class RetIBrutos
             Clipboard.Clear()
             ' The CUIT is copied without dashes so it can be pasted into the web form.
             Clipboard.SetText(Replace(OrdenPago.LbCuit.Text, "-", ""))
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(OrdenPago.LbCuit.Text, "", "01/01/1900")
         End If

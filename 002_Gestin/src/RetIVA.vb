@@ -335,7 +335,7 @@ Friend Class RetIVA
             ' The CUIT is copied without dashes so it can be pasted into the tax-authority web
             ' form.
             Clipboard.SetText(Replace(OrdenPago.LbCuit.Text, "-", ""))
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(OrdenPago.LbCuit.Text, "", "01/01/1900")
         End If

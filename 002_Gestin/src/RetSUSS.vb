@@ -304,7 +304,7 @@ Friend Class RetSUSS
         If WSConsultaPadron = 0 Then
             Clipboard.Clear()
             Clipboard.SetText(Replace(OrdenPago.LbCuit.Text, "-", ""))
-            Process.Start("https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
+            Process.Start("xdg-open", "https://seti.afip.gob.ar/padron-puc-constancia-internet/ConsultaConstanciaAction.do")
         Else
             ProcesarConstancia(OrdenPago.LbCuit.Text, "", "01/01/1900")
         End If
