@@ -69,13 +69,6 @@ Public Class Fondos
            End Sub)
     End Sub
 
-    ''' <summary>Transfers, rejected cheques, PDF reports and the reduced export are for licensed copies (Liberado): the
-    ''' test begins behind the licence check, and the period's menus are set again as for a licensed copy.</summary>
-    Private Shared Sub LicenciadaConPeriodo()
-        Licenciada()
-        Llamar("ActualizaPeriodo")
-    End Sub
-
     ''' <summary>A transfer (TareasTransferencia, toolbar TSBTransf): from one account to the other, this amount, on this day.</summary>
     Private Shared Sub Transferir(P As Form, De As String, A As String, Importe As String, Optional Dia As String = "05")
         Responder(Function(f) f.Name = "TareasTransferencia",
@@ -87,7 +80,7 @@ Public Class Fondos
                       Boton(f, "Registra").PerformClick()
                       If Not f.IsDisposed Then f.DialogResult = DialogResult.Cancel ' if refused, the user gives up
                   End Sub)
-        LicenciadaConPeriodo()
+        Licenciada()
         Assert.True(Menu(P, "TSBTransf").Enabled) ' Mono's PerformClick does not look at it
         Pulsar(Menu(P, "TSBTransf"))
     End Sub
@@ -124,7 +117,7 @@ Public Class Fondos
                              Abierta = f.Visible
                              f.DialogResult = DialogResult.Cancel
                          End Sub)
-               LicenciadaConPeriodo()
+               Licenciada()
                Pulsar(Menu(P, "TSBTransf"))
                Assert.True(Abierta)
                Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr"))
@@ -313,7 +306,7 @@ Public Class Fondos
         Dim Aviso As String = Nothing, Cerrada As Boolean
         UI(Sub()
                Dim P = Ingresar()
-               LicenciadaConPeriodo()
+               Licenciada()
                Responder(Function(f) f.Name = "TareasRechazados", Sub(f)
                                                                      Aviso = Ctl(Of Control)(f, "LbDetF1").Text
                                                                      Ctl(Of Control)(f, "Maskdia").Text = "45"
@@ -337,7 +330,7 @@ Public Class Fondos
         Emp.Valor("Insert into VValore (dia, modulo, vto, valor, detalle, endosante, ingreso, imputacion) values (@p0, 'OC   1', @p1, 123, 'Banco Nación', 'Juan Pérez', 500, '30')", Dia, Today.AddDays(20).ToString("yyyy-MM-dd"))
         UI(Sub()
                Dim P = Ingresar()
-               LicenciadaConPeriodo()
+               Licenciada()
                Responder(Function(f) f.Name = "OrdenPago", Sub(f)
                                                              Dim G = Ctl(Of DataGridView)(f, "DGV90")
                                                              G.CurrentCell = Fila(G, "DGV90Valor", "123").Cells("DGV90detalle")
@@ -362,7 +355,7 @@ Public Class Fondos
     <Fact> Sub F06_InformeDeCajaEnPdf()
         UI(Sub()
                Dim P = Ingresar()
-               LicenciadaConPeriodo()
+               Licenciada()
                Transferir(P, "10- Caja", "20- Banco", "100")
                Dim C = AbrirCaja(P)
                Dim Pdf = NuevoPdf(Sub() Pulsar(Campo(Of ToolStripItem)(C, "_Tlb_Impresion2")))
@@ -447,7 +440,7 @@ Public Class Fondos
         IO.Directory.CreateDirectory(Destino)
         UI(Sub()
                Dim P = Ingresar()
-               LicenciadaConPeriodo()
+               Licenciada()
                Pulsar(Menu(P, "TlbPeríodo"))
                Dim M = Forma("Mesactivo")
                Dim Ch = Ctl(Of CheckBox)(M, "ChCerrar")
