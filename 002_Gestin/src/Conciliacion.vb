@@ -275,37 +275,8 @@ Partial Friend Class Conciliación
         ' A message left by the row check of the previous line goes away.
         ToolTip1.Hide(DGVExt)
     End Sub
-    ''' <summary>
-    ''' Mono puts a line begun on the new-row line into the data twice, the second time in place of that
-    ''' line, unless the line is put back first.
-    ''' </summary>
-    Private Sub DGVConc_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVExt.RowEnter, DGVConc.RowEnter
-        Dim Grilla As DataGridView = sender
-        If Grilla.AllowUserToAddRows AndAlso Grilla.Rows(Grilla.NewRowIndex).DataBoundItem IsNot Nothing Then Grilla.AllowUserToAddRows = False : Grilla.AllowUserToAddRows = True
-    End Sub
-    ''' <summary>
-    ''' Under Mono a click on the new-row line goes first to the last line, so that the data's position is
-    ''' there when the new line is begun (begun from a line above, Mono drops it).
-    ''' </summary>
-    Private Sub DGVConc_MouseDown(sender As Object, e As MouseEventArgs) Handles DGVExt.MouseDown, DGVConc.MouseDown
-        Dim Grilla As DataGridView = sender, Celda As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
-        If Celda.RowIndex = Grilla.NewRowIndex AndAlso Celda.RowIndex > 0 AndAlso Celda.ColumnIndex >= 0 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Grilla.CurrentCell = Grilla(Celda.ColumnIndex, Celda.RowIndex - 1)
-    End Sub
-    ''' <summary>
-    ''' Under Mono a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still
-    ''' pending when the next one is begun), and the grid is then drawn again from its data, where Mono's
-    ''' grid would show the kept line twice.
-    ''' </summary>
-    Private Sub DGVConc_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGVExt.CellEndEdit, DGVConc.CellEndEdit
-        Dim Grilla As DataGridView = sender, Datos As BindingSource = Grilla.DataSource
-        Dim Fila As DataRowView = TryCast(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Fila IsNot Nothing AndAlso Fila.IsNew Then
-            Datos.EndEdit()
-            BeginInvoke(New MethodInvoker(Sub()
-                                              Dim Celda As Point = Grilla.CurrentCellAddress
-                                              Datos.ResetBindings(False) : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
-                                          End Sub))
-        End If
+    Private Sub DGVConc_HandleCreated(sender As Object, e As EventArgs) Handles DGVExt.HandleCreated, DGVConc.HandleCreated
+        LineaNuevaMono(sender)
     End Sub
     ''' <summary>
     ''' A click on the row header selects the whole row, so that Delete removes it; entering a cell

@@ -1,4 +1,4 @@
-Partial Module Declaraciones
+﻿Partial Module Declaraciones
 
     Public Function VerificoPermiso(ByVal MiModulo As String, TipoOperación As String, TipoRespuesta As String, MiTooltip As ToolTip, MiSender As Object, Optional ByVal Parámetros As String = "") As Boolean
         ' These users pass every check and never see a warning.
@@ -305,6 +305,38 @@ Partial Module Declaraciones
         MiPic.Image = My.Resources.Loading
         MiPic.BackColor = MiDgv.BackgroundColor
         MiPic.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a grid bound to a table (through its CurrencyManager) mishandles its new-row line, and is mended here once
+    ''' per grid: entering the new-row line adds a line to the data and leaves the grid without its own new-row line, so the
+    ''' next entry adds that line again unless the new-row line is put back; a line still pending when the next one is begun is
+    ''' dropped, so a line is kept in the data once a cell of it is typed, and the grid is then drawn again from its data
+    ''' (Mono's grid would show it twice); a click on the new-row line from a line above goes to the last line first (begun
+    ''' from there, the new line is kept); and the new-row line is not entered from a new line still untyped: Mono's grid
+    ''' would cancel that line in the middle of the move and end the program.
+    ''' </summary>
+    Public Sub LineaNuevaMono(Grilla As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim Datos = Function() CType(Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember), CurrencyManager)
+        Dim Pendiente = Function() Grilla.DataSource IsNot Nothing AndAlso Datos().Position >= 0 AndAlso TypeOf Datos().Current Is DataRowView AndAlso CType(Datos().Current, DataRowView).IsNew
+        AddHandler Grilla.RowEnter, Sub(s, e) If Grilla.AllowUserToAddRows AndAlso Grilla.Rows(Grilla.NewRowIndex).DataBoundItem IsNot Nothing Then Grilla.AllowUserToAddRows = False : Grilla.AllowUserToAddRows = True
+        AddHandler Grilla.CellEndEdit, Sub(s, e)
+                                           Dim Fila As DataRowView = TryCast(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView)
+                                           If Fila Is Nothing OrElse Not Fila.IsNew Then Exit Sub
+                                           Datos().EndCurrentEdit()
+                                           Grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                    Dim Celda As Point = Grilla.CurrentCellAddress
+                                                                                    Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
+                                                                                End Sub))
+                                       End Sub
+        Dim Oculta = Sub() If Pendiente() Then Grilla.AllowUserToAddRows = False : Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla.AllowUserToAddRows = True))
+        AddHandler Grilla.MouseDown, Sub(s, e)
+                                         Dim Celda As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
+                                         If Celda.RowIndex <> Grilla.NewRowIndex OrElse Celda.RowIndex <= 0 OrElse Celda.ColumnIndex < 0 Then Exit Sub
+                                         Grilla.CurrentCell = Grilla(Celda.ColumnIndex, Celda.RowIndex - 1) : Oculta()
+                                     End Sub
+        AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Down, Keys.Enter, Keys.Tab, Keys.PageDown}.Contains(e.KeyCode) Then Oculta()
     End Sub
 
 End Module

@@ -177,9 +177,6 @@ Partial Friend Class TareasAsientos
         End If
     End Sub
     Private Sub DGV_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV.RowEnter
-        ' Mono puts a line begun on the new-row line into the data twice, the second time in place of
-        ' that line, unless the line is put back first.
-        If DGV.AllowUserToAddRows AndAlso DGV.Rows(DGV.NewRowIndex).DataBoundItem IsNot Nothing Then DGV.AllowUserToAddRows = False : DGV.AllowUserToAddRows = True
         ' Only acts once the grid has content in its first cell. During editing, a line with no
         ' type is opened fully, and typed lines get their cells set by PreparaGrid.
         If Not IsNothing(sender(0, 0).Value) Then
@@ -204,35 +201,15 @@ Partial Friend Class TareasAsientos
     End Sub
     ''' <summary>
     ''' Under Mono: CellValidated comes before the typed account is in its cell, so the account's type is
-    ''' read here; a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still
-    ''' pending when the next one is begun), and the grid is then drawn again from its data, where Mono's
-    ''' grid would show the kept line twice.
+    ''' read here.
     ''' </summary>
     Private Sub DGV_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellEndEdit
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         If e.ColumnIndex = DGV.Columns("DGVCuenta").Index AndAlso NulltoNada(DGV("DGVCuenta", e.RowIndex).Value) <> "" Then VerificaTipo(e.RowIndex)
-        Dim Fila As DataRowView = TryCast(DGV.Rows(e.RowIndex).DataBoundItem, DataRowView)
-        If Fila IsNot Nothing AndAlso Fila.IsNew Then
-            Dim Datos As CurrencyManager = BindingContext(DGV.DataSource, DGV.DataMember)
-            Datos.EndCurrentEdit()
-            BeginInvoke(New MethodInvoker(Sub()
-                                              Dim Celda As Point = DGV.CurrentCellAddress
-                                              Datos.Refresh() : DGV.CurrentCell = DGV(Celda.X, Celda.Y)
-                                          End Sub))
-        End If
     End Sub
-    ''' <summary>
-    ''' Under Mono a click on the new-row line goes first to the last line, so that the data's position is
-    ''' there when the new line is begun (begun from a line above, Mono drops it).
-    ''' </summary>
-    Private Sub DGV_MouseDown(sender As Object, e As MouseEventArgs) Handles DGV.MouseDown
-        Dim Celda As DataGridView.HitTestInfo = DGV.HitTest(e.X, e.Y)
-        If Celda.RowIndex = DGV.NewRowIndex AndAlso Celda.RowIndex > 0 AndAlso Celda.ColumnIndex >= 0 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then DGV.CurrentCell = DGV(Celda.ColumnIndex, Celda.RowIndex - 1)
+    Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
+        LineaNuevaMono(DGV)
     End Sub
-    ''' <summary>
-    ''' Clicking a row header switches to whole-row, read-only selection. DGV_KeyDown deletes a row
-    ''' only in this mode, and DGV_CellEnter switches back to CellSelect while Maskdia is enabled.
-    ''' </summary>
     Private Sub DGV_RowHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         DGV.CurrentCell = DGV.Item(1, e.RowIndex)
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect

@@ -153,25 +153,9 @@ Partial Friend Class ZOrdencobro
         End If
     End Sub   'DGV90_UserAddedRow
 
-    Private Sub DGV90_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV90.RowEnter
-        ' Mono puts a line begun on the new-row line into the data twice, the second time in place of that line, unless the
-        ' line is put back first.
-        If DGV90.AllowUserToAddRows AndAlso DGV90.Rows(DGV90.NewRowIndex).DataBoundItem IsNot Nothing Then DGV90.AllowUserToAddRows = False : DGV90.AllowUserToAddRows = True
-    End Sub   'DGV90_RowEnter
-
-    Private Sub DGV90_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV90.CellEndEdit
-        ' Under Mono a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still pending when the
-        ' next one is begun), and the grid is then drawn again from its data, where Mono's grid would show the line twice.
-        Dim Fila As DataRowView = TryCast(DGV90.Rows(e.RowIndex).DataBoundItem, DataRowView)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Fila IsNot Nothing AndAlso Fila.IsNew Then
-            Dim Datos As CurrencyManager = BindingContext(DGV90.DataSource, DGV90.DataMember)
-            Datos.EndCurrentEdit()
-            BeginInvoke(New MethodInvoker(Sub()
-                                              Dim Celda As Point = DGV90.CurrentCellAddress
-                                              Datos.Refresh() : DGV90.CurrentCell = DGV90(Celda.X, Celda.Y)
-                                          End Sub))
-        End If
-    End Sub   'DGV90_CellEndEdit
+    Private Sub DGV90_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles DGV90.HandleCreated
+        LineaNuevaMono(DGV90)
+    End Sub   'DGV90_HandleCreated
 
     Private Sub DGV90_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGV90.RowValidating
         If Me.CanFocus Then

@@ -345,23 +345,8 @@ Partial Friend Class ZVentascarga
             End If
         End If
     End Sub
-    Private Sub DGV_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.RowEnter
-        ' Mono puts a line begun on the new-row line into the data twice, the second time in place of that line, unless the
-        ' line is put back first.
-        If DGV.AllowUserToAddRows AndAlso DGV.Rows(DGV.NewRowIndex).DataBoundItem IsNot Nothing Then DGV.AllowUserToAddRows = False : DGV.AllowUserToAddRows = True
-    End Sub
-    Private Sub DGV_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellEndEdit
-        ' Under Mono a new line is kept in the data once a cell of it is typed (Mono's grid drops a line still pending when the
-        ' next one is begun), and the grid is then drawn again from its data, where Mono's grid would show the line twice.
-        Dim Fila As DataRowView = TryCast(DGV.Rows(e.RowIndex).DataBoundItem, DataRowView)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Fila IsNot Nothing AndAlso Fila.IsNew Then
-            Dim Datos As CurrencyManager = BindingContext(DGV.DataSource, DGV.DataMember)
-            Datos.EndCurrentEdit()
-            BeginInvoke(New MethodInvoker(Sub()
-                                              Dim Celda As Point = DGV.CurrentCellAddress
-                                              Datos.Refresh() : DGV.CurrentCell = DGV(Celda.X, Celda.Y)
-                                          End Sub))
-        End If
+    Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
+        LineaNuevaMono(DGV)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
         PintaDGV(sender, e, False)
