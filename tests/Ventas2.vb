@@ -141,8 +141,7 @@ Public Class Ventas2
 
     ''' <summary>S-06, V-38: two articles typed in the new-row line of the price list's articles (group 01) are saved with their
     ''' codes, names and the form's 21% rate.</summary>
-    <Fact(Skip:="Mono: needs the DAO stand-in's AutoNumber at AddNew (infra); then, typed in the grid, the second article's name is lost in Mono's new-row line and a code is kept unpadded (CellValidated comes before the typed value is set)")>
-    Sub V38_ArticulosTipeados()
+    <Fact> Sub V38_ArticulosTipeados()
         UI(Sub()
                Responder(Function(x) x.Name = "ZListas", Sub(L)
                                                             Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")

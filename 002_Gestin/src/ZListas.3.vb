@@ -184,6 +184,17 @@ Partial Friend Class ZListas
         End If
     End Sub
 
+    Private Sub DGVA_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGVA.CellEndEdit
+        ' Mono raises CellValidated before the typed value is in its cell: once it is, the code is padded and the row stored here.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        If e.ColumnIndex = DGVA.Columns("DGVACodigo").Index AndAlso NulltoNada(DGVA("DGVACodigo", e.RowIndex).Value) <> "" Then DGVA("DGVACodigo", e.RowIndex).Value = Strings.Right(Replace("          " & Strings.Left(Val(DGVA("DGVACodigo", e.RowIndex).Value.ToString), 8), " ", "0"), 8)
+        ActualizaMDB()
+    End Sub
+
+    Private Sub DGVA_HandleCreated(sender As Object, e As EventArgs) Handles DGVA.HandleCreated
+        LineaNuevaMono(DGVA)
+    End Sub
+
     Private Sub DGVA_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGVA.UserAddedRow
         If CanFocus Then
             DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value = Format(TasaIVA, "Fixed")
