@@ -106,6 +106,24 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: a click on the new-row line right after the Detalle tab opens, on its line still untyped, leaves the form
+    ''' running (under Mono it ended the program) and the two lines typed then are saved.</summary>
+    <Fact> Sub V06_ClicEnLaLineaNueva()
+        UI(Sub()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F)
+                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetCellDisplayRectangle(2, DGV.NewRowIndex, False)
+                                                                  GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+                                                                  Linea(F, 1000, 500)
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.Equal("Servicio;Servicio 2", Emp.Valor("Select group_concat(detalle, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
+           End Sub)
+    End Sub
+
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
     Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
