@@ -330,6 +330,7 @@
                                                                                     Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
                                                                                 End Sub))
                                        End Sub
+        ' From a new line still untyped, the new-row line is taken away for the click or key that would enter it, and put back after.
         Dim Oculta = Sub() If Pendiente() Then Grilla.AllowUserToAddRows = False : Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla.AllowUserToAddRows = True))
         AddHandler Grilla.MouseDown, Sub(s, e)
                                          Dim Celda As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
