@@ -50,7 +50,7 @@ Partial Friend Class ZVentascarga
                     ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVLista").Index Then
                         SendKeys.Send(" ")
                     ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVCantidad").Index Then
-                        If DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value.ToString = "" Then
+                        If NulltoNada(DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value) = "" Then
                             If CbMoneda.Enabled = True Then
                                 CbMoneda.Focus()
                             Else
@@ -73,7 +73,7 @@ Partial Friend Class ZVentascarga
         ElseIf keyData = Keys.Tab Then
             If TypeOf Me.ActiveControl Is DataGridView Then
                 If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVCantidad").Index Then
-                    If DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value.ToString = "" Then
+                    If NulltoNada(DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value) = "" Then
                         ok = True
                         If CbMoneda.Enabled = True Then
                             CbMoneda.Focus()
