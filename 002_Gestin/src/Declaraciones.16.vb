@@ -1,4 +1,4 @@
-﻿Partial Module Declaraciones
+Partial Module Declaraciones
 
     Public Function VerificoPermiso(ByVal MiModulo As String, TipoOperación As String, TipoRespuesta As String, MiTooltip As ToolTip, MiSender As Object, Optional ByVal Parámetros As String = "") As Boolean
         ' These users pass every check and never see a warning.
