@@ -106,6 +106,25 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06, V-23: a cash sale opens its receipt; abandoned with Cancela and Yes, the sale stays and the program goes
+    ''' on (under Mono the receipt's click asked again after its close, and every window froze).</summary>
+    <Fact> Sub V06_ReciboDeContadoAbandonado()
+        UI(Sub()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Llenar(F, 100) : Campo(Of RadioButton)(F, "OptionOP").Checked = True
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                                   Responder(DialogResult.Yes)
+                                                                                                                   Campo(Of Button)(O, "Cancela").PerformClick()
+                                                                                                               End Sub)
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where numero=@p0", Numero))
+           End Sub)
+    End Sub
+
     ''' <summary>V-06: a click on the new-row line right after the Detalle tab opens, on its line still untyped, leaves the form
     ''' running (under Mono it ended the program) and the two lines typed then are saved.</summary>
     <Fact> Sub V06_ClicEnLaLineaNueva()

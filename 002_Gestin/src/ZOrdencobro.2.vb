@@ -49,6 +49,8 @@ Partial Friend Class ZOrdencobro
     ''' </summary>
     Private Sub Cancela_Click(sender As Object, e As EventArgs) Handles Cancela.Click
 
+        ' Under Mono the button's result closes the form before its click: the closing asked already and the form is gone.
+        If IsDisposed Then Exit Sub
         If Principal.Tag = "x ZSubdiarioCobros" Then
             Mivar = 6
         Else
