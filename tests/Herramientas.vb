@@ -217,23 +217,28 @@ Public MustInherit Class EmpresaConNombre
         Static Hechas As New HashSet(Of String)
         If Not Hechas.Add(E.Carpeta) Then Return
         IO.File.Copy(IO.Path.Combine(Herramientas.Raiz(), "002_Gestin", "src", "Logo.jpg"), IO.Path.Combine(E.Carpeta, "Logo.jpg"), True) ' Datosempresa shows it
-        UI(Sub()
-               Dim P = Entrar()
-               Licenciada()
-               Responder(Function(f) f.Name = "Datosempresa",
-                         Sub(f)
-                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
-                             Ctl(Of TabControl)(f, "SSTab1").SelectedIndex = 3
-                             Responder(Function(s) s.Name = "SeguridadAltas",
-                                       Sub(s)
-                                           Ctl(Of TextBox)(s, "t_password").Text = Clave : Ctl(Of TextBox)(s, "TxConfirma").Text = Clave
-                                           Boton(s, "Acepta").PerformClick()
-                                       End Sub)
-                             Boton(f, "CmModifica").PerformClick()
-                             Boton(f, "Acepta").PerformClick()
-                         End Sub)
-               Pulsar(Herramientas.Item(P, "Empresa"))
-           End Sub)
+        UI(Sub() Usuario(Entrar(), "CmModifica", Clave))
+    End Sub
+
+    ''' <summary>Datos de la empresa (behind the licence), Seguridad: this button's user dialog gets the name (if any) and the
+    ''' password; Antes then runs on the form before its Aceptar.</summary>
+    Protected Shared Sub Usuario(P As Form, Accion As String, Clave As String, Optional Nombre As String = Nothing, Optional Antes As Action(Of Form) = Nothing)
+        Licenciada()
+        Responder(Function(f) f.Name = "Datosempresa",
+                  Sub(f)
+                      Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
+                      Ctl(Of TabControl)(f, "SSTab1").SelectedIndex = 3
+                      Responder(Function(s) s.Name = "SeguridadAltas",
+                                Sub(s)
+                                    If Nombre IsNot Nothing Then Ctl(Of TextBox)(s, "TxNombre").Text = Nombre
+                                    Ctl(Of TextBox)(s, "t_password").Text = Clave : Ctl(Of TextBox)(s, "TxConfirma").Text = Clave
+                                    Boton(s, "Acepta").PerformClick()
+                                End Sub)
+                      Boton(f, Accion).PerformClick()
+                      If Antes IsNot Nothing Then Antes(f)
+                      Boton(f, "Acepta").PerformClick()
+                  End Sub)
+        Pulsar(Herramientas.Item(P, "Empresa"))
     End Sub
 
     ''' <summary>Passes Introducción with a password (empty: the administrator) and returns Principal.</summary>
@@ -311,23 +316,10 @@ Public Class Usuarios
     <Fact> Sub Y04_UsuarioAgregadoIngresaConSusPermisos()
         UI(Sub()
                Dim P = Entrar()
-               Licenciada()
-               Responder(Function(f) f.Name = "Datosempresa",
-                         Sub(f)
-                             Ctl(Of TextBox)(f, "TxMail_0").Text = "estudio@ejemplo.com" : Ctl(Of TextBox)(f, "TxMail_1").Text = "sueldos@ejemplo.com"
-                             Ctl(Of TabControl)(f, "SSTab1").SelectedIndex = 3
-                             Responder(Function(s) s.Name = "SeguridadAltas",
-                                       Sub(s)
-                                           Ctl(Of TextBox)(s, "TxNombre").Text = "Pedro"
-                                           Ctl(Of TextBox)(s, "t_password").Text = "clave2" : Ctl(Of TextBox)(s, "TxConfirma").Text = "clave2"
-                                           Boton(s, "Acepta").PerformClick()
-                                       End Sub)
-                             Boton(f, "CmAgrega").PerformClick()
-                             Dim G = Ctl(Of DataGridView)(f, "DGVPermisos")
-                             G("DGVPermisosPTipo", Array.IndexOf(Columna(G, "DGVPermisosPModulo"), "VentasVenta")).Value = "C"
-                             Boton(f, "Acepta").PerformClick()
-                         End Sub)
-               Pulsar(Herramientas.Item(P, "Empresa"))
+               Usuario(P, "CmAgrega", "clave2", "Pedro", Sub(f)
+                                                            Dim G = Ctl(Of DataGridView)(f, "DGVPermisos")
+                                                            G("DGVPermisosPTipo", Array.IndexOf(Columna(G, "DGVPermisosPModulo"), "VentasVenta")).Value = "C"
+                                                        End Sub)
                Assert.Contains(Mensajes, Function(m) m.EndsWith(": Las nuevas configuraciones de seguridad tendrán efecto cuando se reinicie su EC-Gestión."))
                P = Entrar("clave2")
                Assert.EndsWith("Usuario: Pedro", Ctl(Of StatusStrip)(P, "StatusBar1_AE").Items(1).Text)
