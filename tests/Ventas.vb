@@ -143,6 +143,28 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: a line's VAT rate typed by its digits ("10", "21") is the rate that begins with them (under Mono each key
+    ''' picked a rate of its own: 0% and 10,5%).</summary>
+    <Fact> Sub V06_AlicuotaTipeada()
+        UI(Sub()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F) : Linea(F, 1000, 500) : Campo(Of Button)(F, "CmIr").PerformClick()
+                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV")
+                                                                  For Each C In {"0=10", "1=21"} ' keys pressed in the line's open IVA % cell
+                                                                      DGV.CurrentCell = DGV("DGVIva", CInt(C.Split("="c)(0))) : DGV.BeginEdit(True)
+                                                                      For Each K In C.Split("="c)(1) : GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV.EditingControl, {New KeyPressEventArgs(K)}) : Next
+                                                                      DGV.EndEdit()
+                                                                  Next
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.Equal("10.5;21.0", Emp.Valor("Select group_concat(iva, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
+           End Sub)
+    End Sub
+
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
     Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &

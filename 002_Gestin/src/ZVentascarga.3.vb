@@ -5,6 +5,7 @@ Partial Class ZVentascarga
     Private AutoCompleteArticulo As AutoCompleteStringCollection
     Private AutoCompleteDetalle As AutoCompleteStringCollection
     Private DescuentoOp As Double, DescuentoCl As Double, UltCUIT As String = ""
+    Private Tecleado As String = "", UltTecla As Date
 
     Private Sub DGV_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGV.CurrentCellChanged
         If Not IsNothing(DGV.CurrentRow) Then
@@ -56,6 +57,20 @@ Partial Class ZVentascarga
                 .AutoCompleteCustomSource = AutoCompleteArticulo
             End With
         End If
+        If TypeOf e.Control Is ComboBox Then
+            Tecleado = ""
+            RemoveHandler DirectCast(e.Control, ComboBox).KeyPress, AddressOf BuscaTasa
+            AddHandler DirectCast(e.Control, ComboBox).KeyPress, AddressOf BuscaTasa
+        End If
+    End Sub
+
+    ' Keys typed in quick succession in the VAT % cell pick the first rate that begins with them all, as a Windows
+    ' drop-down list does (Mono's list matches each key on its own, so "21" gave 10,50).
+    Private Sub BuscaTasa(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        If Now > UltTecla.AddSeconds(1) Then Tecleado = ""
+        Tecleado &= e.KeyChar : UltTecla = Now
+        Dim i As Integer = DirectCast(sender, ComboBox).FindString(Tecleado)
+        If i >= 0 Then DirectCast(sender, ComboBox).SelectedIndex = i : e.Handled = True
     End Sub
 
     Private Sub DGV_RowHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
