@@ -110,6 +110,31 @@ Public Class Compras2
            End Sub)
     End Sub
 
+    ''' <summary>C-08: Esc on a payment order asks once whether to leave it: No keeps the order, Yes closes it unsaved and the
+    ''' program goes on (under Mono the closing asked, then Cancela's click asked again after the close, and every window froze).</summary>
+    <Fact> Sub C08_OrdenAbandonadaConEsc()
+        Compras.Compra(Emp, "0001-00000081", 100)
+        UI(Sub()
+               Dim Abierta As Boolean
+               Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                             Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                             Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                             Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000081").Index, "100")
+                                                             Responder(Function(o) o.Name = "OrdenPago", Sub(o)
+                                                                                                             Responder(DialogResult.No) : Campo(Of Button)(o, "Cancela").PerformClick() ' Esc
+                                                                                                             Abierta = o.Visible
+                                                                                                             Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick()
+                                                                                                         End Sub)
+                                                             Campo(Of Button)(f, "Pagar").PerformClick()
+                                                             f.Close()
+                                                         End Sub)
+               Pulsar(Menu(Ingresar(), "TSBOP"))
+               Assert.True(Abierta)
+               Assert.Equal(2, Mensajes.Where(Function(m) m.Contains("¿Desea abandonar esta Orden de Pago?")).Count())
+               Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where numero='0001-00000081'"))
+           End Sub)
+    End Sub
+
     ''' <summary>C-22: with the padrón service on, the supplier's CUIT looked up from its alta fills name, address, town and
     ''' VAT category from the tax office's stand-in; the ATM button reads the province's padrón file beside the program, or
     ''' says that it is missing.</summary>

@@ -32,6 +32,9 @@ Partial Class OrdenPago
 
 #Region "Botones"
     Private Sub Cancela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancela.Click
+        ' Under Mono the button's result runs the closing before its click, and the closing asked already: the form is gone,
+        ' or it stays on a No and its next close asks again.
+        If IsDisposed Or DialogResult = DialogResult.None Then Registra.Tag = "" : Exit Sub
         If Principal.Tag = "x SubdiarioPagos" Or Principal.Tag = "x PreSelValore" Or Principal.Tag = "x TransValore" Then
             Mivar = vbYes
         Else
