@@ -143,6 +143,24 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: a due date typed 45 days after the sale is kept as 45 days of grace (they were read from the day of
+    ''' the month of a date 45 days after 1899).</summary>
+    <Fact> Sub V06_VencimientoTipeado()
+        UI(Sub()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Llenar(F, 100)
+                                                                  Dim Vto = Campo(Of MaskedTextBox)(F, "MaskVto")
+                                                                  Vto.Text = CDate(Campo(Of MaskedTextBox)(F, "MaskFecha").Text).AddDays(45).ToString("dd/MM/yyyy")
+                                                                  GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Vto, {New ComponentModel.CancelEventArgs()})
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.Equal(45L, Emp.Valor("Select gracia from VVentas where numero=@p0", Numero))
+           End Sub)
+    End Sub
+
     ''' <summary>V-06: a line's VAT rate typed by its digits ("10", "21") is the rate that begins with them (under Mono each key
     ''' picked a rate of its own: 0% and 10,5%).</summary>
     <Fact> Sub V06_AlicuotaTipeada()

@@ -16,10 +16,7 @@ Partial Friend Class ZVentascarga
             If Date.FromOADate(CDate(MaskVto.Text).ToOADate - CDate(MaskFecha.Text).ToOADate) = Date.FromOADate(0) Then
                 MaskGracia.Text = "0  "
             Else
-                ' The day count comes from the leading digits of the date text of
-                ' FromOADate(difference + 1). With a day-first format, dates 10 days apart give 10
-                ' Jan 1900, so 10.
-                MaskGracia.Text = Val(Strings.Left(CStr(Date.FromOADate(CDate(MaskVto.Text).ToOADate - CDate(MaskFecha.Text).ToOADate + 1)) + "   ", 3))
+                MaskGracia.Text = DateDiff(DateInterval.Day, CDate(MaskFecha.Text), CDate(MaskVto.Text))
             End If
             ' A single instalment has no interval, so that field is locked at zero.
             MaskLapso.Enabled = False : Label16.Enabled = False
