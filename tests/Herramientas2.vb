@@ -71,6 +71,26 @@ Public Class Sueldos2
         Dim Aviso = IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml"))
         Assert.Contains("Nombre: 0003- DIAZ EVA", Aviso) : Assert.Contains("Domicilio: Calle 2", Aviso)
     End Sub
+
+    ''' <summary>N-04: two novelties typed one after the other, each from the grid's new row, are both saved (under Mono the
+    ''' employee chosen in the new row after the first novelty was lost, and the cursor went back to it).</summary>
+    <Fact> Sub N04_DosNovedadesSeguidas()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0002', 'RUIZ ANA', '27-22222222-4')")
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               For Each N In {"Enfermedad (DIENF)", "Accidente (DIACC)"}
+                   Tipear(G, "DGVNNombre", G.NewRowIndex, "0002- RUIZ ANA")
+                   Tipear(G, "DGVNNovedad", G.CurrentCell.RowIndex, N)
+                   For Each D In {({"DGVNDesde", "05"}), ({"DGVNHasta", "07"})}
+                       Tipear(G, D(0), G.CurrentCell.RowIndex, D(1) & Today.ToString("/MM/yyyy"))
+                   Next
+               Next
+               F.Close()
+           End Sub)
+        Assert.Equal(2L, Emp.Valor("Select count(*) from SNovedades where nombre='0002- RUIZ ANA' and días=3"))
+    End Sub
 End Class
 
 ' T-01 VAT position figures on a company of its own: only this class's vouchers count.

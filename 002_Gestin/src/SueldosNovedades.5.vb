@@ -147,6 +147,9 @@ Partial Friend Class SueldosNovedades
             End Try
         End If
     End Sub
+    Private Sub DGVN_HandleCreated(sender As Object, e As EventArgs) Handles DGVN.HandleCreated
+        LineaNuevaMono(DGVN)
+    End Sub
     Private Sub DGVN_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGVN.DataError, DGV.DataError
         ' Handling this event stops the grid from showing its default error dialog.
         e.Cancel = False
