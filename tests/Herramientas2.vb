@@ -1,4 +1,4 @@
-' Payroll (N-01, N-03, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
+' Payroll (N-01, N-03, N-04, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
 ' in Herramientas.vb.
 Public Class Sueldos2
     Implements IClassFixture(Of Empresa)
@@ -90,6 +90,20 @@ Public Class Sueldos2
                F.Close()
            End Sub)
         Assert.Equal(2L, Emp.Valor("Select count(*) from SNovedades where nombre='0002- RUIZ ANA' and días=3"))
+    End Sub
+
+    ''' <summary>N-04: back in the "Novedades" tab after another tab, the grid lists each employee once.</summary>
+    <Fact> Sub N04_EmpleadosUnaVez()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0004', 'SOSA JUAN', '20-22222222-3')")
+        Dim Lista As String() = Nothing
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), T = Ctl(Of TabControl)(F, "SSTab1")
+               For Each i In {3, 2} : T.SelectedIndex = i : Next
+               Lista = CType(Ctl(Of DataGridView)(F, "DGVN").Columns("DGVNNombre"), DataGridViewComboBoxColumn).Items.Cast(Of String).ToArray()
+               F.Close()
+           End Sub)
+        Assert.Single(Lista, "0004- SOSA JUAN")
     End Sub
 End Class
 

@@ -387,6 +387,7 @@ Partial Friend Class SueldosNovedades
         ElseIf SSTab1.SelectedIndex = 2 Then
             ' Lists staff who were not dismissed before Controldi and were hired no later than
             ' Controld. Missing dates count as open.
+            DGVNNombre.Items.Clear()
             LlenaCombo(StrConexion, "Select left(right('0000'+legajo,4)+'- '+nombre,30) from " + MNube + "SLegajos where (isnull(egreso) or egreso>=#" + AFechaServer(Controldi) + "#) and (isnull(ingreso) or ingreso<=#" + AFechaServer(Controld) + "#) order by legajo, nombre", DGVNNombre, 0, False)
             Filtrar.Visible = True
             GetDataNovedades()
