@@ -91,19 +91,35 @@ Public Class Sueldos2
            End Sub)
         Assert.Equal(2L, Emp.Valor("Select count(*) from SNovedades where nombre='0002- RUIZ ANA' and días=3"))
     End Sub
+End Class
 
-    ''' <summary>N-04: back in the "Novedades" tab after another tab, the grid lists each employee once.</summary>
-    <Fact> Sub N04_EmpleadosUnaVez()
+' N-04 again, in a company of its own: novelties of the month already in the grid.
+Public Class Novedades2
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    ''' <summary>N-04: back in the "Novedades" tab after another tab, the grid lists each employee once and shows each
+    ''' novelty of the month (under Mono it showed one fewer).</summary>
+    <Fact> Sub N04_VuelveALasNovedades()
         Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0004', 'SOSA JUAN', '20-22222222-3')")
-        Dim Lista As String() = Nothing
+        For Each N In {"Anticipo (ANTIC) ", "Comisión (COMI3) "}
+            Emp.Valor("Insert into SNovedades (nombre, novedad, desde, importe) values ('0004- SOSA JUAN', @p0, @p1, 5)", N, Today.ToString("yyyy-MM-dd"))
+        Next
+        Dim Lista As String() = Nothing, Novedades As String() = Nothing
         UI(Sub()
                Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
-               Dim F = Forma("SueldosNovedades"), T = Ctl(Of TabControl)(F, "SSTab1")
+               Dim F = Forma("SueldosNovedades"), T = Ctl(Of TabControl)(F, "SSTab1"), G = Ctl(Of DataGridView)(F, "DGVN")
                For Each i In {3, 2} : T.SelectedIndex = i : Next
-               Lista = CType(Ctl(Of DataGridView)(F, "DGVN").Columns("DGVNNombre"), DataGridViewComboBoxColumn).Items.Cast(Of String).ToArray()
+               Lista = CType(G.Columns("DGVNNombre"), DataGridViewComboBoxColumn).Items.Cast(Of String).ToArray()
+               Novedades = Columna(G, "DGVNNovedad")
                F.Close()
            End Sub)
         Assert.Single(Lista, "0004- SOSA JUAN")
+        Assert.Contains("Anticipo (ANTIC) ", Novedades) : Assert.Contains("Comisión (COMI3) ", Novedades)
     End Sub
 End Class
 

@@ -19,6 +19,7 @@ Partial Class SueldosNovedades
             copia.Tables("OP").AcceptChanges()
         End If
         Cursor.Current = Cursors.WaitCursor
+        DGVN.DataSource = Nothing ' left bound while the table is emptied and filled again, Mono's grid shows one row fewer
         copia.Clear()
         adaptador = New OleDb.OleDbDataAdapter("Select * from " & MNube & "SNovedades where ((desde>=#" & AFechaServer(Controldi) & "# and desde<=#" & AFechaServer(Controld) & "#) or (hasta>=#" & AFechaServer(Controldi) & "# and hasta<=#" & AFechaServer(Controld) & "#) or (desde<=#" & AFechaServer(Controldi) & "# and hasta>#" & AFechaServer(Controld) & "#)) " & MiFiltroN.Resultado & " order by nombre, novedad", StrConexion)
         constructor = New OleDb.OleDbCommandBuilder(adaptador)
