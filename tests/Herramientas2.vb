@@ -1,4 +1,4 @@
-' Payroll (N-01, N-03, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
+' Payroll (N-01, N-03, N-04, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
 ' in Herramientas.vb.
 Public Class Sueldos2
     Implements IClassFixture(Of Empresa)
@@ -70,6 +70,56 @@ Public Class Sueldos2
         Assert.Equal("Calle 2", Emp.Valor("Select domicilio from SLegajos where legajo='0003'"))
         Dim Aviso = IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml"))
         Assert.Contains("Nombre: 0003- DIAZ EVA", Aviso) : Assert.Contains("Domicilio: Calle 2", Aviso)
+    End Sub
+
+    ''' <summary>N-04: two novelties typed one after the other, each from the grid's new row, are both saved (under Mono the
+    ''' employee chosen in the new row after the first novelty was lost, and the cursor went back to it).</summary>
+    <Fact> Sub N04_DosNovedadesSeguidas()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0002', 'RUIZ ANA', '27-22222222-4')")
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               For Each N In {"Enfermedad (DIENF)", "Accidente (DIACC)"}
+                   Tipear(G, "DGVNNombre", G.NewRowIndex, "0002- RUIZ ANA")
+                   Tipear(G, "DGVNNovedad", G.CurrentCell.RowIndex, N)
+                   For Each D In {({"DGVNDesde", "05"}), ({"DGVNHasta", "07"})}
+                       Tipear(G, D(0), G.CurrentCell.RowIndex, D(1) & Today.ToString("/MM/yyyy"))
+                   Next
+               Next
+               F.Close()
+           End Sub)
+        Assert.Equal(2L, Emp.Valor("Select count(*) from SNovedades where nombre='0002- RUIZ ANA' and días=3"))
+    End Sub
+End Class
+
+' N-04 again, in a company of its own: novelties of the month already in the grid.
+Public Class Novedades2
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+    End Sub
+
+    ''' <summary>N-04: back in the "Novedades" tab after another tab, the grid lists each employee once and shows each
+    ''' novelty of the month (under Mono it showed one fewer).</summary>
+    <Fact> Sub N04_VuelveALasNovedades()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0004', 'SOSA JUAN', '20-22222222-3')")
+        For Each N In {"Anticipo (ANTIC) ", "Comisión (COMI3) "}
+            Emp.Valor("Insert into SNovedades (nombre, novedad, desde, importe) values ('0004- SOSA JUAN', @p0, @p1, 5)", N, Today.ToString("yyyy-MM-dd"))
+        Next
+        Dim Lista As String() = Nothing, Novedades As String() = Nothing
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), T = Ctl(Of TabControl)(F, "SSTab1"), G = Ctl(Of DataGridView)(F, "DGVN")
+               For Each i In {3, 2} : T.SelectedIndex = i : Next
+               Lista = CType(G.Columns("DGVNNombre"), DataGridViewComboBoxColumn).Items.Cast(Of String).ToArray()
+               Novedades = Columna(G, "DGVNNovedad")
+               F.Close()
+           End Sub)
+        Assert.Single(Lista, "0004- SOSA JUAN")
+        Assert.Contains("Anticipo (ANTIC) ", Novedades) : Assert.Contains("Comisión (COMI3) ", Novedades)
     End Sub
 End Class
 
