@@ -166,6 +166,34 @@ Public Class Compras
            End Sub)
     End Sub
 
+    ''' <summary>C-08, C-09: leaving the selection while an order in several concepts goes on (its first part registered with
+    ''' "Agrega") asks once: a No keeps it open, a Yes closes it and ends the order's number.</summary>
+    <Fact> Sub C08_C09_SalidaConOrdenEnVariosConceptos()
+        Compra(Emp, "0001-00000046", 200)
+        UI(Sub()
+               Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")), Abierta As Boolean
+               Licenciada() ' "Agrega" is a function of the full version
+               Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                             Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                             Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                             Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000046").Index, "200")
+                                                             Responder(Function(o) o.Name = "OrdenPago", Sub(o)
+                                                                                                             Elegir(Campo(Of ComboBox)(o, "CbImppag"), "10- Caja")
+                                                                                                             Responder(DialogResult.Yes) ' ¿Desea realmente continuar?
+                                                                                                             Campo(Of Button)(o, "BtContinúa").PerformClick()
+                                                                                                         End Sub)
+                                                             Campo(Of Button)(f, "Pagar").PerformClick()
+                                                             Responder(DialogResult.No) : Campo(Of Button)(f, "Cerrar").PerformClick()
+                                                             Abierta = f.Visible
+                                                             Responder(DialogResult.Yes) : Campo(Of Button)(f, "Cerrar").PerformClick()
+                                                         End Sub)
+               Pulsar(Menu(P, "TSBOP"))
+               Assert.True(Abierta)
+               Assert.Equal(2, Mensajes.Where(Function(m) m.Contains("¿Desea realmente salir?")).Count())
+               Assert.Equal(Numero + 1, CInt(Emp.Valor("Select num_op from FEmpres")))
+           End Sub)
+    End Sub
+
     ''' <summary>C-20, C-21: the suppliers list's preview report shows its suppliers; a supplier added from the list, renamed (the name follows into its purchases) and deleted.</summary>
     <Fact> Sub C20_C21_AltaModificacionYBajaDeProveedor()
         Const Nuevo = "20-33333333-4"

@@ -31,6 +31,8 @@ Friend Class OPCarga
     End Function
 
     Private Sub Cerrar_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Cerrar.Click
+        ' Under Mono the button's result runs the closing before its click, which asked already: the form is gone, or it stays on a No.
+        If IsDisposed Or DialogResult = DialogResult.None Then Exit Sub
         Me.Close()
     End Sub
 
