@@ -370,7 +370,7 @@ Public Class Datos
     End Sub
 End Class
 
-' S-01 a stock movement entered in Stock > Carga shows in S-02 Stock > Consulta of its type.
+' S-01 a stock movement entered in Stock > Carga (Cancela asks once; a No keeps it) shows in S-02 Stock > Consulta of its type.
 Public Class Stock
     Implements IClassFixture(Of Empresa)
     Private ReadOnly Emp As Empresa
@@ -381,7 +381,7 @@ Public Class Stock
     End Sub
 
     <Fact> Sub S01_S02_MovimientoGuardadoSeVeEnLaConsulta()
-        Dim Filas As String() = Nothing, Fallo As Exception = Nothing
+        Dim Filas As String() = Nothing, Fallo As Exception = Nothing, Abierta As Boolean
         UI(Sub()
                Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
                ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
@@ -397,6 +397,8 @@ Public Class Stock
                            For Each L In {({5, "Tornillos"}), ({3, "Tuercas"}), ({Nothing, Nothing})}
                                DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(L(0), If(L(1) Is Nothing, Nothing, "9999999999"), L(1), 2, 10, "", Today, If(L(1) Is Nothing, Nothing, Dep))
                            Next
+                           Responder(DialogResult.No) : Boton(F, "Cancela").PerformClick() ' ¿Desea cancelar la registración...?
+                           Abierta = F.Visible
                            Boton(F, "Registra").PerformClick()
                        Catch ex As Exception
                            Fallo = ex
@@ -411,6 +413,8 @@ Public Class Stock
                C.Close()
            End Sub)
         Assert.Null(Fallo)
+        Assert.True(Abierta)
+        Assert.Single(Mensajes, Function(m) m.Contains("¿Desea cancelar la registración"))
         Assert.Equal(8.0, Emp.Valor("Select sum(cantidad) from SStock where numero='0001-00000007' and codigo='9999999999' and tipo=0"))
         Assert.Contains("0001-00000007", Filas)
     End Sub

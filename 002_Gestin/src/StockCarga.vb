@@ -65,6 +65,8 @@ Friend Class StockCarga
         Return RetVal
     End Function
     Private Sub Cancela_Click(Sender As Object, e As EventArgs) Handles Cancela.Click
+        ' Under Mono the button's result runs the closing before its click, which asked already: the form is gone, or it stays on a No.
+        If IsDisposed Or DialogResult = DialogResult.None Then Exit Sub
         Close()
     End Sub
     Private Sub CbPresup_SelectedIndexChanged(ByVal Sender As Object, ByVal e As EventArgs) Handles CbPresup.SelectedIndexChanged
