@@ -142,6 +142,9 @@ Public Class Fondos
                    Tipear(G, "Detalle", G.NewRowIndex, L.Split("|"c)(0))
                    Tipear(G, L.Split("|"c)(1), G.CurrentCellAddress.Y, L.Split("|"c)(2))
                Next
+               ' the new-row line entered and left untyped leaves no line behind
+               G.CurrentCell = G("Detalle", G.NewRowIndex) : Application.DoEvents() : G.CurrentCell = G("Detalle", 0) : Application.DoEvents()
+               Assert.Equal(3, G.RowCount)
                Pulsar(Menu(P, "TsButtonNoBorrar")) ' commits the statement being edited
                Assert.Equal("20|Comisión|7.0|;20|Depósito||100.0", Emp.Valor("Select group_concat(ifnull(banco,'')||'|'||ifnull(detalle,'')||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where ifnull(detalle,'')<>'Saldo inicial' order by detalle)"))
                Tabs.SelectedIndex = 2

@@ -313,8 +313,9 @@ Partial Module Declaraciones
     ''' next entry adds that line again unless the new-row line is put back; a line still pending when the next one is begun is
     ''' dropped, so a line is kept in the data once a cell of it is typed, and the grid is then drawn again from its data
     ''' (Mono's grid would show it twice); a click on the new-row line from a line above goes to the last line first (begun
-    ''' from there, the new line is kept); and the new-row line is not entered from a new line still untyped: Mono's grid
-    ''' would cancel that line in the middle of the move and end the program.
+    ''' from there, the new line is kept); the new-row line is not entered from a new line still untyped: Mono's grid
+    ''' would cancel that line in the middle of the move and end the program; and a new line left untyped, which Mono's move
+    ''' keeps as an empty line, goes again after the move.
     ''' </summary>
     Public Sub LineaNuevaMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
@@ -330,14 +331,25 @@ Partial Module Declaraciones
                                                                                     Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
                                                                                 End Sub))
                                        End Sub
+        ' A new line left untyped is kept by Mono's move, drawn twice (and in a sorted grid the move ended the program): it goes
+        ' once the move is over, as on .NET; for Up, PageUp or a click on another line it is kept before the move.
+        Dim Quita = Sub(Fila As DataRowView) Grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                      If Fila.Row.RowState <> DataRowState.Added Then Exit Sub
+                                                                                      Dim Celda As Point = Grilla.CurrentCellAddress
+                                                                                      Fila.Row.Delete() : Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
+                                                                                  End Sub))
+        Dim Deja = Sub() If Pendiente() Then Quita(Datos().Current) : Datos().EndCurrentEdit()
+        AddHandler Grilla.RowLeave, Sub(s, e) If TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView AndAlso CType(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Quita(Grilla.Rows(e.RowIndex).DataBoundItem)
         ' From a new line still untyped, the new-row line is taken away for the click or key that would enter it, and put back after.
         Dim Oculta = Sub() If Pendiente() Then Grilla.AllowUserToAddRows = False : Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla.AllowUserToAddRows = True))
         AddHandler Grilla.MouseDown, Sub(s, e)
                                          Dim Celda As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
+                                         If Celda.RowIndex >= 0 AndAlso Celda.RowIndex <> Grilla.NewRowIndex AndAlso Celda.RowIndex <> Grilla.CurrentCellAddress.Y Then Deja()
                                          If Celda.RowIndex <> Grilla.NewRowIndex OrElse Celda.RowIndex <= 0 OrElse Celda.ColumnIndex < 0 Then Exit Sub
                                          Grilla.CurrentCell = Grilla(Celda.ColumnIndex, Celda.RowIndex - 1) : Oculta()
                                      End Sub
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Down, Keys.Enter, Keys.Tab, Keys.PageDown}.Contains(e.KeyCode) Then Oculta()
+        AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Up, Keys.PageUp}.Contains(e.KeyCode) Then Deja()
     End Sub
 
 End Module
