@@ -167,10 +167,12 @@ Public Class Configuracion
                           Dim DGVA = Articulos(f, "06")
                           DGVA.CurrentCell = Fila(DGVA, "DGVACodigo", "00000001").Cells("DGVAPrecio")
                           DGVA.BeginEdit(True) : DGVA.EditingControl.Text = "250" : DGVA.EndEdit()
+                          DGVA.CurrentCell = DGVA("DGVANombre", DGVA.NewRowIndex) : Application.DoEvents() ' the new-row line entered, nothing typed
                       End Sub)
                Assert.Equal("*0,9", Emp.Valor("Select formula from VLista where codigo='02' and nombre='Mayorista'"))
                Assert.Equal("Almacen", Emp.Valor("Select nombre from VGrupos where codigo='06'"))
                Assert.Equal(250.0, CDbl(Emp.Valor("Select precio from VCodigo where grupo='06' and codigo='00000001'")))
+               Assert.Equal(1L, Emp.Valor("Select count(*) from VCodigo where grupo='06'"))
            End Sub)
     End Sub
 

@@ -195,8 +195,14 @@ Partial Friend Class ZListas
         LineaNuevaMono(DGVA)
     End Sub
 
+    Private Sub DGVA_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGVA.CellBeginEdit
+        ' Mono raises UserAddedRow on entering the new-row line, before anything is typed: there the line is begun (and its
+        ' article stored) when a cell of it is first edited, as .NET raises it.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso NulltoNada(DGVA("DGVAID", e.RowIndex).Value) = "" Then DGVA_UserAddedRow(DGVA, Nothing)
+    End Sub
+
     Private Sub DGVA_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DGVA.UserAddedRow
-        If CanFocus Then
+        If CanFocus AndAlso (e Is Nothing OrElse Type.GetType("Mono.Runtime") Is Nothing) Then
             DGVA("DGVAIVA", DGVA.CurrentRow.Index).Value = Format(TasaIVA, "Fixed")
             DGVA("DGVAGrupo", DGVA.CurrentRow.Index).Value = DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value
             DGVA("DGVAIIBB", DGVA.CurrentRow.Index).Value = 4
