@@ -146,7 +146,8 @@ Public Class Configuracion
         Return Campo(Of DataGridView)(f, "DGVA")
     End Function
 
-    ''' <summary>V-38: a price list and a group added (the group gets its sample article); the article's price typed in the grid is saved.</summary>
+    ''' <summary>V-38: a price list and a group added (the group gets its sample article); the article's price typed in the grid is saved, and so
+    ''' is a line typed with only a price, which sorts above it.</summary>
     <Fact> Sub V38_ListasGruposYArticulos()
         UI(Sub()
                Listas(Sub(f)
@@ -168,11 +169,14 @@ Public Class Configuracion
                           DGVA.CurrentCell = Fila(DGVA, "DGVACodigo", "00000001").Cells("DGVAPrecio")
                           DGVA.BeginEdit(True) : DGVA.EditingControl.Text = "250" : DGVA.EndEdit()
                           DGVA.CurrentCell = DGVA("DGVANombre", DGVA.NewRowIndex) : Application.DoEvents() ' the new-row line entered, nothing typed
+                          Assert.Equal(1L, Emp.Valor("Select count(*) from VCodigo where grupo='06'"))
+                          DGVA.CurrentCell = DGVA("DGVAPrecio", DGVA.CurrentRow.Index) : DGVA.BeginEdit(True) : DGVA.EditingControl.Text = "5"
+                          DGVA.CurrentCell = DGVA("DGVAIVA", DGVA.CurrentRow.Index) : Application.DoEvents() ' left as by Tab: with no code the line sorts first
                       End Sub)
                Assert.Equal("*0,9", Emp.Valor("Select formula from VLista where codigo='02' and nombre='Mayorista'"))
                Assert.Equal("Almacen", Emp.Valor("Select nombre from VGrupos where codigo='06'"))
                Assert.Equal(250.0, CDbl(Emp.Valor("Select precio from VCodigo where grupo='06' and codigo='00000001'")))
-               Assert.Equal(1L, Emp.Valor("Select count(*) from VCodigo where grupo='06'"))
+               Assert.Equal(5.0, CDbl(Emp.Valor("Select precio from VCodigo where grupo='06' and ifnull(codigo,'')=''")))
            End Sub)
     End Sub
 

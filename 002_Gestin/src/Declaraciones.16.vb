@@ -325,11 +325,15 @@ Partial Module Declaraciones
         AddHandler Grilla.CellEndEdit, Sub(s, e)
                                            Dim Fila As DataRowView = TryCast(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView)
                                            If Fila Is Nothing OrElse Not Fila.IsNew Then Exit Sub
-                                           Datos().EndCurrentEdit()
-                                           Grilla.BeginInvoke(New MethodInvoker(Sub()
-                                                                                    Dim Celda As Point = Grilla.CurrentCellAddress
-                                                                                    Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
-                                                                                End Sub))
+                                           Dim Guarda As New MethodInvoker(Sub()
+                                                                               Dim Celda As Point = Grilla.CurrentCellAddress
+                                                                               If Fila.IsNew Then Datos().EndCurrentEdit() : Celda.Y = Datos().List.IndexOf(Fila)
+                                                                               Datos().Refresh() : Grilla.CurrentCell = Grilla(Celda.X, Celda.Y)
+                                                                           End Sub)
+                                           ' In a sorted grid the kept line moves to its place, which Mono's grid can't take in the middle of its move
+                                           ' (Tab): there it is kept a turn later, after the move and after Quita (Mono raises RowLeave for each cell)
+                                           ' found it still unkept, and the current cell follows the line.
+                                           If Grilla.SortedColumn Is Nothing Then Datos().EndCurrentEdit() : Grilla.BeginInvoke(Guarda) Else Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla.BeginInvoke(Guarda)))
                                        End Sub
         ' A new line left untyped is kept by Mono's move, drawn twice (and in a sorted grid the move ended the program): it goes
         ' once the move is over, as on .NET; for Up, PageUp or a click on another line it is kept before the move.
