@@ -149,6 +149,18 @@ Public Class Sistema
            End Sub)
     End Sub
 
+    ''' <summary>A dialog centred on the short main window (Posición de IVA) opens where the program places it, below the
+    ''' main window's bars inside the screen; neither opening nor closing it moves the main window.</summary>
+    <Fact> Sub DialogoDentroDeLaPantalla()
+        UI(Sub()
+               Dim P = Entrar(), Antes = P.Location
+               Pulsar(Item(P, "TsmPosiciónIVA"))
+               Assert.InRange(Forma("PosicionIva").Top, 0, P.Bottom)
+               Forma("PosicionIva").Close()
+               Assert.Equal(Antes, P.Location)
+           End Sub)
+    End Sub
+
     ''' <summary>I-05 (MAsRem): with no SMPC.exe beside the program the remote assistance warns and opens the web tool
     ''' (through the desktop's opener, here a script on the PATH that notes what it was given).</summary>
     <Fact> Sub I05_AsistenciaRemota()

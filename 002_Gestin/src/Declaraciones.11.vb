@@ -3,6 +3,8 @@ Imports System.Reflection
 
 Partial Module Declaraciones
 
+    Private InicioMono As New Dictionary(Of String, FormStartPosition)
+
     Public Sub AjustaFondo(ByRef MiForm As Form, TamañoForm As Long, CentraForm As Boolean)
 
         Dim Re As New Resizer
@@ -59,6 +61,7 @@ Partial Module Declaraciones
         AjustaContextMenús(MiForm, 8.25F * AltoElem, 16 * AltoElem, 6.75F * AnchoElem)
 
 
+        If InicioMono.ContainsKey(MiForm.Name) Then MiForm.StartPosition = InicioMono(MiForm.Name)
         If CentraForm Then
             If Not IsNothing(MiForm.Owner) Then
                 If MiForm.StartPosition = FormStartPosition.CenterParent Then
@@ -120,6 +123,9 @@ Partial Module Declaraciones
 
         ' Runs after every placement above so the final position is clamped.
         MetoEnPantalla(MiForm)
+        ' Mono applies a CenterParent or CenterScreen start position after the Load handlers, not before them as .NET does,
+        ' so a form placed here is left Manual; its own start position, kept by name, is given back for the next placement.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso CentraForm AndAlso Not IsNothing(MiForm.Owner) Then InicioMono(MiForm.Name) = MiForm.StartPosition : MiForm.StartPosition = FormStartPosition.Manual
         'Obligo a dibujar los controles en el form
         MiForm.ResumeLayout()
         ' A form with zero opacity stays at zero; any other value is replaced by the FondoOpaco

@@ -232,9 +232,12 @@ Partial Module Declaraciones
     Public Sub MueveForms(MiForm As Form, Tipo As Byte)
         If IsNothing(FName) Then Exit Sub
         Dim IndiceM As Integer = Array.IndexOf(FName, MiForm.Name)
+        ' Under Mono a form can take the focus already while it loads and is placed, before it is shown; on .NET only
+        ' once shown. Till then its moves are only recorded, as on .NET.
+        Dim Enfoca As Boolean = MiForm.CanFocus And (Type.GetType("Mono.Runtime") Is Nothing OrElse GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MiForm))
 
         ' A form not yet registered is registered on its first call, even if it can already take the focus.
-        If MiForm.CanFocus = False Or IndiceM = -1 Then
+        If Enfoca = False Or IndiceM = -1 Then
             If MiForm.Name <> "" Then
                 If IndiceM = -1 Then
                     ' Takes the first free slot. If FName has no Nothing entry, IndexOf gives -1
@@ -249,7 +252,7 @@ Partial Module Declaraciones
             End If
         End If
 
-        If MiForm.CanFocus = True And MiForm.WindowState = FormWindowState.Normal And MMoviendo = False Then
+        If Enfoca = True And MiForm.WindowState = FormWindowState.Normal And MMoviendo = False Then
 
             ' A resize cursor means the form is being resized, not dragged, so the other forms
             ' stay where they are.
