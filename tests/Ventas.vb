@@ -143,6 +143,15 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: Salir leaves a sale form still empty (under Mono the close validated the empty voucher type and kept it open).</summary>
+    <Fact> Sub V06_SalirSinDatos()
+        UI(Sub()
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F) Campo(Of Button)(F, "Button1").PerformClick())
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Name = "ZVentascarga")
+           End Sub)
+    End Sub
+
     ''' <summary>V-06: a due date typed 45 days after the sale is kept as 45 days of grace (they were read from the day of
     ''' the month of a date 45 days after 1899).</summary>
     <Fact> Sub V06_VencimientoTipeado()

@@ -257,7 +257,7 @@ Partial Friend Class ZVentascarga
     End Sub
 
     Private Sub CbTC_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CbTC.Validating
-        If CbTC.Items.Count = 0 And CbTC.Visible Then ' Mono validates hidden controls too when the form closes
+        If CbTC.Items.Count = 0 And ActiveControl Is CbTC Then ' only on leaving it: Mono's close validates every control, .NET's close of a dialog none
             e.Cancel = True
         End If
     End Sub
