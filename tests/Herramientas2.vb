@@ -121,6 +121,27 @@ Public Class Novedades2
         Assert.Single(Lista, "0004- SOSA JUAN")
         Assert.Contains("Anticipo (ANTIC) ", Novedades) : Assert.Contains("Comisión (COMI3) ", Novedades)
     End Sub
+
+    ''' <summary>N-04: a novelty with its employee but no novelty is refused when its row is left ("Faltan datos") and not
+    ''' saved at closing; completed, it is saved (Mono's grid runs no row check: it was saved with empty fields).</summary>
+    <Fact> Sub N04_NovedadIncompleta()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0005', 'LOPEZ RAUL', '20-22222222-3')")
+        Dim Desde = New Date(Today.Year, Today.Month, 1), Fila, Vuelta As Integer, Antes As Object = Nothing
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), G = Ctl(Of DataGridView)(F, "DGVN")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               Tipear(G, "DGVNNombre", G.NewRowIndex, "0005- LOPEZ RAUL") : Fila = G.CurrentCell.RowIndex
+               G.CurrentCell = G("DGVNNombre", G.NewRowIndex) : Application.DoEvents() : Vuelta = G.CurrentCell.RowIndex
+               F.Close() : Antes = Emp.Valor("Select count(*) from SNovedades where nombre='0005- LOPEZ RAUL'")
+               For Each C In {({"DGVNNovedad", "Enfermedad (DIENF)"}), ({"DGVNDesde", Desde.ToString("dd/MM/yyyy")}), ({"DGVNHasta", Desde.AddDays(1).ToString("dd/MM/yyyy")})}
+                   Tipear(G, C(0), Fila, C(1))
+               Next
+               F.Close()
+           End Sub)
+        Assert.Equal(Fila, Vuelta) : Assert.Equal(0L, Antes)
+        Assert.Equal(2L, Emp.Valor("Select días from SNovedades where nombre='0005- LOPEZ RAUL' and novedad='Enfermedad (DIENF)'"))
+    End Sub
 End Class
 
 ' T-01 VAT position figures on a company of its own: only this class's vouchers count.

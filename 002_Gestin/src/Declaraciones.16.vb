@@ -350,6 +350,36 @@ Partial Module Declaraciones
                                      End Sub
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Down, Keys.Enter, Keys.Tab, Keys.PageDown}.Contains(e.KeyCode) Then Oculta()
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Up, Keys.PageUp}.Contains(e.KeyCode) Then Deja()
+        FilaValidaMono(Grilla)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid never raises RowValidating, and raises RowLeave and RowEnter at every move of its current cell: here the
+    ''' program's check of a line runs as on .NET. Once a move has entered another row, the row left is checked, and on a
+    ''' refusal the current cell goes back to it after the move; when the grid loses the focus its current row is checked and a
+    ''' refusal keeps the focus. Mono keeps no dirty state: a row where a cell was edited since it was entered is the dirty row.
+    ''' </summary>
+    Public Sub FilaValidaMono(Grilla As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim Dejada As DataGridViewRow = Nothing, Columna As Integer, Editada, Vuelve As Boolean
+        Dim Rechaza = Function(Celda As Integer, Fila As Integer) As Boolean
+                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Sucia = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                          Sucia.SetValue(Grilla, Editada)
+                          GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {Args})
+                          Sucia.SetValue(Grilla, False) : If Not Args.Cancel Then Editada = False
+                          Return Args.Cancel
+                      End Function
+        AddHandler Grilla.CellEndEdit, Sub(s, e) Editada = True
+        AddHandler Grilla.RowLeave, Sub(s, e) If Not Vuelve Then Dejada = Grilla.Rows(e.RowIndex) : Columna = e.ColumnIndex
+        AddHandler Grilla.RowEnter, Sub(s, e)
+                                        Dim Fila As DataGridViewRow = Dejada, Celda As Integer = Columna : Dejada = Nothing
+                                        If Fila Is Nothing OrElse Fila.Index < 0 OrElse Fila.Index = e.RowIndex OrElse Not Rechaza(Celda, Fila.Index) Then Exit Sub
+                                        Grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                 If Fila.Index < 0 Then Exit Sub
+                                                                                 Vuelve = True : Grilla.CurrentCell = Grilla(Celda, Fila.Index) : Vuelve = False
+                                                                             End Sub))
+                                    End Sub
+        AddHandler Grilla.Validating, Sub(s, e) If Grilla.CurrentCell IsNot Nothing AndAlso Rechaza(Grilla.CurrentCellAddress.X, Grilla.CurrentCellAddress.Y) Then e.Cancel = True
     End Sub
 
 End Module

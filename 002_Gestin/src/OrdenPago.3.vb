@@ -227,6 +227,10 @@ Partial Class OrdenPago
         End If
     End Sub
 
+    Private Sub DGV88_HandleCreated(sender As Object, e As EventArgs) Handles DGV88.HandleCreated, DGV89.HandleCreated
+        FilaValidaMono(sender)
+    End Sub
+
     Private Sub DGV88_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV88.RowValidating
         If NulltoNada(DGV88("DGV88Vto", e.RowIndex).Value) <> "" Then 'para que no de error cuando el garante es ""
             If Nulo(DGV88("DGV88ingreso", e.RowIndex).Value, 1) = 0 Then e.Cancel = True

@@ -397,6 +397,9 @@ Friend Class StockCarga
             End If
         End If
     End Sub
+    Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
+        FilaValidaMono(DGV)
+    End Sub
     Private Sub DGV_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV.RowValidating
         If CanFocus Then
             If NulltoNada(DGV.Item("DGVCantidad", e.RowIndex).Value) <> "" Then

@@ -292,7 +292,7 @@ Partial Friend Class TareasAsientos
                     e.Cancel = True
                 End If
 
-                If DGV("DGVValor", DGV.CurrentRow.Index).Value.ToString = "" Then e.Cancel = True
+                If DGV("DGVValor", e.RowIndex).Value.ToString = "" Then e.Cancel = True
 
                 If DGV("DGVTipo", e.RowIndex).Value.ToString = "Debe" Then
                     If DGV("DGVEndosante", e.RowIndex).Value.ToString = "" Or DGV("DGVVto", e.RowIndex).Value.ToString = "" Then
