@@ -354,32 +354,51 @@ Partial Module Declaraciones
     End Sub
 
     ''' <summary>
-    ''' Mono's grid never raises RowValidating, and raises RowLeave and RowEnter at every move of its current cell: here the
-    ''' program's check of a line runs as on .NET. Once a move has entered another row, the row left is checked, and on a
-    ''' refusal the current cell goes back to it after the move; when the grid loses the focus its current row is checked and a
-    ''' refusal keeps the focus. Mono keeps no dirty state: a row where a cell was edited since it was entered is the dirty row.
+    ''' Mono's grid never raises RowValidating, and raises RowLeave and RowEnter at every move of its current cell (and when it
+    ''' is drawn again from its data): here the program's check of a line runs as on .NET. Once a move has entered another line
+    ''' (a row of data, or of the grid if unbound), the line left is checked, and on a refusal the current cell goes back to it
+    ''' after the move; when the grid loses the focus its current line is checked and a refusal keeps the focus. Mono keeps no
+    ''' dirty state: the line where a cell was edited, until it passes its check, is the dirty one; Escape out of editing drops
+    ''' it if it was begun in the new-row line, as .NET's grid cancels its new line (Mono's has kept it).
     ''' </summary>
     Public Sub FilaValidaMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
-        Dim Dejada As DataGridViewRow = Nothing, Columna As Integer, Editada, Vuelve As Boolean
+        Dim Clave = Function(Fila As DataGridViewRow) If(TypeOf Fila.DataBoundItem Is DataRowView, CType(Fila.DataBoundItem, DataRowView).Row, CObj(Fila))
+        Dim Busca = Function(Linea As Object) Grilla.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Clave(r) Is Linea)
+        Dim Dejada, Editada, Nueva As Object, Columna As Integer, Vuelve As Boolean
         Dim Rechaza = Function(Celda As Integer, Fila As Integer) As Boolean
-                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Sucia = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                          Sucia.SetValue(Grilla, Editada)
+                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Sucia = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance), Propia = Clave(Grilla.Rows(Fila)) Is Editada
+                          Sucia.SetValue(Grilla, Propia)
                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {Args})
-                          Sucia.SetValue(Grilla, False) : If Not Args.Cancel Then Editada = False
+                          Sucia.SetValue(Grilla, False) : If Propia And Not Args.Cancel Then Editada = Nothing : Nueva = Nothing
                           Return Args.Cancel
                       End Function
-        AddHandler Grilla.CellEndEdit, Sub(s, e) Editada = True
-        AddHandler Grilla.RowLeave, Sub(s, e) If Not Vuelve Then Dejada = Grilla.Rows(e.RowIndex) : Columna = e.ColumnIndex
+        AddHandler Grilla.CellBeginEdit, Sub(s, e) If TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView AndAlso CType(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Nueva = Clave(Grilla.Rows(e.RowIndex))
+        AddHandler Grilla.CellEndEdit, Sub(s, e) Editada = Clave(Grilla.Rows(e.RowIndex))
+        AddHandler Grilla.RowLeave, Sub(s, e) If Not Vuelve Then Dejada = Clave(Grilla.Rows(e.RowIndex)) : Columna = e.ColumnIndex
         AddHandler Grilla.RowEnter, Sub(s, e)
-                                        Dim Fila As DataGridViewRow = Dejada, Celda As Integer = Columna : Dejada = Nothing
-                                        If Fila Is Nothing OrElse Fila.Index < 0 OrElse Fila.Index = e.RowIndex OrElse Not Rechaza(Celda, Fila.Index) Then Exit Sub
+                                        Dim Linea As Object = Dejada, Celda As Integer = Columna : Dejada = Nothing
+                                        If Linea Is Nothing OrElse Clave(Grilla.Rows(e.RowIndex)) Is Linea Then Exit Sub
+                                        Dim Fila As DataGridViewRow = Busca(Linea)
+                                        If Fila Is Nothing OrElse Not Rechaza(Celda, Fila.Index) Then Exit Sub
                                         Grilla.BeginInvoke(New MethodInvoker(Sub()
-                                                                                 If Fila.Index < 0 Then Exit Sub
-                                                                                 Vuelve = True : Grilla.CurrentCell = Grilla(Celda, Fila.Index) : Vuelve = False
+                                                                                 Fila = Busca(Linea)
+                                                                                 If Fila IsNot Nothing Then Vuelve = True : Grilla.CurrentCell = Grilla(Celda, Fila.Index) : Vuelve = False
                                                                              End Sub))
                                     End Sub
         AddHandler Grilla.Validating, Sub(s, e) If Grilla.CurrentCell IsNot Nothing AndAlso Rechaza(Grilla.CurrentCellAddress.X, Grilla.CurrentCellAddress.Y) Then e.Cancel = True
+        AddHandler Grilla.PreviewKeyDown, Sub(s, e)
+                                              Dim Linea As DataRow = TryCast(Editada, DataRow)
+                                              If e.KeyCode <> Keys.Escape OrElse Linea Is Nothing OrElse Linea IsNot Nueva OrElse Linea.RowState <> DataRowState.Added OrElse Grilla.CurrentRow Is Nothing OrElse Clave(Grilla.CurrentRow) IsNot Linea Then Exit Sub
+                                              e.IsInputKey = True : Editada = Nothing
+                                              Grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                       Dim Celda As Point = Grilla.CurrentCellAddress
+                                                                                       Vuelve = True : Grilla.CurrentCell = Nothing : Vuelve = False
+                                                                                       Linea.Delete() : CType(Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember), CurrencyManager).Refresh()
+                                                                                       Dim Y As Integer = Math.Min(Celda.Y, Grilla.RowCount - If(Grilla.AllowUserToAddRows, 2, 1))
+                                                                                       If Y >= 0 Then Grilla.CurrentCell = Grilla(Celda.X, Y)
+                                                                                   End Sub))
+                                          End Sub
     End Sub
 
 End Module
