@@ -143,6 +143,28 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: the middle of three typed lines, its row header clicked and Delete pressed, is dropped; the sale is saved
+    ''' with the other two and their total (Mono's grid raises no RowHeaderMouseClick, so Delete did nothing).</summary>
+    <Fact> Sub V06_LineaBorrada()
+        UI(Sub()
+               Dim Numero As String = Nothing
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Cabecera(F) : Linea(F, 1000, 500, 200) : Campo(Of Button)(F, "CmIr").PerformClick()
+                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetRowDisplayRectangle(1, False)
+                                                                  For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the second line's header
+                                                                      GetType(DataGridView).GetMethod(M, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+                                                                  Next
+                                                                  GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New KeyEventArgs(Keys.Delete)})
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Assert.Equal("Servicio;Servicio 3", Emp.Valor("Select group_concat(detalle, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
+               Assert.Equal(1452.0, CDbl(Emp.Valor("Select bruto from VVentas where numero=@p0", Numero)), 2)
+           End Sub)
+    End Sub
+
     ''' <summary>V-06: Salir leaves a sale form still empty (under Mono the close validated the empty voucher type and kept it open).</summary>
     <Fact> Sub V06_SalirSinDatos()
         UI(Sub()

@@ -106,6 +106,12 @@ Partial Friend Class ZOrdencobro
         DGV90.CurrentCell.Selected = True
     End Sub   'DGV90_RowHeaderMouseClick
 
+    Private Sub DGV90_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DGV90.MouseClick
+        ' Mono's grid raises no RowHeaderMouseClick: there a click on a row header is taken here.
+        Dim Zona As DataGridView.HitTestInfo = DGV90.HitTest(e.X, e.Y)
+        If Zona.Type = DataGridViewHitTestType.RowHeader And Type.GetType("Mono.Runtime") IsNot Nothing Then DGV90_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
+    End Sub   'DGV90_MouseClick
+
     Private Sub DGV90_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV90.CellEnter
         DGV90.SelectionMode = DataGridViewSelectionMode.CellSelect
         Try
@@ -127,7 +133,8 @@ Partial Friend Class ZOrdencobro
             Try
                 DGV90.CurrentCell = DGV90("dgv90vto", DGV90.CurrentRow.Index)
                 If DGV90.AllowUserToDeleteRows Then
-                    DGV90.Rows.RemoveAt(i)
+                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
+                    If DGV90.DataSource Is Nothing Then DGV90.Rows.RemoveAt(i) Else DGV90.BindingContext(DGV90.DataSource, DGV90.DataMember).RemoveAt(i)
                     ' The removed row raises no cell validation, so the total is recalculated
                     ' here.
                     Lbtotal90.Text = Format(TotalizaColumnaGrid(DGV90, DGV90.Columns("DGV90ingreso").Index), "Fixed")
