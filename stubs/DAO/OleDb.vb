@@ -29,7 +29,9 @@ Namespace DAO.OleDb
                 _tabla = r.Tabla
                 Dim dt = If(dataSet.Tables.Contains(srcTable), dataSet.Tables(srcTable), dataSet.Tables.Add(srcTable))
                 For i = 0 To r.Nombres.Count - 1
-                    If Not dt.Columns.Contains(r.Nombres(i)) Then dt.Columns.Add(r.Nombres(i), If(r.Tipos(i), GetType(Double)))
+                    ' A column with no rows to type it is a number, or text where Jet types it so: a string literal ('' as banco).
+                    Dim Literal = Text.RegularExpressions.Regex.IsMatch(_sql, "'[^']*'\s+as\s+" & Text.RegularExpressions.Regex.Escape(r.Nombres(i)) & "\b", Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    If Not dt.Columns.Contains(r.Nombres(i)) Then dt.Columns.Add(r.Nombres(i), If(r.Tipos(i), If(Literal, GetType(String), GetType(Double))))
                 Next
                 For k = 0 To r.Filas.Count - 1
                     Dim fila = dt.NewRow()
