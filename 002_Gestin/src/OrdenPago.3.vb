@@ -126,7 +126,7 @@ Partial Class OrdenPago
             ' placeholder.
             If NulltoNada(DGV88("DGV88Vto", e.RowIndex).Value) <> "" Then
                 If DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88Vto").Index And Not DGV88.Columns("DGV88Vto").ReadOnly Then
-                    If e.FormattedValue <> "" Then
+                    If e.FormattedValue.ToString <> "" Then
                         e.Cancel = ControlFecha(DGV88, ToolTip1, e.FormattedValue)
                         If Not e.Cancel Then
                             ' A due date more than 365 days after the payment date asks for
@@ -228,7 +228,7 @@ Partial Class OrdenPago
     End Sub
 
     Private Sub DGV88_HandleCreated(sender As Object, e As EventArgs) Handles DGV88.HandleCreated, DGV89.HandleCreated
-        FilaValidaMono(sender)
+        LineaNuevaMono(sender)
     End Sub
 
     Private Sub DGV88_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV88.RowValidating
@@ -263,7 +263,7 @@ Partial Class OrdenPago
     Private Sub DGV89_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DGV89.CellValidating
         If sender.IsCurrentCellInEditMode Then
             If DGV89.CurrentCell.ColumnIndex = DGV89.Columns("DGV89Vto").Index Then
-                If e.FormattedValue <> "" Then
+                If e.FormattedValue.ToString <> "" Then
                     e.Cancel = ControlFecha(DGV89, ToolTip1, e.FormattedValue)
                     If Not e.Cancel Then
                         ' Same rule as the issued grid, measured against the order date in
