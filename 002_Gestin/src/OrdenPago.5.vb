@@ -210,7 +210,7 @@ Partial Friend Class OrdenPago
                 With DGV90
                     .Height += 18
                 End With
-                Registra.Tag = "Salir sin controlar"
+                If Type.GetType("Mono.Runtime") Is Nothing Then Registra.Tag = "Salir sin controlar" ' under Mono Esc closes the order before Cancela's click: its closing asks through Cancela, as the click does on .NET
 
             Case "x HaberAsiento"
                 Text = "Acreditación de valores"
