@@ -127,8 +127,7 @@ Partial Class Conciliación
                 e.Handled = True
                 Try
                     i = CType(sender, DataGridView).CurrentRow.Index
-                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                    If DGVConc.DataSource Is Nothing Then DGVConc.Rows.RemoveAt(i) Else DGVConc.BindingContext(DGVConc.DataSource, DGVConc.DataMember).RemoveAt(i)
+                    QuitaLinea(DGVConc, i)
                     DGVConc_Leave(DGVConc, New System.EventArgs)
                     DiferenciaConciliación()
                     If i > 0 Then

@@ -259,8 +259,7 @@ Partial Friend Class Conciliación
             If DGVExt.AllowUserToDeleteRows Then
                 e.Handled = True
                 Try
-                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                    If DGVExt.DataSource Is Nothing Then DGVExt.Rows.RemoveAt(DGVExt.CurrentRow.Index) Else DGVExt.BindingContext(DGVExt.DataSource, DGVExt.DataMember).RemoveAt(DGVExt.CurrentRow.Index)
+                    QuitaLinea(DGVExt, DGVExt.CurrentRow.Index)
                     DGVExt_Leave(DGVExt, New System.EventArgs)
                     TotalizaGrid()
                     StB.Items(2).Text = "Total: " & DGVExt.RowCount - IIf(DGVExt.AllowUserToAddRows, 1, 0) & " registros"
@@ -277,7 +276,7 @@ Partial Friend Class Conciliación
         ToolTip1.Hide(DGVExt)
     End Sub
     Private Sub DGVConc_HandleCreated(sender As Object, e As EventArgs) Handles DGVExt.HandleCreated, DGVConc.HandleCreated
-        LineaNuevaMono(sender)
+        LineaNuevaMono(sender) : CabeceraMono(sender)
     End Sub
     ''' <summary>
     ''' A click on the row header selects the whole row, so that Delete removes it; entering a cell
@@ -287,13 +286,6 @@ Partial Friend Class Conciliación
         Dim Grilla As DataGridView = sender
         Grilla.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         Grilla.Rows(e.RowIndex).Selected = True
-    End Sub
-    Private Sub DGVExt_MouseClick(sender As Object, e As MouseEventArgs) Handles DGVExt.MouseClick, DGVConc.MouseClick
-        ' Mono's grids raise no RowHeaderMouseClick, nor go to the line whose row header is clicked: both are done here.
-        Dim Grilla As DataGridView = sender, Zona As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
-        If Zona.Type <> DataGridViewHitTestType.RowHeader Or Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
-        Grilla.CurrentCell = Grilla(Math.Max(Grilla.CurrentCellAddress.X, 0), Zona.RowIndex)
-        DGVExt_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
     End Sub
     Private Sub DGVExt_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVExt.CellEnter, DGVConc.CellEnter
         Dim Grilla As DataGridView = sender

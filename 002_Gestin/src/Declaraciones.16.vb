@@ -360,6 +360,25 @@ Partial Module Declaraciones
         FilaValidaMono(Grilla)
     End Sub
 
+    ''' <summary>Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).</summary>
+    Public Sub QuitaLinea(Grilla As DataGridView, Fila As Integer)
+        If Grilla.DataSource Is Nothing Then Grilla.Rows.RemoveAt(Fila) Else Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember).RemoveAt(Fila)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid raises no RowHeaderMouseClick, nor goes to the line whose row header is clicked: both are done here, as on
+    ''' .NET, for a grid whose form deletes a line selected by its row header.
+    ''' </summary>
+    Public Sub CabeceraMono(Grilla As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        AddHandler Grilla.MouseClick, Sub(s, e)
+                                          Dim Zona As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
+                                          If Zona.Type <> DataGridViewHitTestType.RowHeader Then Exit Sub
+                                          Grilla.CurrentCell = Grilla(Math.Max(Grilla.CurrentCellAddress.X, 0), Zona.RowIndex)
+                                          GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e)})
+                                      End Sub
+    End Sub
+
     ''' <summary>
     ''' Mono's grid never raises RowValidating, and raises RowLeave and RowEnter at every move of its current cell (and when it
     ''' is drawn again from its data): here the program's check of a line runs as on .NET. Once a move has entered another line

@@ -128,11 +128,6 @@ Partial Friend Class SueldosNovedades
         sender.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         sender.CurrentCell.Selected = True
     End Sub
-    Private Sub DGVN_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV.MouseClick, DGVN.MouseClick
-        ' Mono's grids raise no RowHeaderMouseClick: there a click on a row header is taken here.
-        Dim Zona As DataGridView.HitTestInfo = sender.HitTest(e.X, e.Y)
-        If Zona.Type = DataGridViewHitTestType.RowHeader And Type.GetType("Mono.Runtime") IsNot Nothing Then DGVN_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
-    End Sub
     Private Sub DGVN_KeyDown(sender As Object, e As KeyEventArgs) Handles DGVN.KeyDown
         If e.KeyCode = Keys.Delete And DGVN.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then
             e.Handled = True
@@ -143,8 +138,7 @@ Partial Friend Class SueldosNovedades
                 ' A read-only Desde column marks a closed period, and rows in it cannot be
                 ' deleted.
                 If DGVN.AllowUserToDeleteRows And DGVN.Columns("DGVNDesde").ReadOnly = False Then
-                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                    If DGVN.DataSource Is Nothing Then DGVN.Rows.RemoveAt(i) Else DGVN.BindingContext(DGVN.DataSource, DGVN.DataMember).RemoveAt(i)
+                    QuitaLinea(DGVN, i)
                 Else
                     MuestraTooltip("Imposible eliminar esta línea. El rango de fechas se encuentra dentro de un período cerrado.", sender, 1)
                 End If
@@ -154,7 +148,7 @@ Partial Friend Class SueldosNovedades
         End If
     End Sub
     Private Sub DGVN_HandleCreated(sender As Object, e As EventArgs) Handles DGVN.HandleCreated
-        LineaNuevaMono(DGVN)
+        LineaNuevaMono(DGVN) : CabeceraMono(DGVN) : CabeceraMono(DGV)
     End Sub
     Private Sub DGVN_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DGVN.DataError, DGV.DataError
         ' Handling this event stops the grid from showing its default error dialog.
@@ -218,7 +212,7 @@ Partial Friend Class SueldosNovedades
             i = CType(sender, DataGridView).CurrentRow.Index
             Try
                 DGV.CurrentCell = DGV.Item("DGVLegajo", DGV.CurrentRow.Index)
-                If DGV.DataSource Is Nothing Then DGV.Rows.RemoveAt(i) Else DGV.BindingContext(DGV.DataSource, DGV.DataMember).RemoveAt(i) ' as DGVN's
+                QuitaLinea(DGV, i)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try

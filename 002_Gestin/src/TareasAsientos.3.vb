@@ -208,18 +208,13 @@ Partial Friend Class TareasAsientos
         If e.ColumnIndex = DGV.Columns("DGVCuenta").Index AndAlso NulltoNada(DGV("DGVCuenta", e.RowIndex).Value) <> "" Then VerificaTipo(e.RowIndex)
     End Sub
     Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
-        LineaNuevaMono(DGV)
+        LineaNuevaMono(DGV) : CabeceraMono(DGV)
     End Sub
     Private Sub DGV_RowHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         DGV.CurrentCell = DGV.Item(1, e.RowIndex)
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DGV.CurrentCell.Selected = True
         DGV.ReadOnly = True
-    End Sub
-    Private Sub DGV_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DGV.MouseClick
-        ' Mono's grid raises no RowHeaderMouseClick: there a click on a row header is taken here.
-        Dim Zona As DataGridView.HitTestInfo = DGV.HitTest(e.X, e.Y)
-        If Zona.Type = DataGridViewHitTestType.RowHeader And Type.GetType("Mono.Runtime") IsNot Nothing Then DGV_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
     End Sub
     Private Sub DGV_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles DGV.Scroll
         If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then
@@ -264,8 +259,7 @@ Partial Friend Class TareasAsientos
                 DGV.CurrentCell = DGV.Item(1, DGV.CurrentRow.Index)
 
                 If DGV.AllowUserToDeleteRows Then
-                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                    If DGV.DataSource Is Nothing Then DGV.Rows.RemoveAt(i) Else DGV.BindingContext(DGV.DataSource, DGV.DataMember).RemoveAt(i)
+                    QuitaLinea(DGV, i)
                     TotalizaColumnas()
                 Else
                     Beep()

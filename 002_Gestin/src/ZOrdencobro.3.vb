@@ -106,12 +106,6 @@ Partial Friend Class ZOrdencobro
         DGV90.CurrentCell.Selected = True
     End Sub   'DGV90_RowHeaderMouseClick
 
-    Private Sub DGV90_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DGV90.MouseClick
-        ' Mono's grid raises no RowHeaderMouseClick: there a click on a row header is taken here.
-        Dim Zona As DataGridView.HitTestInfo = DGV90.HitTest(e.X, e.Y)
-        If Zona.Type = DataGridViewHitTestType.RowHeader And Type.GetType("Mono.Runtime") IsNot Nothing Then DGV90_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
-    End Sub   'DGV90_MouseClick
-
     Private Sub DGV90_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV90.CellEnter
         DGV90.SelectionMode = DataGridViewSelectionMode.CellSelect
         Try
@@ -133,8 +127,7 @@ Partial Friend Class ZOrdencobro
             Try
                 DGV90.CurrentCell = DGV90("dgv90vto", DGV90.CurrentRow.Index)
                 If DGV90.AllowUserToDeleteRows Then
-                    ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                    If DGV90.DataSource Is Nothing Then DGV90.Rows.RemoveAt(i) Else DGV90.BindingContext(DGV90.DataSource, DGV90.DataMember).RemoveAt(i)
+                    QuitaLinea(DGV90, i)
                     ' The removed row raises no cell validation, so the total is recalculated
                     ' here.
                     Lbtotal90.Text = Format(TotalizaColumnaGrid(DGV90, DGV90.Columns("DGV90ingreso").Index), "Fixed")
@@ -161,7 +154,7 @@ Partial Friend Class ZOrdencobro
     End Sub   'DGV90_UserAddedRow
 
     Private Sub DGV90_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles DGV90.HandleCreated
-        LineaNuevaMono(DGV90)
+        LineaNuevaMono(DGV90) : CabeceraMono(DGV90)
     End Sub   'DGV90_HandleCreated
 
     Private Sub DGV90_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGV90.RowValidating

@@ -346,7 +346,7 @@ Partial Friend Class ZVentascarga
         End If
     End Sub
     Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
-        LineaNuevaMono(DGV)
+        LineaNuevaMono(DGV) : CabeceraMono(DGV)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
         PintaDGV(sender, e, False)

@@ -78,11 +78,6 @@ Partial Class ZVentascarga
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DGV.CurrentCell.Selected = True
     End Sub
-    Private Sub DGV_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DGV.MouseClick
-        ' Mono's grid raises no RowHeaderMouseClick: there a click on a row header is taken here.
-        Dim Zona As DataGridView.HitTestInfo = DGV.HitTest(e.X, e.Y)
-        If Zona.Type = DataGridViewHitTestType.RowHeader And Type.GetType("Mono.Runtime") IsNot Nothing Then DGV_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e))
-    End Sub
 
     Private Sub DGV_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV.CellEnter
 
@@ -121,8 +116,7 @@ Partial Class ZVentascarga
                     If NulltoNada(DGV("DGVRemito", DGV.CurrentRow.Index).Value) <> "" Then
                         MuestraTooltip("Imposible eliminar una línea vinculada a un REMITO. Intente eliminar el remito completo en el cuadro inferior.", sender, 1)
                     Else
-                        ' Mono's RemoveAt takes a bound line off the grid only: the line goes from its data, as .NET's does.
-                        If DGV.DataSource Is Nothing Then DGV.Rows.RemoveAt(i) Else DGV.BindingContext(DGV.DataSource, DGV.DataMember).RemoveAt(i)
+                        QuitaLinea(DGV, i)
                         ' Totals are recomputed after each removal so they match the remaining
                         ' rows.
                         CalculaTotalesGrid()
