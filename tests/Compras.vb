@@ -124,10 +124,9 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; OrdenPago pays it
-    ''' from the cash account (10- Caja) and registers. A withholding form (Retencion) gets Responde: as the order offers it
-    ''' when registered, or, with Boton, opened first by that button of the order. Antes acts on the order before it is registered.</summary>
-    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing, Optional Antes As Action(Of Form) = Nothing)
+    ''' <summary>OPCarga: picks the test supplier, types the payment on the voucher's row and presses "Emitir OP"; Orden acts on
+    ''' the order that opens.</summary>
+    Friend Shared Sub EmiteOrden(P As Form, Numero As String, Importe As Double, Orden As Action(Of Form))
         Responder(Function(f) f.Name = "OPCarga", Sub(f)
                                                       Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
                                                       Dim DGV = Campo(Of DataGridView)(f, "DGV")
@@ -135,14 +134,21 @@ Public Class Compras
                                                       Campo(Of Button)(f, "Pagar").PerformClick()
                                                       f.Close()
                                                   End Sub)
-        If Retencion IsNot Nothing And Boton Is Nothing Then Responder(Function(r) r.Name = Retencion, Responde)
-        Responder(Function(f) f.Name = "OrdenPago", Sub(f)
-                                                        Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
-                                                        If Boton IsNot Nothing Then Responder(Function(r) r.Name = Retencion, Responde) : Campo(Of Button)(f, Boton).PerformClick()
-                                                        If Antes IsNot Nothing Then Antes(f)
-                                                        Campo(Of Button)(f, "Registra").PerformClick()
-                                                    End Sub)
+        Responder(Function(f) f.Name = "OrdenPago", Orden)
         Pulsar(Menu(P, "TSBOP"))
+    End Sub
+
+    ''' <summary>EmiteOrden, the order paid from the cash account (10- Caja) and registered. A withholding form (Retencion) gets
+    ''' Responde: as the order offers it when registered, or, with Boton, opened first by that button of the order. Antes acts on
+    ''' the order before it is registered.</summary>
+    Friend Shared Sub PagaEnCaja(P As Form, Numero As String, Importe As Double, Optional Retencion As String = Nothing, Optional Responde As Action(Of Form) = Nothing, Optional Boton As String = Nothing, Optional Antes As Action(Of Form) = Nothing)
+        If Retencion IsNot Nothing And Boton Is Nothing Then Responder(Function(r) r.Name = Retencion, Responde)
+        EmiteOrden(P, Numero, Importe, Sub(f)
+                                           Elegir(Campo(Of ComboBox)(f, "CbImppag"), "10- Caja")
+                                           If Boton IsNot Nothing Then Responder(Function(r) r.Name = Retencion, Responde) : Campo(Of Button)(f, Boton).PerformClick()
+                                           If Antes IsNot Nothing Then Antes(f)
+                                           Campo(Of Button)(f, "Registra").PerformClick()
+                                       End Sub)
     End Sub
 
     ''' <summary>C-08, C-09, C-10: a payment order for the whole voucher, registered after Esc was answered No to leaving it, is

@@ -116,19 +116,11 @@ Public Class Compras2
         Compras.Compra(Emp, "0001-00000081", 100)
         UI(Sub()
                Dim Abierta As Boolean
-               Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                             Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                             Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                             Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000081").Index, "100")
-                                                             Responder(Function(o) o.Name = "OrdenPago", Sub(o)
-                                                                                                             Responder(DialogResult.No) : Campo(Of Button)(o, "Cancela").PerformClick() ' Esc
-                                                                                                             Abierta = o.Visible
-                                                                                                             Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick()
-                                                                                                         End Sub)
-                                                             Campo(Of Button)(f, "Pagar").PerformClick()
-                                                             f.Close()
-                                                         End Sub)
-               Pulsar(Menu(Ingresar(), "TSBOP"))
+               Compras.EmiteOrden(Ingresar(), "0001-00000081", 100, Sub(o)
+                                                                        Responder(DialogResult.No) : Campo(Of Button)(o, "Cancela").PerformClick() ' Esc
+                                                                        Abierta = o.Visible
+                                                                        Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick()
+                                                                    End Sub)
                Assert.True(Abierta)
                Assert.Equal(2, Mensajes.Where(Function(m) m.Contains("¿Desea abandonar esta Orden de Pago?")).Count())
                Assert.Equal(0L, Emp.Valor("Select count(*) from CPagos where numero='0001-00000081'"))
@@ -141,26 +133,18 @@ Public Class Compras2
         Compras.Compra(Emp, "0001-00000083", 300)
         Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, Chdiferido, ME) values ('25', 'Banco Dif', '3', 1, 1, 0), ('55', 'Diferidos', '5', 1, 0, 0)")
         UI(Sub()
-               Responder(Function(f) f.Name = "OPCarga", Sub(f)
-                                                             Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
-                                                             Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                             Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0001-00000083").Index, "300")
-                                                             Responder(Function(o) o.Name = "OrdenPago", Sub(o)
-                                                                                                             Elegir(Campo(Of ComboBox)(o, "CbImppag"), "55- Diferidos")
-                                                                                                             Dim G = Campo(Of DataGridView)(o, "DGV89")
-                                                                                                             For Each Cheque In {"20|901|120", "51|902|180"} ' each typed in the new-row line
-                                                                                                                 Dim F9 = G.NewRowIndex, Dato = Cheque.Split("|"c)
-                                                                                                                 For Each C In {"DGV89Vto=" & Today.AddDays(CInt(Dato(0))).ToString("dd/MM/yyyy"), "DGV89banco=25- Banco Dif", "DGV89Valor=" & Dato(1), "DGV89ingreso=" & Dato(2)}
-                                                                                                                     Tipear(G, C.Split("="c)(0), F9, C.Split("="c)(1))
-                                                                                                                 Next
-                                                                                                             Next
-                                                                                                             Campo(Of Button)(o, "Registra").PerformClick()
-                                                                                                             If o.Visible Then Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick() ' refused: Esc
-                                                                                                         End Sub)
-                                                             Campo(Of Button)(f, "Pagar").PerformClick()
-                                                             f.Close()
-                                                         End Sub)
-               Pulsar(Menu(Ingresar(), "TSBOP"))
+               Compras.EmiteOrden(Ingresar(), "0001-00000083", 300, Sub(o)
+                                                                        Elegir(Campo(Of ComboBox)(o, "CbImppag"), "55- Diferidos")
+                                                                        Dim G = Campo(Of DataGridView)(o, "DGV89")
+                                                                        For Each Cheque In {"20|901|120", "51|902|180"} ' each typed in the new-row line
+                                                                            Dim F9 = G.NewRowIndex, Dato = Cheque.Split("|"c)
+                                                                            For Each C In {"DGV89Vto=" & Today.AddDays(CInt(Dato(0))).ToString("dd/MM/yyyy"), "DGV89banco=25- Banco Dif", "DGV89Valor=" & Dato(1), "DGV89ingreso=" & Dato(2)}
+                                                                                Tipear(G, C.Split("="c)(0), F9, C.Split("="c)(1))
+                                                                            Next
+                                                                        Next
+                                                                        Campo(Of Button)(o, "Registra").PerformClick()
+                                                                        If o.Visible Then Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick() ' refused: Esc
+                                                                    End Sub)
            End Sub)
         Assert.Equal(Today.AddDays(20).ToString("yyyy-MM-dd") & "|25|901|120.0;" & Today.AddDays(51).ToString("yyyy-MM-dd") & "|25|902|180.0",
                      Emp.Valor("Select group_concat(date(baja) || '|' || banco || '|' || valor || '|' || ingreso, ';') from (Select * from CValore where modulo=(Select 'OP' || substr('    ' || num_op, -4) from CPagos where numero='0001-00000083') order by valor)").ToString())
