@@ -49,16 +49,21 @@ Public Class Ventas
         Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
     End Sub
 
-    ''' <summary>Opens Ventas > Carga from the toolbar, fills it and presses Registrar; returns the number given.</summary>
-    Private Function Vender(P As Form, ParamArray Unitarios() As Double) As String
+    ''' <summary>Opens Ventas > Carga from the toolbar, fills it (Llena) and presses Registrar; returns the number given.</summary>
+    Private Function Vender(P As Form, Llena As Action(Of Form)) As String
         Dim Numero As String = Nothing
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                           Llenar(F, Unitarios)
+                                                           Llena(F)
                                                            Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                            Campo(Of Button)(F, "Registra").PerformClick()
                                                        End Sub)
         Pulsar(Menu(P, "TSBVentasCarga"))
         Return Numero
+    End Function
+
+    ''' <summary>Vender, filled with one line per unit price.</summary>
+    Private Function Vender(P As Form, ParamArray Unitarios() As Double) As String
+        Return Vender(P, Sub(F) Llenar(F, Unitarios))
     End Function
 
     Private Function Registro(P As Form, Optional Nombre As String = "ZIvaventas", Optional Boton As ToolStripItem = Nothing) As DataGridView
@@ -110,17 +115,13 @@ Public Class Ventas
     ''' on (under Mono the receipt's click asked again after its close, and every window froze).</summary>
     <Fact> Sub V06_ReciboDeContadoAbandonado()
         UI(Sub()
-               Dim Numero As String = Nothing
-               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Llenar(F, 100) : Campo(Of RadioButton)(F, "OptionOP").Checked = True
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
-                                                                                                                   Responder(DialogResult.Yes)
-                                                                                                                   Campo(Of Button)(O, "Cancela").PerformClick()
-                                                                                                               End Sub)
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Llenar(F, 100) : Campo(Of RadioButton)(F, "OptionOP").Checked = True
+                                                    Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                     Responder(DialogResult.Yes)
+                                                                                                     Campo(Of Button)(O, "Cancela").PerformClick()
+                                                                                                 End Sub)
+                                                End Sub)
                Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where numero=@p0", Numero))
            End Sub)
     End Sub
@@ -129,16 +130,12 @@ Public Class Ventas
     ''' running (under Mono it ended the program) and the two lines typed then are saved.</summary>
     <Fact> Sub V06_ClicEnLaLineaNueva()
         UI(Sub()
-               Dim Numero As String = Nothing
-               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Cabecera(F)
-                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetCellDisplayRectangle(2, DGV.NewRowIndex, False)
-                                                                  GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
-                                                                  Linea(F, 1000, 500)
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Cabecera(F)
+                                                    Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetCellDisplayRectangle(2, DGV.NewRowIndex, False)
+                                                    GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+                                                    Linea(F, 1000, 500)
+                                                End Sub)
                Assert.Equal("Servicio;Servicio 2", Emp.Valor("Select group_concat(detalle, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
            End Sub)
     End Sub
@@ -147,19 +144,15 @@ Public Class Ventas
     ''' with the other two and their total (Mono's grid raises no RowHeaderMouseClick, so Delete did nothing).</summary>
     <Fact> Sub V06_LineaBorrada()
         UI(Sub()
-               Dim Numero As String = Nothing
-               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Cabecera(F) : Linea(F, 1000, 500, 200) : Campo(Of Button)(F, "CmIr").PerformClick()
-                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetRowDisplayRectangle(1, False)
-                                                                  For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the second line's header
-                                                                      GetType(DataGridView).GetMethod(M, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
-                                                                  Next
-                                                                  GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New KeyEventArgs(Keys.Delete)})
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Cabecera(F) : Linea(F, 1000, 500, 200) : Campo(Of Button)(F, "CmIr").PerformClick()
+                                                    Dim DGV = Campo(Of DataGridView)(F, "DGV"), R = DGV.GetRowDisplayRectangle(1, False)
+                                                    For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the second line's header
+                                                        GetType(DataGridView).GetMethod(M, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+                                                    Next
+                                                    GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New KeyEventArgs(Keys.Delete)})
+                                                    Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                End Sub)
                Assert.Equal("Servicio;Servicio 3", Emp.Valor("Select group_concat(detalle, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
                Assert.Equal(1452.0, CDbl(Emp.Valor("Select bruto from VVentas where numero=@p0", Numero)), 2)
            End Sub)
@@ -178,16 +171,12 @@ Public Class Ventas
     ''' the month of a date 45 days after 1899).</summary>
     <Fact> Sub V06_VencimientoTipeado()
         UI(Sub()
-               Dim Numero As String = Nothing
-               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Llenar(F, 100)
-                                                                  Dim Vto = Campo(Of MaskedTextBox)(F, "MaskVto")
-                                                                  Vto.Text = CDate(Campo(Of MaskedTextBox)(F, "MaskFecha").Text).AddDays(45).ToString("dd/MM/yyyy")
-                                                                  GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Vto, {New ComponentModel.CancelEventArgs()})
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Llenar(F, 100)
+                                                    Dim Vto = Campo(Of MaskedTextBox)(F, "MaskVto")
+                                                    Vto.Text = CDate(Campo(Of MaskedTextBox)(F, "MaskFecha").Text).AddDays(45).ToString("dd/MM/yyyy")
+                                                    GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Vto, {New ComponentModel.CancelEventArgs()})
+                                                End Sub)
                Assert.Equal(45L, Emp.Valor("Select gracia from VVentas where numero=@p0", Numero))
            End Sub)
     End Sub
@@ -196,20 +185,16 @@ Public Class Ventas
     ''' picked a rate of its own: 0% and 10,5%).</summary>
     <Fact> Sub V06_AlicuotaTipeada()
         UI(Sub()
-               Dim Numero As String = Nothing
-               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
-                                                                  Cabecera(F) : Linea(F, 1000, 500) : Campo(Of Button)(F, "CmIr").PerformClick()
-                                                                  Dim DGV = Campo(Of DataGridView)(F, "DGV")
-                                                                  For Each C In {"0=10", "1=21"} ' keys pressed in the line's open IVA % cell
-                                                                      DGV.CurrentCell = DGV("DGVIva", CInt(C.Split("="c)(0))) : DGV.BeginEdit(True)
-                                                                      For Each K In C.Split("="c)(1) : GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV.EditingControl, {New KeyPressEventArgs(K)}) : Next
-                                                                      DGV.EndEdit()
-                                                                  Next
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Cabecera(F) : Linea(F, 1000, 500) : Campo(Of Button)(F, "CmIr").PerformClick()
+                                                    Dim DGV = Campo(Of DataGridView)(F, "DGV")
+                                                    For Each C In {"0=10", "1=21"} ' keys pressed in the line's open IVA % cell
+                                                        DGV.CurrentCell = DGV("DGVIva", CInt(C.Split("="c)(0))) : DGV.BeginEdit(True)
+                                                        For Each K In C.Split("="c)(1) : GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV.EditingControl, {New KeyPressEventArgs(K)}) : Next
+                                                        DGV.EndEdit()
+                                                    Next
+                                                    Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                End Sub)
                Assert.Equal("10.5;21.0", Emp.Valor("Select group_concat(iva, ';') from (Select * from VDetall where numero=@p0 order by orden)", Numero))
            End Sub)
     End Sub
