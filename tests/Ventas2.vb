@@ -158,6 +158,27 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>S-06, V-38: a code typed into a line that has only its price, kept above the saved article 00000100, goes to that
+    ''' line by Tab and the form goes on (under Mono the grid ended the program and wrote the code into the other article).</summary>
+    <Fact> Sub V38_CodigoEnLineaDePrecio()
+        Emp.Valor("Insert into VGrupos (codigo, nombre) values ('05', 'Herramientas')")
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc) values ('05', '00000100', 'Taladro 500W', 45000, 21, 4, 45000, 0, 0, 0)")
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")
+                                                            Tab.SelectedIndex = 1 : G.CurrentCell = Fila(G, "DGVGCodigo", "05").Cells("DGVGCodigo") : Tab.SelectedIndex = 2
+                                                            Tipear(A, "DGVAPrecio", A.NewRowIndex, "1200")
+                                                            Esperar(Function() A.RowCount = 3 AndAlso Convert.ToString(A("DGVACodigo", 0).Value) = "")
+                                                            A.CurrentCell = A("DGVACodigo", 0) : A.BeginEdit(True) : A.EditingControl.Text = "050"
+                                                            GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(A, {Keys.Tab})
+                                                            Application.DoEvents()
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+               Assert.Equal("00000050|1200.0;00000100|45000.0", Emp.Valor("Select group_concat(codigo || '|' || precio, ';') from (Select * from VCodigo where grupo='05' order by codigo)"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
     ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
     <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()

@@ -347,6 +347,21 @@ Partial Module Declaraciones
                                                                                   End Sub))
         Dim Deja = Sub() If Pendiente() Then Quita(Datos().Current) : Datos().EndCurrentEdit()
         AddHandler Grilla.RowLeave, Sub(s, e) If TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView AndAlso CType(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Quita(Grilla.Rows(e.RowIndex).DataBoundItem)
+        ' A line whose cell of the sorted column is typed holds the change in its edit, as .NET's grid holds a line's edit, and moves
+        ' to its place once the move that leaves the cell is over (Mono's grid writes a typed cell into the data at once, and a line
+        ' moved in the middle of that move ended the program); the current cell stays on the line it went to.
+        Dim Sostenida As DataRowView = Nothing
+        AddHandler Grilla.CellBeginEdit, Sub(s, e) If Grilla.SortedColumn IsNot Nothing AndAlso Grilla.SortedColumn.Index = e.ColumnIndex AndAlso TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView Then Sostenida = Grilla.Rows(e.RowIndex).DataBoundItem : Sostenida.BeginEdit()
+        AddHandler Grilla.RowLeave, Sub(s, e)
+                                        Dim Fila As DataRowView = Sostenida : Sostenida = Nothing
+                                        If Fila Is Nothing OrElse Fila.IsNew OrElse Not Fila.Row.HasVersion(DataRowVersion.Proposed) Then Exit Sub
+                                        Dim Valores As Object() = Fila.Row.ItemArray : Fila.CancelEdit()
+                                        Grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                 Dim Celda As Point = Grilla.CurrentCellAddress, Destino As Object = If(Celda.Y >= 0, Grilla.Rows(Celda.Y).DataBoundItem, Nothing)
+                                                                                 Fila.Row.ItemArray = Valores
+                                                                                 If Destino IsNot Nothing Then Grilla.CurrentCell = Grilla(Celda.X, Datos().List.IndexOf(Destino))
+                                                                             End Sub))
+                                    End Sub
         ' From a new line still untyped, the new-row line is taken away for the click or key that would enter it, and put back after.
         Dim Oculta = Sub() If Pendiente() Then Grilla.AllowUserToAddRows = False : Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla.AllowUserToAddRows = True))
         AddHandler Grilla.MouseDown, Sub(s, e)
