@@ -111,6 +111,12 @@ Partial Friend Class ZListas
             RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf PrimeraMayúscula
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf PrimeraMayúscula
         End If
+        ' The VAT % cell takes the rate that begins with the digits typed, as the sale lines' cell does.
+        If TypeOf e.Control Is ComboBox Then
+            ZVentascarga.Tecleado = ""
+            RemoveHandler CType(e.Control, ComboBox).KeyPress, AddressOf ZVentascarga.BuscaTasa
+            AddHandler CType(e.Control, ComboBox).KeyPress, AddressOf ZVentascarga.BuscaTasa
+        End If
     End Sub
 
     Private Sub DGVA_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVA.RowHeaderMouseClick

@@ -5,7 +5,7 @@ Partial Class ZVentascarga
     Private AutoCompleteArticulo As AutoCompleteStringCollection
     Private AutoCompleteDetalle As AutoCompleteStringCollection
     Private DescuentoOp As Double, DescuentoCl As Double, UltCUIT As String = ""
-    Private Tecleado As String = "", UltTecla As Date
+    Friend Shared Tecleado As String = "", UltTecla As Date
 
     Private Sub DGV_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGV.CurrentCellChanged
         If Not IsNothing(DGV.CurrentRow) Then
@@ -66,7 +66,7 @@ Partial Class ZVentascarga
 
     ' Keys typed in quick succession in the VAT % cell pick the first rate that begins with them all, as a Windows
     ' drop-down list does (Mono's list matches each key on its own, so "21" gave 10,50).
-    Private Sub BuscaTasa(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Friend Shared Sub BuscaTasa(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         If Now > UltTecla.AddSeconds(1) Then Tecleado = ""
         Tecleado &= e.KeyChar : UltTecla = Now
         Dim i As Integer = DirectCast(sender, ComboBox).FindString(Tecleado)
