@@ -69,6 +69,22 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-02: the third of three typed lines, its row header clicked and Delete pressed, is dropped; Registra saves
+    ''' the entry with the other two (under Mono the grid kept the line gone as its current one: Registra failed).</summary>
+    <Fact> Sub F02_LineaBorrada()
+        UI(Sub()
+               Dim F = Lineas(Ingresar(), "20- Banco", 1500, "10- Caja", 1500, "Depósito"), G = Ctl(Of DataGridView)(F, "DGV")
+               Tipear(G, "DGVCuenta", G.NewRowIndex, "20- Banco") : Tipear(G, "DGVDebe", G.CurrentCellAddress.Y, "300")
+               Dim R = G.GetRowDisplayRectangle(2, False)
+               For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the third line's header
+                   GetType(DataGridView).GetMethod(M, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+               Next
+               GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New KeyEventArgs(Keys.Delete)})
+               Boton(F, "Registra").PerformClick()
+               Assert.Equal("Rg   1|20|4|1500.0|Depósito", Emp.Valor("Select group_concat(modulo||'|'||imputacion||'|'||zona||'|'||ingreso||'|'||detalle) from FIngegr"))
+           End Sub)
+    End Sub
+
     ''' <summary>A transfer (TareasTransferencia, toolbar TSBTransf): from one account to the other, this amount, on this day.</summary>
     Private Shared Sub Transferir(P As Form, De As String, A As String, Importe As String, Optional Dia As String = "05")
         Responder(Function(f) f.Name = "TareasTransferencia",

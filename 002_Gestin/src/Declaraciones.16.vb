@@ -360,9 +360,19 @@ Partial Module Declaraciones
         FilaValidaMono(Grilla)
     End Sub
 
-    ''' <summary>Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).</summary>
+    ''' <summary>
+    ''' Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).
+    ''' Mono's grid moves its current cell off the line that goes to the next line, the new-row line too (which then adds a
+    ''' blank line to the data), keeps its address there, and may keep a cell of the line gone as its current one (the program
+    ''' ends when the grid loses the focus): under Mono the current cell leaves the grid first and comes back, in its column,
+    ''' to the line that takes the place of the one gone (the one before if it was the last), as on .NET.
+    ''' </summary>
     Public Sub QuitaLinea(Grilla As DataGridView, Fila As Integer)
+        Dim Mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing, Columna As Integer = Grilla.CurrentCellAddress.X
+        If Mono Then Grilla.CurrentCell = Nothing
         If Grilla.DataSource Is Nothing Then Grilla.Rows.RemoveAt(Fila) Else Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember).RemoveAt(Fila)
+        Fila = Math.Min(Fila, Grilla.RowCount - If(Grilla.AllowUserToAddRows, 2, 1))
+        If Mono And Columna >= 0 And Fila >= 0 Then Grilla.CurrentCell = Grilla(Columna, Fila)
     End Sub
 
     ''' <summary>
