@@ -394,23 +394,26 @@ Partial Module Declaraciones
     ''' is drawn again from its data): here the program's check of a line runs as on .NET. Once a move has entered another line
     ''' (a row of data, or of the grid if unbound), the line left is checked, and on a refusal the current cell goes back to it
     ''' after the move; when the grid loses the focus its current line is checked and a refusal keeps the focus. Mono keeps no
-    ''' dirty state: the line where a cell was edited, until it passes its check, is the dirty one; Escape out of editing drops
+    ''' dirty state: the line where a cell was edited, until it passes its check, is the dirty one, and so is the line of a cell
+    ''' being edited (for its CellValidating and CellValidated, which Mono raises only then); Escape out of editing drops
     ''' it if it was begun in the new-row line, as .NET's grid cancels its new line (Mono's has kept it).
     ''' </summary>
     Public Sub FilaValidaMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         Dim Clave = Function(Fila As DataGridViewRow) If(TypeOf Fila.DataBoundItem Is DataRowView, CType(Fila.DataBoundItem, DataRowView).Row, CObj(Fila))
         Dim Busca = Function(Linea As Object) Grilla.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Clave(r) Is Linea)
-        Dim Dejada, Editada, Nueva As Object, Columna As Integer, Vuelve As Boolean
+        Dim Dejada, Editada, Nueva As Object, Columna As Integer, Vuelve As Boolean, Sucia As Reflection.FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim Rechaza = Function(Celda As Integer, Fila As Integer) As Boolean
-                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Sucia = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance), Propia = Clave(Grilla.Rows(Fila)) Is Editada
+                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Propia = Clave(Grilla.Rows(Fila)) Is Editada
                           Sucia.SetValue(Grilla, Propia)
                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {Args})
                           Sucia.SetValue(Grilla, False) : If Propia And Not Args.Cancel Then Editada = Nothing : Nueva = Nothing
                           Return Args.Cancel
                       End Function
+        AddHandler Grilla.CellBeginEdit, Sub(s, e) Sucia.SetValue(Grilla, True)
         AddHandler Grilla.CellBeginEdit, Sub(s, e) If TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView AndAlso CType(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Nueva = Clave(Grilla.Rows(e.RowIndex))
         AddHandler Grilla.CellEndEdit, Sub(s, e) Editada = Clave(Grilla.Rows(e.RowIndex))
+        AddHandler Grilla.CellEndEdit, Sub(s, e) Sucia.SetValue(Grilla, False)
         AddHandler Grilla.RowLeave, Sub(s, e) If Not Vuelve Then Dejada = Clave(Grilla.Rows(e.RowIndex)) : Columna = e.ColumnIndex
         AddHandler Grilla.RowEnter, Sub(s, e)
                                         Dim Linea As Object = Dejada, Celda As Integer = Columna : Dejada = Nothing
