@@ -375,9 +375,19 @@ Partial Module Declaraciones
         FilaValidaMono(Grilla)
     End Sub
 
-    ''' <summary>Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).</summary>
+    ''' <summary>
+    ''' Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).
+    ''' Mono's grid moves its current cell off the line that goes to the next line, the new-row line too (which then adds a
+    ''' blank line to the data), keeps its address there, and may keep a cell of the line gone as its current one (the program
+    ''' ends when the grid loses the focus): under Mono the current cell leaves the grid first and comes back, in its column,
+    ''' to the line that takes the place of the one gone (the one before if it was the last), as on .NET.
+    ''' </summary>
     Public Sub QuitaLinea(Grilla As DataGridView, Fila As Integer)
+        Dim Mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing, Columna As Integer = Grilla.CurrentCellAddress.X
+        If Mono Then Grilla.CurrentCell = Nothing
         If Grilla.DataSource Is Nothing Then Grilla.Rows.RemoveAt(Fila) Else Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember).RemoveAt(Fila)
+        Fila = Math.Min(Fila, Grilla.RowCount - If(Grilla.AllowUserToAddRows, 2, 1))
+        If Mono And Columna >= 0 And Fila >= 0 Then Grilla.CurrentCell = Grilla(Columna, Fila)
     End Sub
 
     ''' <summary>
@@ -399,23 +409,26 @@ Partial Module Declaraciones
     ''' is drawn again from its data): here the program's check of a line runs as on .NET. Once a move has entered another line
     ''' (a row of data, or of the grid if unbound), the line left is checked, and on a refusal the current cell goes back to it
     ''' after the move; when the grid loses the focus its current line is checked and a refusal keeps the focus. Mono keeps no
-    ''' dirty state: the line where a cell was edited, until it passes its check, is the dirty one; Escape out of editing drops
+    ''' dirty state: the line where a cell was edited, until it passes its check, is the dirty one, and so is the line of a cell
+    ''' being edited (for its CellValidating and CellValidated, which Mono raises only then); Escape out of editing drops
     ''' it if it was begun in the new-row line, as .NET's grid cancels its new line (Mono's has kept it).
     ''' </summary>
     Public Sub FilaValidaMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         Dim Clave = Function(Fila As DataGridViewRow) If(TypeOf Fila.DataBoundItem Is DataRowView, CType(Fila.DataBoundItem, DataRowView).Row, CObj(Fila))
         Dim Busca = Function(Linea As Object) Grilla.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Clave(r) Is Linea)
-        Dim Dejada, Editada, Nueva As Object, Columna As Integer, Vuelve As Boolean
+        Dim Dejada, Editada, Nueva As Object, Columna As Integer, Vuelve As Boolean, Sucia As Reflection.FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim Rechaza = Function(Celda As Integer, Fila As Integer) As Boolean
-                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Sucia = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance), Propia = Clave(Grilla.Rows(Fila)) Is Editada
+                          Dim Args As New DataGridViewCellCancelEventArgs(Celda, Fila), Propia = Clave(Grilla.Rows(Fila)) Is Editada
                           Sucia.SetValue(Grilla, Propia)
                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {Args})
                           Sucia.SetValue(Grilla, False) : If Propia And Not Args.Cancel Then Editada = Nothing : Nueva = Nothing
                           Return Args.Cancel
                       End Function
+        AddHandler Grilla.CellBeginEdit, Sub(s, e) Sucia.SetValue(Grilla, True)
         AddHandler Grilla.CellBeginEdit, Sub(s, e) If TypeOf Grilla.Rows(e.RowIndex).DataBoundItem Is DataRowView AndAlso CType(Grilla.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Nueva = Clave(Grilla.Rows(e.RowIndex))
         AddHandler Grilla.CellEndEdit, Sub(s, e) Editada = Clave(Grilla.Rows(e.RowIndex))
+        AddHandler Grilla.CellEndEdit, Sub(s, e) Sucia.SetValue(Grilla, False)
         AddHandler Grilla.RowLeave, Sub(s, e) If Not Vuelve Then Dejada = Clave(Grilla.Rows(e.RowIndex)) : Columna = e.ColumnIndex
         AddHandler Grilla.RowEnter, Sub(s, e)
                                         Dim Linea As Object = Dejada, Celda As Integer = Columna : Dejada = Nothing
