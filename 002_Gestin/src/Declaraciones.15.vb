@@ -172,6 +172,7 @@ Partial Module Declaraciones
     ''' EsFalsoFullRowSelect tints the whole current row while keeping cell selection.
     ''' </summary>
     Public Sub PintaDGV(ByVal MiDgv As DataGridView, ByVal Mie As DataGridViewCellFormattingEventArgs, Optional EsFalsoFullRowSelect As Boolean = False)
+        CasillaMono(MiDgv, Mie)
         If MiDgv.CurrentCell IsNot Nothing Then
             If EsFalsoFullRowSelect Then
                 If Mie.RowIndex = MiDgv.CurrentCell.RowIndex Then

@@ -427,4 +427,15 @@ Partial Module Declaraciones
                                           End Sub
     End Sub
 
+    ''' <summary>
+    ''' For use in CellFormatting (PintaDGV). Mono's check-box cell shows as checked, and toggles from, a Boolean only: a
+    ''' number (the usa flags) shows unchecked and can't be unchecked. Here, while it is not being edited, a cell holding a
+    ''' number is given the value .NET's shows, checked if it is not 0; a toggled cell then stores 1 or 0, as on .NET.
+    ''' </summary>
+    Public Sub CasillaMono(Grilla As DataGridView, e As DataGridViewCellFormattingEventArgs)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Grilla.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Exit Sub
+        Dim Celda As DataGridViewCheckBoxCell = Grilla(e.ColumnIndex, e.RowIndex)
+        If Not Celda.IsInEditMode AndAlso IsNumeric(e.Value) AndAlso Not TypeOf e.Value Is String AndAlso Not TypeOf e.Value Is Boolean Then Celda.EditingCellFormattedValue = CDbl(e.Value) <> 0 : Celda.EditingCellValueChanged = True
+    End Sub
+
 End Module
