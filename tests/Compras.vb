@@ -93,6 +93,20 @@ Public Class Compras
            End Sub)
     End Sub
 
+    ''' <summary>C-01: a purchase in two instalments (Vencimiento then cleared and disabled) is saved with its instalments.</summary>
+    <Fact> Sub C01_RegistraLaCompraEnCuotas()
+        UI(Sub()
+               Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                  LlenaCompra(f, "0001-00000015", 1000)
+                                                                  Dim Cuotas = Campo(Of MaskedTextBox)(f, "MaskCuotas")
+                                                                  Cuotas.Text = "2" : Validar(Cuotas)
+                                                                  Campo(Of Button)(f, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBComprasCarga"))
+               Assert.Equal("2|30", Emp.Valor("Select cuotas || '|' || lapso from CCompras where numero='0001-00000015'"))
+           End Sub)
+    End Sub
+
     ''' <summary>C-14: the statement's balance grows by the month's purchase, and ends with the balance owed.</summary>
     <Fact> Sub C14_ResumenDelProveedor()
         Compra(Emp, "0001-00000021", 500)
@@ -235,6 +249,7 @@ Public Class Compras
                Responder(DialogResult.Yes)
                Pulsar(Menu(Pr, "_Tlb_B"))
                Assert.Equal(0L, Emp.Valor("Select count(*) from CCuit where cuit=@p0", Nuevo))
+               Assert.Equal(CStr(Emp.Valor("Select group_concat(cuit) from (Select cuit from CCuit order by cuit)")), String.Join(",", Columna(DGV, "DGVCuit").OrderBy(Function(c) c)))
            End Sub)
     End Sub
 

@@ -240,7 +240,7 @@ Partial Friend Class ComprasCarga
     End Sub
 
     Private Sub MaskVto_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MaskVto.Validating
-        If MaskVto.Text <> "  /  /" Then
+        If MaskVto.Text <> "  /  /    " Then
             e.Cancel = ControlFecha(MaskVto, ToolTip1, "")
             If Not e.Cancel Then
                 ' A due date before the voucher date is rejected.
