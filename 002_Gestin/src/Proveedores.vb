@@ -196,9 +196,9 @@ Friend Class Proveedores
                             Dim Mibase As DAO.Database = ConectarBD(MiRuta)
 
                             Mibase.Execute("Delete from " & MNube & "CCuit where CUIT='" & Replace(DGV("DGVCuit", DGV.CurrentRow.Index).Value.ToString, "'", "''") & "'", DAO.RecordsetOptionEnum.dbSeeChanges)
-                            ' The row is removed from the grid directly, without a reload.
+                            ' The row goes through its bound item, without a reload.
                             ' Selection and the total are then fixed by hand.
-                            DGV.Rows.Remove(DGV.CurrentRow)
+                            DGV.CurrentRow.DataBoundItem.Delete()
 
                             If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                             StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
