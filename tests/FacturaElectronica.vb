@@ -136,6 +136,33 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
+    ''' <summary>V-07: an export invoice (Factura E 0003) to a customer with no address gets its CAE once the address asked for is given.</summary>
+    <Fact>
+    Sub V07_ExportacionAClienteSinDomicilio()
+        Emp.Valor("Insert or ignore into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0003','019','','RECE','01',1)")
+        Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values ('30-55555555-1','IMPORTADORA DEL SUR','EX','01','01',0,0,'','','','','','')")
+        UI(Sub()
+               Dim P As Object = Entrar()
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Ventas.Cabecera(F, Tipo:="019", Punto:="0003", Cliente:="30-55555555-1") : Ventas.Linea(F, 1000, 250)
+                                                                  Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
+                                                                  Campo(Of Button)(F, "RegistraE").PerformClick()
+                                                              End Sub)
+               Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
+                                                                         Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
+                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica"
+                                                                         Campo(Of Button)(f, "Acepta").PerformClick()
+                                                                     End Sub)
+               Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
+                                                                    Campo(Of TextBox)(f, "TxDomicilio").Text = "Rua Augusta 1500"
+                                                                    Campo(Of TextBox)(f, "TxLocalidad").Text = "Sao Paulo"
+                                                                    Campo(Of Button)(f, "Acepta").PerformClick()
+                                                                End Sub)
+               Pulsar(Menu(P, "TSBVentasCarga"))
+               Assert.Matches("^\d{14}$", Cae("019", "0003-00000001"))
+           End Sub)
+    End Sub
+
     <Fact> Sub V32_CuitDesconocidoMuestraElMotivo()
         UI(Sub()
                Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)

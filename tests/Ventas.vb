@@ -19,11 +19,11 @@ Public Class Ventas
         Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'CLIENTE PRUEBA SA','RI','01','01',0,0,'','','','','','')", Cuit)
     End Sub
 
-    ''' <summary>Fills the open ZVentascarga's header: a Factura A 0001 for the test customer, on account or cash.</summary>
-    Friend Shared Sub Cabecera(F As Form, Optional Contado As Boolean = False)
+    ''' <summary>Fills the open ZVentascarga's header: a Factura A 0001 for the test customer (or this Tipo, Punto and Cliente), on account or cash.</summary>
+    Friend Shared Sub Cabecera(F As Form, Optional Contado As Boolean = False, Optional Tipo As String = "001", Optional Punto As String = "0001", Optional Cliente As String = Cuit)
         Dim Mc = Campo(Of MaskedTextBox)(F, "MaskCuit")
-        Mc.Select() : Mc.Text = Cuit : F.SelectNextControl(Mc, True, True, True, True) ' typed, then Tab
-        For Each Combo In {"CbTC=001", "CbPV=0001", "CbImp=", "CbSuc=", "CbVen="}
+        Mc.Select() : Mc.Text = Cliente : F.SelectNextControl(Mc, True, True, True, True) ' typed, then Tab
+        For Each Combo In {"CbTC=" & Tipo, "CbPV=" & Punto, "CbImp=", "CbSuc=", "CbVen="}
             Elegir(Campo(Of ComboBox)(F, Combo.Split("="c)(0)), Combo.Split("="c)(1))
         Next
         Campo(Of RadioButton)(F, If(Contado, "OptionOP", "OptionCC")).Checked = True

@@ -425,7 +425,14 @@ Namespace DAO
             End Using
         End Function
 
-        ''' A row just added, read back from its table, with the columns of the recordset.
+        ''' A mark that changes with each change of this connection and each commit of another one to the file.
+        Friend Function Version(ByVal conn As SqliteConnection) As String
+            Using cmd = Comando(conn, "SELECT total_changes() || '.' || data_version FROM pragma_data_version", Nothing)
+                Return CStr(cmd.ExecuteScalar())
+            End Using
+        End Function
+
+        ''' A row just added, or read again, from its table, with the columns of the recordset.
         Friend Function Fila(ByVal conn As SqliteConnection, ByVal res As Resultado, ByVal rowid As Long, ByVal buffer As Object()) As Object()
             Dim r = Leer(conn, "SELECT * FROM " & Cita(res.Tabla) & " WHERE rowid=" & rowid, Nothing, False)
             Dim f(res.Nombres.Count - 1) As Object

@@ -1,6 +1,7 @@
 ' Stands in for the DAO Recordset of the Jet engine: the rows are read whole when it is opened
 ' (a fixed set, as Jet's dynaset keyset), and AddNew/Edit/Delete write back to the one table
-' of the FROM clause by its rowid.
+' of the FROM clause by its rowid. A dynaset reads its current row again from that table by its
+' rowid, as Jet does, so it shows what another connection has since written there.
 Imports Mono.Data.Sqlite
 
 Namespace DAO
@@ -11,6 +12,8 @@ Namespace DAO
         Private ReadOnly _fields As Fields
         Private ReadOnly _borrado As New List(Of Boolean)
         Private ReadOnly _tabla As Boolean
+        Private ReadOnly _dinamico As Boolean ' not a snapshot nor forward-only
+        Private ReadOnly _version As New List(Of String) ' the file's version (Jet.Version) when each row was read
         Private _pos As Integer
         Private _vistos As Integer
         Private _agregadas As Integer ' rows added by AddNew: a dynaset counts them as well
@@ -24,12 +27,15 @@ Namespace DAO
             ' Jet builds the whole result before the first row when it must group or sort: RecordCount is then complete.
             _tabla = _tabla OrElse Text.RegularExpressions.Regex.IsMatch(origen, "\b(group|order)\s+by\b|\b(distinct|union)\b|\b(sum|count|avg|min|max)\s*\(", Text.RegularExpressions.RegexOptions.IgnoreCase)
             _res = Jet.Consultar(conn, origen, params, True)
+            _dinamico = _res.Tabla IsNot Nothing AndAlso Not (TypeOf tipo Is Integer AndAlso (CInt(tipo) = RecordsetTypeEnum.dbOpenSnapshot OrElse CInt(tipo) = RecordsetTypeEnum.dbOpenForwardOnly))
             _fields = New Fields(Me)
             For i = 0 To _res.Nombres.Count - 1
                 _fields.Lista.Add(New Field(Me, i) With {.Name = _res.Nombres(i), ._tipo = Jet.TipoDao(_res.Tipos(i), _res.Declarados(i)), ._tam = Jet.Tamano(_res.Tipos(i), _res.Declarados(i))})
             Next
+            Dim v = If(_dinamico, Jet.Version(conn), Nothing)
             For Each r In _res.Filas
                 _borrado.Add(False)
+                _version.Add(v)
             Next
             _vistos = Math.Min(1, _res.Filas.Count)
         End Sub
@@ -137,6 +143,10 @@ Namespace DAO
         Friend Function Leer(ByVal i As Integer) As Object
             If _modo <> 0 Then Return _buffer(i)
             If BOF OrElse EOF OrElse _borrado(_pos) Then SinRegistro()
+            If _dinamico AndAlso _conn.State = Data.ConnectionState.Open Then
+                Dim v = Jet.Version(_conn)
+                If v <> _version(_pos) Then _res.Filas(_pos) = Jet.Fila(_conn, _res, _res.RowIds(_pos), _res.Filas(_pos)) : _version(_pos) = v
+            End If
             Return _res.Filas(_pos)(i)
         End Function
 
@@ -190,6 +200,7 @@ Namespace DAO
                 _res.Filas.Add(Jet.Fila(_conn, _res, id, _buffer))
                 _res.RowIds.Add(id)
                 _borrado.Add(False)
+                _version.Add(Nothing)
                 _agregadas += 1
                 If alFinal Then _pos = _res.Filas.Count
             End If
