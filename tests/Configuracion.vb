@@ -82,6 +82,23 @@ Public Class Configuracion
            End Sub)
     End Sub
 
+    ''' <summary>V-35: a rate the table holds is refused with its message, as a used code is; the list goes on.</summary>
+    <Fact> Sub V35_TasaYaUsada()
+        UI(Sub()
+               Lista("MenuTasIva", Sub(f, DGV)
+                                       Responder(Function(a) a.Name = "CuentasComprasAltas", Sub(a)
+                                                                                                  Campo(Of TextBox)(a, "TxNombre").Text = "Veintiuno"
+                                                                                                  Campo(Of TextBox)(a, "TxDato").Text = "21"
+                                                                                                  Campo(Of Button)(a, "Acepta").PerformClick()
+                                                                                                  Campo(Of Button)(a, "Cancela").PerformClick()
+                                                                                              End Sub)
+                                       Pulsar(Menu(f, "_Tlb_A"))
+                                   End Sub)
+               Assert.Contains("La tasa ingresada ya se encuentra utilizada.", Mensajes.Last())
+               Assert.Equal("21%", Emp.Valor("Select group_concat(nombre) from VTasiva where tasa=21"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-36: a sales account added with its AFIP code, then deleted.</summary>
     <Fact> Sub V36_CuentasDeVentas()
         UI(Sub()

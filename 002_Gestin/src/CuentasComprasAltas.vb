@@ -49,6 +49,14 @@ Friend Class CuentasComprasAltas
             If Not Qd.OpenRecordset().EOF AndAlso (Microsoft.VisualBasic.Left(Text, 12) <> "Modificación" OrElse Codigo <> Convert.ToString(Cuentascompras.DGV.Item("DGVCodigo", Cuentascompras.DGV.CurrentRow.Index).Value)) Then
                 Bases.Close() : Utilizado() : Resaltar(MaskCodigo) : Exit Sub
             End If
+        ElseIf Trim(TxDato.Text) <> "" Then
+            ' VTasiva is keyed by its rate: a rate the table holds is refused the same way.
+            Dim Tasa As Double = CDbl(Convierte(TxDato.Text, 0))
+            Qd = Bases.CreateQueryDef("", "PARAMETERS p0 Double; Select * from VTasiva where tasa=[p0]")
+            Qd.Parameters("p0").Value = Tasa
+            If Not Qd.OpenRecordset().EOF AndAlso (Microsoft.VisualBasic.Left(Text, 12) <> "Modificación" OrElse Tasa <> IIf(IsDBNull(Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value), -1, Cuentascompras.DGV.Item("DGVTasa", Cuentascompras.DGV.CurrentRow.Index).Value)) Then
+                Bases.Close() : Beep() : MsgBox("La tasa ingresada ya se encuentra utilizada.", MsgBoxStyle.Exclamation) : Resaltar(TxDato) : Exit Sub
+            End If
         End If
         If Microsoft.VisualBasic.Left(Text, 12) = "Modificación" Then
             ' The row is found by the key the grid shows, the rate for VTasiva (-1 for its null rate).
