@@ -86,7 +86,7 @@ Partial Class Principal
 			If MsgBox("Backup finalizado exitosamente. Se ha generado el archivo de copia de seguridad 'Backup.mdb'." & vbNewLine _
 					  & "¿Desea abrir la carpeta para ver los archivos?", vbInformation + vbYesNo) = vbYes Then
 				' The quotes keep a path containing spaces as a single Explorer argument.
-				System.Diagnostics.Process.Start("Explorer.exe", Chr(34) & Path.GetDirectoryName(MiRutaS) & Chr(34))
+				System.Diagnostics.Process.Start("Explorer.exe", Chr(34) & MiRutaS & Chr(34))
 			End If
 		End If
 	End Sub
