@@ -58,6 +58,8 @@ Namespace DAO.OleDb
                     Dim cols As New List(Of String), vals As New List(Of Object)
                     If fila.RowState = DataRowState.Added OrElse fila.RowState = DataRowState.Modified Then
                         For Each c As DataColumn In dataTable.Columns
+                            ' A changed row writes the columns changed: an AutoNumber (a key left empty in a row added here) is not written.
+                            If fila.RowState = DataRowState.Modified AndAlso Equals(fila(c), fila(c, DataRowVersion.Original)) Then Continue For
                             cols.Add(c.ColumnName) : vals.Add(fila(c))
                         Next
                     End If
