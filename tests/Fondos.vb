@@ -171,6 +171,21 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-07: the statement's new-row line entered, and the grid left (which saves the statement), saves no line; the
+    ''' line typed is saved (under Mono a line with the bank and date only was saved).</summary>
+    <Fact> Sub F07_LineaNuevaSinTipearNoSeGuarda()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Menu(P, "TSBBancos"))
+               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt")
+               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 1
+               Tipear(G, "Detalle", G.NewRowIndex, "Depósito") : Tipear(G, "DGVExtHaber", G.CurrentCellAddress.Y, "100")
+               G.CurrentCell = G("Detalle", G.NewRowIndex) : Application.DoEvents()
+               GetType(DataGridView).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {EventArgs.Empty})
+               Assert.Equal("20|Depósito||100.0", Emp.Valor("Select group_concat(ifnull(banco,'')||'|'||ifnull(detalle,'')||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from FExtractos where ifnull(detalle,'')<>'Saldo inicial'"))
+           End Sub)
+    End Sub
+
     ''' <summary>P-04: the toolbar's month buttons move the active period (to the next month and back) and the open cash
     ''' account follows it, carrying the balance over.</summary>
     <Fact> Sub P04_CambiaElPeriodoActivo()

@@ -317,8 +317,8 @@ Partial Module Declaraciones
     ''' dropped, so a line is kept in the data once a cell of it is typed, and the grid is then drawn again from its data
     ''' (Mono's grid would show it twice); a click on the new-row line from a line above goes to the last line first (begun
     ''' from there, the new line is kept); the new-row line is not entered from a new line still untyped: Mono's grid
-    ''' would cancel that line in the middle of the move and end the program; and a new line left untyped, which Mono's move
-    ''' keeps as an empty line, goes again after the move.
+    ''' would cancel that line in the middle of the move and end the program; a new line left untyped, which Mono's move
+    ''' keeps as an empty line, goes again after the move, or as the grid is left.
     ''' </summary>
     Public Sub LineaNuevaMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
@@ -372,6 +372,21 @@ Partial Module Declaraciones
                                      End Sub
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Down, Keys.Enter, Keys.Tab, Keys.PageDown}.Contains(e.KeyCode) Then Oculta()
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Up, Keys.PageUp}.Contains(e.KeyCode) Then Deja()
+        ' A new line no cell of which was edited, which Mono's grid added to the data as it was entered (giving it the form's
+        ' UserAddedRow defaults, which .NET's grid gives once a cell of it is edited), goes as the grid is left, as after a move,
+        ' before the form's own Leave, which may save the data; the current cell goes to the line before.
+        Dim Editada As Object = Nothing
+        AddHandler Grilla.CellBeginEdit, Sub(s, e) Editada = Grilla.Rows(e.RowIndex).DataBoundItem
+        Dim Eventos As System.ComponentModel.EventHandlerList = GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grilla)
+        Dim Sale As Object = GetType(Control).GetField("LeaveEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), DeLaForma As [Delegate] = Eventos(Sale)
+        Eventos.RemoveHandler(Sale, DeLaForma)
+        AddHandler Grilla.Leave, Sub(s, e)
+                                     If Not Pendiente() OrElse Datos().Current Is Editada Then Exit Sub
+                                     Dim Celda As Point = Grilla.CurrentCellAddress
+                                     Grilla.CurrentCell = Nothing : Datos().CancelCurrentEdit()
+                                     If Celda.Y > 0 Then Grilla.CurrentCell = Grilla(Celda.X, Celda.Y - 1)
+                                 End Sub
+        Eventos.AddHandler(Sale, DeLaForma)
         FilaValidaMono(Grilla)
     End Sub
 
