@@ -13,8 +13,9 @@ Partial Class TareasAsientos
         Maskdia_Validating(Maskdia, New CancelEventArgs(True))
 
         ' Only the current row is checked: a row with an account but no amount on either side
-        ' cannot be recorded.
-        If Nulo(DGV.Item("DGVDebe", DGV.CurrentRow.Index).Value, 0) = 0 And Nulo(DGV.Item("DGVHaber", DGV.CurrentRow.Index).Value, 0) = 0 And DGV.Item("DGVCuenta", DGV.CurrentRow.Index).Value.ToString <> "" Then
+        ' cannot be recorded. An entry with no line has none to check (.NET's grid has then its
+        ' new-row line as the current one; Mono's, no current row).
+        If DGV.CurrentRow IsNot Nothing AndAlso (Nulo(DGV.Item("DGVDebe", DGV.CurrentRow.Index).Value, 0) = 0 And Nulo(DGV.Item("DGVHaber", DGV.CurrentRow.Index).Value, 0) = 0 And DGV.Item("DGVCuenta", DGV.CurrentRow.Index).Value.ToString <> "") Then
             MuestraTooltip("Falta ingresar importe en la columna Debe o Haber.", Sender, 1)
             Exit Sub
         End If
