@@ -155,7 +155,7 @@ Public Class Configuracion
     End Sub
 
     ''' <summary>The articles tab of a group.</summary>
-    Private Shared Function Articulos(f As Form, Optional Grupo As String = "05") As DataGridView
+    Friend Shared Function Articulos(f As Form, Optional Grupo As String = "05") As DataGridView
         Dim DGVG = Campo(Of DataGridView)(f, "DGVG")
         Campo(Of Object)(f, "SSTab1").SelectedIndex = 1
         DGVG.CurrentCell = Fila(DGVG, "DGVGCodigo", Grupo).Cells("DGVGNombre")

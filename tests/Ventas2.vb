@@ -144,8 +144,7 @@ Public Class Ventas2
     <Fact> Sub V38_ArticulosTipeados()
         UI(Sub()
                Responder(Function(x) x.Name = "ZListas", Sub(L)
-                                                            Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")
-                                                            Tab.SelectedIndex = 1 : G.CurrentCell = Fila(G, "DGVGCodigo", "01").Cells("DGVGCodigo") : Tab.SelectedIndex = 2
+                                                            Dim A = Configuracion.Articulos(L, "01")
                                                             For Each Articulo In {"1=Tornillo", "2=Arandela"}
                                                                 Dim F = If(Articulo.StartsWith("1"), 0, A.NewRowIndex) ' the first line, then the new-row line
                                                                 Tipear(A, "DGVACodigo", F, Articulo.Split("="c)(0)) : Tipear(A, "DGVANombre", F, Articulo.Split("="c)(1))
@@ -165,8 +164,7 @@ Public Class Ventas2
         Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc) values ('05', '00000100', 'Taladro 500W', 45000, 21, 4, 45000, 0, 0, 0)")
         UI(Sub()
                Responder(Function(x) x.Name = "ZListas", Sub(L)
-                                                            Dim Tab = Campo(Of Object)(L, "SSTab1"), G = Ctl(Of DataGridView)(L, "DGVG"), A = Ctl(Of DataGridView)(L, "DGVA")
-                                                            Tab.SelectedIndex = 1 : G.CurrentCell = Fila(G, "DGVGCodigo", "05").Cells("DGVGCodigo") : Tab.SelectedIndex = 2
+                                                            Dim A = Configuracion.Articulos(L, "05")
                                                             Tipear(A, "DGVAPrecio", A.NewRowIndex, "1200")
                                                             Esperar(Function() A.RowCount = 3 AndAlso Convert.ToString(A("DGVACodigo", 0).Value) = "")
                                                             A.CurrentCell = A("DGVACodigo", 0) : A.BeginEdit(True) : A.EditingControl.Text = "050"
