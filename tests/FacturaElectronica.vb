@@ -148,11 +148,7 @@ Public Class FacturaElectronica
                                                                   Campo(Of Object)(F, "SSTab1").SelectedIndex = 0
                                                                   Campo(Of Button)(F, "RegistraE").PerformClick()
                                                               End Sub)
-               Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
-                                                                         Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
-                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica"
-                                                                         Campo(Of Button)(f, "Acepta").PerformClick()
-                                                                     End Sub)
+               DatosDeExportacion()
                Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
                                                                     Campo(Of TextBox)(f, "TxDomicilio").Text = "Rua Augusta 1500"
                                                                     Campo(Of TextBox)(f, "TxLocalidad").Text = "Sao Paulo"
@@ -203,14 +199,19 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
+    ''' <summary>Answers the export invoice's additional data: destination Brasil and its CUIT, Unidad left as it comes.</summary>
+    Private Shared Sub DatosDeExportacion()
+        Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
+                                                                  Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
+                                                                  Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica"
+                                                                  Campo(Of Button)(f, "Acepta").PerformClick()
+                                                              End Sub)
+    End Sub
+
     <Fact> Sub V14_FacturaDeExportacion()
         Venta("019", "0001-00000001", 2000)
         UI(Sub()
-               Responder(Function(f) f.Name = "ZDatosAdicionalesFE", Sub(f)
-                                                                         Campo(Of ComboBox)(f, "CbPaísDestino").Text = "203- Brasil"
-                                                                         Campo(Of ComboBox)(f, "CbCUITDestino").Text = "50000000016 Brasil - Persona Jurídica" ' Unidad left as it comes
-                                                                         Campo(Of Button)(f, "Acepta").PerformClick()
-                                                                     End Sub)
+               DatosDeExportacion()
                Responder(DialogResult.OK)
                Autorizar("0001-00000001")
                Assert.Matches("^\d{14}$", Cae("019", "0001-00000001"))
