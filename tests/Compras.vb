@@ -214,6 +214,36 @@ Public Class Compras
            End Sub)
     End Sub
 
+    ''' <summary>C-09, C-11: an order paid with two own deferred documents (a type 9 account), modified from the payments register
+    ''' and registered with no change, keeps each document in CValore2 with its due date, number, guarantor and amount.</summary>
+    <Fact> Sub C11_OrdenConDocumentosModificada()
+        Compra(Emp, "0001-00000048", 300)
+        Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, ME) values ('59', 'Documentos', '9', 1, 0)")
+        UI(Sub()
+               Dim P = Ingresar(), Numero = CInt(Emp.Valor("Select num_op from FEmpres")) + 1
+               EmiteOrden(P, "0001-00000048", 300, Sub(o)
+                                                       Elegir(Campo(Of ComboBox)(o, "CbImppag"), "59- Documentos")
+                                                       Dim G = Campo(Of DataGridView)(o, "DGV88")
+                                                       For Each Documento In {"30|701|GARANTE UNO|100", "60|702|GARANTE DOS|200"} ' each typed in the new-row line
+                                                           Dim F8 = G.NewRowIndex, Dato = Documento.Split("|"c)
+                                                           Tipear(G, "DGV88Vto", F8, Today.AddDays(CInt(Dato(0))).ToString("dd/MM/yyyy"))
+                                                           Tipear(G, "DGV88Valor", F8, Dato(1))
+                                                           Tipear(G, "DGV88garante", F8, Dato(2))
+                                                           Tipear(G, "DGV88ingreso", F8, Dato(3))
+                                                       Next
+                                                       Campo(Of Button)(o, "Registra").PerformClick()
+                                                   End Sub)
+               Pulsar(Menu(P, "TSBSubP"))
+               Dim S = Forma("SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               Esperar(Function() Not Ctl(Of Control)(S, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+               DGV.CurrentCell = Fila(DGV, "DGVNum_op", CStr(Numero)).Cells("DGVNum_op")
+               Responder(Function(f) f.Name = "OrdenPago", Sub(f) Campo(Of Button)(f, "Registra").PerformClick())
+               Pulsar(Menu(S, "_Tlb_M"))
+               Assert.Equal(Today.AddDays(30).ToString("yyyy-MM-dd") & "|701|GARANTE UNO|100.0;" & Today.AddDays(60).ToString("yyyy-MM-dd") & "|702|GARANTE DOS|200.0",
+                            Emp.Valor("Select group_concat(date(vto) || '|' || valor || '|' || garante || '|' || ingreso, ';') from (Select * from CValore2 where modulo=@p0 order by valor)", "OP" & Strings.Right("    " & Numero, 4)).ToString())
+           End Sub)
+    End Sub
+
     ''' <summary>C-20, C-21: the suppliers list's preview report shows its suppliers; a supplier added from the list, renamed (the name follows into its purchases) and deleted.</summary>
     <Fact> Sub C20_C21_AltaModificacionYBajaDeProveedor()
         Const Nuevo = "20-33333333-4"

@@ -621,6 +621,9 @@ Namespace DAO
                     t(i) = New Tok("("c, "(")
                 ElseIf sigue AndAlso Funciones.Contains(x.N) Then
                     x.T = "jet_" & x.N
+                    ' Jet compares a text function's result with a number as numbers: a NUMERIC number makes SQLite do so
+                    Dim j = Cierre(t, i + 1)
+                    If {"left", "right", "mid", "trim", "cstr", "str", "format"}.Contains(x.N) AndAlso j + 2 < t.Count AndAlso {"=", "<>", "<", ">", "<=", ">="}.Contains(t(j + 1).T) AndAlso t(j + 2).K = "n"c Then t(j + 2).T = "CAST(" & t(j + 2).T & " AS NUMERIC)"
                 ElseIf x.N = "like" AndAlso i + 1 < t.Count AndAlso t(i + 1).K = "s"c Then
                     t(i + 1).T = t(i + 1).T.Replace("*", "%").Replace("?", "_")
                 End If
