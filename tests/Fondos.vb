@@ -495,4 +495,22 @@ Public Class Fondos
         Assert.Equal(1L, Emp.Valor("Select count(*) from FExtractos"))
         Assert.Equal(200012L, Emp.Valor("Select subdiario from FEmpres"))
     End Sub
+
+    ''' <summary>F-07: the period changed by the toolbar with the statement holding typed lines shows the new period's
+    ''' (none), and going back the lines typed (under Mono the program ended).</summary>
+    <Fact> Sub F07_CambioDePeriodoConElExtracto()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Menu(P, "TSBBancos"))
+               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt"), Tabs = Ctl(Of TabControl)(C, "SSMovimfondos")
+               Tabs.SelectedIndex = 1
+               Tipear(G, "Detalle", G.NewRowIndex, "Transferencia") : Tipear(G, "DGVExtHaber", G.CurrentCellAddress.Y, "300")
+               Tipear(G, "Detalle", G.NewRowIndex, "Comision") : Tipear(G, "DGVExtDebe", G.CurrentCellAddress.Y, "20")
+               Tabs.SelectedIndex = 0 : Tabs.SelectedIndex = 1
+               Pulsar(Menu(P, "TsButtonMas"))
+               Assert.Empty(Filas(G, "Detalle"))
+               Pulsar(Menu(P, "TsButtonMenos"))
+               Assert.Equal({"Transferencia", "Comision"}, Filas(G, "Detalle"))
+           End Sub)
+    End Sub
 End Class

@@ -169,6 +169,7 @@ Partial Friend Class Conciliación
                 Dim Builder As New OleDb.OleDbCommandBuilder(dataAdapterExt)
                 Dim Ds As New DataSet
                 dataAdapterExt.Fill(Ds, "table1")
+                DGVExt.DataSource = Nothing ' left bound as its binding gets the new list, Mono's grid went to the current line of the old one (ending the program)
                 BindingSource1.DataSource = Ds.Tables("table1")
                 DGVExt.AutoGenerateColumns = False
                 DGVExt.DataSource = BindingSource1
@@ -182,6 +183,7 @@ Partial Friend Class Conciliación
                 Dim Builder As New OleDb.OleDbCommandBuilder(dataAdapterConc)
                 Dim Ds As New DataSet
                 dataAdapterConc.Fill(Ds, "table1")
+                DGVConc.DataSource = Nothing ' as DGVExt's
                 BindingSource2.DataSource = Ds.Tables("table1")
                 DGVConc.AutoGenerateColumns = False
                 DGVConc.DataSource = BindingSource2
