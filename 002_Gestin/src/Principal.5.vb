@@ -58,7 +58,8 @@ Partial Friend Class Principal
         ' Controlt and must see the new period.
         ActualizaPeriodo()
 
-        For Each Forma In My.Application.OpenForms
+        ' A copy: Mono's message boxes are forms, so a window's warning below changed OpenForms and ended the loop (.NET's are not).
+        For Each Forma In My.Application.OpenForms.Cast(Of Form).ToArray()
             Select Case Forma.Name
                 Case "Mesactivo"
                     Mesactivo.Estado()
