@@ -215,7 +215,7 @@ Partial Class OrdenPago
                 DGV88.CurrentCell = DGV88(1, DGV88.CurrentRow.Index)
                 ' Deletion still obeys AllowUserToDeleteRows; otherwise the key only beeps.
                 If DGV88.AllowUserToDeleteRows Then
-                    DGV88.Rows.RemoveAt(i)
+                    QuitaLinea(DGV88, i)
                     ' The total is recalculated from the bound table after the row is removed.
                     LbTotal88.Text = Nulo(DGV88.DataSource.Tables("table1").Compute("Sum(Ingreso)", ""), 0)
                 Else
@@ -228,7 +228,7 @@ Partial Class OrdenPago
     End Sub
 
     Private Sub DGV88_HandleCreated(sender As Object, e As EventArgs) Handles DGV88.HandleCreated, DGV89.HandleCreated
-        LineaNuevaMono(sender)
+        LineaNuevaMono(sender) : CabeceraMono(sender)
     End Sub
 
     Private Sub DGV88_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV88.RowValidating

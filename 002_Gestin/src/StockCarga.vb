@@ -367,14 +367,14 @@ Friend Class StockCarga
                             MuestraTooltip("Imposible eliminar esta línea. Active o desactive el remito asociado en el cuadro superior.", sender, 1)
                             Exit Sub
                         Else
-                            DGV.Rows.RemoveAt(i)
+                            QuitaLinea(DGV, i)
                             Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
                             Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
                             Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
                         End If
                     Else
                         If NulltoFecha(DGV.Item("DGVFecha", DGV.CurrentRow.Index).Value, 1) > Limited Then
-                            DGV.Rows.RemoveAt(i)
+                            QuitaLinea(DGV, i)
                             Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
                             Lb1_0.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVTotal").Index), "Fixed")
                             Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
@@ -398,7 +398,7 @@ Friend Class StockCarga
         End If
     End Sub
     Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
-        FilaValidaMono(DGV)
+        FilaValidaMono(DGV) : CabeceraMono(DGV)
     End Sub
     Private Sub DGV_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV.RowValidating
         If CanFocus Then

@@ -169,7 +169,7 @@ Partial Friend Class ZListas
                     ' that case the user only hears a beep.
                     If DGVA.AllowUserToDeleteRows Then
                         CN.Execute("Delete from " & MNube & "VCodigo where grupo='" & SqlTexto(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value) & "' and codigo='" & SqlTexto(DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value) & "'", RecordsetOptionEnum.dbSeeChanges)
-                        DGVA.Rows(i).DataBoundItem.Delete()
+                        QuitaLinea(DGVA, i)
                         ' The count leaves out the empty new-row placeholder when adding is
                         ' enabled.
                         StB.Items(2).Text = "Total: " & DGVA.RowCount - IIf(DGVA.AllowUserToAddRows, 1, 0) & " registros"
@@ -198,7 +198,7 @@ Partial Friend Class ZListas
     End Sub
 
     Private Sub DGVA_HandleCreated(sender As Object, e As EventArgs) Handles DGVA.HandleCreated
-        LineaNuevaMono(DGVA)
+        LineaNuevaMono(DGVA) : CabeceraMono(DGVA)
     End Sub
 
     Private Sub DGVA_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGVA.CellBeginEdit
