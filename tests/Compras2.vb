@@ -277,4 +277,37 @@ Public Class Compras2
         Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
         Assert.DoesNotContain("Label1", CStr(R(2)))
     End Sub
+
+    ''' <summary>T-14, C-09: the VAT withholding chosen at 40% as the order's date is left holds while a deferred cheque's due date is
+    ''' typed and left with Tab, which goes on to the cheque's bank (under Mono the Tab left the date again: its withholding asked
+    ''' again at 50% in the middle of the move, and the program ended).</summary>
+    <Fact> Sub T14_C09_RetencionElegidaYTabEnElCheque()
+        Dim Iva As Double, Columna As String = Nothing
+        Compras.Compra(Emp, "0001-00000211", 12100)
+        Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, Chdiferido, ME) values ('25', 'Banco Dif', '3', 1, 1, 0), ('55', 'Diferidos', '5', 1, 0, 0)")
+        Emp.Valor("Update FEmpres set Ret_IVA=1")
+        Try
+            UI(Sub()
+                   Compras.EmiteOrden(Ingresar(), "0001-00000211", 12100, Sub(o)
+                                                                              Responder(Function(r) r.Name = "RetIVA", Sub(r)
+                                                                                                                          Campo(Of RadioButton)(r, "Option1_2").PerformClick() ' 40%
+                                                                                                                          Campo(Of Button)(r, "Registra").PerformClick()
+                                                                                                                      End Sub)
+                                                                              Campo(Of ComboBox)(o, "CbImppag").Focus() ' the date is left
+                                                                              Elegir(Campo(Of ComboBox)(o, "CbImppag"), "55- Diferidos")
+                                                                              Dim G = Campo(Of DataGridView)(o, "DGV89")
+                                                                              G.Focus() : G.CurrentCell = G("DGV89Vto", G.NewRowIndex) : G.BeginEdit(True) : G.EditingControl.Text = Today.AddDays(20).ToString("dd/MM/yyyy")
+                                                                              G.EditingControl.PreProcessMessage(Message.Create(G.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)) ' Tab's WM_KEYDOWN
+                                                                              Application.DoEvents()
+                                                                              Iva = CDbl(Campo(Of Label)(o, "LbIVA").Text) : Columna = G.CurrentCell?.OwningColumn.Name
+                                                                              Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick() ' Esc
+                                                                          End Sub)
+                   Assert.Single(Mensajes.Where(Function(m) m.EndsWith(": RetIVA")))
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set Ret_IVA=0")
+        End Try
+        Assert.Equal(12100 * 8.4 / 100, Iva, 2)
+        Assert.Equal("DGV89banco", Columna)
+    End Sub
 End Class

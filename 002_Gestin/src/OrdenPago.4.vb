@@ -11,6 +11,12 @@ Partial Friend Class OrdenPago
         End Try
     End Sub
 
+    Private Sub DGV89_CellValidated_Foco(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV89.CellValidated, DGV88.CellValidated
+        ' Mono's grid takes its edit box away before it takes the focus back, and meanwhile the focus goes to the form's first box,
+        ' the date, whose leaving validates it (its withholdings asked again in the middle of a Tab): as on .NET the grid takes it first.
+        If sender.EditingControl IsNot Nothing AndAlso sender.EditingControl.ContainsFocus Then sender.Focus()
+    End Sub
+
     Private Sub DGV89_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV89.KeyDown
 
         ' Delete removes the whole row only in FullRowSelect mode. In cell-selection mode it is
