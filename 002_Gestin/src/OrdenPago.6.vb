@@ -332,6 +332,7 @@ Partial Friend Class OrdenPago
         If OPago >= 1 And Not ContinúaOP And Principal.Tag <> "x SubdiarioPagos" Then ImprimeOP(CDate(MaskFecha.Text), Puntero, OPago)
         ' A No to leaving answered before vetoes no close now (Mono closes before Cancela's question).
         Registra.Tag = "Salir sin controlar" : Cancela.Tag = ""
+        RemoveHandler MaskFecha.Validating, AddressOf MaskFecha_Validating ' registered: Mono's Close validates every control, and the withholdings would count this order's own payments
         Me.Close()
         Select Case Principal.Tag
             Case "x OPCarga"
