@@ -23,13 +23,13 @@ Partial Friend Class OrdenPago
         ' left to the form's KeyDown, which clears the selected cells.
         If e.KeyCode = Keys.Delete And DGV89.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then        'Borramos la línea completa
             e.Handled = True
-            ' The row index is read before the current cell moves, so RemoveAt targets the row on
+            ' The row index is read before the current cell moves, so QuitaLinea targets the row on
             ' which Delete was pressed.
             i = CType(sender, DataGridView).CurrentRow.Index
             Try
                 DGV89.CurrentCell = DGV89(1, DGV89.CurrentRow.Index)
                 If DGV89.AllowUserToDeleteRows Then
-                    DGV89.Rows.RemoveAt(i)
+                    QuitaLinea(DGV89, i)
                     ' The total is recalculated after every removal. "Fixed" gives two decimals,
                     ' for example 1234.5 becomes "1234.50".
                     LbTotal89.Text = Format$(TotalizaColumnaGrid(DGV89, DGV89.Columns("DGV89ingreso").Index), "Fixed")
