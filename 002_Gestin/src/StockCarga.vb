@@ -398,7 +398,12 @@ Friend Class StockCarga
         End If
     End Sub
     Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
-        FilaValidaMono(DGV) : CabeceraMono(DGV)
+        LineaNuevaMono(DGV) : CabeceraMono(DGV)
+    End Sub
+    Private Sub DGV_DataSourceChanged(sender As Object, e As EventArgs) Handles DGV.DataSourceChanged
+        ' Under Mono the lines are drawn again from their data as a new line is kept (LineaNuevaMono), which drops the values of a
+        ' column the data lacks: the valuation, which St doesn't hold, gets a column in the grid's table before the grid binds it.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then CType(DGV.DataSource, DataSet).Tables(0).Columns.Add(DGV.Columns("DGVValuación").DataPropertyName, GetType(Double))
     End Sub
     Private Sub DGV_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DGV.RowValidating
         If CanFocus Then
@@ -606,6 +611,11 @@ Friend Class StockCarga
     Private Sub StockCarga_FormClosed(ByVal Sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         SaleForm(Me, True)
     End Sub
+    Public Overrides Function ValidateChildren() As Boolean
+        ' Mono's Close checks every box of the form, hidden ones too (the purchase's CUIT asked for a new customer); .NET's Close
+        ' of a dialog checks none.
+        Return Modal OrElse MyBase.ValidateChildren()
+    End Function
     Private Sub StockCarga_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Opened from the purchase screen, closing only hides the form and saves the grid to the
         ' working table for that screen to use; the table is not dropped.
@@ -613,6 +623,7 @@ Friend Class StockCarga
             e.Cancel = True
             LlenaTablaProvisoria()
             Me.Hide()
+            ComprasCarga.Enabled = True ' Mono gives the purchase back the use its dialog took only when the dialog is closed, not hidden
         Else
             ' More than one row means at least one real line besides the placeholder.
             If DGV.Rows.Count > 1 And Me.Tag <> "Modifica" And Me.Text <> "Carga de movimientos de stock (por presupuesto)" Then
