@@ -419,6 +419,40 @@ Public Class Stock
         Assert.Contains("0001-00000007", Filas)
     End Sub
 
+    ''' <summary>S-01: two lines typed into the grid's new line stay two, in order, valued (Valuación and its total), and are saved.</summary>
+    <Fact> Sub S01_LineasTipeadas()
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000046', 'BROCA', 150, 21, 0, 100, 50, 0, 0, 1)")
+        Dim Valuaciones As String() = Nothing, Total As String = Nothing, Fallo As Exception = Nothing
+        UI(Sub()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
+               Dim F = Forma("StockCarga")
+               Responder(Function(d) d Is F, Sub(d) Return)
+               AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
+                   Sub()
+                       Try
+                           Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
+                           Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000008"
+                           Dim G = Ctl(Of DataGridView)(F, "DGV") : G.Focus()
+                           For Each L In {({"5", "Broca corta", "8"}), ({"3", "Broca larga", "4"})}
+                               Dim Fila = G.NewRowIndex
+                               Tipear(G, "DGVCantidad", Fila, L(0)) : Tipear(G, "DGVCodigo", Fila, "0100000046") : Tipear(G, "DGVNombre", Fila, L(1)) : Tipear(G, "DGVImporte", Fila, L(2))
+                           Next
+                           Application.DoEvents()
+                           Valuaciones = Columna(G, "DGVValuación") : Total = Ctl(Of TextBox)(F, "Lb1_2").Text
+                           Boton(F, "Registra").PerformClick()
+                       Catch ex As Exception
+                           Fallo = ex
+                       End Try
+                       F.Close()
+                   End Sub))
+               Pulsar(Item(P, "Menust2"))
+           End Sub)
+        Assert.Null(Fallo)
+        Assert.Equal({40.0, 12.0}, Valuaciones.Take(2).Select(Function(v) CDbl(v)))
+        Assert.Equal(52.0, CDbl(Total))
+        Assert.Equal("5.0|Broca corta,3.0|Broca larga", Emp.Valor("Select group_concat(cantidad || '|' || detalle) from (Select cantidad, detalle from SStock where numero='0001-00000008' and tipo=0 order by rowid)"))
+    End Sub
+
     ''' <summary>S-03: the summary of the article picked shows its manual adjustment of the period with the quantity.</summary>
     <Fact> Sub S03_ResumenPorArticulo()
         Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000044', 'SERRUCHO', 150, 21, 0, 100, 50, 0, 0, 1)")
