@@ -613,7 +613,7 @@ Friend Class StockCarga
     End Sub
     Public Overrides Function ValidateChildren() As Boolean
         ' Mono's Close checks every box of the form, hidden ones too (the purchase's CUIT asked for a new customer); .NET's Close
-        ' of a dialog checks none.
+        ' of a dialog checks only the active control, the button pressed.
         Return Modal OrElse MyBase.ValidateChildren()
     End Function
     Private Sub StockCarga_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
