@@ -79,6 +79,7 @@ Public Class Fondos
                For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the third line's header
                    GetType(DataGridView).GetMethod(M, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
                Next
+               Application.DoEvents() ' the row header's click, raised once the move is done
                GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New KeyEventArgs(Keys.Delete)})
                Boton(F, "Registra").PerformClick()
                Assert.Equal("Rg   1|20|4|1500.0|Depósito", Emp.Valor("Select group_concat(modulo||'|'||imputacion||'|'||zona||'|'||ingreso||'|'||detalle) from FIngegr"))

@@ -150,6 +150,7 @@ Public Class Ventas
                                                     For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"} ' a click on the second line's header
                                                         GetType(DataGridView).GetMethod(M, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
                                                     Next
+                                                    Application.DoEvents() ' the row header's click, raised once the move is done
                                                     GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New KeyEventArgs(Keys.Delete)})
                                                     Campo(Of Button)(F, "CmVuelve").PerformClick()
                                                 End Sub)

@@ -407,7 +407,8 @@ Partial Module Declaraciones
 
     ''' <summary>
     ''' Mono's grid raises no RowHeaderMouseClick, nor goes to the line whose row header is clicked: both are done here, as on
-    ''' .NET, for a grid whose form deletes a line selected by its row header.
+    ''' .NET, for a grid whose form deletes a line selected by its row header. The click is raised once the move is done (an
+    ''' untyped new line left is taken away after it, which would undo the form's selection of the whole line).
     ''' </summary>
     Public Sub CabeceraMono(Grilla As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
@@ -415,7 +416,7 @@ Partial Module Declaraciones
                                           Dim Zona As DataGridView.HitTestInfo = Grilla.HitTest(e.X, e.Y)
                                           If Zona.Type <> DataGridViewHitTestType.RowHeader Then Exit Sub
                                           Grilla.CurrentCell = Grilla(Math.Max(Grilla.CurrentCellAddress.X, 0), Zona.RowIndex)
-                                          GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e)})
+                                          Grilla.BeginInvoke(New MethodInvoker(Sub() GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grilla, {New DataGridViewCellMouseEventArgs(-1, Zona.RowIndex, e.X, e.Y, e)})))
                                       End Sub
     End Sub
 
