@@ -27,12 +27,6 @@ Partial Class OrdenPago
                 SendKeys.Send(",")
             End If
         End If
-        ' Mono's Tab from the amount, the last column shown, goes on into the hidden ones and leaves no current cell (the date
-        ' typed next is lost): as on .NET it goes to the due date of the next line, the new-row line after the last.
-        If keyData = Keys.Tab AndAlso DGV88.ContainsFocus AndAlso DGV88.CurrentCellAddress.X = DGV88ingreso.Index Then
-            Dim Fila As Integer = DGV88.CurrentCellAddress.Y + 1
-            BeginInvoke(New MethodInvoker(Sub() If DGV88.CurrentCell Is Nothing And Fila < DGV88.RowCount Then DGV88.CurrentCell = DGV88(DGV88vto.Index, Fila)))
-        End If
         Return Esta
     End Function
 
