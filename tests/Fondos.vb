@@ -514,4 +514,24 @@ Public Class Fondos
                Assert.Equal({"Transferencia", "Comision"}, Filas(G, "Detalle"))
            End Sub)
     End Sub
+
+    ''' <summary>F-07: statement lines typed one after the other with Tab only: from Haber, the last column shown, Tab goes to
+    ''' the next line's Detalle as on .NET (under Mono it went into the hidden columns and left no current cell).</summary>
+    <Fact> Sub F07_ExtractoTipeadoConTab()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Menu(P, "TSBBancos"))
+               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt")
+               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 1
+               G.Focus() : G.CurrentCell = G("Detalle", G.NewRowIndex)
+               For Each Valor In {"Transferencia", "", "300", "Comision", "20", ""}
+                   If Valor <> "" Then G.BeginEdit(True) : G.EditingControl.Text = Valor
+                   Dim Foco As Control = If(G.EditingControl, G)
+                   Foco.PreProcessMessage(Message.Create(Foco.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)) : Application.DoEvents() ' Tab's WM_KEYDOWN
+               Next
+               Assert.Equal("Detalle", G.CurrentCell?.OwningColumn.Name)
+               Pulsar(Menu(P, "TsButtonNoBorrar")) ' commits the statement being edited
+               Assert.Equal("Comision|20.0|;Transferencia||300.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where detalle<>'Saldo inicial' order by detalle)"))
+           End Sub)
+    End Sub
 End Class
