@@ -290,4 +290,26 @@ Public Class Ventas2
                Assert.Matches(" 006 +0001 .* 100,00 +21,00 .* 121,00 ", Ventas.Renglon(Pdf, "SA 006 ")) ' the template's row
            End Sub)
     End Sub
+
+    ''' <summary>V-06: an article's code typed into a new sale line, then Tab, fills the line from the price list (under Mono the line
+    ''' stayed empty: Mono raises CellValidated before the typed value is in its cell).</summary>
+    <Fact> Sub V06_CodigoTipeadoLlenaLaLinea()
+        Emp.Valor("Insert or ignore into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000047', 'LIJA', 30, 21, 0, 20, 50, 0, 0, 1)")
+        Dim Numero As String = Nothing
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
+                                                                  Ventas.Cabecera(F)
+                                                                  Dim G = Campo(Of DataGridView)(F, "DGV"), Fila = G.CurrentCell.RowIndex
+                                                                  Tipear(G, "DGVCantidad", Fila, "2")
+                                                                  G.CurrentCell = G("DGVCodigo", Fila) : Application.DoEvents() : G.BeginEdit(True) : G.EditingControl.Text = "0100000047"
+                                                                  G.EditingControl.PreProcessMessage(Message.Create(G.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)) ' Tab's WM_KEYDOWN
+                                                                  Application.DoEvents()
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+           End Sub)
+        Assert.Equal("2.0|0100000047|LIJA|30.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario from VDetall where tipo_compr='001' and numero=@p0", Numero))
+    End Sub
 End Class

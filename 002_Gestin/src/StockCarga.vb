@@ -179,7 +179,7 @@ Friend Class StockCarga
         Dim Costo As Double, Rs As Recordset, Mdb As Database
         If sender.IsCurrentCellInEditMode Then
             If e.ColumnIndex = DGV.Columns("DGVCantidad").Index Then Lb1_1.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVCantidad").Index), "F3")
-            If NulltoNada(DGV.Item("DGVCodigo", e.RowIndex).Value) <> "" Then
+            If NulltoNada(DGV.Item("DGVCodigo", e.RowIndex).EditedFormattedValue) <> "" Then
                 ' Commits the edit so the lookups below read the typed value. Mono raises CellValidated again inside EndEdit: that call is skipped.
                 Static Confirmando As Boolean
                 If Confirmando Then Exit Sub
@@ -226,6 +226,10 @@ Friend Class StockCarga
                     End If
                     Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
                 End If
+                ' Mono writes the typed value after CellValidated, into the cell then current (.NET before, into its own cell): a cell
+                ' gone to above gets back what it holds.
+                Dim Celda As Point = DGV.CurrentCellAddress, Valor As Object = DGV.CurrentCell.Value
+                If Type.GetType("Mono.Runtime") IsNot Nothing And Celda <> New Point(e.ColumnIndex, e.RowIndex) Then BeginInvoke(New MethodInvoker(Sub() DGV(Celda.X, Celda.Y).Value = Valor))
             End If
         End If
     End Sub

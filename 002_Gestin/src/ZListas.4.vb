@@ -88,9 +88,11 @@ Partial Class ZListas
 
                         ' A complete 10-character code with the cursor in column 2 of the stock
                         ' grid is selected at once. Exit Sub then skips the navigation label,
-                        ' resize and opacity steps below.
+                        ' resize and opacity steps below. The pick waits for the dialog's loop, from
+                        ' which .NET raises Shown (Mono raises it before, and the closed dialog ended
+                        ' ShowDialog with an error).
                         If Ubicarse(DGVA.Columns("DGVACodigo").Index, -1, True, DGVA, Mid(StockCarga.DGV("DGVCodigo", StockCarga.DGV.CurrentRow.Index).Value, 3, 8), 0, "", 0, "", 0, "") And Len(StockCarga.DGV("DGVCodigo", StockCarga.DGV.CurrentRow.Index).Value) = 10 And StockCarga.DGV.CurrentCell.ColumnIndex = 2 Then
-                            _Tlb_Selecciona.PerformClick()
+                            BeginInvoke(New MethodInvoker(AddressOf _Tlb_Selecciona.PerformClick))
                             Exit Sub
                         End If
                     Else
@@ -146,7 +148,7 @@ Partial Class ZListas
                         SSTab1.SelectTab(2)
 
                         If Ubicarse(DGVA.Columns("DGVACodigo").Index, -1, True, DGVA, Mid(ZVentascarga.DGV("DGVCodigo", ZVentascarga.DGV.CurrentRow.Index).Value, 3, 8), 0, "", 0, "", 0, "") And Len(ZVentascarga.DGV("DGVCodigo", ZVentascarga.DGV.CurrentRow.Index).Value) = 10 And ZVentascarga.DGV.CurrentCell.ColumnIndex = 2 Then
-                            _Tlb_Selecciona.PerformClick()
+                            BeginInvoke(New MethodInvoker(AddressOf _Tlb_Selecciona.PerformClick))
                             Exit Sub
                         End If
                     Else

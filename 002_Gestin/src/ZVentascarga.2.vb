@@ -268,7 +268,7 @@ Partial Friend Class ZVentascarga
     Private Sub DGV_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellValidated
         Static Validando As Boolean ' Mono raises CellValidating/CellValidated again inside this EndEdit
         If sender.IsCurrentCellInEditMode And Not Validando Then
-            If NulltoNada(DGV("DGVCodigo", e.RowIndex).Value) <> "" Then
+            If NulltoNada(DGV("DGVCodigo", e.RowIndex).EditedFormattedValue) <> "" Then
                 Validando = True : DGV.EndEdit(True) : Validando = False
                 If DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVCodigo").Index Then
                     DGV("DGVIncompleta", e.RowIndex).Value = Nothing
@@ -304,6 +304,10 @@ Partial Friend Class ZVentascarga
                 DGV("DGVMontoIva", DGV.CurrentRow.Index).Value = (Nulo(DGV("DGVImporte", DGV.CurrentRow.Index).Value, 1) * Nulo(DGV("DGVIva", DGV.CurrentRow.Index).Value, 1)) / 100
                 DGV("DGVMontoTotal", DGV.CurrentRow.Index).Value = DGV("DGVImporte", DGV.CurrentRow.Index).Value + DGV("DGVMontoIva", DGV.CurrentRow.Index).Value
                 CalculaTotalesGrid()
+                ' Mono writes the typed value after CellValidated, into the cell then current (.NET before, into its own cell): a cell
+                ' gone to above gets back what it holds.
+                Dim Celda As Point = DGV.CurrentCellAddress, Valor As Object = DGV.CurrentCell.Value
+                If Type.GetType("Mono.Runtime") IsNot Nothing And Celda <> New Point(e.ColumnIndex, e.RowIndex) Then BeginInvoke(New MethodInvoker(Sub() DGV(Celda.X, Celda.Y).Value = Valor))
             End If
         End If
     End Sub
