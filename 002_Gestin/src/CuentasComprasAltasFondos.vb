@@ -134,8 +134,8 @@ Friend Class CuentasComprasAltasFondos
     End Sub
     Private Sub ChUso_CheckStateChanged(Sender As Object, e As EventArgs) Handles ChUso.CheckStateChanged
         ' CanFocus is False while Load fills the form, so the warning appears only for changes the
-        ' user makes. Under Mono it is True already in Load: there the form must have been shown, as on .NET.
-        If Me.CanFocus = True And (Type.GetType("Mono.Runtime") Is Nothing OrElse GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Me)) Then
+        ' user makes (Enfocable: under Mono CanFocus is True already in Load).
+        If Enfocable(Me) Then
             If ChUso.CheckState = Windows.Forms.CheckState.Unchecked Then
                 MsgBox("IMPORTANTE:" & Chr(13) & _
                     "PREVIO a desactivar el uso de esta cuenta, CONSULTE en " & NombreE & " las consecuencias de esta acción.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)

@@ -229,12 +229,19 @@ Partial Module Declaraciones
         DBDefault.Close()
     End Sub
 
+    ''' <summary>
+    ''' A form's CanFocus as .NET gives it: under Mono a form can take the focus already while it loads and is placed, before
+    ''' it is shown; on .NET only once shown.
+    ''' </summary>
+    Public Function Enfocable(MiForm As Form) As Boolean
+        Return MiForm.CanFocus And (Type.GetType("Mono.Runtime") Is Nothing OrElse GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MiForm))
+    End Function
+
     Public Sub MueveForms(MiForm As Form, Tipo As Byte)
         If IsNothing(FName) Then Exit Sub
         Dim IndiceM As Integer = Array.IndexOf(FName, MiForm.Name)
-        ' Under Mono a form can take the focus already while it loads and is placed, before it is shown; on .NET only
-        ' once shown. Till then its moves are only recorded, as on .NET.
-        Dim Enfoca As Boolean = MiForm.CanFocus And (Type.GetType("Mono.Runtime") Is Nothing OrElse GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MiForm))
+        ' Till a form is shown its moves are only recorded, as on .NET.
+        Dim Enfoca As Boolean = Enfocable(MiForm)
 
         ' A form not yet registered is registered on its first call, even if it can already take the focus.
         If Enfoca = False Or IndiceM = -1 Then
