@@ -172,14 +172,20 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>The bank statement's grid, its tab shown, of the reconciliation opened from the toolbar.</summary>
+    Private Shared Function Extracto(P As Form) As DataGridView
+        Pulsar(Menu(P, "TSBBancos"))
+        Dim C = Forma("Conciliación")
+        Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 1
+        Return Ctl(Of DataGridView)(C, "DGVExt")
+    End Function
+
     ''' <summary>F-07: the statement's new-row line entered, and the grid left (which saves the statement), saves no line; the
     ''' line typed is saved (under Mono a line with the bank and date only was saved).</summary>
     <Fact> Sub F07_LineaNuevaSinTipearNoSeGuarda()
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBBancos"))
-               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt")
-               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 1
+               Dim G = Extracto(P)
                Tipear(G, "Detalle", G.NewRowIndex, "Depósito") : Tipear(G, "DGVExtHaber", G.CurrentCellAddress.Y, "100")
                G.CurrentCell = G("Detalle", G.NewRowIndex) : Application.DoEvents()
                GetType(DataGridView).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {EventArgs.Empty})
@@ -502,9 +508,7 @@ Public Class Fondos
     <Fact> Sub F07_CambioDePeriodoConElExtracto()
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBBancos"))
-               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt"), Tabs = Ctl(Of TabControl)(C, "SSMovimfondos")
-               Tabs.SelectedIndex = 1
+               Dim G = Extracto(P), Tabs = Ctl(Of TabControl)(Forma("Conciliación"), "SSMovimfondos")
                Tipear(G, "Detalle", G.NewRowIndex, "Transferencia") : Tipear(G, "DGVExtHaber", G.CurrentCellAddress.Y, "300")
                Tipear(G, "Detalle", G.NewRowIndex, "Comision") : Tipear(G, "DGVExtDebe", G.CurrentCellAddress.Y, "20")
                Tabs.SelectedIndex = 0 : Tabs.SelectedIndex = 1
@@ -520,9 +524,7 @@ Public Class Fondos
     <Fact> Sub F07_ExtractoTipeadoConTab()
         UI(Sub()
                Dim P = Ingresar()
-               Pulsar(Menu(P, "TSBBancos"))
-               Dim C = Forma("Conciliación"), G = Ctl(Of DataGridView)(C, "DGVExt")
-               Ctl(Of TabControl)(C, "SSMovimfondos").SelectedIndex = 1
+               Dim G = Extracto(P)
                G.Focus() : G.CurrentCell = G("Detalle", G.NewRowIndex)
                For Each Valor In {"Transferencia", "", "300", "Comision", "20", ""}
                    If Valor <> "" Then G.BeginEdit(True) : G.EditingControl.Text = Valor

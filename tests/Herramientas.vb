@@ -380,32 +380,42 @@ Public Class Stock
         Emp.Valor("Update FEmpres set CatStock=1, AjStock=0, Remitos=0") ' no delivery note printed
     End Sub
 
+    ''' <summary>A manual stock adjustment numbered Numero, opened from the menu, whose lines Llena gives and registers; the form
+    ''' then closes. Returns what Llena threw, if anything.</summary>
+    Private Shared Function Movimiento(P As Form, Numero As String, Llena As Action(Of Form, DataGridView)) As Exception
+        Dim Fallo As Exception = Nothing
+        ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
+        Dim F = Forma("StockCarga")
+        Responder(Function(d) d Is F, Sub(d) Return)
+        AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
+            Sub()
+                Try
+                    Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
+                    Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = Numero
+                    Llena(F, Ctl(Of DataGridView)(F, "DGV"))
+                Catch ex As Exception
+                    Fallo = ex
+                End Try
+                F.Close()
+            End Sub))
+        Pulsar(Item(P, "Menust2"))
+        Return Fallo
+    End Function
+
     <Fact> Sub S01_S02_MovimientoGuardadoSeVeEnLaConsulta()
         Dim Filas As String() = Nothing, Fallo As Exception = Nothing, Abierta As Boolean
         UI(Sub()
                Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
-               ' StockCarga_Load runs DoEvents: the form is filled from its Shown, once Load has ended.
-               Dim F = Forma("StockCarga")
-               Responder(Function(d) d Is F, Sub(d) Return)
-               AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
-                   Sub()
-                       Try
-                           Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
-                           Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000007"
-                           Dim G = Ctl(Of DataGridView)(F, "DGV"), Dep = DirectCast(G.Columns("DGVDepósito"), DataGridViewComboBoxColumn).Items(0)
-                           ' The lines go into the grid's rows (Mono's grid takes no typing into its new row, and shows the last row added as it).
-                           For Each L In {({5, "Tornillos"}), ({3, "Tuercas"}), ({Nothing, Nothing})}
-                               DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(L(0), If(L(1) Is Nothing, Nothing, "9999999999"), L(1), 2, 10, "", Today, If(L(1) Is Nothing, Nothing, Dep))
-                           Next
-                           Responder(DialogResult.No) : Boton(F, "Cancela").PerformClick() ' ¿Desea cancelar la registración...?
-                           Abierta = F.Visible
-                           Boton(F, "Registra").PerformClick()
-                       Catch ex As Exception
-                           Fallo = ex
-                       End Try
-                       F.Close()
-                   End Sub))
-               Pulsar(Item(P, "Menust2"))
+               Fallo = Movimiento(P, "0001-00000007", Sub(F, G)
+                                                          Dim Dep = DirectCast(G.Columns("DGVDepósito"), DataGridViewComboBoxColumn).Items(0)
+                                                          ' The lines go into the grid's rows (Mono's grid takes no typing into its new row, and shows the last row added as it).
+                                                          For Each L In {({5, "Tornillos"}), ({3, "Tuercas"}), ({Nothing, Nothing})}
+                                                              DirectCast(G.DataSource, DataSet).Tables(G.DataMember).Rows.Add(L(0), If(L(1) Is Nothing, Nothing, "9999999999"), L(1), 2, 10, "", Today, If(L(1) Is Nothing, Nothing, Dep))
+                                                          Next
+                                                          Responder(DialogResult.No) : Boton(F, "Cancela").PerformClick() ' ¿Desea cancelar la registración...?
+                                                          Abierta = F.Visible
+                                                          Boton(F, "Registra").PerformClick()
+                                                      End Sub)
                Pulsar(Item(P, "Menust3"))
                Dim C = Forma("StockCargaConsulta")
                Esperar(Function() Ctl(Of DataGridView)(C, "DGV").RowCount > 0) ' the query loads in the background
@@ -425,27 +435,16 @@ Public Class Stock
         Dim Valuaciones As String() = Nothing, Total As String = Nothing, Fallo As Exception = Nothing
         UI(Sub()
                Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
-               Dim F = Forma("StockCarga")
-               Responder(Function(d) d Is F, Sub(d) Return)
-               AddHandler F.Shown, Sub() F.BeginInvoke(New Action(
-                   Sub()
-                       Try
-                           Ctl(Of ComboBox)(F, "CbTipo").SelectedIndex = 0 ' ajustes manuales
-                           Ctl(Of MaskedTextBox)(F, "MaskNumero").Text = "0001-00000008"
-                           Dim G = Ctl(Of DataGridView)(F, "DGV") : G.Focus()
-                           For Each L In {({"5", "Broca corta", "8"}), ({"3", "Broca larga", "4"})}
-                               Dim Fila = G.NewRowIndex
-                               Tipear(G, "DGVCantidad", Fila, L(0)) : Tipear(G, "DGVCodigo", Fila, "0100000046") : Tipear(G, "DGVNombre", Fila, L(1)) : Tipear(G, "DGVImporte", Fila, L(2))
-                           Next
-                           Application.DoEvents()
-                           Valuaciones = Columna(G, "DGVValuación") : Total = Ctl(Of TextBox)(F, "Lb1_2").Text
-                           Boton(F, "Registra").PerformClick()
-                       Catch ex As Exception
-                           Fallo = ex
-                       End Try
-                       F.Close()
-                   End Sub))
-               Pulsar(Item(P, "Menust2"))
+               Fallo = Movimiento(P, "0001-00000008", Sub(F, G)
+                                                          G.Focus()
+                                                          For Each L In {({"5", "Broca corta", "8"}), ({"3", "Broca larga", "4"})}
+                                                              Dim Fila = G.NewRowIndex
+                                                              Tipear(G, "DGVCantidad", Fila, L(0)) : Tipear(G, "DGVCodigo", Fila, "0100000046") : Tipear(G, "DGVNombre", Fila, L(1)) : Tipear(G, "DGVImporte", Fila, L(2))
+                                                          Next
+                                                          Application.DoEvents()
+                                                          Valuaciones = Columna(G, "DGVValuación") : Total = Ctl(Of TextBox)(F, "Lb1_2").Text
+                                                          Boton(F, "Registra").PerformClick()
+                                                      End Sub)
            End Sub)
         Assert.Null(Fallo)
         Assert.Equal({40.0, 12.0}, Valuaciones.Take(2).Select(Function(v) CDbl(v)))
