@@ -162,7 +162,8 @@ Friend Partial Class ZVentascarga
         Ubica(_SSTab1_TabPage0, Framevtos)
         Ubica(_SSTab1_TabPage0, Registra, RegistraE, Agrega, Cancela, Button1, Button2, Button8, CmPxUSS, Label37)
         Ubica(_SSTab1_TabPage1, DGV)
-        Ubica(_SSTab1_TabPage1, Label32, LbTotalDetalle, LbTotalIva, LabelTotal, CmVuelve)
+        Ubica(_SSTab1_TabPage1, Label32, LbTotalDetalle, LbTotalIva, LabelTotal)
+        Ubica(_SSTab1_TabPage1, CmVuelve) ' a row of its own: AjustaTx aligns it under the net total
         Ubica(_SSTab1_TabPage1, FrameDesc, Label34, CbLista)
         Ubica(_SSTab1_TabPage1, Label35, CbDepósito, CbMoneda, TxCambio, TextBarras, List1)
         _SSTab1_TabPage0.Text = "Comprobante" : _SSTab1_TabPage1.Text = "Detalle"
