@@ -42,9 +42,9 @@ Partial Friend Class TareasAsientos
                     ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVEndosante").Index Then
 
                         ' The holder defaults to the endorser when it is still empty. A holder
-                        ' typed earlier is kept.
+                        ' typed earlier is kept. The endorser is read as typed: Mono puts it in its cell after CellValidated.
                         If DGV("DGVTitular", e.RowIndex).Value.ToString = "" Then
-                            DGV("DGVTitular", e.RowIndex).Value = DGV("DGVEndosante", e.RowIndex).Value
+                            DGV("DGVTitular", e.RowIndex).Value = DGV("DGVEndosante", e.RowIndex).EditedFormattedValue
                         End If
 
                     ElseIf DGV.CurrentCell.ColumnIndex = DGV.Columns("DGVEndosable").Index Then
@@ -200,12 +200,13 @@ Partial Friend Class TareasAsientos
         End If
     End Sub
     ''' <summary>
-    ''' Under Mono: CellValidated comes before the typed account is in its cell, so the account's type is
-    ''' read here.
+    ''' Under Mono: CellValidated comes before the typed value is in its cell, and the typed value then overwrites what it
+    ''' set there, so the account's type is read, and the endorsable mark set, here.
     ''' </summary>
     Private Sub DGV_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellEndEdit
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         If e.ColumnIndex = DGV.Columns("DGVCuenta").Index AndAlso NulltoNada(DGV("DGVCuenta", e.RowIndex).Value) <> "" Then VerificaTipo(e.RowIndex)
+        If e.ColumnIndex = DGV.Columns("DGVEndosable").Index Then DGV(e.ColumnIndex, e.RowIndex).Value = If(InStr(DGV(e.ColumnIndex, e.RowIndex).Value, "n", CompareMethod.Text) = 0, "Si", "No")
     End Sub
     Private Sub DGV_HandleCreated(sender As Object, e As EventArgs) Handles DGV.HandleCreated
         LineaNuevaMono(DGV) : CabeceraMono(DGV)
