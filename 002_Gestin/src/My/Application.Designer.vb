@@ -16,6 +16,9 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.Gestión.Principal
+            ' An exception left in an event: .NET shows its dialog (Ignore goes on, Abort ends the program); Mono's shows it
+            ' only to an interactive Windows session, and otherwise ends the program.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler System.Windows.Forms.Application.ThreadException, Sub(s, e) If New System.Windows.Forms.ThreadExceptionDialog(e.Exception).ShowDialog() = System.Windows.Forms.DialogResult.Abort Then Environment.Exit(0)
         End Sub
     End Class
 End Namespace
