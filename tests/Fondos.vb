@@ -519,6 +519,22 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-07: the period changed forward to an empty month and back, a statement line current, saves no blank line
+    ''' (under Mono the new-row line shown current in the empty month was saved with its bank and date).</summary>
+    <Fact> Sub F07_CambioDePeriodoNoGuardaLineaEnBlanco()
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim G = Extracto(P)
+               Tipear(G, "Detalle", G.NewRowIndex, "Deposito") : Tipear(G, "DGVExtHaber", G.CurrentCellAddress.Y, "300")
+               Tipear(G, "Detalle", G.NewRowIndex, "Gastos") : Tipear(G, "DGVExtDebe", G.CurrentCellAddress.Y, "20")
+               G.Focus() : G.CurrentCell = G("Detalle", 1) : Application.DoEvents()
+               Pulsar(Menu(P, "TsButtonMas")) : Application.DoEvents()
+               Pulsar(Menu(P, "TsButtonMenos")) : Application.DoEvents()
+               Assert.Equal({"Deposito", "Gastos"}, Filas(G, "Detalle"))
+               Assert.Equal("Deposito;Gastos", Emp.Valor("Select group_concat(ifnull(detalle,''), ';') from (Select * from FExtractos where ifnull(detalle,'')<>'Saldo inicial' order by ID)"))
+           End Sub)
+    End Sub
+
     ''' <summary>F-07: statement lines typed one after the other with Tab only: from Haber, the last column shown, Tab goes to
     ''' the next line's Detalle as on .NET (under Mono it went into the hidden columns and left no current cell).</summary>
     <Fact> Sub F07_ExtractoTipeadoConTab()
