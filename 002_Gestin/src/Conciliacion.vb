@@ -238,10 +238,13 @@ Partial Friend Class Conciliación
         If DGVExt.AllowUserToAddRows And Not IsNothing(BindingSource1.DataSource) Then
             Cursor.Current = Cursors.WaitCursor
             DGVExt.EndEdit()
-            ' Mono's grid makes the new-row line a line of the data as it is entered (UserAddedRow gives it the bank and date, as
-            ' after the period changes, or a click on it); left untyped it is no line, as on .NET, which adds it once a cell is edited.
-            Dim Nueva As DataRowView = TryCast(BindingSource1.Current, DataRowView)
-            If Nueva IsNot Nothing AndAlso Nueva.IsNew AndAlso IsDBNull(Nueva("detalle")) AndAlso IsDBNull(Nueva("debe")) AndAlso IsDBNull(Nueva("haber")) Then BindingSource1.CancelEdit()
+            ' Mono's grid makes the new-row line a line of the data as it is entered (UserAddedRow gives it the bank and date): left
+            ' untyped it is no line, as on .NET, which adds it once a cell is edited; the current cell goes to the line before.
+            Dim Nueva As DataRowView = TryCast(BindingSource1.Current, DataRowView), Celda As Point = DGVExt.CurrentCellAddress
+            If Nueva IsNot Nothing AndAlso Nueva.IsNew AndAlso IsDBNull(Nueva("detalle")) AndAlso IsDBNull(Nueva("debe")) AndAlso IsDBNull(Nueva("haber")) Then
+                DGVExt.CurrentCell = Nothing : BindingSource1.CancelEdit()
+                If Celda.Y > 0 Then DGVExt.CurrentCell = DGVExt(Celda.X, Celda.Y - 1)
+            End If
             BindingSource1.EndEdit()
             ' New lines carry a provisional number; the table numbers them when they are saved.
             For Each Fila As DataRow In CType(BindingSource1.DataSource, DataTable).Rows
