@@ -86,6 +86,27 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-02: on cheque lines (the values account), a "Recibido de" typed while the holder is empty is the holder too;
+    ''' a holder typed first is kept, and an "n" typed in "endosable" is "No" (under Mono the holder stayed empty and the "n" stayed:
+    ''' CellValidated came before the typed value).</summary>
+    <Fact> Sub F02_TitularDelCheque()
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBAsientos"))
+               Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
+               Pulsar(Menu(F, "_Tlb_A"))
+               For Each Titular In {"", "Ana Gómez"}
+                   Tipear(G, "DGVCuenta", G.NewRowIndex, "30- Valores de terceros en cartera")
+                   Dim Y = G.CurrentCellAddress.Y
+                   Tipear(G, "DGVDebe", Y, "100") : Tipear(G, "DGVVto", Y, Today.AddDays(30).ToString("dd/MM/yyyy"))
+                   If Titular <> "" Then Tipear(G, "DGVTitular", Y, Titular) : Tipear(G, "DGVEndosable", Y, "n") ' and not endorsable
+                   Tipear(G, "DGVEndosante", Y, "Juan Pérez")
+               Next
+               Tipear(G, "DGVCuenta", G.NewRowIndex, "10- Caja") : Tipear(G, "DGVHaber", G.CurrentCellAddress.Y, "200")
+               Boton(F, "Registra").PerformClick()
+               Assert.Equal("Juan Pérez|Juan Pérez|Si,Juan Pérez|Ana Gómez|No", Emp.Valor("Select group_concat(endosante||'|'||titular||'|'||endosable) from (Select * from VValore order by id)"))
+           End Sub)
+    End Sub
+
     ''' <summary>A transfer (TareasTransferencia, toolbar TSBTransf): from one account to the other, this amount, on this day.</summary>
     Private Shared Sub Transferir(P As Form, De As String, A As String, Importe As String, Optional Dia As String = "05")
         Responder(Function(f) f.Name = "TareasTransferencia",
