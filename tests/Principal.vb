@@ -161,6 +161,27 @@ Public Class Sistema
            End Sub)
     End Sub
 
+    ''' <summary>A report preview centred on a short dialog (the time sheets') opens inside the screen, as .NET keeps it.</summary>
+    <Fact> Sub VistaPreliminarDentroDeLaPantalla()
+        Dim Lugar As Rectangle
+        UI(Sub()
+               Dim P = Entrar()
+               Responder(Function(f) f.Name = "PlanillaHoraria",
+                         Sub(F)
+                             Ctl(Of TextBox)(F, "Text1").Text = "3" : Ctl(Of TextBox)(F, "Text2").Text = "4"
+                             Responder(Function(d) d.Name = "FrmReport",
+                                       Sub(d)
+                                           Lugar = d.Bounds
+                                           d.Close()
+                                       End Sub)
+                             Boton(F, "_Imprimir_0").PerformClick()
+                             F.Close()
+                         End Sub)
+               Pulsar(Item(P, "MenuFormNotas"))
+           End Sub)
+        Assert.True(Screen.PrimaryScreen.Bounds.Contains(Lugar), Lugar.ToString())
+    End Sub
+
     ''' <summary>I-05 (MAsRem): with no SMPC.exe beside the program the remote assistance warns and opens the web tool
     ''' (through the desktop's opener, here a script on the PATH that notes what it was given).</summary>
     <Fact> Sub I05_AsistenciaRemota()
