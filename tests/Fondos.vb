@@ -550,6 +550,7 @@ Public Class Fondos
                Tipear(G, "Detalle", G.NewRowIndex, "Gastos") : Tipear(G, "DGVExtDebe", G.CurrentCellAddress.Y, "20")
                G.Focus() : G.CurrentCell = G("Detalle", 1) : Application.DoEvents()
                Pulsar(Menu(P, "TsButtonMas")) : Application.DoEvents()
+               Assert.Equal(1, G.RowCount) ' the new-row line alone
                Pulsar(Menu(P, "TsButtonMenos")) : Application.DoEvents()
                Assert.Equal({"Deposito", "Gastos"}, Filas(G, "Detalle"))
                Assert.Equal("Deposito;Gastos", Emp.Valor("Select group_concat(ifnull(detalle,''), ';') from (Select * from FExtractos where ifnull(detalle,'')<>'Saldo inicial' order by ID)"))

@@ -381,11 +381,13 @@ Partial Module Declaraciones
         AddHandler Grilla.PreviewKeyDown, Sub(s, e) If {Keys.Up, Keys.PageUp}.Contains(e.KeyCode) Then Deja()
         ' Mono's Tab from the last column shown (Shift+Tab from the first) goes on into the hidden columns after it (of the line
         ' before) and leaves no current cell: as on .NET it goes to the first column shown of the next line, the new-row line
-        ' after the last (to the last column shown of the line before).
+        ' after the last (to the last column shown of the line before). A cell left as the grid takes other data is no Tab.
+        Dim Enlaces As Integer = 0
+        AddHandler Grilla.DataSourceChanged, Sub(s, e) Enlaces += 1
         AddHandler Grilla.CellLeave, Sub(s, e)
                                          Dim Vistas = Grilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
-                                         Dim Fila As Integer = e.RowIndex + If(e.ColumnIndex = Vistas.Last.Index, 1, If(e.ColumnIndex = Vistas.First.Index, -1, 0))
-                                         If Fila <> e.RowIndex Then Grilla.BeginInvoke(New MethodInvoker(Sub() If Grilla.CurrentCell Is Nothing AndAlso Fila >= 0 AndAlso Fila < Grilla.RowCount Then Grilla.CurrentCell = Grilla(If(Fila > e.RowIndex, Vistas.First, Vistas.Last).Index, Fila)))
+                                         Dim Fila As Integer = e.RowIndex + If(e.ColumnIndex = Vistas.Last.Index, 1, If(e.ColumnIndex = Vistas.First.Index, -1, 0)), Enlace As Integer = Enlaces
+                                         If Fila <> e.RowIndex Then Grilla.BeginInvoke(New MethodInvoker(Sub() If Enlace = Enlaces AndAlso Grilla.CurrentCell Is Nothing AndAlso Fila >= 0 AndAlso Fila < Grilla.RowCount Then Grilla.CurrentCell = Grilla(If(Fila > e.RowIndex, Vistas.First, Vistas.Last).Index, Fila)))
                                      End Sub
         ' A new line no cell of which was edited, which Mono's grid added to the data as it was entered (giving it the form's
         ' UserAddedRow defaults, which .NET's grid gives once a cell of it is edited), goes as the grid is left, as after a move,
