@@ -301,3 +301,37 @@ Public Class Cotizacion
         Assert.StartsWith("Dolar 1015,00 1065,00 ", Texto)
     End Sub
 End Class
+
+' The Búsqueda and Filtro dialogs that every list shares (Buscado, FiltradoN).
+Public Class FiltroYBusqueda
+    Implements IClassFixture(Of Empresa)
+    Private ReadOnly Emp As Empresa
+
+    Sub New(e As Empresa)
+        Emp = e
+        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion) values ('30-33333333-1', 'PEREZ HNOS', 1, 'S', 'RI', '02')")
+    End Sub
+
+    ''' <summary>A search and a filter accepted in the suppliers' list find and filter its rows, and the list and the main window
+    ''' stay usable (under Mono both stayed disabled: the dialogs end hidden, and Mono gave the forms back only on a close).</summary>
+    <Fact> Sub BusquedaYFiltroAceptados()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Item(P, "ModCompras", "ConfCompras", "Datosprove"))
+               Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
+               Responder(Function(f) f.Name = "FormBusca", Sub(f)
+                                                              Ctl(Of TextBox)(f, "Text1_0").Text = "varios" : Boton(f, "Command1").PerformClick()
+                                                          End Sub)
+               Pulsar(CType(Menu(Pr, "_Tlb_Busqueda"), ToolStripDropDownItem).DropDownItems("_Tlb_Busqueda0"))
+               Assert.Equal("Proveedores varios", DGV.CurrentRow.Cells("DGVProveedor").Value)
+               Assert.True(Pr.Enabled And P.Enabled, "disabled after the search")
+               Responder(Function(f) f.Name = "FormFiltro", Sub(f)
+                                                               Elegir(Ctl(Of ComboBox)(f, "CbCampo_0"), "Nombre o razón social")
+                                                               Ctl(Of TextBox)(f, "Text1_0").Text = "PEREZ" : Boton(f, "Command1").PerformClick()
+                                                           End Sub)
+               CType(Menu(Pr, "_Tlb_Filtro"), ToolStripSplitButton).PerformButtonClick()
+               Assert.Equal({"PEREZ HNOS"}, Columna(DGV, "DGVProveedor"))
+               Assert.True(Pr.Enabled And P.Enabled, "disabled after the filter")
+           End Sub)
+    End Sub
+End Class

@@ -237,6 +237,18 @@ Partial Module Declaraciones
         Return MiForm.CanFocus And (Type.GetType("Mono.Runtime") Is Nothing OrElse GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MiForm))
     End Function
 
+    ''' <summary>
+    ''' After Me.Hide() ends a dialog: .NET's ShowDialog gives the forms it disabled their use back when the dialog ends, hidden
+    ''' too; Mono's only in the dialog's OnFormClosed, which a hidden dialog doesn't reach (its later Close only disposes it), and
+    ''' they stayed dead. Here they get it back as Mono's close gives it.
+    ''' </summary>
+    Public Sub OcultoMono(Dialogo As Form)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim Deshabilitados As Collections.ArrayList = GetType(Form).GetField("disabled_by_showdialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialogo)
+        For Each F As Form In Deshabilitados : F.Enabled = True : Next
+        Deshabilitados.Clear()
+    End Sub
+
     Public Sub MueveForms(MiForm As Form, Tipo As Byte)
         If IsNothing(FName) Then Exit Sub
         Dim IndiceM As Integer = Array.IndexOf(FName, MiForm.Name)

@@ -14,6 +14,7 @@ Friend Class FormBusca
         Tag = Tag & "'" & Strings.Left(Col1, 99).TrimEnd & "' " & StrConv(Trim(Op1), vbLowerCase) & " '" & Def & "'"
         ' Hide instead of Close so the caller can still read Tag. A cancel leaves Tag empty.
         Me.Hide()
+        OcultoMono(Me)
     End Sub
 
     Private Sub Command2_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Command2.Click

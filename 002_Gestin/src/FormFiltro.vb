@@ -34,6 +34,7 @@ Friend Class FormFiltro
         YO3 = Option4.Checked
         YO4 = Option5.Checked
         Me.Hide()
+        OcultoMono(Me)
 
     End Sub
 

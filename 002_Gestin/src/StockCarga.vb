@@ -627,7 +627,7 @@ Friend Class StockCarga
             e.Cancel = True
             LlenaTablaProvisoria()
             Me.Hide()
-            ComprasCarga.Enabled = True ' Mono gives the purchase back the use its dialog took only when the dialog is closed, not hidden
+            OcultoMono(Me)
         Else
             ' More than one row means at least one real line besides the placeholder.
             If DGV.Rows.Count > 1 And Me.Tag <> "Modifica" And Me.Text <> "Carga de movimientos de stock (por presupuesto)" Then
