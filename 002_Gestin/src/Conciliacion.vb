@@ -239,12 +239,9 @@ Partial Friend Class Conciliación
             Cursor.Current = Cursors.WaitCursor
             DGVExt.EndEdit()
             ' Mono's grid makes the new-row line a line of the data as it is entered (UserAddedRow gives it the bank and date): left
-            ' untyped it is no line, as on .NET, which adds it once a cell is edited; the current cell goes to the line before.
-            Dim Nueva As DataRowView = TryCast(BindingSource1.Current, DataRowView), Celda As Point = DGVExt.CurrentCellAddress
-            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Nueva IsNot Nothing AndAlso Nueva.IsNew AndAlso IsDBNull(Nueva("detalle")) AndAlso IsDBNull(Nueva("debe")) AndAlso IsDBNull(Nueva("haber")) Then
-                DGVExt.CurrentCell = Nothing : BindingSource1.CancelEdit()
-                If Celda.Y > 0 Then DGVExt.CurrentCell = DGVExt(Celda.X, Celda.Y - 1)
-            End If
+            ' untyped it is no line, as on .NET, which adds it once a cell is edited.
+            Dim Nueva As DataRowView = TryCast(BindingSource1.Current, DataRowView)
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Nueva IsNot Nothing AndAlso Nueva.IsNew AndAlso IsDBNull(Nueva("detalle")) AndAlso IsDBNull(Nueva("debe")) AndAlso IsDBNull(Nueva("haber")) Then SueltaLineaNueva(DGVExt)
             BindingSource1.EndEdit()
             ' New lines carry a provisional number; the table numbers them when they are saved.
             For Each Fila As DataRow In CType(BindingSource1.DataSource, DataTable).Rows

@@ -409,14 +409,20 @@ Partial Module Declaraciones
         Dim Eventos As System.ComponentModel.EventHandlerList = GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grilla)
         Dim Sale As Object = GetType(Control).GetField("LeaveEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), DeLaForma As [Delegate] = Eventos(Sale)
         Eventos.RemoveHandler(Sale, DeLaForma)
-        AddHandler Grilla.Leave, Sub(s, e)
-                                     If Not Pendiente() OrElse Datos().Current Is Editada Then Exit Sub
-                                     Dim Celda As Point = Grilla.CurrentCellAddress
-                                     Grilla.CurrentCell = Nothing : Datos().CancelCurrentEdit()
-                                     If Celda.Y > 0 Then Grilla.CurrentCell = Grilla(Celda.X, Celda.Y - 1)
-                                 End Sub
+        AddHandler Grilla.Leave, Sub(s, e) If Pendiente() AndAlso Datos().Current IsNot Editada Then SueltaLineaNueva(Grilla)
         Eventos.AddHandler(Sale, DeLaForma)
         FilaValidaMono(Grilla)
+    End Sub
+
+    ''' <summary>
+    ''' Drops the grid's current line, a new one that Mono's grid added to the data as it was entered and no cell of which was
+    ''' typed (.NET's never added it): the current cell leaves the grid first (Mono kept a cell of the line gone) and goes to the
+    ''' line before.
+    ''' </summary>
+    Public Sub SueltaLineaNueva(Grilla As DataGridView)
+        Dim Celda As Point = Grilla.CurrentCellAddress
+        Grilla.CurrentCell = Nothing : Grilla.BindingContext(Grilla.DataSource, Grilla.DataMember).CancelCurrentEdit()
+        If Celda.Y > 0 Then Grilla.CurrentCell = Grilla(Celda.X, Celda.Y - 1)
     End Sub
 
     ''' <summary>
