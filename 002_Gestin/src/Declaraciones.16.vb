@@ -426,6 +426,15 @@ Partial Module Declaraciones
     End Sub
 
     ''' <summary>
+    ''' Called last in a CellValidated that moved the current cell: Mono writes the typed value after CellValidated, into the
+    ''' cell then current (.NET before, into its own cell), so the cell gone to gets back what it holds.
+    ''' </summary>
+    Public Sub EscrituraTardiaMono(Grilla As DataGridView, e As DataGridViewCellEventArgs)
+        Dim Celda As Point = Grilla.CurrentCellAddress, Valor As Object = Grilla.CurrentCell.Value
+        If Type.GetType("Mono.Runtime") IsNot Nothing And Celda <> New Point(e.ColumnIndex, e.RowIndex) Then Grilla.BeginInvoke(New MethodInvoker(Sub() Grilla(Celda.X, Celda.Y).Value = Valor))
+    End Sub
+
+    ''' <summary>
     ''' Deletes a grid's line; a bound one goes from its data, as .NET's RemoveAt does (Mono's takes it off the grid only).
     ''' Mono's grid moves its current cell off the line that goes to the next line, the new-row line too (which then adds a
     ''' blank line to the data), keeps its address there, and may keep a cell of the line gone as its current one (the program

@@ -226,10 +226,7 @@ Friend Class StockCarga
                     End If
                     Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "F2")
                 End If
-                ' Mono writes the typed value after CellValidated, into the cell then current (.NET before, into its own cell): a cell
-                ' gone to above gets back what it holds.
-                Dim Celda As Point = DGV.CurrentCellAddress, Valor As Object = DGV.CurrentCell.Value
-                If Type.GetType("Mono.Runtime") IsNot Nothing And Celda <> New Point(e.ColumnIndex, e.RowIndex) Then BeginInvoke(New MethodInvoker(Sub() DGV(Celda.X, Celda.Y).Value = Valor))
+                EscrituraTardiaMono(DGV, e)
             End If
         End If
     End Sub

@@ -304,10 +304,7 @@ Partial Friend Class ZVentascarga
                 DGV("DGVMontoIva", DGV.CurrentRow.Index).Value = (Nulo(DGV("DGVImporte", DGV.CurrentRow.Index).Value, 1) * Nulo(DGV("DGVIva", DGV.CurrentRow.Index).Value, 1)) / 100
                 DGV("DGVMontoTotal", DGV.CurrentRow.Index).Value = DGV("DGVImporte", DGV.CurrentRow.Index).Value + DGV("DGVMontoIva", DGV.CurrentRow.Index).Value
                 CalculaTotalesGrid()
-                ' Mono writes the typed value after CellValidated, into the cell then current (.NET before, into its own cell): a cell
-                ' gone to above gets back what it holds.
-                Dim Celda As Point = DGV.CurrentCellAddress, Valor As Object = DGV.CurrentCell.Value
-                If Type.GetType("Mono.Runtime") IsNot Nothing And Celda <> New Point(e.ColumnIndex, e.RowIndex) Then BeginInvoke(New MethodInvoker(Sub() DGV(Celda.X, Celda.Y).Value = Valor))
+                EscrituraTardiaMono(DGV, e)
             End If
         End If
     End Sub
