@@ -149,6 +149,26 @@ Public Class Sistema
            End Sub)
     End Sub
 
+    ''' <summary>P-01: after a preview (Novedades' Visualiza), closed with its window, Exportar y cerrar goes on to its
+    ''' closing question: the print leaves no window counted as open.</summary>
+    <Fact> Sub P01_ExportarTrasUnaVistaPreliminar()
+        UI(Sub()
+               Dim P = Entrar()
+               Pulsar(Item(P, "MenuNov"))
+               Responder(Function(f) TypeOf f Is PrintPreviewDialog,
+                         Sub(f)
+                             DirectCast(f, PrintPreviewDialog).PrintPreviewControl.Refresh() ' the page is drawn as it is shown
+                             f.Close()
+                         End Sub)
+               Boton(Forma("SueldosNovedades"), "Command4").PerformClick()
+               Forma("SueldosNovedades").Close()
+               Pulsar(Menu(P, "_StatusBar1_Panel3"))
+               Responder(DialogResult.No)
+               Boton(Forma("Mesactivo"), "CmExp").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.Contains("'cierre total'"))
+           End Sub)
+    End Sub
+
     ''' <summary>A dialog centred on the short main window (Posición de IVA) opens where the program places it, below the
     ''' main window's bars inside the screen; neither opening nor closing it moves the main window.</summary>
     <Fact> Sub DialogoDentroDeLaPantalla()

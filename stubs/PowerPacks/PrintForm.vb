@@ -62,6 +62,9 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                 Case PrintAction.PrintToPreview
                     Using Vista As New PrintPreviewDialog With {.Document = Doc}
                         Vista.ShowDialog()
+                        ' Mono's preview prints through a PrintControllerWithStatusDialog that only hides its "Printing" form,
+                        ' left in Application.OpenForms: it is closed, as .NET's is once the pages are made.
+                        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "PrintingDialog").ToList() : f.Close() : Next
                     End Using
                 Case PrintAction.PrintToFile
                     Ajustes.PrintToFile = True

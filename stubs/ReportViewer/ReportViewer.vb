@@ -102,6 +102,9 @@ Namespace Microsoft.Reporting.WinForms
                                       End Sub
             Using Dialogo As New PrintDialog With {.Document = Doc, .UseEXDialog = True}
                 If Dialogo.ShowDialog(Me) = DialogResult.OK Then Doc.Print()
+                ' Mono's PrintDialog prints through a PrintControllerWithStatusDialog that only hides its "Printing" form,
+                ' left in Application.OpenForms: it is closed, as .NET's is once printing ends.
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "PrintingDialog").ToList() : f.Close() : Next
             End Using
         End Sub
 
