@@ -12,7 +12,7 @@ Partial Class Principal
     Private Sub InitializeComponent()
         components = New System.ComponentModel.Container
         ToolTip1 = New ToolTip(components)
-        PrintForm1 = New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm(components) With {.Form = Me}
+        PrintForm1 = New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm(components) With {.Form = Me, .PrintAction = Printing.PrintAction.PrintToPreview}
         SuspendLayout()
         MainMenu1_AE = New MenuStrip With {.Name = "MainMenu1_AE"}
         ModStock = New ToolStripMenuItem With {.Name = "ModStock", .Text = "&Stock"}
