@@ -61,6 +61,15 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Select Case PrintAction
                 Case PrintAction.PrintToPreview
                     Using Vista As New PrintPreviewDialog With {.Document = Doc}
+                        ' Mono's print button (Tag 0) only writes "do print here", and its preview keeps its own controller in the
+                        ' document: the button prints the document here, through a plain controller, as .NET's does.
+                        For Each Barra In Vista.Controls.OfType(Of ToolBar)()
+                            AddHandler Barra.ButtonClick, Sub(s, e)
+                                                              If Not Equals(e.Button.Tag, 0) Then Return
+                                                              Doc.PrintController = New StandardPrintController
+                                                              Doc.Print()
+                                                          End Sub
+                        Next
                         Vista.ShowDialog()
                         ' Mono's preview prints through a PrintControllerWithStatusDialog that only hides its "Printing" form,
                         ' left in Application.OpenForms: it is closed, as .NET's is once the pages are made.
