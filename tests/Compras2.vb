@@ -310,4 +310,43 @@ Public Class Compras2
         Assert.Equal(12100 * 8.4 / 100, Iva, 2)
         Assert.Equal("DGV89banco", Columna)
     End Sub
+
+    ''' <summary>C-09: in the order's cheques' grid and then its documents' grid, the second of three typed lines, its row header
+    ''' clicked and Delete pressed, goes, and a line is typed after it (the row header's click had left the grid read-only:
+    ''' nothing could be typed, and the order could not be registered with its total); the documents left are registered.</summary>
+    <Fact> Sub C09_LineaBorradaYOtraTipeada()
+        Dim Cheques As String = Nothing
+        Compras.Compra(Emp, "0001-00000221", 350)
+        Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, Chdiferido, ME) values ('25', 'Banco Dif', '3', 1, 1, 0), ('55', 'Diferidos', '5', 1, 0, 0), ('59', 'Documentos', '9', 1, 0, 0)")
+        UI(Sub()
+               Compras.EmiteOrden(Ingresar(), "0001-00000221", 350, Sub(o)
+                                                                        Try
+                                                                            For Each N In {"DGV89", "DGV88"}
+                                                                                Elegir(Campo(Of ComboBox)(o, "CbImppag"), If(N = "DGV89", "55- Diferidos", "59- Documentos"))
+                                                                                Dim G = Campo(Of DataGridView)(o, N)
+                                                                                For Each L In {"701|100", "702|50", "703|200", "704|50"}
+                                                                                    If L = "704|50" Then ' a click on the second line's header, and Delete
+                                                                                        Dim R = G.GetRowDisplayRectangle(1, False)
+                                                                                        For Each M In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+                                                                                            GetType(DataGridView).GetMethod(M, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Y + 5, 0)})
+                                                                                        Next
+                                                                                        Application.DoEvents() ' the row header's click, raised once the move is done
+                                                                                        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {New KeyEventArgs(Keys.Delete)})
+                                                                                    End If
+                                                                                    Dim F = G.NewRowIndex
+                                                                                    Tipear(G, N & "Vto", F, Today.AddDays(30).ToString("dd/MM/yyyy"))
+                                                                                    Tipear(G, If(N = "DGV89", "DGV89banco", "DGV88garante"), F, If(N = "DGV89", "25- Banco Dif", "GARANTE"))
+                                                                                    Tipear(G, N & "Valor", F, L.Split("|"c)(0)) : Tipear(G, N & "ingreso", F, L.Split("|"c)(1))
+                                                                                Next
+                                                                            Next
+                                                                            Cheques = String.Join(";", Columna(Campo(Of DataGridView)(o, "DGV89"), "DGV89Valor")) & "|" & Campo(Of TextBox)(o, "LbTotal89").Text
+                                                                            Campo(Of Button)(o, "Registra").PerformClick()
+                                                                        Finally
+                                                                            If o.Visible Then Responder(DialogResult.Yes) : Campo(Of Button)(o, "Cancela").PerformClick() ' refused (or typing failed): Esc
+                                                                        End Try
+                                                                    End Sub)
+           End Sub)
+        Assert.Equal("701;703;704;|350,00", Cheques) ' and the new-row line
+        Assert.Equal("701|100.0;703|200.0;704|50.0", Emp.Valor("Select group_concat(valor || '|' || ingreso, ';') from (Select * from CValore2 where modulo=(Select 'OP' || substr('    ' || num_op, -4) from CPagos where numero='0001-00000221') order by valor)").ToString())
+    End Sub
 End Class

@@ -177,8 +177,8 @@ Partial Class OrdenPago
 
 
     Private Sub DGV88_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGV88.CellEnter
-        ' Cell selection comes back only while Registra is visible.
-        If Registra.Visible Then DGV88.SelectionMode = DataGridViewSelectionMode.CellSelect
+        ' Cell selection and editing come back only while Registra is visible.
+        If Registra.Visible Then DGV88.SelectionMode = DataGridViewSelectionMode.CellSelect : DGV88.ReadOnly = False
         Try : DGV88.CurrentCell.Selected = True : Catch : End Try
     End Sub 'selecciona la celda actual
 

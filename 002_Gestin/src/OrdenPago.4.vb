@@ -2,9 +2,9 @@ Partial Friend Class OrdenPago
     Inherits System.Windows.Forms.Form
 
     Private Sub DGV89_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV89.CellEnter
-        ' Entering any cell switches back to CellSelect, so row deletion works only while a full
-        ' row is selected.
-        DGV89.SelectionMode = DataGridViewSelectionMode.CellSelect
+        ' Entering any cell switches back to CellSelect and editing, so row deletion works only while
+        ' a full row is selected.
+        DGV89.SelectionMode = DataGridViewSelectionMode.CellSelect : DGV89.ReadOnly = False
         Try
             DGV89.CurrentCell.Selected = True
         Catch ex As Exception
