@@ -422,6 +422,25 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-22: after "Marcar todo", a part of a sale's balance typed as collected leaves its remanente with its cents.</summary>
+    <Fact> Sub V22_RemanenteConCentavos()
+        Venta(Emp, "0009-00000045", 80)
+        Dim Remanente As Object = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
+                                                             GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Campo(Of CheckBox)(F, "Check1"), {EventArgs.Empty}) ' Marcar todo
+                                                             Dim DGV = Ctl(Of DataGridView)(F, "DGV")
+                                                             Tipear(DGV, "DGVPago", Fila(DGV, "DGVNumero", "0009-00000045").Index, "50")
+                                                             Remanente = Fila(DGV, "DGVNumero", "0009-00000045").Cells("DGVSaldo").Value
+                                                             F.Close()
+                                                         End Sub)
+               Pulsar(Menu(P, "TSBOC"))
+           End Sub)
+        Assert.Equal(46.8, CDbl(Remanente), 2) ' 96,80 owed, 50 collected
+    End Sub
+
     ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
     Friend Shared Function Renglon(Pdf As String, Texto As String) As String
         Return Assert.Single(IO.File.ReadAllLines(Pdf, Text.Encoding.GetEncoding(28591)), Function(l) l.Contains(Texto))

@@ -882,6 +882,9 @@ Namespace DAO
                 Case "count", "jet_year", "jet_month", "jet_day", "jet_len", "jet_instr", "jet_sgn", "jet_datediff" : Return "INTEGER"
                 Case "jet_left", "jet_right", "jet_mid", "jet_trim", "jet_cstr", "jet_str", "jet_format" : Return "VARCHAR(255) COLLATE NOCASE"
                 Case "jet_date", "jet_now", "jet_datevalue", "jet_cdate" : Return "DATETIME"
+                Case "max", "min" ' the type of their column or expression
+                    Dim a = Items(e, 1, Cierre(e, 1))
+                    If a.Count = 1 Then Return Adivinar(a(0))
                 Case "iif"
                     ' the type of the two values (after the condition): a number and a Double give a Double
                     Dim a = Items(e, 1, Cierre(e, 1))
