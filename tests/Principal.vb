@@ -40,10 +40,12 @@ Public Class Sistema
     End Sub
 
     ''' <summary>Y-08: the purge up to 01/2024 deletes the bank's older movements and carries their balance as one entry
-    ''' the day before the cut-off; the later one stays. The box takes the user's password (no supervisor CUIT set, the
+    ''' the day before the cut-off; the later one stays, and so do an older unpaid purchase and sale. The box takes the user's password (no supervisor CUIT set, the
     ''' program's own rule); a wrong code purges nothing.</summary>
     <Fact> Sub Y08_EliminaHistoricosConSaldoDeArrastre()
         Emp.Valor("Insert into FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values ('2023-05-10', 'Rg0001', 'Vieja', 4, '20', 1000), ('2023-06-10', 'Rg0002', 'Vieja2', 4, '20', 500), ('2024-02-10', 'Rg0003', 'Nueva', 4, '20', 300)")
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (202305, '2023-05-10', '20-22222222-3', 'IMPAGA SA', '001', '0001-00000001', 121)")
+        Emp.Valor("Insert into VVentas (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (202305, '2023-05-10', '20-22222222-3', 'IMPAGA SA', '001', '0001-00000001', 242)")
         UI(Sub()
                Dim P = Entrar()
                Escribir("Eliminar datos históricos", "otra")
@@ -58,6 +60,7 @@ Public Class Sistema
            End Sub)
         Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr where detalle like 'Vieja%'"))
         Assert.Equal(1L, Emp.Valor("Select count(*) from FIngegr where detalle='Nueva'"))
+        Assert.Equal(2L, Emp.Valor("Select (Select count(*) from CCompras) + (Select count(*) from VVentas)")) ' unpaid: kept
         Assert.Equal(1500.0, Emp.Valor("Select ingreso from FIngegr where detalle='Eliminación datos históricos' and imputacion='20' and zona=4 and date(dia)='2023-12-31'"))
         Assert.Equal(0L, Emp.Valor("Select count(*) from FIngegr where imputacion='49'")) ' the main cash's difference offsets the bank's
         Assert.True(IO.File.Exists(IO.Path.Combine(Emp.Carpeta, "Reorganización al " & Today.ToString("dd-MM-yyyy") & ".mdb")))

@@ -123,7 +123,8 @@ Partial Friend Class Principal
                             Else
                                 tbc = BEmpresa.OpenRecordset("Select sum(pagos), sum(pagos-iva-gcias-ibrutos-sijp) as T1 from " & MNube & "CPagos where dia=#" & AFechaServer(ttb.Fields("dia").Value) & "# and cuit='" + TextoSql(ttb.Fields("cuit").Value) + "' and tipo_compr='" + TextoSql(ttb.Fields("tipo_compr").Value) + "' and numero='" + TextoSql(ttb.Fields("numero").Value) + "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
                             End If
-                            If Not tbc.EOF Then
+                            ' A sum over no payment is one Null row (Jet's aggregate), not EOF.
+                            If Not tbc.EOF AndAlso Not IsDBNull(tbc.Fields(0).Value) Then
                                 ' A purchase is removed only when its payments equal its bruto
                                 ' to the cent.
                                 If Math.Round(ttb.Fields("bruto").Value, 2) = Math.Round(tbc.Fields(0).Value, 2) Then
@@ -211,7 +212,7 @@ Partial Friend Class Principal
                             n += 1
                             Barra(80 + n / nromes * 19)
                             tbc = BEmpresa.OpenRecordset("Select sum(pagos) from " & MNube & "VCobros where dia=#" & AFechaServer(ttb.Fields("dia").Value) & "# and cuit='" + TextoSql(ttb.Fields("cuit").Value) + "' and tipo_compr='" + TextoSql(ttb.Fields("tipo_compr").Value) + "' and numero='" + TextoSql(ttb.Fields("numero").Value) + "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
-                            If Not tbc.EOF Then
+                            If Not tbc.EOF AndAlso Not IsDBNull(tbc.Fields(0).Value) Then
                                 If Math.Round(ttb.Fields("bruto").Value, 2) = Math.Round(tbc.Fields(0).Value, 2) Then
                                     tbc.Close()
                                     tbc = BEmpresa.OpenRecordset("Select fecha_pago, imputac, pagos, pagos-iva-gcias-ibrutos-sijp as T1 from " & MNube & "VCobros where dia=#" & AFechaServer(ttb.Fields("dia").Value) & "# and cuit='" + TextoSql(ttb.Fields("cuit").Value) + "' and tipo_compr='" + TextoSql(ttb.Fields("tipo_compr").Value) + "' and numero='" + TextoSql(ttb.Fields("numero").Value) + "' order by fecha_pago", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
