@@ -305,6 +305,24 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-10: the inventory's preview, asked for once the account's statement was seen, lists the inventory's
+    ''' cheques (it read the statement's query, whose columns lack the sorted one's: an exception).</summary>
+    <Fact> Sub F10_InformeDelInventarioTrasElResumen()
+        Cheque(New Date(Today.Year, Today.Month, 3), Today.AddDays(20))
+        Dim Valores As String() = Nothing
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBValores"))
+               Dim I = Forma("Inventario"), Tabs = Ctl(Of TabControl)(I, "SSValores")
+               Tabs.SelectedIndex = 1 : Tabs.SelectedIndex = 0
+               Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                               Valores = CType(CObj(d).ClientesBindingSource, BindingSource).Cast(Of Data.DataRowView).Select(Function(r) CStr(r("valor"))).ToArray()
+                                                               d.Close()
+                                                           End Sub)
+               Pulsar(CType(Menu(I, "_Tlb_Impresion"), ToolStripDropDownItem).DropDownItems("_Tlb_Impresion0"))
+           End Sub)
+        Assert.Equal({"123"}, Valores)
+    End Sub
+
     ''' <summary>F-11: the projected cash flow (from the Procesos menu: the free version keeps the toolbar's button off)
     ''' puts a cheque held in the month it falls due, and the money it came out of in the opening balance.</summary>
     <Fact> Sub F11_FlujoDeFondosProyectado()

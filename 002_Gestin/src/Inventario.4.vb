@@ -104,9 +104,9 @@ Partial Friend Class Inventario
                 If i.Owner.Items.IndexOf(i) = 1 Then GoPr = 1
                 If i.Owner.Items.IndexOf(i) = 2 Then GoPr = -1
                 Dim Ds As New DataSet
-                ' Reuses MiSql, the last query built by GetData including the active filter, so
-                ' the report covers the same rows as the grid.
-                Dim AdaptadorGr As New OleDbDataAdapter(MiSql, StrConexion)
+                ' Reuses the last query GetData built for the tab shown (MiSql, MiSql1), including
+                ' the active filter, so the report covers the same rows as the grid.
+                Dim AdaptadorGr As New OleDbDataAdapter(IIf(SSValores.SelectedIndex = 0, MiSql, MiSql1), StrConexion)
                 AdaptadorGr.Fill(Ds, "Clientes")
                 If SSValores.SelectedIndex = 0 Then
                     Select Case Mid(DbCuentas.Text, 105, 1)
@@ -422,9 +422,9 @@ Partial Friend Class Inventario
 
             ' The table name is built from UID. "1=1" lets the filter text always begin with "
             ' and".
-            MiSql = "Select fecha, modulo, valor, detalle, obs, debe, haber, saldo, subdiario, op from " & UID & "Inv where 1=1 " +
+            MiSql1 = "Select fecha, modulo, valor, detalle, obs, debe, haber, saldo, subdiario, op from " & UID & "Inv where 1=1 " +
                     MiFiltroN1.Resultado + " order by subdiario, fecha, orden, detalle, debe, haber"
-            LlenaDGV(StrConexion, MiSql, DGVResC, True)
+            LlenaDGV(StrConexion, MiSql1, DGVResC, True)
             StB.Items(2).Text = "Total: " & DGVResC.RowCount & " registros"
 
 

@@ -71,7 +71,7 @@ Partial Friend Class Inventario
     ''' The two filter states are separate fields, so changing one leaves the other as it was.
     ''' </summary>
     Private MiFiltroN As New Declaraciones.DatosFiltrado, MiFiltroN1 As New Declaraciones.DatosFiltrado
-    Private MiBusca As String, MiBusca1 As String, MiSql As String
+    Private MiBusca As String, MiBusca1 As String, MiSql As String, MiSql1 As String
     ''' <summary>
     ''' Until assigned, FechaCorte holds Date.MinValue, CuentaPago holds Nothing and SaldoInicial
     ''' holds 0, so any code that reads them earlier works with those defaults.
