@@ -40,8 +40,8 @@ Public Class Sistema
     End Sub
 
     ''' <summary>Y-08: the purge up to 01/2024 deletes the bank's older movements and carries their balance as one entry
-    ''' the day before the cut-off; the later one stays, and so do an older unpaid purchase and sale. The box takes the user's password (no supervisor CUIT set, the
-    ''' program's own rule); a wrong code purges nothing.</summary>
+    ''' the day before the cut-off; the later one stays, and so do an older unpaid purchase and sale. The box takes the user's
+    ''' password (no supervisor CUIT set, the program's own rule); a wrong code purges nothing.</summary>
     <Fact> Sub Y08_EliminaHistoricosConSaldoDeArrastre()
         Emp.Valor("Insert into FIngegr (dia, modulo, detalle, zona, imputacion, ingreso) values ('2023-05-10', 'Rg0001', 'Vieja', 4, '20', 1000), ('2023-06-10', 'Rg0002', 'Vieja2', 4, '20', 500), ('2024-02-10', 'Rg0003', 'Nueva', 4, '20', 300)")
         Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (202305, '2023-05-10', '20-22222222-3', 'IMPAGA SA', '001', '0001-00000001', 121)")
