@@ -58,6 +58,22 @@ Public Class Fondos
            End Sub)
     End Sub
 
+    ''' <summary>F-02: the entries window closes at rest, and again once an entry is registered and it is opened anew
+    ''' (under Mono its close validated the disabled day box, whose rest text refused it).</summary>
+    <Fact> Sub F02_AsientosSeCierran()
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim F = Lineas(P, "20- Banco", 150, "10- Caja", 150, "Depósito")
+               Boton(F, "Registra").PerformClick()
+               F.Close()
+               Assert.True(F.IsDisposed)
+               Pulsar(Menu(P, "TSBAsientos"))
+               F = Forma("TareasAsientos")
+               F.Close()
+               Assert.True(F.IsDisposed)
+           End Sub)
+    End Sub
+
     ''' <summary>An entry whose sides differ is refused: nothing is written and the form stays in edit mode.</summary>
     <Fact> Sub F02_AsientoQueNoCuadraNoSeRegistra()
         UI(Sub()

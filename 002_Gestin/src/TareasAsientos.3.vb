@@ -401,6 +401,11 @@ Partial Friend Class TareasAsientos
         AnchoCol = DGV.Columns("DGVCuenta").Width
 
     End Sub
+    Public Overrides Function ValidateChildren() As Boolean
+        ' Mono's Close checks every box of the window, the disabled day box too, whose rest text refused the close; .NET's
+        ' Close of a window checks only the active control, never a disabled one.
+        Return MyBase.ValidateChildren(ValidationConstraints.Enabled)
+    End Function
     Private Sub TareasAsientos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing during an edit is refused and routed through Cancela instead. The form stays
         ' open, so a second close is needed.

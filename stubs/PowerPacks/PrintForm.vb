@@ -53,6 +53,13 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Dim Doc As New PrintDocument With {.DocumentName = DocumentName, .PrinterSettings = Ajustes}
             Doc.DefaultPageSettings.Landscape = Ajustes.DefaultPageSettings.Landscape
             Doc.DefaultPageSettings.Margins = Ajustes.DefaultPageSettings.Margins
+            AddHandler Doc.QueryPageSettings, Sub(s, e)
+                                                  ' Mono's preview draws every page upright on its paper: a landscape page is previewed on the
+                                                  ' paper turned, as .NET's preview shows it. The printer turns it itself.
+                                                  If Not e.PageSettings.Landscape OrElse Not Doc.PrintController.IsPreview Then Return
+                                                  e.PageSettings.PaperSize = New PaperSize(e.PageSettings.PaperSize.PaperName, e.PageSettings.PaperSize.Height, e.PageSettings.PaperSize.Width)
+                                                  e.PageSettings.Landscape = False
+                                              End Sub
             AddHandler Doc.PrintPage, Sub(s, e)
                                           Dim r As Rectangle = e.MarginBounds
                                           Dim k As Double = Math.Min(r.Width / Imagen.Width, r.Height / Imagen.Height)
