@@ -58,12 +58,16 @@ Public Class Fondos
            End Sub)
     End Sub
 
-    ''' <summary>F-02: the entries window closes at rest, and again once an entry is registered and it is opened anew
-    ''' (under Mono its close validated the disabled day box, whose rest text refused it).</summary>
+    ''' <summary>F-02: the entries window closes at rest, on an empty month and once an entry is registered (under Mono
+    ''' its close validated every box: the disabled day box's rest text refused it, the empty entry number threw).</summary>
     <Fact> Sub F02_AsientosSeCierran()
         UI(Sub()
                Dim P = Ingresar()
-               Dim F = Lineas(P, "20- Banco", 150, "10- Caja", 150, "Depósito")
+               Pulsar(Menu(P, "TSBAsientos"))
+               Dim F = Forma("TareasAsientos")
+               F.Close()
+               Assert.True(F.IsDisposed)
+               F = Lineas(P, "20- Banco", 150, "10- Caja", 150, "Depósito")
                Boton(F, "Registra").PerformClick()
                F.Close()
                Assert.True(F.IsDisposed)

@@ -61,7 +61,7 @@ Partial Friend Class TareasAsientos
     Dim A As String
     Dim AnchoCol As Integer
     Dim NroRg As String
-    Dim OldNroRg As String
+    Dim OldNroRg As String = "" ' MaskRg takes it back: Mono's masked box throws on Nothing, .NET's clears itself
     ''' <summary>
     ''' Each column has its own suggestion list, so entries typed in one column never show up as
     ''' suggestions in another. All four lists start empty for each new form.
