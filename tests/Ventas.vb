@@ -310,6 +310,21 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-17: a template deleted from the list leaves in the list's totals only the templates still shown.</summary>
+    <Fact> Sub V17_TotalesTrasBorrarPlantilla()
+        Plantilla("002", "0005") : Plantilla("003", "0006")
+        UI(Sub()
+               Dim P As Object = Ingresar()
+               Pulsar(P.Menumasiva)
+               Dim F = Forma("ZVentasmasivas"), DGV = Ctl(Of DataGridView)(F, "DGV")
+               DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "003"))
+               Responder(DialogResult.Yes)
+               Pulsar(Menu(F, "_Tlb_B"))
+               Assert.Equal(Columna(DGV, "DGVBruto").Sum(Function(t) CDbl(t)), CDbl(Ctl(Of TextBox)(F, "Lb1_6").Text)) ' the Totals of the templates left
+           End Sub)
+        Emp.Valor("Delete from VMasivaDet where cuit=@p0 and tipo_compr='002'", Cuit) : Emp.Valor("Delete from VMasiva where cuit=@p0 and tipo_compr='002'", Cuit)
+    End Sub
+
     ''' <summary>V-19: the mass deletion of a day removes the invoice issued from the template that day, with its lines, and no other sale.</summary>
     <Fact> Sub V19_EliminacionMasivaDelDia()
         Plantilla("006", "0008")

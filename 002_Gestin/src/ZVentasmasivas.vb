@@ -182,6 +182,7 @@ Friend Class ZVentasmasivas
                                 DGV.Rows(DGV.Rows.Count - 1).Selected = True
                             End If
                             StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
+                            CalculaTotales()
                             HabilitaControles()
                         End If
                     End If
