@@ -325,6 +325,31 @@ Public Class Ventas
         Emp.Valor("Delete from VMasivaDet where cuit=@p0 and tipo_compr='002'", Cuit) : Emp.Valor("Delete from VMasiva where cuit=@p0 and tipo_compr='002'", Cuit)
     End Sub
 
+    ''' <summary>V-40: the full price list and the summarized one (the articles tab's two buttons) are not handed the same report.</summary>
+    <Fact> Sub V40_ListaCompletaYResumida()
+        Emp.Valor("Insert or ignore into VGrupos (codigo, nombre, usa) values ('05', 'Bebidas', 1)")
+        Emp.Valor("Insert or replace into VCodigo (grupo, codigo, nombre, precio, costo, margen, iva, iibb, costoad, costoporc, usa) values ('05', '00000001', 'Agua', 100, 100, 0, 21, 4, 0, 0, 1)")
+        Dim Cabeceras As New List(Of String)
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(f) f.Name = "ZListas", Sub(f)
+                                                             Configuracion.Articulos(f)
+                                                             For Each B In {"_Tlb_ListaR", "_Tlb_Lista"}
+                                                                 Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                                                                                 Dim Hoja As Byte() = CObj(d).ReportViewer1.LocalReport.Render("Excel", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+                                                                                                                 Cabeceras.Add(Text.Encoding.Unicode.GetString(Hoja).Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0)) ' title and parameters
+                                                                                                                 d.Close()
+                                                                                                             End Sub)
+                                                                 Pulsar(Menu(f, B))
+                                                             Next
+                                                             f.Close()
+                                                         End Sub)
+               Pulsar(Menu(P, "TSBListas"))
+           End Sub)
+        Assert.Equal(2, Cabeceras.Count)
+        Assert.NotEqual(Cabeceras(0), Cabeceras(1))
+    End Sub
+
     ''' <summary>V-19: the mass deletion of a day removes the invoice issued from the template that day, with its lines, and no other sale.</summary>
     <Fact> Sub V19_EliminacionMasivaDelDia()
         Plantilla("006", "0008")

@@ -73,7 +73,7 @@ Partial Friend Class ZListas
                 _Tlb_Impresion0.PerformClick()
             Case 13, 14 ' Imprimir/mail
                 Dim Cm As New OleDbDataAdapter("Select " & Declaraciones.MNube & "VCodigo.*, " & Declaraciones.MNube & "VGrupos.nombre as NombreGrupo, precio" + DGVL("DGVLFormula", DGVL.CurrentRow.Index).Value + " as PX, px*(1+iva/100) as TOTAL from " & Declaraciones.MNube & "VCodigo, " & Declaraciones.MNube & "VGrupos" & " where grupo=" & Declaraciones.MNube & "VGrupos" & ".codigo order by grupo, " & Declaraciones.MNube & "VCodigo.codigo", Declaraciones.StrConexion) : Cm.Fill(RBD, "Clientes")
-                ImprimeRep("Lista de precios " & Declaraciones.Controlt & " (" & Declaraciones.Usuario & ")", "ReportZListas.rdlc", RBD, True, True, "Todos los registros", "Grupos y códigos", "", 0, Declaraciones.GoPr, Me, Declaraciones.ListaCosto, IIf(Boton.Owner.Items.IndexOf(Boton) = 12, 1, 2), "", "", Usuario, "", True, "")
+                ImprimeRep("Lista de precios " & Declaraciones.Controlt & " (" & Declaraciones.Usuario & ")", "ReportZListas.rdlc", RBD, True, True, "Todos los registros", "Grupos y códigos", "", 0, Declaraciones.GoPr, Me, Declaraciones.ListaCosto, IIf(Boton.Owner.Items.IndexOf(Boton) = 14, 1, 2), "", "", Usuario, "", True, "")
             Case 16
                 If Me.Tag = " and 1 = 1 " Then
                     'Se está llamando desde SResumen de artículos, devuelvo el código seleccionado
