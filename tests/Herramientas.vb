@@ -540,6 +540,26 @@ Public Class Estadisticas
                Assert.Equal({1210.0, 1.0}, Despues)
            End Sub)
     End Sub
+
+    ''' <summary>E-01: "Procesar" over a range with no collection shows an average per collection of 0, not the one of the range before.</summary>
+    <Fact> Sub E01_PromedioSinCobranzas()
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, imputac) values (@p0, '20-22222222-3', 'CLIENTE', '001', '0001-00000303', 400, @p0, 7, '10')", Today.AddYears(-1).ToString("yyyy-MM-dd"))
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim Antes, Despues As Double
+               Responder(Function(f) f.Name = "Estadísticas",
+                         Sub(f)
+                             Antes = CDbl(Ctl(Of Label)(f, "LbEst_7").Text)
+                             Ctl(Of MaskedTextBox)(f, "MaskFecha_0").Text = Today.AddDays(-1).ToString("dd/MM/yyyy")
+                             Boton(f, "Command3").PerformClick()
+                             Despues = CDbl(Ctl(Of Label)(f, "LbEst_7").Text)
+                             f.Close()
+                         End Sub)
+               Pulsar(Herramientas.Item(P, "MEstadísticas"))
+               Assert.Equal(400.0, Antes)
+               Assert.Equal(0.0, Despues)
+           End Sub)
+    End Sub
 End Class
 
 ' Y-10 update through the internet, against the local stand-in of the update server (stubs/UpdateServer), which serves

@@ -201,7 +201,7 @@ Friend Class Estadísticas
                         & "# and fecha_pago<=#" & AFechaServer(MaskFecha_1.Text) & "#", DAO.RecordsetTypeEnum.dbOpenSnapshot)
 
     LbEst_1.Text = Nulo(rs.Fields(0).Value, 0)
-    LbEst_6.Text = 0
+    LbEst_6.Text = 0 : LbEst_7.Text = Format(0, "Fixed")
     LbEst_8.Text = Format(CDbl(Nulo(rs.Fields(1).Value, 0)), "F0")
     ' Balance is the document total minus what was paid or collected. For 1000 invoiced and 600
     ' collected it shows 400.00.
