@@ -40,6 +40,20 @@ Public Class Herramientas
            End Sub)
     End Sub
 
+    ''' <summary>E-02: an empty number of instalments of the IRR is refused as incorrect, as 0 is, instead of throwing.</summary>
+    <Fact> Sub E02_CuotasVaciasRechazadas()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Item(P, "MCalculosFinancieros"))
+               Dim F = Forma("TareasFinancieras"), Cuotas = Ctl(Of MaskedTextBox)(F, "MaskCuotas"), E As New ComponentModel.CancelEventArgs()
+               Cuotas.Text = ""
+               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Cuotas, {E})
+               Assert.True(E.Cancel)
+               Cuotas.Text = "1"
+               F.Close()
+           End Sub)
+    End Sub
+
     ''' <summary>T-02: the SICORE export writes Sicore&lt;period&gt;.txt with one line for the period's sale that carries a VAT perception.</summary>
     <Fact> Sub T02_ExportaSicore()
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &

@@ -250,7 +250,7 @@ L0:
         Resaltar(MaskCuotas)
     End Sub
     Private Sub MaskCuotas_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MaskCuotas.Validating
-        If CDbl(MaskCuotas.Text) = 0 Then
+        If Val(MaskCuotas.Text) = 0 Then
             e.Cancel = Incorrecto(MaskCuotas, ToolTip1)
             MaskCuotas_Enter(MaskCuotas, New System.EventArgs())
         Else
