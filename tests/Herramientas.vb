@@ -54,6 +54,20 @@ Public Class Herramientas
            End Sub)
     End Sub
 
+    ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box, as .NET's close checks only it.</summary>
+    <Fact> Sub E02_CierreConCuotasVacias()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Item(P, "MCalculosFinancieros"))
+               Dim F = Forma("TareasFinancieras"), Cuotas = Ctl(Of MaskedTextBox)(F, "MaskCuotas")
+               F.ActiveControl = Cuotas : Cuotas.Text = ""
+               F.Close()
+               Assert.True(F.Visible)
+               Cuotas.Text = "1"
+               F.Close()
+           End Sub)
+    End Sub
+
     ''' <summary>T-02: the SICORE export writes Sicore&lt;period&gt;.txt with one line for the period's sale that carries a VAT perception.</summary>
     <Fact> Sub T02_ExportaSicore()
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
