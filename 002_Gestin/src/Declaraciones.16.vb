@@ -238,6 +238,14 @@ Partial Module Declaraciones
     End Function
 
     ''' <summary>
+    ''' A window's close check as .NET's: only its active control is checked. Mono's Close checks every box of the window,
+    ''' disabled ones too; a window overrides its ValidateChildren with this one, Mono's own check of one control.
+    ''' </summary>
+    Public Function ValidaActivo(MiForm As Form) As Boolean
+        Return MiForm.ActiveControl Is Nothing OrElse GetType(ContainerControl).GetMethod("ValidateControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MiForm, {MiForm.ActiveControl})
+    End Function
+
+    ''' <summary>
     ''' After Me.Hide() ends a dialog: .NET's ShowDialog gives the forms it disabled their use back when the dialog ends, hidden
     ''' too; Mono's only in the dialog's OnFormClosed, which a hidden dialog doesn't reach (its later Close only disposes it), and
     ''' they stayed dead. Here they get it back as Mono's close gives it.

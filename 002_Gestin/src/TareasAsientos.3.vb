@@ -402,9 +402,8 @@ Partial Friend Class TareasAsientos
 
     End Sub
     Public Overrides Function ValidateChildren() As Boolean
-        ' Mono's Close checks every box of the window, the disabled day box too, whose rest text refused the close; .NET's
-        ' Close of a window checks only the active control (Mono's own check of one control).
-        Return ActiveControl Is Nothing OrElse GetType(ContainerControl).GetMethod("ValidateControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, {ActiveControl})
+        ' Mono's Close checks every box of the window: the disabled day box's rest text refused the close.
+        Return ValidaActivo(Me)
     End Function
     Private Sub TareasAsientos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing during an edit is refused and routed through Cancela instead. The form stays

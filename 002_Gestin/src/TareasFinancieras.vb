@@ -15,8 +15,8 @@ Friend Class TareasFinancieras
         Return handled
     End Function
     Public Overrides Function ValidateChildren() As Boolean
-        ' Mono's Close checks every box of the window; .NET's Close checks only the active control (Mono's own check of one control).
-        Return ActiveControl Is Nothing OrElse GetType(ContainerControl).GetMethod("ValidateControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, {ActiveControl})
+        ' Mono's Close checks every box of the window: an empty number of instalments threw in another box's check.
+        Return ValidaActivo(Me)
     End Function
     Private Sub Command1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Me.Close()
