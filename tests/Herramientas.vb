@@ -40,21 +40,8 @@ Public Class Herramientas
            End Sub)
     End Sub
 
-    ''' <summary>E-02: an empty number of instalments of the IRR is refused as incorrect, as 0 is, instead of throwing.</summary>
-    <Fact> Sub E02_CuotasVaciasRechazadas()
-        UI(Sub()
-               Dim P = Ingresar()
-               Pulsar(Item(P, "MCalculosFinancieros"))
-               Dim F = Forma("TareasFinancieras"), Cuotas = Ctl(Of MaskedTextBox)(F, "MaskCuotas"), E As New ComponentModel.CancelEventArgs()
-               Cuotas.Text = ""
-               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Cuotas, {E})
-               Assert.True(E.Cancel)
-               Cuotas.Text = "1"
-               F.Close()
-           End Sub)
-    End Sub
-
-    ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box, as .NET's close checks only it.</summary>
+    ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box as incorrect, as 0 is (its
+    ''' check threw on an empty box), and only that box, as .NET's close checks only it.</summary>
     <Fact> Sub E02_CierreConCuotasVacias()
         UI(Sub()
                Dim P = Ingresar()
