@@ -142,6 +142,28 @@ Public Class Novedades2
         Assert.Equal(Fila, Vuelta) : Assert.Equal(0L, Antes)
         Assert.Equal(2L, Emp.Valor("Select días from SNovedades where nombre='0005- LOPEZ RAUL' and novedad='Enfermedad (DIENF)'"))
     End Sub
+
+    ''' <summary>N-05: a filter accepted in the "Novedades" tab filters the novelties only; the "Legajos" tab still lists every
+    ''' employee (both tabs read one filter: SLegajos was asked for the novelties' columns, its load failed, and the form
+    ''' could no longer be closed).</summary>
+    <Fact> Sub N05_LegajosTrasFiltrarNovedades()
+        Emp.Valor("Insert into SLegajos (legajo, nombre, cuil) values ('0006', 'PAZ ROSA', '27-22222222-4'), ('0008', 'VERA JOSE', '20-22222222-3')")
+        Dim Legajos As String() = Nothing
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades"), T = Ctl(Of TabControl)(F, "SSTab1")
+               T.SelectedIndex = 2
+               Responder(Function(d) d.Name = "FormFiltro", Sub(d)
+                                                               Elegir(Ctl(Of ComboBox)(d, "CbCampo_0"), "Cualquier columna")
+                                                               Ctl(Of TextBox)(d, "Text1_0").Text = "PAZ" : Boton(d, "Command1").PerformClick()
+                                                           End Sub)
+               Boton(F, "Filtrar").PerformClick()
+               T.SelectedIndex = 3
+               Legajos = Columna(Ctl(Of DataGridView)(F, "DGV"), "DGVNombre")
+               F.Close()
+           End Sub)
+        Assert.Contains("PAZ ROSA", Legajos) : Assert.Contains("VERA JOSE", Legajos)
+    End Sub
 End Class
 
 ' T-01 VAT position figures on a company of its own: only this class's vouchers count.

@@ -239,7 +239,7 @@ Partial Friend Class SueldosNovedades
                 End If
             End If
         Else
-            If FiltradoN(DGV, Nothing, 1, "", MiFiltroN) Then
+            If FiltradoN(DGV, Nothing, 1, "", MiFiltroN1) Then
                 GetDataLegajos()
                 If Not IsNothing(DGV.CurrentRow) Then
                     DGV.CurrentCell = DGV.Item(ColFiltro, 0)

@@ -43,9 +43,9 @@ Partial Class SueldosNovedades
         Cursor.Current = Cursors.WaitCursor
         copiaL.Clear()
         If _Option4_0.Checked Then
-            adaptadorL = New OleDb.OleDbDataAdapter("Select * from " & MNube & "SLegajos where 1=1 " & MiFiltroN.Resultado & " order by legajo", StrConexion)
+            adaptadorL = New OleDb.OleDbDataAdapter("Select * from " & MNube & "SLegajos where 1=1 " & MiFiltroN1.Resultado & " order by legajo", StrConexion)
         Else
-            adaptadorL = New OleDb.OleDbDataAdapter("Select * from " & MNube & "SLegajos where 1=1 and (isnull(egreso) or egreso>=#" & AFechaServer(Controldi) & "#) and (isnull(ingreso) or ingreso<=#" & AFechaServer(Controld) & "#) " & MiFiltroN.Resultado & " order by legajo", StrConexion)
+            adaptadorL = New OleDb.OleDbDataAdapter("Select * from " & MNube & "SLegajos where 1=1 and (isnull(egreso) or egreso>=#" & AFechaServer(Controldi) & "#) and (isnull(ingreso) or ingreso<=#" & AFechaServer(Controld) & "#) " & MiFiltroN1.Resultado & " order by legajo", StrConexion)
         End If
         constructorL = New OleDb.OleDbCommandBuilder(adaptadorL)
         adaptadorL.Fill(copiaL, "OP")
