@@ -206,7 +206,7 @@ Public Class ExportacionesIva
         Emp = e
     End Sub
 
-    Private Function Exportar(Boton As String, Archivo As Func(Of String)) As String()
+    Private Function Exportar(Boton As String, Archivo As Func(Of String), Optional Sucursal As Integer = 0) As String()
         Dim Ruta As String = Nothing
         UI(Sub()
                Dim P = Ingresar()
@@ -215,6 +215,7 @@ Public Class ExportacionesIva
                Responder(DialogResult.No)
                Dim F = Forma("PosicionIva")
                Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 1
+               Ctl(Of ComboBox)(F, "CbSuc").SelectedIndex = Sucursal
                Harness.Boton(F, Boton).PerformClick()
                F.Close()
            End Sub)
@@ -232,7 +233,9 @@ Public Class ExportacionesIva
         Assert.StartsWith("2" & Today.ToString("yyyyMM") & "  1  ", Lineas(1))
     End Sub
 
-    ''' <summary>T-06: the SIRCAR withholdings export has the period's payment order that withheld 30 on 1000 (3 %), not the one without.</summary>
+    ''' <summary>T-06: the SIRCAR withholdings export has the period's payment order that withheld 30 on 1000 (3 %), not the one without;
+    ''' with a branch chosen the same (a sales query, copied into the branch's case, made the work table a second time: "table
+    ''' already exists", and the table left behind stopped every later export).</summary>
     <Fact> Sub T06_ExportaSircarRetenciones()
         Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove) values ('30-71234567-1', 'PROVEEDOR SA', '1')")
         For Each O In {({8, 30}), ({9, 0})}
@@ -243,6 +246,7 @@ Public Class ExportacionesIva
         Assert.Single(Lineas)
         Assert.StartsWith("00001,1,1,", Lineas(0))
         Assert.EndsWith(",1000.00,3.00,30.00,101,913", Lineas(0))
+        Assert.Equal(Lineas, Exportar("Button18", Function() "Sircar_Ret_" & Replace(Glob("Cuit"), "-", "") & "_" & Glob("Controli"), 1))
     End Sub
 End Class
 
