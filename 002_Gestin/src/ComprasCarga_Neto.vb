@@ -8,12 +8,12 @@ Friend Class Comprascarga_Neto
         If Sep = "." Then
             If ((keyData = Windows.Forms.Keys.Oemcomma)) Then
                 Teclapulsada = True
-                Windows.Forms.SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If (keyData = Windows.Forms.Keys.Decimal) Or (keyData = Windows.Forms.Keys.OemPeriod) Then
                 Teclapulsada = True
-                Windows.Forms.SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return Teclapulsada   'devolver  True es para evitar que se propague la tecla presionada.

@@ -11,12 +11,12 @@ Friend Class Comprascarga_IIBB
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 res0 = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Or keyData = Keys.OemPeriod Then
                 res0 = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
 

@@ -48,12 +48,12 @@ Partial Friend Class Conciliación
         If Sep = "." Then
             If keyData = Keys.OemComma Then
                 ret = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 ret = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
 

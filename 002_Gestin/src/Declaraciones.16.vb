@@ -246,6 +246,18 @@ Partial Module Declaraciones
     End Function
 
     ''' <summary>
+    ''' Types the decimal separator in place of the key pressed, as SendKeys.Send(Separador) does on .NET. Mono's SendKeys sends
+    ''' a character's code as a key's ("," is Print Screen's, "." Delete's): there the character goes to the focused box itself,
+    ''' as a key typed does, into the grid's cell begun as a key begins it.
+    ''' </summary>
+    Public Sub EnviaSeparador(MiForm As Form, Separador As String)
+        If Type.GetType("Mono.Runtime") Is Nothing Then SendKeys.Send(Separador) : Exit Sub
+        Dim Caja As Control = MiForm.ActiveControl, Grilla = TryCast(Caja, DataGridView)
+        If Grilla IsNot Nothing AndAlso (Grilla.IsCurrentCellInEditMode OrElse Grilla.BeginEdit(True)) Then Caja = Grilla.EditingControl
+        If Caja IsNot Nothing Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caja, {Message.Create(Caja.Handle, &H102, New IntPtr(AscW(Separador)), IntPtr.Zero)})
+    End Sub
+
+    ''' <summary>
     ''' After Me.Hide() ends a dialog: .NET's ShowDialog gives the forms it disabled their use back when the dialog ends, hidden
     ''' too; Mono's only in the dialog's OnFormClosed, which a hidden dialog doesn't reach (its later Close only disposes it), and
     ''' they stayed dead. Here they get it back as Mono's close gives it.

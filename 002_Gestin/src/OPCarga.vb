@@ -19,12 +19,12 @@ Friend Class OPCarga
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 Verif = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Or keyData = Keys.OemPeriod Then
                 Verif = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return Verif

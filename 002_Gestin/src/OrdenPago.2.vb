@@ -19,12 +19,12 @@ Partial Class OrdenPago
         If Declaraciones.Sep = "." Then
             If keyData = Windows.Forms.Keys.Oemcomma Then
                 Esta = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Windows.Forms.Keys.Decimal Then
                 Esta = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return Esta

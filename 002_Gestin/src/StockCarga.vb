@@ -54,12 +54,12 @@ Friend Class StockCarga
         If Sep = "." Then 'Obliga a la correcta lectura del separador decimal del sistema
             If keyData = Keys.Oemcomma Then
                 RetVal = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 RetVal = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return RetVal

@@ -40,12 +40,12 @@ Partial Friend Class SueldosNovedades
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 blnHandled = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 blnHandled = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return blnHandled

@@ -33,12 +33,12 @@ Partial Friend Class TareasAsientos
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 ProcessCmdKey = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 ProcessCmdKey = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
     End Function

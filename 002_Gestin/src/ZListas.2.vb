@@ -49,12 +49,12 @@ Partial Friend Class ZListas
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 RET = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 RET = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
 

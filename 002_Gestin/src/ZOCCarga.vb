@@ -22,12 +22,12 @@ Friend Class ZOCCarga
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 Mihandle = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Or keyData = Keys.OemPeriod Then
                 Mihandle = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return Mihandle

@@ -31,12 +31,12 @@ Partial Friend Class ZOrdencobro
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 yaProcesada = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 yaProcesada = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
 

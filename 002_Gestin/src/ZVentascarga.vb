@@ -95,12 +95,12 @@ Partial Friend Class ZVentascarga
         If Sep = "." Then
             If keyData = Keys.Oemcomma Then
                 ok = True
-                SendKeys.Send(".")
+                EnviaSeparador(Me, ".")
             End If
         Else
             If keyData = Keys.Decimal Then
                 ok = True
-                SendKeys.Send(",")
+                EnviaSeparador(Me, ",")
             End If
         End If
         Return ok
