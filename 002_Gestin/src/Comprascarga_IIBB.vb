@@ -5,7 +5,7 @@ Friend Class Comprascarga_IIBB
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
         Dim res0 As Boolean = False
 
-        ' Returning True swallows the pressed key and SendKeys types the separator in Sep instead,
+        ' Returning True swallows the pressed key and EnviaSeparador types the separator in Sep instead,
         ' so either key gives the right decimal mark. All other keys return False and go through
         ' normal processing.
         If Sep = "." Then
