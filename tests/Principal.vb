@@ -117,6 +117,17 @@ Public Class Sistema
            End Sub)
     End Sub
 
+    ''' <summary>Y-15: at 130 % the main window stays within the size a window may take, as .NET keeps it (Mono's ran past the
+    ''' screen, with the zoom's own drop-down).</summary>
+    <Fact> Sub Y15_ZoomDentroDeLaPantalla()
+        UI(Sub()
+               Dim P = Entrar()
+               Pulsar(Item(P, "Tsm130"))
+               Assert.InRange(P.Width, 1, SystemInformation.MaxWindowTrackSize.Width)
+               Pulsar(Item(P, "Tsm100"))
+           End Sub)
+    End Sub
+
     ''' <summary>Y-16: locking asks the login again; its password unlocks.</summary>
     <Fact> Sub Y16_BloqueoPideLaClave()
         UI(Sub()

@@ -47,10 +47,12 @@ Partial Module Declaraciones
         ' border (Width minus ClientSize.Width) stays fixed and only the client area is scaled.
         ' For example, width 416 with client 400 at 12/9 gives 16 + 533 = 549.
         If MiForm.WindowState <> 0 Then MiForm.WindowState = FormWindowState.Normal
-        MiForm.Width = (MiForm.Width - MiForm.ClientSize.Width) + MiForm.ClientSize.Width * AnchoElem
+        ' The size is kept within SystemInformation.MaxWindowTrackSize, as .NET's Form does with any size it is given; Mono's
+        ' doesn't, and at 120-130 % the window ran past the screen.
+        MiForm.Width = Math.Min((MiForm.Width - MiForm.ClientSize.Width) + MiForm.ClientSize.Width * AnchoElem, SystemInformation.MaxWindowTrackSize.Width)
 
         If MiForm.WindowState <> 0 Then MiForm.WindowState = FormWindowState.Normal
-        MiForm.Height = (MiForm.Height - MiForm.ClientSize.Height) + MiForm.ClientSize.Height * AnchoElem
+        MiForm.Height = Math.Min((MiForm.Height - MiForm.ClientSize.Height) + MiForm.ClientSize.Height * AnchoElem, SystemInformation.MaxWindowTrackSize.Height)
         'Necesario para que funcione en win 7 (control box)
 
         Re.ResizeAllControls(MiForm, AnchoElem, AltoElem)
