@@ -352,58 +352,47 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-03: with the per-rate detail on, the net typed against 21% in the detail gives the VAT and is saved in CDetall.</summary>
-    <Fact> Sub C03_DetalleDeNetosPorAlicuota()
+    ''' <summary>Registers a purchase with the per-rate detail on; its detail's grid is typed into by Tipea.</summary>
+    Private Sub CompraConDetalle(Numero As String, Tipea As Action(Of Form, DataGridView))
         Emp.Valor("Update FEmpres set DetalleCompras=1")
         Try
             UI(Sub()
                    Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
-                                                                      LlenaCompra(f, "0001-00000071", 0)
+                                                                      LlenaCompra(f, Numero, 0)
                                                                       Campo(Of Button)(f, "CmDetalleNeto").PerformClick()
                                                                       Campo(Of Button)(f, "Registra").PerformClick()
                                                                   End Sub)
                    Responder(Function(f) f.Name = "Comprascarga_Neto", Sub(f)
-                                                                           Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                           Tipear(DGV, "DGVImporte", DGV.CurrentRow.Index, "1000")
+                                                                           Tipea(f, Campo(Of DataGridView)(f, "DGV"))
                                                                            Campo(Of Button)(f, "Cerrar").PerformClick()
                                                                        End Sub)
                    Pulsar(Menu(Ingresar(), "TSBComprasCarga"))
-                   Assert.Equal(210.0, CDbl(Emp.Valor("Select iva_ri from CCompras where numero='0001-00000071'")))
-                   Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from CCompras where numero='0001-00000071'")))
-                   Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from CDetall where numero='0001-00000071' and alicuota=21")))
                End Sub)
         Finally
             Emp.Valor("Update FEmpres set DetalleCompras=0")
         End Try
     End Sub
 
+    ''' <summary>C-03: with the per-rate detail on, the net typed against 21% in the detail gives the VAT and is saved in CDetall.</summary>
+    <Fact> Sub C03_DetalleDeNetosPorAlicuota()
+        CompraConDetalle("0001-00000071", Sub(f, DGV) Tipear(DGV, "DGVImporte", DGV.CurrentRow.Index, "1000"))
+        Assert.Equal(210.0, CDbl(Emp.Valor("Select iva_ri from CCompras where numero='0001-00000071'")))
+        Assert.Equal(1210.0, CDbl(Emp.Valor("Select bruto from CCompras where numero='0001-00000071'")))
+        Assert.Equal(1000.0, CDbl(Emp.Valor("Select importe from CDetall where numero='0001-00000071' and alicuota=21")))
+    End Sub
+
     ''' <summary>C-03: a period typed in an amount of the per-rate detail is the decimal comma, as the form turns it: 2.5 is a
     ''' net of 2,50 (Mono's SendKeys sent the comma as the Print Screen key, and 25 was taken).</summary>
     <Fact> Sub C03_PuntoDecimalEnElDetalle()
-        Emp.Valor("Update FEmpres set DetalleCompras=1")
-        Try
-            UI(Sub()
-                   Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
-                                                                      LlenaCompra(f, "0001-00000072", 0)
-                                                                      Campo(Of Button)(f, "CmDetalleNeto").PerformClick()
-                                                                      Campo(Of Button)(f, "Registra").PerformClick()
-                                                                  End Sub)
-                   Responder(Function(f) f.Name = "Comprascarga_Neto", Sub(f)
-                                                                           Dim DGV = Campo(Of DataGridView)(f, "DGV")
-                                                                           DGV.CurrentCell = DGV("DGVImporte", DGV.CurrentRow.Index) : DGV.BeginEdit(True)
-                                                                           Dim Caja = CType(DGV.EditingControl, TextBox)
-                                                                           Caja.Text = "2" : Caja.SelectionStart = 1
-                                                                           f.GetType().GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New Message(), Keys.OemPeriod})
-                                                                           Application.DoEvents()
-                                                                           Caja.SelectedText = "5" : DGV.EndEdit()
-                                                                           Campo(Of Button)(f, "Cerrar").PerformClick()
-                                                                       End Sub)
-                   Pulsar(Menu(Ingresar(), "TSBComprasCarga"))
-                   Assert.Equal(2.5, CDbl(Emp.Valor("Select importe from CDetall where numero='0001-00000072' and alicuota=21")))
-               End Sub)
-        Finally
-            Emp.Valor("Update FEmpres set DetalleCompras=0")
-        End Try
+        CompraConDetalle("0001-00000072", Sub(f, DGV)
+                                              DGV.CurrentCell = DGV("DGVImporte", DGV.CurrentRow.Index) : DGV.BeginEdit(True)
+                                              Dim Caja = CType(DGV.EditingControl, TextBox)
+                                              Caja.Text = "2" : Caja.SelectionStart = 1
+                                              f.GetType().GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New Message(), Keys.OemPeriod})
+                                              Application.DoEvents()
+                                              Caja.SelectedText = "5" : DGV.EndEdit()
+                                          End Sub)
+        Assert.Equal(2.5, CDbl(Emp.Valor("Select importe from CDetall where numero='0001-00000072' and alicuota=21")))
     End Sub
 
     ''' <summary>C-17: the summary by account adds the month's purchases of account 01; its "Alícuotas IVA" tab gives the VAT of
