@@ -195,6 +195,21 @@ Public Class PosicionDeIva
         Assert.Equal({210.0, -105.0, -10.0}, Cifras.Take(3).ToArray())
         Assert.Equal(105.0 + Cifras(4), Cifras(3))
     End Sub
+
+    ''' <summary>T-01: a new IIBB rate gives its IIBB and leaves the branches' list as it was (the form's Load ran again and added
+    ''' "Sucursal: Todas" and the branches once more; the second "Todas" exported nothing).</summary>
+    <Fact> Sub T01_AlicuotaIIBBNoDuplicaSucursales()
+        Dim Cuentas As Integer() = Nothing
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "TsmPosiciónIVA"))
+               Dim F = Forma("PosicionIva"), Cb = Ctl(Of ComboBox)(F, "CbSuc"), Tx = Ctl(Of TextBox)(F, "TxAlicuotaIB"), Antes = Cb.Items.Count
+               Tx.Text = "3"
+               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tx, {New ComponentModel.CancelEventArgs()})
+               Cuentas = {Antes, Cb.Items.Count}
+               F.Close()
+           End Sub)
+        Assert.Equal(Cuentas(0), Cuentas(1))
+    End Sub
 End Class
 
 ' T-05, T-06 exports of the VAT position's "Exportaciones" tab on a company of its own.

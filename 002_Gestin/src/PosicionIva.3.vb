@@ -88,8 +88,8 @@ Partial Friend Class PosicionIva
 
     Private Sub Text1_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxAlicuotaIB.Validating
         Sender.Text = Convierte(TxAlicuotaIB.Text, 1)
-        ' Re-running Load recalculates every figure, including Label13 with the new rate.
-        PosicionIva_Load(Me, New EventArgs)
+        ' Recalculates every figure, including Label13 with the new rate.
+        CambioPeríodo()
     End Sub
 
     Private Sub TextIvaDant_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextIvaDant.Validating
