@@ -1,4 +1,4 @@
-' Payroll (N-01, N-03, N-04, N-05), VAT position (T-01, T-05, T-06) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
+' Payroll (N-01, N-03, N-04, N-05), VAT position (T-01, T-05, T-06, T-07) and dollar rate (Y-11, V-08) jobs of shared/jobs.md not covered
 ' in Herramientas.vb.
 Public Class Sueldos2
     Implements IClassFixture(Of Empresa)
@@ -209,6 +209,39 @@ Public Class PosicionDeIva
                F.Close()
            End Sub)
         Assert.Equal(Cuentas(0), Cuentas(1))
+    End Sub
+
+    ''' <summary>T-07: a sale of the "Comprobantes en línea" zip in the longer (291-character) layout to a buyer with a DNI is
+    ''' stored under the customer's "  -12345678- " (its cuit was read one place to the left: "  -01234567- ").</summary>
+    <Fact> Sub T07_ImportaZipVentaADni()
+        Dim Dia = Today.AddYears(-1).ToString("yyyyMMdd") ' another period than T01's
+        Emp.Valor("Update FEmpres set cuit='20-33333333-4', RECE=1")
+        Emp.Valor("Insert or replace into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0005','006','01','RCEL','01',1)")
+        UI(Sub()
+               Dim P = Ingresar() : Licenciada() ' the AFIP tab's settings are boxes of the full version
+               SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "CUIT", "20333333334")
+               SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "ClaveF", "x")
+               Dim Carpeta = IO.Path.Combine(Emp.Carpeta, "zip") : IO.Directory.CreateDirectory(Carpeta)
+               IO.File.WriteAllText(IO.Path.Combine(Carpeta, "CABECERA.txt"), "1" & Dia & "006 000500000077" & "00000077000" & "9600012345678" & "CLIENTE DNI".PadRight(30) &
+                   String.Concat({12100, 0, 10000, 2100, 0, 0, 0, 0, 0}.Select(Function(n) n.ToString("D15"))) & New String("0"c, 32) & "PES0001000000" & "1 71234567890123" & Dia & "00000000" & vbCrLf &
+                   "2" & Dia.Substring(0, 6) & Space(13) & "00000001" & Space(17) & "20333333334" & vbCrLf)
+               IO.File.WriteAllText(IO.Path.Combine(Carpeta, "DETALLE.txt"), "")
+               Dim Zip = IO.Path.Combine(Carpeta, "RESULTADOS_BUSQUEDA.zip")
+               Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Zip, Carpeta, False, "\.txt$")
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
+               Dim F = Forma("PosicionIva")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               Responder(Function(d) d.Text = "Seleccione un archivo 'RESULTADOS_BUSQUEDA' válido.",
+                         Sub(d)
+                             d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = Zip
+                             d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                         End Sub)
+               Responder(DialogResult.Yes)
+               Boton(F, "Button1").PerformClick()
+               Assert.Contains(Mensajes, Function(m) m.Contains("1 comprobantes importados."))
+               F.Close()
+           End Sub)
+        Assert.Equal({"  -12345678- ", "  -12345678- "}, {CStr(Emp.Valor("Select cuit from VVentas where tipo_compr='006' and numero='0005-00000077'")), CStr(Emp.Valor("Select cuit from VCuit where proveedor='CLIENTE DNI'"))})
     End Sub
 End Class
 

@@ -313,9 +313,9 @@ Partial Friend Class PosicionIva
                 If TipoDoc = "80" Then
                     rs!cuit = Cuit
                 ElseIf Mid(Texto1, 41, 8) = "00000000" Then
-                    rs!cuit = "00-" & Mid(Texto1, 41, 8) & "-0"
+                    rs!cuit = "00-" & Mid(Texto1, 41 + aux, 8) & "-0"
                 Else
-                    rs!cuit = "  -" & Mid(Texto1, 41, 8) & "- "
+                    rs!cuit = "  -" & Mid(Texto1, 41 + aux, 8) & "- "
                 End If
                 rs!Proveedor = Proveedor
                 ' A credit note of 100 at rate 1 is stored as -100.
