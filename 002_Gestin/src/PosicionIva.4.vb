@@ -312,7 +312,7 @@ Partial Friend Class PosicionIva
                 rs!numero = Numer
                 If TipoDoc = "80" Then
                     rs!cuit = Cuit
-                ElseIf Mid(Texto1, 41, 8) = "00000000" Then
+                ElseIf Mid(Texto1, 41 + aux, 8) = "00000000" Then
                     rs!cuit = "00-" & Mid(Texto1, 41 + aux, 8) & "-0"
                 Else
                     rs!cuit = "  -" & Mid(Texto1, 41 + aux, 8) & "- "
