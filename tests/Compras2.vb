@@ -110,6 +110,23 @@ Public Class Compras2
            End Sub)
     End Sub
 
+    ''' <summary>C-12: the reprinted order heads each withholding saved with it under its own name, in the report's order of
+    ''' VAT, income tax, gross income and SUSS (its parameters RPL4, RPL6, RPL7, RPL8).</summary>
+    <Fact> Sub C12_RetencionesDeLaOrdenReimpresa()
+        Compras.Compra(Emp, "0001-00000231", 2000)
+        Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, neto, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac) " &
+                  "values (@p0, @p1, 'PROVEEDOR PRUEBA SA', '001', '0001-00000231', 2000, 2000, @p0, 9231, 101, 202, 303, 404, '10')", Today.ToString("yyyy-MM-dd"), Cuit)
+        UI(Sub()
+               Dim P = Ingresar()
+               Licenciada()
+               Dim S = Registro(P, "TSBSubP", "SubdiarioPagos"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = Fila(DGV, "DGVNum_op", "9231").Cells("DGVNum_op")
+               Responder(Function(f) f.Name = "ZImprimeFact", Sub(f) Campo(Of Button)(f, "CmPDF").PerformClick())
+               Dim Texto = IO.File.ReadAllText(NuevoPdf(Sub() Pulsar(Menu(S, "_Tlb_OP"))), Text.Encoding.GetEncoding(28591))
+               Assert.Equal({"101,00", "202,00", "303,00", "404,00"}, {"404,00", "303,00", "202,00", "101,00"}.OrderBy(Function(v) Texto.IndexOf(v)))
+           End Sub)
+    End Sub
+
     ''' <summary>C-08: Esc on a payment order asks once whether to leave it: No keeps the order, Yes closes it unsaved and the
     ''' program goes on (under Mono the closing asked, then Cancela's click asked again after the close, and every window froze).</summary>
     <Fact> Sub C08_OrdenAbandonadaConEsc()
