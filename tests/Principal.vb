@@ -89,6 +89,27 @@ Public Class Sistema
                                  End Function))
     End Sub
 
+    ''' <summary>Y-12: two statements typed on two lines of the command window, opened with the user's password (no
+    ''' supervisor's CUIT set), are both run (Mono's box ends a typed line with vbLf alone: one statement, a syntax error).</summary>
+    <Fact> Sub Y12_UnaSentenciaPorLinea()
+        UI(Sub()
+               Dim P = Entrar()
+               Responder(DialogResult.OK)
+               Responder(Function(f) f.Name = "TareasSelect",
+                         Sub(f)
+                             Ctl(Of TextBox)(f, "TextRango").Text = "secreta"
+                             Dim T = Ctl(Of TextBox)(f, "Text1")
+                             T.AppendText("UPDATE FEmpres SET direccion='Calle 1'")
+                             GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(T, {Message.Create(T.Handle, &H102, New IntPtr(13), IntPtr.Zero)}) ' Enter typed
+                             T.AppendText("UPDATE FEmpres SET telefonos='555'")
+                             Boton(f, "Registra").PerformClick()
+                             f.Close()
+                         End Sub)
+               Pulsar(Item(P, "MenuCommando"))
+           End Sub)
+        Assert.Equal("Calle 1|555", Emp.Valor("Select direccion || '|' || telefonos from FEmpres"))
+    End Sub
+
     ''' <summary>Y-14: with nothing to announce (fresh licence; the free version checks no due vouchers, though the point of
     ''' sale's is overdue) the notice button stays empty and hidden.</summary>
     <Fact> Sub Y14_Avisos()

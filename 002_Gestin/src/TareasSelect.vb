@@ -67,7 +67,8 @@ Friend Class TareasSelect
             Me.Height = DGV.Top + Me.Height - Me.ClientRectangle.Height - 4
             If Habilita Then
                 Cursor.Current = Cursors.WaitCursor
-                ProcesarSentencias(Text1.Text, True)
+                ' One statement a line: Mono's box ends a typed line with vbLf alone, .NET's with vbCrLf as ProcesarSentencias splits
+                ProcesarSentencias(Join(Text1.Lines, vbCrLf), True)
             Else
                 MuestraTooltip("No se encuentra habilitado para efectuar esta operación.", Sender, 1)
             End If
