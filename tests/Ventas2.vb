@@ -98,6 +98,24 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>V-29: the summary by account printed after the other tabs were shown lists its own rows (it printed the query of
+    ''' the tab loaded last: the IIBB withholdings', none).</summary>
+    <Fact> Sub V29_InformeTrasOtrasSolapas()
+        Ventas.Venta(Emp, "0009-00002902", 200)
+        Dim Informe As String = Nothing
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Resumenimputacionesv"))
+               Dim F = Forma("ZResumenVentas"), Tab = Campo(Of Object)(F, "SSTab1")
+               For Each i In {1, 2, 4, 3, 0} : Tab.SelectedIndex = i : Next
+               Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                               Informe = Text.Encoding.Unicode.GetString(CObj(d).ReportViewer1.LocalReport.Render("Excel", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing))
+                                                               d.Close()
+                                                           End Sub)
+               Pulsar(Campo(Of ToolStripItem)(F, "_Tlb_Impresion0"))
+           End Sub)
+        Assert.Contains("Casa central", Informe) ' the branch of the account's row
+    End Sub
+
     ''' <summary>V-09: a delivery note of the customer chosen in the invoice's list brings its lines; registered, the invoice keeps
     ''' them and the note records the invoice.</summary>
     <Fact> Sub V09_RemitoEnLaFactura()

@@ -180,7 +180,9 @@ Partial Friend Class ZResumenVentas
                 End If
                 Dim ds As New DataSet
                 ' The report data is queried again from MiSql into a new DataSet instead of taken
-                ' from the grid. The report reflects whatever query MiSql last held.
+                ' from the grid. MiSql is built anew for the tab shown: it held the query of the tab loaded last, whose rows
+                ' (none, under another tab's columns) the report showed.
+                GetData()
                 Dim da As New OleDb.OleDbDataAdapter(MiSql, StrConexion)
                 da.Fill(ds, "Clientes")
                 Select Case SSTab1.SelectedIndex
