@@ -195,6 +195,25 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>V-38: a group deleted takes its articles with it, as its question says (left behind, the group added again with its
+    ''' code failed on its sample article: UNIQUE constraint failed).</summary>
+    <Fact> Sub V38_GrupoBorradoConSusArticulos()
+        Emp.Valor("Insert into VGrupos (codigo, nombre) values ('08', 'Varios')")
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc) values ('08', '00000001', 'Articulo ejemplo', 0, 0, 0, 0, 0, 0, 0)")
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Campo(Of Object)(L, "SSTab1").SelectedIndex = 1
+                                                            Dim G = Campo(Of DataGridView)(L, "DGVG")
+                                                            G.CurrentCell = Fila(G, "DGVGCodigo", "08").Cells("DGVGNombre")
+                                                            Responder(DialogResult.Yes)
+                                                            Pulsar(Campo(Of ToolStripItem)(L, "_Tlb_B"))
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+           End Sub)
+        Assert.Equal(0L, Emp.Valor("Select count(*) from VCodigo where grupo='08'"))
+    End Sub
+
     ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
     ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
     <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()
