@@ -214,6 +214,25 @@ Public Class Ventas2
         Assert.Equal(0L, Emp.Valor("Select count(*) from VCodigo where grupo='08'"))
     End Sub
 
+    ''' <summary>S-06, V-38: an article's name typed, then the new-row line entered below it, the line keeps the name (Mono's grid
+    ''' cancelled the line's edit: it showed its old name, which its next edit saved over the new one).</summary>
+    <Fact> Sub V38_LineaSobreLaNueva()
+        Emp.Valor("Insert into VGrupos (codigo, nombre) values ('11', 'Uno')")
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costoad, costoporc, usa) values ('11', '00000001', 'Articulo ejemplo', 0, 0, 0, 0, 0, 1)")
+        Dim Visto As String = Nothing
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Dim A = Configuracion.Articulos(L, "11")
+                                                            Tipear(A, "DGVANombre", 0, "Pala")
+                                                            A.CurrentCell = A("DGVACodigo", A.NewRowIndex) : Application.DoEvents()
+                                                            Visto = Convert.ToString(A("DGVANombre", 0).Value)
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+           End Sub)
+        Assert.Equal("Pala", Visto)
+    End Sub
+
     ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
     ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
     <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()

@@ -245,6 +245,10 @@ Partial Friend Class ZListas
     Private Sub DGVA_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVA.RowEnter
         ' Nothing in the first cell means the grid has no data loaded yet.
         If IsNothing(sender(0, 0).Value) Then Exit Sub
+        ' Mono's grid entering the new-row line cancels the edit of its data's current line, the one left (.NET's keeps it, as it
+        ' keeps any line left): the line showed its old values again, which its next edit saved over the new ones.
+        Dim Datos As CurrencyManager = BindingContext(DGVA.DataSource, DGVA.DataMember)
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.RowIndex = DGVA.NewRowIndex AndAlso Datos.Position >= 0 AndAlso Not CType(Datos.Current, DataRowView).IsNew Then CType(Datos.Current, DataRowView).EndEdit()
         If Not IsNothing(DGVA.CurrentRow) Then
             If DGVA2.Visible Then LlenaDGVA2(e.RowIndex)
             ' With a non-empty Tag, the select button is enabled only on rows that have a code.
