@@ -49,14 +49,12 @@ Partial Friend Class ZListas
                             If DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value = "99" Or DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value = "98" Then
                                 MsgBox("Imposible eliminar un grupo 'manual' o 'semi-automático'.", MsgBoxStyle.Critical)
                             Else
-                                Dim RDt As DAO.Recordset, Qd As DAO.QueryDef
+                                Dim RDt As DAO.Recordset
                                 db = Declaraciones.ConectarBD(Declaraciones.MiRuta)
                                 Rsl = db.OpenRecordset("Select * from " & Declaraciones.MNube & "VDetall where left(codigo,2)='" & Replace(Convert.ToString(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value), "'", "''") & "'", 4)
                                 RDt = db.OpenRecordset("Select * from " & Declaraciones.MNube & "SStock where left(codigo,2)='" & Replace(Convert.ToString(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value), "'", "''") & "'", 4)
                                 If Rsl.EOF And RDt.EOF Then
-                                    ' The group's articles go with it, as the question says: left behind, the group added again with its code failed
-                                    ' on its sample article (UNIQUE constraint failed: VCodigo.grupo, VCodigo.codigo).
-                                    Rsl.Close() : RDt.Close() : db.Close() : If MsgBox("La eliminación del grupo eliminará todos los articulos vinculados. ¿ Desea continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then db = Declaraciones.ConectarBD(Declaraciones.MiRuta) : db.Execute("Delete from " & Declaraciones.MNube & "VGrupos where codigo='" & Replace(Convert.ToString(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value), "'", "''") & "'", 512) : Qd = db.CreateQueryDef("", "Delete from " & Declaraciones.MNube & "VCodigo where grupo=[pGrupo]") : Qd.Parameters("pGrupo").Value = Convert.ToString(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value) : Qd.Execute(512) : Qd.Close() : db.Close() : DGVG.CurrentRow.DataBoundItem.Delete() : If DGVG.SelectedCells.Count = 0 And DGVG.Rows.Count > 0 Then DGVG.Rows(DGVG.Rows.Count - 1).Selected = True
+                                    Rsl.Close() : RDt.Close() : db.Close() : If MsgBox("La eliminación del grupo eliminará todos los articulos vinculados. ¿ Desea continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then db = Declaraciones.ConectarBD(Declaraciones.MiRuta) : db.Execute("Delete from " & Declaraciones.MNube & "VGrupos where codigo='" & Replace(Convert.ToString(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value), "'", "''") & "'", 512) : db.Close() : DGVG.CurrentRow.DataBoundItem.Delete() : If DGVG.SelectedCells.Count = 0 And DGVG.Rows.Count > 0 Then DGVG.Rows(DGVG.Rows.Count - 1).Selected = True
                                 Else
                                     Rsl.Close() : RDt.Close() : db.Close() : MsgBox("No puede eliminar un grupo que está utilizado en la facturación y/o stock.", MsgBoxStyle.Critical)
                                 End If
