@@ -235,6 +235,20 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-15: in the free version a sale's print dialog, opened from the register, offers no PDF and no e-mail.</summary>
+    <Fact> Sub V15_SinPdfNiMailEnVersionFree()
+        Venta(Emp, "0009-00000015", 100)
+        UI(Sub()
+               Dim DGV = Registro(Ingresar()), Botones As String = Nothing
+               Responder(Function(x) x.Name = "ZImprimeFact", Sub(I)
+                                                                 Botones = Campo(Of Button)(I, "CmPDF").Enabled & "|" & Campo(Of Button)(I, "CmEMail").Enabled
+                                                                 Campo(Of Button)(I, "CmCancela").PerformClick()
+                                                             End Sub)
+               PulsarEn(Forma("ZIvaventas"), DGV, "0009-00000015", "_Tlb_SendFact")
+               Assert.Equal("False|False", Botones)
+           End Sub)
+    End Sub
+
     ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"

@@ -262,6 +262,8 @@ Public Class Ventas2
     ''' <summary>V-15: a sale of the register sent to PDF through its print dialog (a licensed copy: begins behind the licence check).</summary>
     <Fact> Sub V15_ComprobanteEnPdf()
         Ventas.Venta(Emp, "0009-00001500", 80)
+        Emp.Valor("Update VVentas set cae='71234567890123', vtocae=@p0 where numero='0009-00001500'", Today.ToString("yyyy-MM-dd")) ' PDF and e-mail are for a sale with its CAE
+        Emp.Valor("Update FEmpres set RECE=1") ' whose register shows the CAE
         UI(Sub()
                Dim P = Ingresar()
                Licenciada()
@@ -271,6 +273,7 @@ Public Class Ventas2
                Assert.StartsWith("001 0009-00001500", IO.Path.GetFileName(Pdf))
                Assert.Matches(" 0009-00001500 .* 80 +16,8 .* 96,8 .* Servicio +80 +80 +21 ", Ventas.Renglon(Pdf, "0009-00001500 20-22222222-3")) ' the voucher, its VAT, total and line
            End Sub)
+        Emp.Valor("Update FEmpres set RECE=0")
     End Sub
 
     ''' <summary>V-17: a mass-emission template added through ZVentascarga, modified (its line's price) and deleted.</summary>

@@ -9,7 +9,8 @@ Partial Friend Class ZImprimeFact
     Friend WithEvents CmEMail As Button
     Friend WithEvents CmCancela As Button
 
-    'Diseño mínimo: datos del comprobante (ocultos), copias, leyenda y los botones de destino.
+    'Diseño mínimo: datos del comprobante (ocultos), copias, leyenda y los botones de destino. PDF y e-mail, apagados: los
+    'encienden los que llaman (con Liberado), una venta sólo si tiene CAE.
     Private Sub InitializeComponent()
         LbDatos_0 = New Label : LbDatos_1 = New Label : LbDatos_2 = New Label : LbDatos_3 = New Label : LbDatos_4 = New Label
         LbDatos_5 = New Label : LbDatos_6 = New Label : LbDatos_7 = New Label : LbDatos_8 = New Label : LbDatos_9 = New Label : LbMúltiples = New Label
@@ -22,8 +23,8 @@ Partial Friend Class ZImprimeFact
         TxLeyenda = New TextBox With {.Name = "TxLeyenda", .Location = New Point(80, 40), .Width = 330}
         CmImprime = New Button With {.Name = "CmImprime", .Text = "Imprimir", .Location = New Point(10, 75)}
         CmVista = New Button With {.Name = "CmVista", .Text = "Vista previa", .Location = New Point(90, 75)}
-        CmPDF = New Button With {.Name = "CmPDF", .Text = "PDF", .Location = New Point(170, 75)}
-        CmEMail = New Button With {.Name = "CmEMail", .Text = "E-mail", .Location = New Point(250, 75)}
+        CmPDF = New Button With {.Name = "CmPDF", .Text = "PDF", .Location = New Point(170, 75), .Enabled = False}
+        CmEMail = New Button With {.Name = "CmEMail", .Text = "E-mail", .Location = New Point(250, 75), .Enabled = False}
         CmCancela = New Button With {.Name = "CmCancela", .Text = "Cancelar", .Location = New Point(330, 75)}
         Controls.AddRange(New Control() {TxCopias, TxLeyenda, CmImprime, CmVista, CmPDF, CmEMail, CmCancela})
         CancelButton = CmCancela
