@@ -508,7 +508,7 @@ Public Class Fondos
 
     ''' <summary>F-08: Modificar asks the supervisor's daily code (the user's password where no supervisor CUIT is set, the
     ''' program's own rule, as in Y-08), and a wrong one opens nothing; then the pending items open for editing, and a
-    ''' pending item typed in is kept when the grid is left.</summary>
+    ''' pending item typed in is kept when the grid is left, and counts in the difference shown (it stayed 0,00).</summary>
     <Fact> Sub F08_PartidaPendienteAgregadaTrasLaClave()
         UI(Sub()
                Dim P = Ingresar()
@@ -529,6 +529,8 @@ Public Class Fondos
                Tipear(G, "DGVCPL", G.CurrentCellAddress.Y, "50")
                Tabs.SelectedIndex = 0 ' the grid is left
                Assert.Equal(Today.AddMonths(-2).ToString("yyyy-MM-dd") & "|Cheque no debitado|50.0", Emp.Valor("Select date(fecha)||'|'||detalle||'|'||debe from FPendientes where banco='20'"))
+               Tabs.SelectedIndex = 2
+               Assert.Equal("-50,00", Ctl(Of Control)(C, "LbConDferencia").Text)
            End Sub)
     End Sub
 

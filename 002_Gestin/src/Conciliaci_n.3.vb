@@ -117,6 +117,7 @@ Partial Class Conciliación
         If DGVConc.AllowUserToDeleteRows And Not IsNothing(BindingSource2.DataSource) Then
             Cursor.Current = Cursors.WaitCursor
             dataAdapterConc.Update(CType(BindingSource2.DataSource, DataTable))
+            DiferenciaConciliación() ' the pending items saved change the difference shown
             Cursor.Current = Cursors.Default
         End If
     End Sub
