@@ -318,8 +318,10 @@ End Class
 ' Y-11, V-08: the dollar rate read from the bank's page (ValorUSS, http://www.bna.com.ar/Personas).
 Public Class Cotizacion
     Implements IClassFixture(Of Empresa), IClassFixture(Of BancoLocal)
+    Private ReadOnly Emp As Empresa
 
     Sub New(e As Empresa, b As BancoLocal)
+        Emp = e
     End Sub
 
     ''' <summary>Y-11: the full-version window shows the buying rate served and, this terminal moved to the full version, its
@@ -373,6 +375,23 @@ Public Class Cotizacion
                Pulsar(Menu(P, "TSBVentasCarga"))
            End Sub)
         Assert.StartsWith("Dolar 1015,00 1065,00 ", Texto)
+    End Sub
+
+    ''' <summary>V-28, C-16: a sale of 1210 in dollars in three instalments and a purchase of 1000 at 2 pesos a dollar in two
+    ''' show under each instalment's "Cuota M.E." its share of the voucher's dollars, not the whole (1210, 500).</summary>
+    <Fact> Sub V28_C16_CuotaEnMonedaExtranjera()
+        Ventas.Venta(Emp, "0009-00000070", 1000, 3)
+        Compras.Compra(Emp, "0001-00000070", 1000, 2)
+        Emp.Valor("Update VVentas set moneda=1 where numero='0009-00000070'")
+        Emp.Valor("Update CCompras set moneda=1, TC=2 where numero='0001-00000070'")
+        Dim Cuotas As Func(Of DataGridView, String, Double()) = Function(G, N) G.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = N).Select(Function(r) Math.Round(CDbl(r.Cells("DGVUssrep").Value), 2)).ToArray()
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Item(P, "ModVentas", "Procesaventas", "Cronocobros"))
+               Assert.Equal({403.33, 403.33, 403.33}, Cuotas(Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV"), "0009-00000070"))
+               Pulsar(Item(P, "ModCompras", "Procesacompras", "Cronopagos"))
+               Assert.Equal({250.0, 250.0}, Cuotas(Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV"), "0001-00000070"))
+           End Sub)
     End Sub
 End Class
 

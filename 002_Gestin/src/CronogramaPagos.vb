@@ -260,7 +260,8 @@ Friend Class CronogramaPagos
             ColumnaActiva = DGV.CurrentCell.ColumnIndex
             FilaActiva = DGV.CurrentCell.RowIndex
         End If
-        MiSql = "Select dia, proveedor, tipo_compr, numero, total, cuotas, gracia, lapso, montocuota, saldocuota, vencimiento, detalle, MonedaRep, USSRep, imput, suc, cuit from " & UID & "CrP where 1=1 " & MiFiltroN.Resultado & Filtros & " order by vencimiento, proveedor, dia, tipo_compr, numero"
+        ' Cuota M.E. is the instalment's share of the foreign amount (CuotaUSS), not the voucher's (USSRep).
+        MiSql = "Select dia, proveedor, tipo_compr, numero, total, cuotas, gracia, lapso, montocuota, saldocuota, vencimiento, detalle, MonedaRep, iif(isnull(USSRep),Null,CuotaUSS) as USSRep, imput, suc, cuit from " & UID & "CrP where 1=1 " & MiFiltroN.Resultado & Filtros & " order by vencimiento, proveedor, dia, tipo_compr, numero"
         LlenaDGV(StrConexion, MiSql, DGV, False)
         ' Expects LlenaDGV to bind a DataSet with a table named table1. An empty result shows 0.
         Lb1.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoCuota)", ""), 0)

@@ -253,7 +253,8 @@ Friend Class ZCronogramaCobros
             MiFilaActual = DGV.CurrentCell.RowIndex
         End If
         ' "1=1" lets every filter fragment start with " and".
-        MiSql = "Select dia, proveedor, tipo_compr, numero, total, cuotas, gracia, lapso, montocuota, saldocuota, vencimiento, detalle, MonedaRep, USSRep, imput, suc, ven, cuit from " & Declaraciones.UID & "CrC where 1=1 " & MiFiltroN.Resultado & Filtros & " order by vencimiento, proveedor, dia, tipo_compr, numero"
+        ' Cuota M.E. is the instalment's share of the foreign amount (CuotaUSS), not the voucher's (USSRep).
+        MiSql = "Select dia, proveedor, tipo_compr, numero, total, cuotas, gracia, lapso, montocuota, saldocuota, vencimiento, detalle, MonedaRep, iif(isnull(USSRep),Null,CuotaUSS) as USSRep, imput, suc, ven, cuit from " & Declaraciones.UID & "CrC where 1=1 " & MiFiltroN.Resultado & Filtros & " order by vencimiento, proveedor, dia, tipo_compr, numero"
         Declaraciones.LlenaDGV(Declaraciones.StrConexion, MiSql, DGV, False)
         Lb1.Text = Declaraciones.Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoCuota)", ""), 0)
         AjustaTx()
