@@ -393,6 +393,18 @@ Public Class Cotizacion
                Assert.Equal({250.0, 250.0}, Cuotas(Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV"), "0001-00000070"))
            End Sub)
     End Sub
+
+    ''' <summary>C-16: a purchase in two instalments 20 days apart has its second due 20 days after the first, not a month and 20
+    ''' days after.</summary>
+    <Fact> Sub C16_CuotasCadaVeinteDias()
+        Compras.Compra(Emp, "0001-00000071", 1000, 2)
+        Emp.Valor("Update CCompras set lapso=20 where numero='0001-00000071'")
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "Cronopagos"))
+               Assert.Equal({Today, Today.AddDays(20)}, Ctl(Of DataGridView)(Forma("CronogramaPagos"), "DGV").Rows.Cast(Of DataGridViewRow).
+                            Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0001-00000071").Select(Function(r) CDate(r.Cells("DGVVencimiento").Value)).OrderBy(Function(d) d).ToArray())
+           End Sub)
+    End Sub
 End Class
 
 ' The Búsqueda and Filtro dialogs that every list shares (Buscado, FiltradoN).

@@ -335,10 +335,11 @@ Friend Class CronogramaPagos
                 Aux7.Fields("montocuota").Value = Aux4.Fields("montocuota").Value
                 ' With a lapso of 30, instalments step by calendar months from dia plus gracia.
                 ' Instalment 3 therefore falls two months after the first.
+                ' Any other lapso adds fixed days, as the collections schedule does.
                 If Aux4.Fields("lapso").Value = 30 Then
                     Aux7.Fields("vencimiento").Value = DateAdd(DateInterval.Month, i - 1, Date.FromOADate(CDate(Aux4.Fields("dia").Value).ToOADate + Aux4.Fields("gracia").Value))
                 Else
-                    Aux7.Fields("vencimiento").Value = DateAdd(DateInterval.Month, i - 1, Date.FromOADate(CDate(Aux4.Fields("dia").Value).ToOADate + Aux4.Fields("gracia").Value + Aux4.Fields("lapso").Value * (i - 1)))
+                    Aux7.Fields("vencimiento").Value = Date.FromOADate(CDate(Aux4.Fields("dia").Value).ToOADate + Aux4.Fields("gracia").Value + Aux4.Fields("lapso").Value * (i - 1))
                 End If
                 ' Right-aligns the number in three characters ("  2", " 12"), which matches the
                 ' 'Cuota   1' written by the select. Text order then equals numeric order up to
