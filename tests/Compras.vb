@@ -93,17 +93,21 @@ Public Class Compras
            End Sub)
     End Sub
 
-    ''' <summary>C-01: a purchase in two instalments (Vencimiento then cleared and disabled) is saved with its instalments.</summary>
+    ''' <summary>C-01: a purchase in two instalments (Vencimiento then cleared and disabled, the lapse 30 days) is saved with its
+    ''' instalments and the lapse typed over it (Registra's check of every box put back 30).</summary>
     <Fact> Sub C01_RegistraLaCompraEnCuotas()
+        Dim Lapso As String = Nothing
         UI(Sub()
                Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
                                                                   LlenaCompra(f, "0001-00000015", 1000)
                                                                   Dim Cuotas = Campo(Of MaskedTextBox)(f, "MaskCuotas")
                                                                   Cuotas.Text = "2" : Validar(Cuotas)
+                                                                  Lapso = Trim(Campo(Of MaskedTextBox)(f, "MaskLapso").Text)
+                                                                  Campo(Of MaskedTextBox)(f, "MaskLapso").Text = "20"
                                                                   Campo(Of Button)(f, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(Ingresar(), "TSBComprasCarga"))
-               Assert.Equal("2|30", Emp.Valor("Select cuotas || '|' || lapso from CCompras where numero='0001-00000015'"))
+               Assert.Equal("30 2|20", Lapso & " " & Emp.Valor("Select cuotas || '|' || lapso from CCompras where numero='0001-00000015'"))
            End Sub)
     End Sub
 

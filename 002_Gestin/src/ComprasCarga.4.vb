@@ -178,7 +178,7 @@ Partial Friend Class ComprasCarga
         Else
             ' Several installments have no single due date; the interval defaults to 30 days.
             MaskVto.Text = "  /  /    " : MaskVto.Enabled = False : Label13.Enabled = False : MaskLapso.Enabled = True : Label16.Enabled = True
-            MaskLapso.Text = "30" & Chr(32)
+            If Val(MaskLapso.Text) = 0 Then MaskLapso.Text = "30" & Chr(32) ' a lapse typed stays (Registra validates every box again)
         End If
     End Sub
 
