@@ -533,7 +533,7 @@ Public Class Ventas
     End Sub
 
     ''' <summary>V-28: a sale in three monthly instalments of 400 of which 500 is collected shows in the collections schedule
-    ''' its second instalment with 300 left and its third with 400; the first, paid, is gone.</summary>
+    ''' its second instalment with 300 left and its third with 400; the first, paid, is gone. Each shows the sale's total, 1200.</summary>
     <Fact> Sub V28_CronogramaDeCobranzas()
         Venta(Emp, "0009-00000060", 1200 / 1.21, 3)
         Cobro("0009-00000060", 500, 78)
@@ -542,6 +542,7 @@ Public Class Ventas
                Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
                Assert.Equal({"Cuota   2 de 3=300", "Cuota   3 de 3=400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").
                             Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())
+               Assert.Equal({1200.0, 1200.0}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00000060").Select(Function(r) Math.Round(CDbl(r.Cells("DGVTotal").Value), 4)))
            End Sub)
     End Sub
 End Class

@@ -208,12 +208,13 @@ Namespace DAO
                 If s.Into IsNot Nothing Then
                     ' SELECT ... INTO: the new table takes the types of the columns or expressions.
                     Dim r = Leer(conn, "SELECT * FROM (" & s.Sql & ") LIMIT 50", params, False)
+                    Dim nombres = NombresInto(conn, s, r.Nombres)
                     Dim cols As New List(Of String)
                     For i = 0 To r.Nombres.Count - 1
                         Dim t = If(r.Declarados(i), "")
                         If t = "" AndAlso s.Items IsNot Nothing Then
                             ' the item of this column: the same place, or its alias where "*" stands in the list
-                            Dim n = r.Nombres(i).ToLowerInvariant()
+                            Dim n = nombres(i).ToLowerInvariant()
                             Dim it = If(s.Items.Count = r.Nombres.Count, s.Items(i), s.Items.FirstOrDefault(Function(x) x.Count > 2 AndAlso x(x.Count - 2).N = "as" AndAlso x.Last.N = n))
                             If it IsNot Nothing Then t = Adivinar(it)
                             If t.StartsWith("?") Then
@@ -228,7 +229,7 @@ Namespace DAO
                         End If
                         If t = "" AndAlso r.Tipos(i) IsNot Nothing Then t = TipoSql(TipoDao(r.Tipos(i), Nothing), 0)
                         If TipoNet(t) Is GetType(String) AndAlso Not t.ToUpperInvariant().Contains("COLLATE") Then t &= " COLLATE NOCASE"
-                        cols.Add(Cita(r.Nombres(i)) & " " & t)
+                        cols.Add(Cita(nombres(i)) & " " & t)
                     Next
                     Bruto(conn, "CREATE TABLE " & s.Into & " (" & String.Join(", ", cols) & ")", Nothing)
                     Bruto(conn, "INSERT INTO " & s.Into & " " & s.Sql, params)
@@ -243,6 +244,30 @@ Namespace DAO
                 If s.Externo IsNot Nothing Then Bruto(conn, "DETACH DATABASE ext", Nothing)
             End Try
         End Sub
+
+        ''' Names of the columns of a SELECT INTO as Jet gives them: a column that a T.* item brings in and that another output
+        ''' column also names is "T.col", and the other keeps the name (SQLite names the first "col", the next "col:1").
+        Private Function NombresInto(ByVal conn As SqliteConnection, ByVal s As Sentencia, ByVal leidos As List(Of String)) As List(Of String)
+            Dim l = leidos.ToList()
+            ' the table of the T.* item each column comes from, Nothing for the others
+            Dim tablas As New List(Of String)
+            For Each it In s.Items
+                Dim estrella = it.Count = 1 AndAlso it(0).N.EndsWith(".*")
+                Dim n = If(estrella, Columnas(conn, it(0).N.Substring(0, it(0).N.Length - 2)).Count, 1)
+                tablas.AddRange(Enumerable.Repeat(If(estrella, it(0).T.Substring(0, it(0).T.Length - 2).Trim(""""c), Nothing), n))
+            Next
+            If tablas.Count <> l.Count Then Return l
+            Dim base = l.Select(Function(x) Regex.Replace(x, ":\d+$", "")).ToList()
+            For i = 0 To l.Count - 1
+                Dim b = base(i)
+                If tablas(i) IsNot Nothing AndAlso base.Where(Function(x) String.Equals(x, b, StringComparison.OrdinalIgnoreCase)).Count() > 1 Then l(i) = tablas(i) & "." & b
+            Next
+            For i = 0 To l.Count - 1
+                Dim b = base(i)
+                If tablas(i) Is Nothing AndAlso Not l.Any(Function(x) String.Equals(x, b, StringComparison.OrdinalIgnoreCase)) Then l(i) = b
+            Next
+            Return l
+        End Function
 
         Friend Sub Bruto(ByVal conn As SqliteConnection, ByVal sql As String, ByVal params As Dictionary(Of String, Object))
             Using cmd = Comando(conn, sql, params)
