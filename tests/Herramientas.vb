@@ -55,6 +55,24 @@ Public Class Herramientas
            End Sub)
     End Sub
 
+    ''' <summary>E-02: the rates' conversion gives the monthly rate of 2 % the same nominal (24,33) and effective (26,82) annual
+    ''' rates whichever of the three boxes is typed (the effective gave a nominal of 24,00, the nominal an effective of 27,24).</summary>
+    <Fact> Sub E02_ConversionDeTasas()
+        Dim Vistos As New List(Of String)
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "MCalculosFinancieros"))
+               Dim F = Forma("TareasFinancieras")
+               For Each N In {"Text10|2", "Text7|26.82", "Text9|24.33"}
+                   Dim Tx = Ctl(Of TextBox)(F, N.Split("|"c)(0))
+                   Tx.Text = N.Split("|"c)(1)
+                   GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tx, {New ComponentModel.CancelEventArgs()})
+                   Vistos.Add(String.Join(" ", {"Text10", "Text9", "Text7"}.Select(Function(x) Ctl(Of TextBox)(F, x).Text)))
+               Next
+               F.Close()
+           End Sub)
+        Assert.Equal({"2,00 24,33 26,82", "2,00 24,33 26,82", "2,00 24,33 26,82"}, Vistos)
+    End Sub
+
     ''' <summary>T-02: the SICORE export writes Sicore&lt;period&gt;.txt with one line for the period's sale that carries a VAT perception.</summary>
     <Fact> Sub T02_ExportaSicore()
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &

@@ -335,12 +335,12 @@ L0:
     Private Sub Text7_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Text7.Validating
         Sender.text = Convierte(Text7.Text, 1)
         Text10.Text = Format(((1 + CDbl(Text7.Text) / 100) ^ (1 / 12) - 1) * 100, "Fixed")
-        Text9.Text = Format(CDbl(Text10.Text) * 12, "Fixed")
+        Text9.Text = Format(CDbl(Text10.Text) * (365 / 30), "Fixed")
     End Sub
     Private Sub Text9_Validating(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Text9.Validating
         Sender.text = Convierte(Text9.Text, 1)
         Text10.Text = Format(CDbl(Text9.Text) * (30 / 365), "Fixed")
-        Text7.Text = Format(((1 + CDbl(Text9.Text) * (1 / 12) / 100) ^ 12 - 1) * 100, "Fixed")
+        Text7.Text = Format(((1 + CDbl(Text9.Text) * (30 / 365) / 100) ^ 12 - 1) * 100, "Fixed")
     End Sub
 
     Private Sub GetData()
