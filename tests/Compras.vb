@@ -415,4 +415,17 @@ Public Class Compras
                Assert.Equal(Base * 21 / 100, CDbl(Fila21.Cells("DGVCompTotal").Value), 2)
            End Sub)
     End Sub
+
+    ''' <summary>C-19: a credit note's detail without a rate, kept positive as every voucher's detail, lowers the ITC: its part not
+    ''' taxed takes the note's sign (it showed 200 not taxed and -1200 taxed for a net of -1000, and added its ITC).</summary>
+    <Fact> Sub C19_ITCDeNotaDeCredito()
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere, litros) " &
+                  "values (@p0, @p1, @p2, 'PROVEEDOR PRUEBA SA', '003', '0001-00000091', -1000, -168, 0, 0, 0, 0, -1168, '01', '01', 1, 0, 0, 0, 1, 0, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"), Cuit)
+        Emp.Valor("Insert into CDetall (cuit, tipo_compr, numero, alicuota, importe) values (@p0, '003', '0001-00000091', null, 200)", Cuit)
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmITCPagoACuentaIVA"))
+               Dim R = Fila(Ctl(Of DataGridView)(Forma("ITC"), "DGV"), "DGVNumero", "0001-00000091")
+               Assert.Equal({-200.0, -800.0}, {CDbl(R.Cells("DGVNoG").Value), CDbl(R.Cells("DGVG").Value)})
+           End Sub)
+    End Sub
 End Class

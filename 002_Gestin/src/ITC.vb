@@ -4,6 +4,8 @@ Friend Class ITC
     Private MiFiltroN As New DatosFiltrado
     Private MiBusca, Filtros, MiSql As String
     Private Columna As Integer = 1, Direccion As Byte = 0
+    ' The detail keeps a credit note's amounts positive (as ResumenCompras reads it): its not taxed part takes the voucher's sign.
+    Private ReadOnly Signo As String = "iif(" & MNube & "CCompras.tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208'),-1,1)"
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY and &H201 is WM_LBUTTONDOWN, so a left click on any child
@@ -93,8 +95,8 @@ Friend Class ITC
         ' expression and not the column alias. Keep them in step with MiSql.
         DGV.Columns("DGVTipoCompr").HeaderCell.Tag = MNube & "CCompras.tipo_compr"
         DGV.Columns("DGVNumero").HeaderCell.Tag = MNube & "CCompras.numero"
-        DGV.Columns("DGVNoG").HeaderCell.Tag = "iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))" 'NoG
-        DGV.Columns("DGVG").HeaderCell.Tag = "neto-iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))" 'G
+        DGV.Columns("DGVNoG").HeaderCell.Tag = "iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))*" & Signo 'NoG
+        DGV.Columns("DGVG").HeaderCell.Tag = "neto-iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))*" & Signo 'G
         DGV.Columns("DGVOTROS").HeaderCell.Tag = "IVA_PERC+IB_PERC+GCIA_PERC+OTROS_PERC"
         DirectCast(_Tlb_Filtro.DropDown, ToolStripDropDownMenu).ShowImageMargin = False
     End Sub
@@ -257,7 +259,7 @@ Friend Class ITC
             Case Else
                 Coef = 0.4846938775510204
         End Select
-        sql = "iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))*" & Invierte(Coef)
+        sql = "iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))*" & Signo & "*" & Invierte(Coef)
         DGV.Columns("DGVITC").HeaderCell.Tag = sql ''ITC
         ' Replaces the |COEF| placeholder in the user filter with the coefficient for the current
         ' period.
@@ -265,7 +267,7 @@ Friend Class ITC
         ' The LEFT JOIN keeps invoices that have no detail rows; their NoG sum is null, so the iif
         ' turns it into 0. The group by gives one row per invoice, and MiFiltroN.Resultado is
         ' placed after it, before the order by.
-        MiSql = "Select " & MNube & "CCompras.cuit, dia, proveedor, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero, imputacion, sucursal, iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0))) as NoG, neto-NOG as G, IVA_RI, IVA_PERC+IB_PERC+GCIA_PERC+OTROS_PERC as Otros, bruto, " & sql & " as ITC, Litros, Moneda from " & MNube & "CCompras LEFT JOIN " & MNube & "CDetall ON " & MNube & "CCompras.cuit=" & MNube & "CDetall.cuit and " & MNube & "CCompras.tipo_compr=" & MNube & "CDetall.tipo_compr and " & MNube & "CCompras.numero=" & MNube & "CDetall.numero where subdiario=" & Controli & Filtros & " group by dia, proveedor, " & MNube & "CCompras.cuit, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero, imputacion, sucursal, neto, IVA_RI, IVA_PERC+IB_PERC+GCIA_PERC+OTROS_PERC, bruto, litros, Moneda " & MiFiltroN.Resultado & " order by dia, proveedor, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero"
+        MiSql = "Select " & MNube & "CCompras.cuit, dia, proveedor, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero, imputacion, sucursal, iif(isnull(sum(iif(isnull(alicuota),importe,0))),0,sum(iif(isnull(alicuota),importe,0)))*" & Signo & " as NoG, neto-NOG as G, IVA_RI, IVA_PERC+IB_PERC+GCIA_PERC+OTROS_PERC as Otros, bruto, " & sql & " as ITC, Litros, Moneda from " & MNube & "CCompras LEFT JOIN " & MNube & "CDetall ON " & MNube & "CCompras.cuit=" & MNube & "CDetall.cuit and " & MNube & "CCompras.tipo_compr=" & MNube & "CDetall.tipo_compr and " & MNube & "CCompras.numero=" & MNube & "CDetall.numero where subdiario=" & Controli & Filtros & " group by dia, proveedor, " & MNube & "CCompras.cuit, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero, imputacion, sucursal, neto, IVA_RI, IVA_PERC+IB_PERC+GCIA_PERC+OTROS_PERC, bruto, litros, Moneda " & MiFiltroN.Resultado & " order by dia, proveedor, " & MNube & "CCompras.tipo_compr, " & MNube & "CCompras.numero"
         LlenaDGV(StrConexion, MiSql, DGV, False)
         ' The sums read the table named "table1". Nulo turns the DBNull of an empty table into 0.
         Lb1.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(ITC)", ""), 0)
