@@ -366,4 +366,19 @@ Public Class Compras2
         Assert.Equal("701;703;704;|350,00", Cheques) ' and the new-row line
         Assert.Equal("701|100.0;703|200.0;704|50.0", Emp.Valor("Select group_concat(valor || '|' || ingreso, ';') from (Select * from CValore2 where modulo=(Select 'OP' || substr('    ' || num_op, -4) from CPagos where numero='0001-00000221') order by valor)").ToString())
     End Sub
+
+    ''' <summary>C-08: with one supplier (and none that is also a customer) the advance's amount can be typed: the selection
+    ''' took the lists locked for holding a single item as empty and locked the amount too.</summary>
+    <Fact> Sub C08_AnticipoConUnSoloProveedor()
+        Dim Habilitado As Boolean
+        UI(Sub()
+               Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                             Campo(Of RadioButton)(f, "OptionAnticipo").Checked = True
+                                                             Habilitado = Campo(Of TextBox)(f, "TextAnticipo").Enabled
+                                                             f.Close()
+                                                         End Sub)
+               Pulsar(Menu(Ingresar(), "TSBOP"))
+           End Sub)
+        Assert.True(Habilitado)
+    End Sub
 End Class

@@ -246,7 +246,7 @@ Friend Class OPCarga
         End If
         If CbAnt.Items.Count = 0 Then CbAnt.Enabled = False
         If CbAj.Items.Count = 0 Then CbAj.Enabled = False
-        If Not CbAnt.Enabled And Not CbAj.Enabled Then TextAnticipo.Enabled = False
+        If CbAnt.Items.Count = 0 And CbAj.Items.Count = 0 Then TextAnticipo.Enabled = False
     End Sub
 
     Private Sub OPCarga_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
