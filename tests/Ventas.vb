@@ -182,6 +182,21 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: a general discount of -10% given to a customer with a discount of -5% takes 10% off a line of 200: 180
+    ''' (the customer's discount, carried by the lines, was taken off once more: 171).</summary>
+    <Fact> Sub V06_DescuentoGeneralAClienteConDescuento()
+        UI(Sub()
+               Emp.Valor("Insert or ignore into VCuit (cuit, proveedor, tipo_prove, lista, recargo, PercIB) values ('27-33333333-9', 'CLIENTE CON DESCUENTO', 'RI', '01', -5, 0)")
+               Dim Numero = Vender(Ingresar(), Sub(F)
+                                                    Cabecera(F, Cliente:="27-33333333-9") : Linea(F, 200)
+                                                    Dim Desc = Campo(Of TextBox)(F, "TxDescOp")
+                                                    Desc.Text = "-10"
+                                                    GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Desc, {New ComponentModel.CancelEventArgs()})
+                                                End Sub)
+               Assert.Equal(180.0, CDbl(Emp.Valor("Select unitario from VDetall where numero=@p0", Numero)), 2)
+           End Sub)
+    End Sub
+
     ''' <summary>V-06: a line's VAT rate typed by its digits ("10", "21") is the rate that begins with them (under Mono each key
     ''' picked a rate of its own: 0% and 10,5%).</summary>
     <Fact> Sub V06_AlicuotaTipeada()

@@ -197,7 +197,7 @@ Partial Friend Class ZVentascarga
                         Frame1.Tag = "Ya eligió"
                     End If
                     LbObs.Text = MCC.Fields("cmemo").Value.ToString
-                    LbDescCl.Text = Format(MCC.Fields("recargo").Value, "Fixed")
+                    LbDescCl.Text = Format(MCC.Fields("recargo").Value, "Fixed") : DescuentoCl = LbDescCl.Text
                     LbPercIB.Text = IIf(PerIB = 0, 0, MCC.Fields("PercIB").Value)
                     ' The list formula appears in parentheses and again after a run of spaces at
                     ' the end of the text.
