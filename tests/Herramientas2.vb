@@ -211,6 +211,18 @@ Public Class PosicionDeIva
         Assert.Equal(Cuentas(0), Cuentas(1))
     End Sub
 
+    ''' <summary>T-01: "Detalle IVA CF" opens the purchases' summary grouped for the return (its "Select * into" of the work
+    ''' table stopped in the DAO stand-in: Object reference not set).</summary>
+    <Fact> Sub T01_DetalleIvaCF()
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "TsmPosiciónIVA"))
+               Dim F = Forma("PosicionIva")
+               Boton(F, "BtDetalleIVACF").PerformClick()
+               Assert.True(Campo(Of ToolStripMenuItem)(Forma("ResumenCompras"), "ChAgrupaAlícuotaDDJJ").Checked)
+               Forma("ResumenCompras").Close() : F.Close()
+           End Sub)
+    End Sub
+
     ''' <summary>T-07: a sale of the "Comprobantes en línea" zip in the longer (291-character) layout to a buyer with a DNI is
     ''' stored under the customer's "  -12345678- " (its cuit was read one place to the left: "  -01234567- ").</summary>
     <Fact> Sub T07_ImportaZipVentaADni()

@@ -252,7 +252,7 @@ Namespace DAO
             ' the table of the T.* item each column comes from, Nothing for the others
             Dim tablas As New List(Of String)
             For Each it In s.Items
-                Dim estrella = it.Count = 1 AndAlso it(0).N.EndsWith(".*")
+                Dim estrella = it.Count = 1 AndAlso it(0).N IsNot Nothing AndAlso it(0).N.EndsWith(".*")
                 Dim n = If(estrella, Columnas(conn, it(0).N.Substring(0, it(0).N.Length - 2)).Count, 1)
                 tablas.AddRange(Enumerable.Repeat(If(estrella, it(0).T.Substring(0, it(0).T.Length - 2).Trim(""""c), Nothing), n))
             Next
