@@ -371,4 +371,34 @@ Public Class Ventas2
            End Sub)
         Assert.Equal("2.0|0100000047|LIJA|30.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario from VDetall where tipo_compr='001' and numero=@p0", Numero))
     End Sub
+
+    ''' <summary>V-23: the IIBB withholdings typed in their detail lower the receipt's net received as the other withholdings do.</summary>
+    <Fact> Sub V23_RetencionIIBBBajaElNeto()
+        Ventas.Venta(Emp, "0009-00002911", 1000)
+        Dim Neto As String = Nothing
+        UI(Sub()
+               Dim P = Ingresar()
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Dim DGV = Ctl(Of DataGridView)(F, "DGV")
+                                                             Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
+                                                             Dim Fila = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00002911").Index
+                                                             DGV.CurrentCell = DGV("DGVNumero", Fila)
+                                                             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(DGV, {New DataGridViewCellEventArgs(DGV.Columns("DGVNumero").Index, Fila)})
+                                                             Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                              Responder(Function(x) x.Name = "Comprascarga_IIBB", Sub(I)
+                                                                                                                                                                     Tipear(Campo(Of DataGridView)(I, "DGV"), "DGVImporte", 1, "30")
+                                                                                                                                                                     I.Close()
+                                                                                                                                                                 End Sub)
+                                                                                                              Campo(Of Button)(O, "CmDetalleIIBB").PerformClick()
+                                                                                                              Neto = Campo(Of TextBox)(O, "LbValor").Text
+                                                                                                              Responder(DialogResult.Yes)
+                                                                                                              Campo(Of Button)(O, "Cancela").PerformClick()
+                                                                                                          End Sub)
+                                                             Boton(F, "Pagar").PerformClick()
+                                                             F.Close()
+                                                         End Sub)
+               Pulsar(Menu(P, "TSBOC"))
+           End Sub)
+        Assert.Equal(1180.0, CDbl(Neto), 2)
+    End Sub
 End Class

@@ -104,7 +104,10 @@ Partial Friend Class ZOrdencobro
         mipadre.SelectNextControl(Me.ActiveControl, True, True, True, True)
         Comprascarga_IIBB.Tag = "x Cobranzas"
         Comprascarga_IIBB.Owner = Me
+        Dim Antes As String = TxRetIva_2.Text
         Comprascarga_IIBB.ShowDialog(Me)
+        ' Mono disables this form while the dialog is shown (.NET only its window), so the dialog's new total skipped the net received
+        If TxRetIva_2.Text <> Antes Then TextRetIva_Validating(TxRetIva_2, New CancelEventArgs())
     End Sub
 
     ''' <summary>
