@@ -401,4 +401,19 @@ Public Class Ventas2
            End Sub)
         Assert.Equal(1180.0, CDbl(Neto), 2)
     End Sub
+
+    ''' <summary>V-22: with one customer (and none that is also a supplier) the advance's amount can be typed: the selection
+    ''' took the lists locked for holding a single item as empty and locked the amount too.</summary>
+    <Fact> Sub V22_AnticipoConUnSoloCliente()
+        Dim Habilitado As Boolean
+        UI(Sub()
+               Responder(Function(f) f.Name = "ZOCCarga", Sub(f)
+                                                              Campo(Of RadioButton)(f, "OptionAnticipo").Checked = True
+                                                              Habilitado = Campo(Of TextBox)(f, "TextAnticipo").Enabled
+                                                              f.Close()
+                                                          End Sub)
+               Pulsar(Menu(Ingresar(), "TSBOC"))
+           End Sub)
+        Assert.True(Habilitado)
+    End Sub
 End Class

@@ -256,7 +256,7 @@ Friend Class ZOCCarga
         If CbAnt.Items.Count = 0 Then Me.CbAnt.Enabled = False
         If CbAj.Items.Count = 0 Then Me.CbAj.Enabled = False
         ' The amount box is useless when neither the advance nor the adjustment list has entries.
-        If Not Me.CbAnt.Enabled And Not Me.CbAj.Enabled Then Me.TextAnticipo.Enabled = False
+        If CbAnt.Items.Count = 0 And CbAj.Items.Count = 0 Then Me.TextAnticipo.Enabled = False
     End Sub
 
     Private Sub ZOCCarga_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
