@@ -416,4 +416,22 @@ Public Class Ventas2
            End Sub)
         Assert.True(Habilitado)
     End Sub
+
+    ''' <summary>V-25: a receipt of two sales modified in the register keeps its withholdings once, on its first row, as it was saved.</summary>
+    <Fact> Sub V25_ModificacionNoDuplicaRetenciones()
+        Ventas.Venta(Emp, "0009-00002921", 100)
+        Ventas.Venta(Emp, "0009-00002922", 100)
+        For Each Numero In {"0009-00002921|50", "0009-00002922|0"}
+            Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
+                      "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, 121, @p0, 88, @p3, 0, 0, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero.Split("|"c)(0), CDbl(Numero.Split("|"c)(1)))
+        Next
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBSubC"))
+               Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 88).Cells("DGVNum_op")
+               Responder(Function(x) x.Name = "ZOrdencobro", Sub(O) Campo(Of Button)(O, "Registra").PerformClick())
+               Pulsar(Menu(S, "_Tlb_M"))
+           End Sub)
+        Assert.Equal(50.0, CDbl(Emp.Valor("Select sum(iva) from VCobros where num_op=88")), 2)
+    End Sub
 End Class

@@ -193,10 +193,11 @@ Partial Class ZOrdencobro
                 Do Until OCo.EOF
                     OCo.Edit()
                     If Strings.Left(OCo("numero").Value, 8) = "Anticipo" Or Strings.Left(OCo("numero").Value, 8) = "Ajuste  " Then OCo("dia").Value = MaskFecha.Text
-                    OCo("iva").Value = TxRetIva_0.Text
-                    OCo("gcias").Value = TxRetIva_1.Text
-                    OCo("ibrutos").Value = TxRetIva_2.Text
-                    OCo("sijp").Value = TxRetIva_3.Text
+                    ' The withholdings go on the receipt's first row only, as Registra writes them
+                    OCo("iva").Value = IIf(OCo.AbsolutePosition = 0, TxRetIva_0.Text, 0)
+                    OCo("gcias").Value = IIf(OCo.AbsolutePosition = 0, TxRetIva_1.Text, 0)
+                    OCo("ibrutos").Value = IIf(OCo.AbsolutePosition = 0, TxRetIva_2.Text, 0)
+                    OCo("sijp").Value = IIf(OCo.AbsolutePosition = 0, TxRetIva_3.Text, 0)
                     If Trim(Text1.Text) <> "" Then OCo("ObsPago").Value = Text1.Text
                     OCo("imputac").Value = Strings.Left(CbImppag.Text, 2)
                     OCo("cobra").Value = Strings.Left(CbCobrador.Text, 2)
