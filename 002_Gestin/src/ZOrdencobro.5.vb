@@ -186,8 +186,9 @@ Partial Class ZOrdencobro
                 Select Case OCo(0).Value
                     Case 6
                         db.Execute("Delete from " & MNube & "VValore where modulo='OC" & Strings.Right("    " & Str(Puntero), 4) & "' and dia=#" & AFechaServer(ZSubdiarioCobros.DGV.Item("DGVFecha_pago", ZSubdiarioCobros.DGV.CurrentRow.Index).Value) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
-                        db.Execute("Delete from " & MNube & "VRetIIBB where op=" & Puntero & " and fecha=#" & AFechaServer(ZSubdiarioCobros.DGV.Item("DGVFecha_pago", ZSubdiarioCobros.DGV.CurrentRow.Index).Value) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
                 End Select
+                ' The IIBB detail is written anew below whatever the means of payment
+                db.Execute("Delete from " & MNube & "VRetIIBB where op=" & Puntero & " and fecha=#" & AFechaServer(ZSubdiarioCobros.DGV.Item("DGVFecha_pago", ZSubdiarioCobros.DGV.CurrentRow.Index).Value) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
                 OCo = db.OpenRecordset("Select * from " & MNube & "VCobros where format(fecha_pago,'dd/MM/yyyy')='" & ZSubdiarioCobros.DGV.Item("DGVFecha_pago", ZSubdiarioCobros.DGV.CurrentRow.Index).Value & "' and num_op=" & ZSubdiarioCobros.DGV.Item("DGVNum_op", ZSubdiarioCobros.DGV.CurrentRow.Index).Value & " and imputac='" & ZSubdiarioCobros.DGV.Item("DGVImputac", ZSubdiarioCobros.DGV.CurrentRow.Index).Value & "'", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
                 Cuit = OCo("Cuit").Value
                 Do Until OCo.EOF
