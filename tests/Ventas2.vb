@@ -417,14 +417,16 @@ Public Class Ventas2
         Assert.True(Habilitado)
     End Sub
 
-    ''' <summary>V-25: a receipt of two sales modified in the register keeps its withholdings once, on its first row, as it was saved.</summary>
+    ''' <summary>V-25: a receipt of two sales modified in the register keeps its withholdings once, on its first row, as it was saved,
+    ''' and its IIBB withholding's detail once.</summary>
     <Fact> Sub V25_ModificacionNoDuplicaRetenciones()
         Ventas.Venta(Emp, "0009-00002921", 100)
         Ventas.Venta(Emp, "0009-00002922", 100)
-        For Each Numero In {"0009-00002921|50", "0009-00002922|0"}
+        For Each Numero In {"0009-00002921|50|30", "0009-00002922|0|0"}
             Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
-                      "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, 121, @p0, 88, @p3, 0, 0, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero.Split("|"c)(0), CDbl(Numero.Split("|"c)(1)))
+                      "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, 121, @p0, 88, @p3, 0, @p4, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero.Split("|"c)(0), CDbl(Numero.Split("|"c)(1)), CDbl(Numero.Split("|"c)(2)))
         Next
+        Emp.Valor("Insert into VRetIIBB (op, fecha, jurisdiccion, importe) values (88, @p0, '902', 30)", Today.ToString("yyyy-MM-dd"))
         UI(Sub()
                Pulsar(Menu(Ingresar(), "TSBSubC"))
                Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
@@ -432,22 +434,6 @@ Public Class Ventas2
                Responder(Function(x) x.Name = "ZOrdencobro", Sub(O) Campo(Of Button)(O, "Registra").PerformClick())
                Pulsar(Menu(S, "_Tlb_M"))
            End Sub)
-        Assert.Equal(50.0, CDbl(Emp.Valor("Select sum(iva) from VCobros where num_op=88")), 2)
-    End Sub
-
-    ''' <summary>V-25: a cash receipt modified in the register keeps its IIBB withholding's detail once.</summary>
-    <Fact> Sub V25_ModificacionNoDuplicaDetalleIIBB()
-        Ventas.Venta(Emp, "0009-00002931", 100)
-        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
-                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002931', 121, @p0, 89, 0, 0, 30, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit)
-        Emp.Valor("Insert into VRetIIBB (op, fecha, jurisdiccion, importe) values (89, @p0, '902', 30)", Today.ToString("yyyy-MM-dd"))
-        UI(Sub()
-               Pulsar(Menu(Ingresar(), "TSBSubC"))
-               Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
-               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 89).Cells("DGVNum_op")
-               Responder(Function(x) x.Name = "ZOrdencobro", Sub(O) Campo(Of Button)(O, "Registra").PerformClick())
-               Pulsar(Menu(S, "_Tlb_M"))
-           End Sub)
-        Assert.Equal(30.0, CDbl(Emp.Valor("Select sum(importe) from VRetIIBB where op=89")), 2)
+        Assert.Equal("50.0|30.0|30.0", Emp.Valor("Select sum(iva) || '|' || sum(ibrutos) || '|' || (Select sum(importe) from VRetIIBB where op=88) from VCobros where num_op=88"))
     End Sub
 End Class
