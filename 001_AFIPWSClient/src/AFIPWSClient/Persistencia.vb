@@ -103,8 +103,11 @@ Namespace AFIPWSClient
             Dim db As DAO.Database
             Dim dbEngine As DAO.DBEngine = New DAO.DBEngineClass
             db = dbEngine.OpenDatabase(RutaBD)
-            db.Execute(queryString)
-            db.Close()
+            Try
+                db.Execute(queryString)
+            Finally
+                db.Close()
+            End Try
         End Sub
 
         ''' <summary>
@@ -116,7 +119,9 @@ Namespace AFIPWSClient
             Dim dbEngine As DAO.DBEngine = New DAO.DBEngineClass
             Dim db As DAO.Database = dbEngine.OpenDatabase(RutaBD)
             Dim myDataSet As New DataTable
-            Dim rs As DAO.Recordset = db.OpenRecordset(queryString)
+            Dim rs As DAO.Recordset = Nothing
+            Try
+            rs = db.OpenRecordset(queryString)
             Dim rowNew As DataRow
             myDataSet.Columns.Add(StrConv(rs.Fields(0).Name, vbProperCase), System.Type.GetType("System.String"))
             myDataSet.Columns.Add(StrConv(rs.Fields(1).Name, vbProperCase), System.Type.GetType("System.String"))
@@ -138,7 +143,10 @@ Namespace AFIPWSClient
                 ' An empty result returns Nothing, not an empty table.
                 LeerBD = Nothing
             End If
-            db.Close()
+            Finally
+                If rs IsNot Nothing Then rs.Close()
+                db.Close()
+            End Try
         End Function
 
 #End Region
