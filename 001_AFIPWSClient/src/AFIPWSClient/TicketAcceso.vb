@@ -158,7 +158,13 @@ Namespace AFIPWSClient
             Try
                 ' Invocar al WSAA para obtener el Login Ticket Response
                 Dim servicioWsaa As New LoginCMSClient
-                loginTicketResponse = servicioWsaa.loginCms(cmsFirmadoBase64)
+                Try
+                    loginTicketResponse = servicioWsaa.loginCms(cmsFirmadoBase64)
+                    servicioWsaa.Close()
+                Catch
+                    servicioWsaa.Abort()
+                    Throw
+                End Try
                 ' The raw response is recorded before parsing, so it is kept even if parsing
                 ' fails.
                 Persistencia.RegistrarTicketAcceso(loginTicketResponse)
