@@ -40,7 +40,11 @@ Partial Friend Class Caja
         If Me.CanFocus Then SSResumen_SelectedIndexChanged(SSResumen, New System.EventArgs)
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DGV1 As DataGridView = ActiveControl
+        Dim DGV1 As DataGridView = TryCast(ActiveControl, DataGridView)
+        If DGV1 Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, DGV1)
     End Sub
     Private Sub DbCuentas_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DbCuentas.SelectedIndexChanged
@@ -182,7 +186,7 @@ Partial Friend Class Caja
     End Sub
     Private Sub Caja_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = Icon.FromHandle(CType(Principal.TSBCaja.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBCaja.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
             NoLiberado(_Tlb_Todas, Me, ToolTip1, 0)

@@ -5,6 +5,17 @@ Partial Module Declaraciones
 
     Private InicioMono As New Dictionary(Of String, FormStartPosition)
 
+    Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
+    ''' <summary>
+    ''' A form's icon made from a toolbar image or a resource: a copy that owns its handle. The image's own
+    ''' icon handle is destroyed on Windows, whose user32 Mono doesn't have.
+    ''' </summary>
+    Public Function IconoDe(ByVal Imagen As Image) As Icon
+        Dim hIcono As IntPtr = CType(Imagen, Bitmap).GetHicon
+        IconoDe = CType(Icon.FromHandle(hIcono).Clone(), Icon)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcono)
+    End Function
+
     Public Sub AjustaFondo(ByRef MiForm As Form, TamañoForm As Long, CentraForm As Boolean)
 
         Dim Re As New Resizer
