@@ -1,6 +1,8 @@
 Partial Class Caja
     Inherits System.Windows.Forms.Form
 
+    Private CajaLoadError As Exception
+
     Private Sub Caja_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Fill then NotSet stretches the column to the free width once, leaving it resizable
         ' afterwards.
@@ -35,22 +37,23 @@ Partial Class Caja
         AddHandler MyDataSet.Tables("table1").RowChanged, AddressOf Data_rowchanged
         Try
             MyData.Fill(MyDataSet, "table1")
-        Catch
+        Catch ex As Exception
+            If Not Cancelled Then CajaLoadError = ex
             MyDataSet.Clear()
             Cancelled = False
         End Try
-        ' Grids with defined columns keep them; only an empty grid generates columns.
-        If DGVResC.ColumnCount > 0 Then
-            DGVResC.AutoGenerateColumns = False
-        Else
-            DGVResC.AutoGenerateColumns = True
-        End If
         MyData.Dispose()
         e.Result = MyDataSet
     End Sub
 
     Private Sub BGWData_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         If Me.CanFocus Or Me.Visible Then
+            ' Grids with defined columns keep them; only an empty grid generates columns.
+            If DGVResC.ColumnCount > 0 Then
+                DGVResC.AutoGenerateColumns = False
+            Else
+                DGVResC.AutoGenerateColumns = True
+            End If
             DGVResC.DataSource = e.Result
             DGVResC.DataMember = "table1"
             DGVResC.Sort(DGVResC.Columns("DGVResCSubdiario"), System.ComponentModel.ListSortDirection.Ascending)
@@ -58,6 +61,11 @@ Partial Class Caja
             Caja_Resize(SSResumen, New System.EventArgs)
             StB.Items(2).Text = "Total: " & DGVResC.RowCount & " registros"
             PicLoading.Visible = False
+            If Not IsNothing(CajaLoadError) Then
+                Dim LoadErr As Exception = CajaLoadError
+                CajaLoadError = Nothing
+                MessageBox.Show("Error al cargar los datos: " & LoadErr.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
             Try
                 ' The indexer takes column first, then row; positions outside the reloaded grid
                 ' are ignored.
