@@ -166,6 +166,7 @@ Partial Friend Class ComprasCarga
             Else
                 Rc = md.OpenRecordset("Select codigo+'- '+nombre+'                                                                                                    '+iif(isnull(CCuenta.memo),'',CCuenta.memo), count(imputacion), codigo+'- '+nombre from CCuenta, " + MNube + "CCompras where usa=1 and codigo=imputacion and cuit='" & Replace(MaskCuit.Text, "'", "''") & "' group by codigo+'- '+nombre+'                                                                                                    '+iif(isnull(CCuenta.memo),'',CCuenta.memo), codigo+'- '+nombre order by count(imputacion) desc", DAO.RecordsetTypeEnum.dbOpenSnapshot) 'Averiguo proveedor
             End If
+            If Not Rc.EOF Then Rc.MoveLast() : Rc.MoveFirst()
             If Rc.RecordCount = 1 Then
                 ' With one past account, the hint appears only if the combo does not already show
                 ' it. "vez" is used for a count of 1 and "veces" otherwise.
