@@ -53,7 +53,7 @@ Partial Class ComprasCarga
             ' saving twice does not duplicate stock rows.
             Do While Not MiRs.EOF
                 EjecutaParametros(BD, "Delete from " & MNube & "SStock where cuit=[p0] and numero=[p1] and tipo=1", 512, Cliente, MiRs.Fields(0).Value)
-                EjecutaParametros(BD, "Insert into " & MNube & "SStock Select [p0] as cuit, [p1] as tipo_compr , [p2] as numero, fecha, codigo, cantidad, importe, [p3] as nrofact, [p4] as fechafact, 1 as tipo, detalle, left(" & UID & "St" & ".depósito,2) as depósito from " & UID & "St where numero=[p2]", 0, MaskCuit.Text, Microsoft.VisualBasic.Left(CbTC.Text, 3), MiRs.Fields(0).Value, numero, Microsoft.VisualBasic.Right(ComboMes.Text, 6))
+                EjecutaParametros(BD, "Insert into " & MNube & "SStock Select [p0] as cuit, [p1] as tipo_compr , [p2] as numero, fecha, codigo, cantidad, importe, [p3] as nrofact, [p4] as fechafact, 1 as tipo, detalle, left(" & UID & "St" & ".depósito,2) as depósito from " & UID & "St where numero=[p2]", 0, MaskCuit.Text, Microsoft.VisualBasic.Left(CbTC.Text, 3), MiRs.Fields(0).Value, MaskNumero.Text, Microsoft.VisualBasic.Right(ComboMes.Text, 6))
                 MiRs.MoveNext()
             Loop
             MiRs.Close()
@@ -81,16 +81,18 @@ Partial Class ComprasCarga
     End Sub
 
     Private Sub TextBarras_TextChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles TextBarras.TextChanged
-        Dim mibd As DAO.Database, miRs As DAO.Recordset
+        Dim mibd As DAO.Database, miRs As DAO.Recordset, miQd As DAO.QueryDef
         ' Layout of the 40-character barcode: characters 1-11 are the CUIT (split 2-8-1), 12-13
         ' the voucher type, 14-17 the point of sale, 18-31 the CAI, and 32-39 the CAI expiry as
         ' year, month, day. Character 40 is not read.
         If Len(Trim(TextBarras.Text)) = 40 Then
             MaskCuit.Text = Mid(TextBarras.Text, 1, 2) & "-" & Mid(TextBarras.Text, 3, 8) & "-" & Mid(TextBarras.Text, 11, 1)
             mibd = ConectarBD(MiRuta)
-            miRs = ConsultaParametros(mibd, "Select codigo+'- '+nombre from vtipoco where codigo=[p0]", Mid(TextBarras.Text, 12, 2)).OpenRecordset(4)
+            miQd = ConsultaParametros(mibd, "Select codigo+'- '+nombre from vtipoco where codigo=[p0]", Mid(TextBarras.Text, 12, 2))
+            miRs = miQd.OpenRecordset(4)
             If miRs.EOF = True Then
                 miRs.Close()
+                miQd.Close()
                 mibd.Close()
                 MuestraTooltipUnico("El código de barras es incorrecto.", Sender, ToolTip1, 1)
             Else
@@ -105,6 +107,7 @@ Partial Class ComprasCarga
                 MaskVtoCAI_Validating(MaskVtoCAI, New System.ComponentModel.CancelEventArgs(False))
                 MaskNumero.Focus()
                 miRs.Close()
+                miQd.Close()
                 mibd.Close()
             End If
         End If
