@@ -20,7 +20,7 @@ Friend Class Comprascarga_IIBB
             End If
         End If
 
-        Return res0
+        Return res0 OrElse MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub Cerrar_Click(Sender As Object, e As EventArgs) Handles Cerrar.Click
         Me.Close()
