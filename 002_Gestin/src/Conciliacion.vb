@@ -30,7 +30,7 @@ Partial Friend Class Conciliación
 
         ' Inside DGVExt, Enter is swallowed and a TAB is sent in its place, so editing moves to
         ' the next cell instead of committing and dropping a row.
-        If Me.ActiveControl.Name = "DGVExt" Then
+        If Me.ActiveControl IsNot Nothing AndAlso Me.ActiveControl.Name = "DGVExt" Then
             If keyData = Keys.Enter Then
                 If Not TypeOf Me.ActiveControl Is Button Then
                     ret = True
@@ -57,7 +57,7 @@ Partial Friend Class Conciliación
             End If
         End If
 
-        Return ret
+        Return ret OrElse MyBase.ProcessCmdKey(msg, keyData)
 
     End Function
 
@@ -308,7 +308,11 @@ Partial Friend Class Conciliación
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim MiDGV As DataGridView = ActiveControl
+        Dim MiDGV As DataGridView = TryCast(ActiveControl, DataGridView)
+        If MiDGV Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, MiDGV)
     End Sub
     Private Sub CopiarTSM_Click(sender As Object, e As EventArgs) Handles CopiarTSM.Click
