@@ -120,9 +120,15 @@ Friend Class CuentasComprasAltasFondos
 
         ' With Force set to False, the update fails instead of overwriting a record that another
         ' user changed since it was read.
-        Rs.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
-        Rs.Close()
-        Bases.Close()
+        Try
+            Rs.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
+        Catch ex As Exception
+            MuestraTooltip("No se pudo guardar la cuenta. Vuelva a intentarlo.", Sender, 1)
+            Exit Sub
+        Finally
+            Rs.Close()
+            Bases.Close()
+        End Try
         ' The grid is reloaded first, then repositioned on the saved code.
         Cuentascompras.GetData() : Ubicarse(Cuentascompras.Tlb.Tag, -1, True, Cuentascompras.DGV, MaskCodigo.Text, 0, "", 0, "", 0, "")
         RemoveHandler MaskCodigo.Validating, AddressOf MaskCodigo_Validating ' saved: Mono's Close validates every control, and the code is now in use
