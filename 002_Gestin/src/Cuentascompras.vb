@@ -277,6 +277,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar una cuenta que se encuentra utilizada como imputación predeterminada de un proveedor.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "VCuenta"
                             ' The account is deleted only if no sale and no bulk invoice refers to
@@ -306,6 +308,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar una cuenta que se encuentra utilizada en imputaciones de ventas.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "FImppag"
                             ' Every payment, collection, fund entry, deferred-cheque,
@@ -382,6 +386,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar una cuenta que se encuentra utilizada en las imputaciones de pagos.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "FSucurs"
                             ' A branch is deleted only if no purchase, sale or point of sale
@@ -421,6 +427,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar una sucursal que se encuentra utilizada en las imputaciones de compras.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "VCobra"
                             If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
@@ -439,6 +447,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar un cobrador que se encuentra utilizado en las imputaciones de cobranzas.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "VVende"
                             If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
@@ -457,6 +467,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No puede eliminar un vendedor que se encuentra utilizado en las imputaciones de ventas.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                         Case "VTasiva"
                             If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
@@ -470,6 +482,8 @@ Friend Class Cuentascompras
                                 DGV.CurrentRow.DataBoundItem.Delete()
                                 If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
 
+                            Else
+                                Acceso.Close()
                             End If
                         Case MNube & "VMonedas"
                             If VerificoPermiso("FondosConfigura", "M", "B", ToolTip1, DGV, "") Then
@@ -498,6 +512,8 @@ Friend Class Cuentascompras
                                     Acceso.Close()
                                     MsgBox("No se puede eliminar una moneda utilizada en comprobantes emitidos.", MsgBoxStyle.Critical)
                                 End If
+                            Else
+                                Acceso.Close()
                             End If
                     End Select
 
