@@ -117,7 +117,7 @@ Friend Class CxP
         End If
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
-        Me.Icon = Icon.FromHandle((CType(Principal.TSBCxP.Image, Bitmap)).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBCxP.Image)
         CbSuc.Items.Add("Sucursal: Todas")
         LlenaCombo(StrConexion, "Select codigo+'- '+nombre from FSucurs order by codigo", CbSuc, 3, False)
         CbImp.Items.Add("Imputación: Todas")
@@ -318,7 +318,7 @@ Friend Class CxP
         Lb1_0.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Bruto)", ""), 0)
         ' Average days over the rows shown, e.g. 30 and 60 over 2 rows gives 45. In grouped mode
         ' this is an average of per-supplier averages.
-        Lb1_1.Text = Format(Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Días)", ""), 0) / DGV.RowCount, "0")
+        Lb1_1.Text = If(DGV.RowCount = 0, "0", Format(Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Días)", ""), 0) / DGV.RowCount, "0"))
         Lb1_3.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoME)", ""), 0)
         Lb1_5.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoMN)", ""), 0)
         AjustaTx()
