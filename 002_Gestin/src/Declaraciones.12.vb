@@ -39,6 +39,7 @@ Partial Module Declaraciones
                         PosiciónDesde = InStr(PosiciónDesde, TextoTodo, IdPersona)
                         If PosiciónDesde > 0 Then   'Cada registro comienza con la misma tecla, así que quiero saber cuál es cada registro'
                             PosicHasta = InStr(PosiciónDesde, TextoTodo, Chr(10))
+                            If PosicHasta = 0 Then PosicHasta = Len(TextoTodo) + 1
                             MiTexto = MiTexto & Mid(TextoTodo, PosiciónDesde, PosicHasta - PosiciónDesde) & Chr(13) & Chr(10)
                             ' The next search starts at the line feed just found, so the same line
                             ' is not matched again. At most 20 lines are collected.
