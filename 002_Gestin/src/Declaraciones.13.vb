@@ -101,13 +101,16 @@ Partial Module Declaraciones
         RR = Cn.OpenRecordset("Select round(iva,1) as TASA, sum(iif(condicion=1," & MNube & "VDetall.importe*(1+iva/100)," & MNube & "VDetall.importe)*" & OP & ")-sum(iif(condicion=1," & MNube & "VDetall.importe," & MNube & "VDetall.importe/(1+iva/100))*" & OP & ") as MIIVA, sum(iif(condicion=1,importe,importe/(1+iva/100))*" & OP & ") as NETO from " & MNube & "VDetall, vtipoco, vtasiva where tipo_compr=vtipoco.codigo and tipo_compr='" & SqlTipo & "' and numero='" & SqlNro & "' and iif(isnull(tasa),-1,tasa)=iif(isnull(iva),-1,iva) and not isnull(iva) and iva<>0 and importe<>0 group by vtasiva.nombre, round(iva,1)", DAO.RecordsetTypeEnum.dbOpenSnapshot)
         ' A VB array bound is an upper index, so this always allocates at least one slot. When
         ' there are no rows, the array is replaced by Nothing just below.
+        If Not RR.EOF Then RR.MoveLast() : RR.MoveFirst()
         Dim tIVA(IIf(RR.RecordCount = 0, 0, RR.RecordCount - 1)) As AFIPWSClient.Wsfev1.AlicIva
         If RR.RecordCount > 0 Then
             For B = 0 To RR.RecordCount - 1
                 tIVA(B) = New AFIPWSClient.Wsfev1.AlicIva
-                ' Only these four rounded rates are given an Id.
+                ' Only these six rounded rates are given an Id.
                 Select Case RR.Fields(0).Value
                     Case 27 : tIVA(B).Id = 6
+                    Case 5 : tIVA(B).Id = 8
+                    Case 2.5 : tIVA(B).Id = 9
                     Case 21 : tIVA(B).Id = 5
                     Case 10.5 : tIVA(B).Id = 4
                     Case 0 : tIVA(B).Id = 3
@@ -241,6 +244,8 @@ Partial Module Declaraciones
                 ' is sent.
                 If IsNothing(FECCbteAsocFecha) And IsNothing(FEModoTransf) And IsNothing(FETipoExpo) Then
                     ProcesarCAE = ""
+                    R.Close()
+                    Cn.Close()
                     Exit Function
                 ElseIf Not IsNothing(FECCbteAsocFecha) Then
                     tCompAsc(0) = New AFIPWSClient.Wsfev1.CbteAsoc
@@ -329,7 +334,8 @@ Partial Module Declaraciones
             'this is the export among all the function
             Dim N As Long = R.Fields("Id").Value
             Dim P As String = Left(R.Fields("Proveedor").Value, 200)
-            RR = Cn.OpenRecordset("Select * from VDetall where tipo_compr='" & R.Fields("tipo_compr").Value & "' and numero='" & R.Fields("numero").Value & "' and not isnull(importe) order by orden")
+            RR = Cn.OpenRecordset("Select * from " & MNube & "VDetall where tipo_compr='" & R.Fields("tipo_compr").Value & "' and numero='" & R.Fields("numero").Value & "' and not isnull(importe) order by orden")
+            If Not RR.EOF Then RR.MoveLast() : RR.MoveFirst()
             ' Items are written in orden order. When FEUnidadMedida is " 0", the quantity is sent
             ' as 0.
             Dim Ítem(RR.RecordCount - 1) As AFIPWSClient.Wsfexv1.Item, B1 As Integer = 0
@@ -343,7 +349,7 @@ Partial Module Declaraciones
                 B1 = B1 + 1
             Loop
             RR.Close()
-            RR = Cn.OpenRecordset("Select domicilio, ciudad from VCuit where cuit='" & R.Fields("CUIT").Value & "'", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
+            RR = Cn.OpenRecordset("Select domicilio, ciudad from " & MNube & "VCuit where cuit='" & R.Fields("CUIT").Value & "'", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
             If RR.EOF Then
                 ProcesarCAE = ProcesarCAE & " Faltan datos de este cliente en el sistema. Registre en 'Configuración', 'Datos de clientes'."
                 RR.Close()
@@ -356,6 +362,7 @@ Partial Module Declaraciones
                 ZClientesaltas.Lbmotivo.Text = "modif x domicilio"
                 ZClientesaltas.MaskCuit.Text = R.Fields("CUIT").Value
                 ZClientesaltas.ShowDialog()
+                RR.Requery()
                 If RR.Fields("domicilio").Value.ToString = "" Or RR.Fields("ciudad").Value.ToString = "" Then
                     ProcesarCAE = ProcesarCAE & " Falta completar el domicilio del cliente en el sistema. Registre en 'Configuración', 'Datos de clientes'."
                     RR.Close()
@@ -372,7 +379,7 @@ Partial Module Declaraciones
                 ' The exchange rate is sent positive with 6 decimals.
                 MEx = AFIPWS.ObtenerCAEEx(RutaCert, RutaKey, tCuit, FPuntoVta, CInt(TipoComp), FCompDeNro, FFecha, FImpNeto, N, P, D, FETipoExpo, FEIdiomaExpo, FEDisponeDespacho, FEPaísDestino, FECUITDestino, Ítem, tAdicionalesEx, FEIncoterms, FVto, Moneda, Math.Round(Math.Abs(TCambio), 6), MiRutaS, tCompAsocEx)
             Catch ex As Exception
-                ProcesarCAE = ProcesarCAE & " " & Err.Description : Exit Function
+                ProcesarCAE = ProcesarCAE & " " & Err.Description : R.Close() : Cn.Close() : Exit Function
             End Try
             If Not MEx Is Nothing Then
                 If NulltoNada(MEx.CAE) <> "" Then
@@ -402,7 +409,7 @@ Partial Module Declaraciones
             Catch ex As Exception
                 ' On a call failure, the result is replaced rather than appended to, and it is
                 ' passed to DepuroRespuestasSCR before returning.
-                ProcesarCAE = "No se pudo acceder al Web Service de Factura Electrónica." & vbCrLf & vbCrLf & Err.Description : DepuroRespuestasSCR(ProcesarCAE) : Exit Function
+                ProcesarCAE = "No se pudo acceder al Web Service de Factura Electrónica." & vbCrLf & vbCrLf & Err.Description : DepuroRespuestasSCR(ProcesarCAE) : R.Close() : Cn.Close() : Exit Function
             End Try
             If Not M Is Nothing Then
                 If NulltoNada(M.CAE) <> "" Then

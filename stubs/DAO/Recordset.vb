@@ -8,7 +8,8 @@ Namespace DAO
 
     Public Class Recordset
         Private ReadOnly _conn As SqliteConnection
-        Private ReadOnly _res As Jet.Resultado
+        Private _res As Jet.Resultado
+        Private ReadOnly _origen As String, _params As Dictionary(Of String, Object)
         Private ReadOnly _fields As Fields
         Private ReadOnly _borrado As New List(Of Boolean)
         Private ReadOnly _tabla As Boolean
@@ -26,18 +27,31 @@ Namespace DAO
             _tabla = _tabla AndAlso (tipo Is Nothing OrElse TypeOf tipo Is Reflection.Missing)
             ' Jet builds the whole result before the first row when it must group or sort: RecordCount is then complete.
             _tabla = _tabla OrElse Text.RegularExpressions.Regex.IsMatch(origen, "\b(group|order)\s+by\b|\b(distinct|union)\b|\b(sum|count|avg|min|max)\s*\(", Text.RegularExpressions.RegexOptions.IgnoreCase)
+            _origen = origen : _params = params
             _res = Jet.Consultar(conn, origen, params, True)
             _dinamico = _res.Tabla IsNot Nothing AndAlso Not (TypeOf tipo Is Integer AndAlso (CInt(tipo) = RecordsetTypeEnum.dbOpenSnapshot OrElse CInt(tipo) = RecordsetTypeEnum.dbOpenForwardOnly))
             _fields = New Fields(Me)
             For i = 0 To _res.Nombres.Count - 1
                 _fields.Lista.Add(New Field(Me, i) With {.Name = _res.Nombres(i), ._tipo = Jet.TipoDao(_res.Tipos(i), _res.Declarados(i)), ._tam = Jet.Tamano(_res.Tipos(i), _res.Declarados(i))})
             Next
-            Dim v = If(_dinamico, Jet.Version(conn), Nothing)
+            Leidas()
+        End Sub
+
+        Private Sub Leidas()
+            Dim v = If(_dinamico, Jet.Version(_conn), Nothing)
             For Each r In _res.Filas
                 _borrado.Add(False)
                 _version.Add(v)
             Next
             _vistos = Math.Min(1, _res.Filas.Count)
+        End Sub
+
+        ' Runs the query again and stands on its first row, as DAO's Requery.
+        Public Sub Requery()
+            _res = Jet.Consultar(_conn, _origen, _params, True)
+            _borrado.Clear() : _version.Clear()
+            _pos = 0 : _agregadas = 0 : _modo = 0
+            Leidas()
         End Sub
 
         Public ReadOnly Property Fields As Fields
