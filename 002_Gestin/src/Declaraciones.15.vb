@@ -152,9 +152,9 @@ Partial Module Declaraciones
         ElseIf MiTipo = 2 Then
             MiBy = By.PartialLinkText(MiTexto)
         Else
-            MiBy = By.XPath("//*[contains(text(), '" + MiTexto + "')]")
+            MiBy = By.XPath("//*[contains(text(), " + LiteralXPath(MiTexto) + ")]")
         End If
-        MiActions.MoveToElement(midriver.FindElement(MiBy))
+        MiActions.MoveToElement(midriver.FindElement(MiBy)).Perform()
         Try
             midriver.FindElement(MiBy).Click()
         Catch ex As Exception
@@ -162,6 +162,12 @@ Partial Module Declaraciones
             midriver.FindElement(MiBy).Click()
         End Try
     End Sub
+
+    Private Function LiteralXPath(ByVal MiTexto As String) As String
+        If Not MiTexto.Contains("'") Then Return "'" & MiTexto & "'"
+        If Not MiTexto.Contains("""") Then Return """" & MiTexto & """"
+        Return "concat('" & MiTexto.Replace("'", "', ""'"", '") & "')"
+    End Function
 
 #End Region
 
@@ -525,7 +531,7 @@ Partial Module Declaraciones
     End Sub
 
     Public Function ConvertirABase64(MiArchivo As String) As String
-        Dim imagen As Bitmap = Bitmap.FromFile(MiArchivo)
+        Using imagen As Bitmap = Bitmap.FromFile(MiArchivo)
         Using ms As New MemoryStream()
             ' The output is always GIF regardless of the source file's format, so colours are
             ' reduced to the GIF palette.
@@ -533,6 +539,7 @@ Partial Module Declaraciones
             Dim imageBytes As Byte() = ms.ToArray()
             Dim cadena64 = "data:image/gif;base64," + Convert.ToBase64String(imageBytes)
             Return cadena64
+        End Using
         End Using
     End Function
 
