@@ -185,6 +185,7 @@ Partial Module Declaraciones
         If MNube = "" Then Exit Sub
         Dim DBDefault As DAO.Database
         DBDefault = ConectarBD(RutaBase)
+        Try
         ' SELECT INTO creates each bak_ table, so the call raises an error if that table already
         ' exists in RutaBase.
         DBDefault.Execute("Select * into bak_Aduana from dbo_Aduana")
@@ -226,7 +227,9 @@ Partial Module Declaraciones
         DBDefault.Execute("Select * into bak_VVentas from dbo_VVentas")
         DBDefault.Execute("Select * into bak_ZPermisos from dbo_ZPermisos")
         DBDefault.Execute("Select * into bak_ZUsuarios from dbo_ZUsuarios")
-        DBDefault.Close()
+        Finally
+            DBDefault.Close()
+        End Try
     End Sub
 
     ''' <summary>
