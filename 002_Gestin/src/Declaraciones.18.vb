@@ -136,8 +136,11 @@ Partial Module Declaraciones
         Dim MiSup As String, MiNombreEnc As String
         Dim Mifecha As Date = Now()
         Dim dbh As DAO.Database = ConectarBD(MIRutaECE & "\Herramientas.mdb")
-        Dim dbm As DAO.Database = ConectarBD(MIRutaECE & "\Mensajes.mdb")
-        Dim rsh As DAO.Recordset = dbh.OpenRecordset("Select Maquina, Super, respestudio.numero as MiNumero, respestudio.nombre as MiNombre from Clientes, Respestudio where resp_cyc=respestudio.numero and clientes.Numero='" & Replace(NroCliente, "'", "''") & "' and respestudio.Activo=1")
+        Dim dbm As DAO.Database = Nothing
+        Dim rsh As DAO.Recordset = Nothing
+        Try
+        dbm = ConectarBD(MIRutaECE & "\Mensajes.mdb")
+        rsh = dbh.OpenRecordset("Select Maquina, Super, respestudio.numero as MiNumero, respestudio.nombre as MiNombre from Clientes, Respestudio where resp_cyc=respestudio.numero and clientes.Numero='" & Replace(NroCliente, "'", "''") & "' and respestudio.Activo=1")
         If Not rsh.EOF Then
             MiSup = rsh.Fields("Super").Value.ToString
             MiNombreEnc = rsh.Fields("MiNombre").Value
@@ -149,7 +152,7 @@ Partial Module Declaraciones
             If AvisaASupervisor And MiSup <> "" And MiSup <> rsh.Fields("MiNumero").Value Then
                 rsh.Close()
                 rsh = dbh.OpenRecordset("Select Maquina from RespEstudio where numero='" & Replace(MiSup, "'", "''") & "'")
-                GrabaMensaje(dbm, Mifecha, MiTextoMensaje, rsh.Fields("Maquina").Value, MiNombreEnc)
+                If Not rsh.EOF Then GrabaMensaje(dbm, Mifecha, MiTextoMensaje, rsh.Fields("Maquina").Value, MiNombreEnc)
             End If
         Else
             ' Reached when the client's responsible is not active or not found. The supervisor is
@@ -160,7 +163,7 @@ Partial Module Declaraciones
                 If MiSup <> "" Then
                     rsh.Close()
                     rsh = dbh.OpenRecordset("Select Nombre, Maquina from RespEstudio where numero='" & Replace(MiSup, "'", "''") & "'")
-                    GrabaMensaje(dbm, Mifecha, MiTextoMensaje, rsh.Fields("Maquina").Value, rsh.Fields("Nombre").Value)
+                    If Not rsh.EOF Then GrabaMensaje(dbm, Mifecha, MiTextoMensaje, rsh.Fields("Maquina").Value, rsh.Fields("Nombre").Value)
                 Else
                     MsgBox("No se pudo enviar el siguiente mensaje interno: " & MiTextoMensaje & vbCrLf & vbCrLf & "No se pudo asociar el cliente a un responsable contable.", MsgBoxStyle.Exclamation)
                 End If
@@ -168,9 +171,14 @@ Partial Module Declaraciones
                 MsgBox("No se pudo enviar el siguiente mensaje interno: " & MiTextoMensaje & vbCrLf & vbCrLf & "No se pudo asociar el cliente a un responsable contable.", MsgBoxStyle.Exclamation)
             End If
         End If
-        rsh.Close()
-        dbh.Close()
-        dbm.Close()
+        Finally
+            Try
+                If Not IsNothing(rsh) Then rsh.Close()
+            Catch
+            End Try
+            dbh.Close()
+            If Not IsNothing(dbm) Then dbm.Close()
+        End Try
     End Sub
     Private Sub GrabaMensaje(ByVal Midb As DAO.Database, ByVal MiFecha As Date, ByVal TxMsg As String, ByVal MiPara As String, ByVal MiNombrePara As String)
         ' A message from the same sender to the same recipient with the same text on the same day
