@@ -330,7 +330,7 @@ Partial Module Declaraciones
 
                             If Grid.Columns(Icolumna).Visible Then
                                 With Grid.Item(Icolumna, Ifila)
-                                    If .Value = Def Then
+                                    If Not IsDBNull(.Value) AndAlso .Value = Def Then
                                         Grid.CurrentCell = Grid(Icolumna, Ifila)
                                         Exit Do
                                     End If
@@ -347,7 +347,7 @@ Partial Module Declaraciones
 
                                 If Grid.Columns(Icolumna).Visible Then
                                     With Grid.Item(Icolumna, Ifila)
-                                        If .Value < Def Then
+                                        If Not IsDBNull(.Value) AndAlso .Value < Def Then
                                             Grid.CurrentCell = Grid(Icolumna, Ifila)
                                             Exit Do
                                         End If
@@ -365,7 +365,7 @@ Partial Module Declaraciones
 
                                     If Grid.Columns(Icolumna).Visible Then
                                         With Grid.Item(Icolumna, Ifila)
-                                            If .Value > Def Then
+                                            If Not IsDBNull(.Value) AndAlso .Value > Def Then
                                                 Grid.CurrentCell = Grid(Icolumna, Ifila)
                                                 Exit Do
                                             End If
@@ -382,7 +382,7 @@ Partial Module Declaraciones
 
                                         If Grid.Columns(Icolumna).Visible Then
                                             With Grid.Item(Icolumna, Ifila)
-                                                If .Value <> Def Then
+                                                If Not IsDBNull(.Value) AndAlso .Value <> Def Then
                                                     Grid.CurrentCell = Grid(Icolumna, Ifila)
                                                     Exit Do
                                                 End If
@@ -438,7 +438,7 @@ Partial Module Declaraciones
 
                 End If
 
-                IcolumnaDesde = 0
+                If Col1 = "Cualquier columna" Or Col1 = "" Then IcolumnaDesde = 0
                 Ifila = Ifila + 1
 
             Loop
@@ -526,7 +526,7 @@ Partial Module Declaraciones
             If Muestra Then
                 Pos = 1
             Else
-                Pos = MiText.SelectionStart + MiText.SelectionLength
+                Pos = MiText.SelectionStart + MiText.SelectionLength + 1
             End If
 
             sBusco = InStr(Pos, MiText.Text, Def, CompareMethod.Text)
