@@ -4,7 +4,7 @@ Partial Module Declaraciones
     ''' </summary>
     Public Function Incorrecto(ByRef MiObjeto As Object, MiTooltip As ToolTip) As Boolean
         Beep()
-        MuestraTooltip("Este dato es incorrecto.", MiObjeto, 1)
+        MuestraTooltipUnico("Este dato es incorrecto.", MiObjeto, MiTooltip, 1)
         Return True
     End Function
     Public Function Utilizado() As Boolean
@@ -43,7 +43,7 @@ Partial Module Declaraciones
             ' The offset is about 83% of the size, so a 120-pixel-wide control gets an x of 100.
             MiTooltip.Show(MiTexto, MiLabel, MiObjeto.Width / 1.2, MiObjeto.Height / 1.2, 3500)
         End If
-        MiObjeto.controls.remove(MiLabel)
+        MiLabel.Parent.Controls.Remove(MiLabel)
     End Sub
     ''' <summary>
     ''' Uses the caller's ToolTip, so repeated calls reuse one balloon instead of creating a new one
@@ -148,13 +148,17 @@ Partial Module Declaraciones
         'Carga los alias en el texto autocompletar de 'Buscar'
         Dim Lst As New List(Of String)
         Dim MiBd As DAO.Database: MiBd = ConectarBD(MiRuta)
-        Dim MiRs As DAO.Recordset: MiRs = MiBd.OpenRecordset(MiSql, DAO.RecordsetTypeEnum.dbOpenSnapshot)
-        While Not MiRs.EOF
-            Lst.Add(MiRs(0).Value)
-            MiRs.MoveNext()
-        End While
-        MiObjeto.AddRange(Lst.ToArray)
-        MiRs.Close()
-        MiBd.Close()
+        Dim MiRs As DAO.Recordset = Nothing
+        Try
+            MiRs = MiBd.OpenRecordset(MiSql, DAO.RecordsetTypeEnum.dbOpenSnapshot)
+            While Not MiRs.EOF
+                Lst.Add(MiRs(0).Value)
+                MiRs.MoveNext()
+            End While
+            MiObjeto.AddRange(Lst.ToArray)
+        Finally
+            If MiRs IsNot Nothing Then MiRs.Close()
+            MiBd.Close()
+        End Try
     End Sub
 End Module
