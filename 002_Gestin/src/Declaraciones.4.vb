@@ -217,7 +217,11 @@ Partial Module Declaraciones
                             Rec.Close()
                             Rec = Base.OpenRecordset("Select dia from " & MNube & "CValore2 where baja=#" & AFechaServer(Dia) & "# and modulo='" & Replace(Tipo, "'", "''") & "'", dbOpenSnapshot)
                         End If
-                        Principal.Tag = Tipo & Rec.Fields(0).Value
+                        If Rec.EOF Then
+                            Principal.Tag = Tipo & Dia
+                        Else
+                            Principal.Tag = Tipo & Rec.Fields(0).Value
+                        End If
                         Rec.Close()
                     Else
                         Principal.Tag = Tipo & Dia
