@@ -89,6 +89,7 @@ Partial Module Declaraciones
                 Vencidos = RS.RecordCount
                 If Vencidos > 0 Then
                     btnTool.Tag = btnTool.Tag & "● Existen comprobantes de ventas que están vencidos o próximos a vencer:" & vbCr
+                    RS.MoveFirst()
                     Do Until RS.EOF
                         btnTool.Tag = btnTool.Tag & "   - " & RS(0).Value & ", Cº " & RS(1).Value & IIf(RS(2).Value = "", "", ", sucursal " & RS(2).Value) & ", vto.: " & CStr(RS(3).Value) & vbCr
                         RS.MoveNext()
@@ -102,6 +103,7 @@ Partial Module Declaraciones
                 Vencidos = RS.RecordCount
                 If Vencidos > 0 Then
                     btnTool.Tag = btnTool.Tag & "● Existen valores que están vencidos o próximos a vencer:" & vbCr
+                    RS.MoveFirst()
                     Do Until RS.EOF
                         btnTool.Tag = btnTool.Tag & "   - " & RS(0).Value & ", " & RS(1).Value & ", " & RS(2).Value & ", vto.: " & CStr(RS(3).Value) & vbCr
                         RS.MoveNext()
