@@ -79,7 +79,7 @@ Friend Class Estadísticas
                                 ByVal e As EventArgs) Handles MyBase.Load
     Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-    Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBEstadisticas.Image, Bitmap).GetHicon)
+    Me.Icon = IconoDe(Principal.TSBEstadisticas.Image)
 
     Me.Owner = Principal
 
@@ -157,6 +157,7 @@ Friend Class Estadísticas
     Cursor.Current = Cursors.WaitCursor
 
     Dim db As DAO.Database = ConectarBD(MiRuta)
+    Try
 
     ' When even the maximum is negative, every amount is negative, so the minimum (largest
     ' magnitude) is shown. For amounts -5 and -20 this gives -20.
@@ -184,7 +185,7 @@ Friend Class Estadísticas
              & "sum(cantidad), sum(importe), avg(importe/iif(cantidad=0,1,cantidad)), max(importe/iif(cantidad=0,1,cantidad)), " _
              & "min(importe/iif(cantidad=0,1,cantidad)) from " & MNube & "VDetall, " & MNube & "VCodigo, " & MNube & "VVentas where " _
              & MNube & "vdetall.codigo=" & MNube & "vcodigo.grupo+" & MNube & "vcodigo.codigo and " & MNube & "VVentas.tipo_compr=" _
-             & MNube & "vdetall.tipo_compr and " & MNube & "VVentas.numero=" & MNube & "vdetall.numero and dia>=#" _
+             & MNube & "vdetall.tipo_compr and " & MNube & "VVentas.numero=" & MNube & "vdetall.numero and " & VarFiltro & " and dia>=#" _
              & AFechaServer(MaskFecha_0.Text) & "# and dia<=#" & AFechaServer(MaskFecha_1.Text) & "# group by " _
              & MNube & "vdetall.codigo+'- '+" & MNube & "vcodigo.nombre order by sum(importe) desc", DGV2, False)
     Else
@@ -261,8 +262,13 @@ Friend Class Estadísticas
              & AFechaServer(MaskFecha_0.Text) & "# and " & MNube & "CValore.dia<=#" & AFechaServer(MaskFecha_1.Text) & "# and cuit='" & Replace(LbCuit.Text, "'", "''") & "' group by banco+'- '+nombre", DGV4, False)
     End If
 
-    db.Execute("Drop table " & UID & "Info")
-    db.Close()
+    Finally
+      Try
+        db.Execute("Drop table " & UID & "Info")
+      Catch
+      End Try
+      db.Close()
+    End Try
 
   End Sub
 
