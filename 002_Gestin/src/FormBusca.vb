@@ -32,7 +32,7 @@ Friend Class FormBusca
     End Sub
 
     Private Sub FormBusca_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then Command1_Click(Command1, New System.EventArgs())
+        If e.KeyCode = Keys.Enter AndAlso Me.Validate() Then Command1_Click(Command1, New System.EventArgs())
         If e.KeyCode = Keys.F4 Then Process.Start("Calc.exe")
     End Sub
 
@@ -44,11 +44,11 @@ Friend Class FormBusca
         ' Only operators ending in a symbol or "Not" check the value. "Contiene" ends in spaces
         ' and skips it.
         If Trim(Strings.Right(ComboC_0.Text, 3)) <> "" Then
-            ' Character 201 of the column entry holds its type letter.
-            If Mid(CbCampo_0.Text, 201, 1) = "F" Or Mid(CbCampo_0.Text, 201, 1) = "N" Then
+            ' Character 701 of the column entry holds its type letter.
+            If Mid(CbCampo_0.Text, 701, 1) = "F" Or Mid(CbCampo_0.Text, 701, 1) = "N" Then
                 sender.text = Convierte(sender.text, 0)
             Else
-                If Mid(CbCampo_0.Text, 201, 1) = "d" Then
+                If Mid(CbCampo_0.Text, 701, 1) = "d" Then
                     If Me.Visible Then e.Cancel = ControlFecha(sender, ToolTip1, "")
                 End If
             End If
