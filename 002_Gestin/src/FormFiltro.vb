@@ -84,7 +84,7 @@ Friend Class FormFiltro
 
     Private Sub FormFiltro_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        If e.KeyCode = System.Windows.Forms.Keys.Enter Then 'Intro
+        If e.KeyCode = System.Windows.Forms.Keys.Enter AndAlso Me.Validate() Then 'Intro
             Call Command1_Click(Command1, New System.EventArgs())
         ElseIf e.KeyCode = System.Windows.Forms.Keys.F4 Then
             Process.Start("Calc.exe")
@@ -136,9 +136,9 @@ Friend Class FormFiltro
             Else
                 AA = CbCampo_3.Text
             End If
-            If Mid(AA, 201, 1) = "F" Or Mid(AA, 201, 1) = "N" Then
+            If Mid(AA, 701, 1) = "F" Or Mid(AA, 701, 1) = "N" Then
                 sender.text = Convierte(sender.text, 0)
-            ElseIf Mid(AA, 201, 1) = "d" Then
+            ElseIf Mid(AA, 701, 1) = "d" Then
                 If Me.CanFocus = True Then e.Cancel = ControlFecha(sender, ToolTip1, "")
             End If
         End If
@@ -149,6 +149,8 @@ Friend Class FormFiltro
 
         Dim AA, Tipo, Decimales As String
         Dim I, D As Integer
+        Dim Agrupa As Boolean
+        Dim TexQ As String
 
         'Si se elige un campo en particular lo busca
         If Col.Text = "Cualquier columna" Then
@@ -160,6 +162,11 @@ Friend Class FormFiltro
         End If
 
         'Busca el ID para filtrar en la consulta.
+        Agrupa = I < D
+        If Agrupa Then
+            Tag = Tag & YO & " ("
+            YO = ""
+        End If
         For I = I To D
             Dec = Trim(Strings.Right(Dec, 3))   'Elimina los espacios cargados para alinear y deja en Dec sólo el comparador, p.ej.: "="
             Decimales = Mid(Col.Items(I), 702, 1)
@@ -169,7 +176,7 @@ Friend Class FormFiltro
                 If Tipo = "d" Then
                     Tag = Tag & YO & " " & AA & Dec & " #" & AFechaServer(Tex) & "#"
                 ElseIf Tipo = "F" Or Tipo = "N" Then
-                    If Tex = 0 Then
+                    If IsNumeric(Tex) AndAlso CDbl(Tex) = 0 Then
                         If Dec = "<>" Then
                             Tag = Tag & YO & " (round(" & AA & "," & Decimales & ")" & Dec + Invierte(Tex) + " and " + AA + Dec + "Null)"
                         ElseIf Dec = "=" Then
@@ -184,23 +191,24 @@ Friend Class FormFiltro
                     Tag = Tag & YO & " " & AA & Dec & Invierte(Tex)
                 End If
             Else
-                Tex = Replace(Tex, "'", "''")
+                TexQ = Replace(Tex, "'", "''")
                 If Tipo = "F" Or Tipo = "N" Then
-                    Tag = Tag & YO & " " & Dec & " Instr(round(" & AA & "," & Decimales & "),'" & Tex & "')"
+                    Tag = Tag & YO & " " & Dec & " Instr(round(" & AA & "," & Decimales & "),'" & TexQ & "')"
                 Else
                     If Dec = "Not" Then
-                        Tag = Tag & YO & " (" & Dec & " Instr(" & AA & ",'" & Tex & "' ) or isnull(" & AA & "))"
+                        Tag = Tag & YO & " (" & Dec & " Instr(" & AA & ",'" & TexQ & "' ) or isnull(" & AA & "))"
                     Else
                         If Tipo = "d" Then
-                            Tag = Tag & YO & " " & Dec & " Instr(format(" & AA & ",'dd/MM/yyyy'),'" & Tex & "')"
+                            Tag = Tag & YO & " " & Dec & " Instr(format(" & AA & ",'dd/MM/yyyy'),'" & TexQ & "')"
                         Else
-                            Tag = Tag & YO & " " & Dec & " Instr(" & AA & ",'" & Tex & "')"
+                            Tag = Tag & YO & " " & Dec & " Instr(" & AA & ",'" & TexQ & "')"
                         End If
                     End If
                 End If
             End If
             If I < D Then Tag = Tag & " OR"
         Next
+        If Agrupa Then Tag = Tag & ")"
 
     End Sub
 
