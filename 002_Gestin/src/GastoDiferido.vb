@@ -14,7 +14,7 @@ Friend Class GastoDiferido
             If m.WParam.ToInt32 = &H201 Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
         End If
     End Sub
-    Private Sub CbImp_SelectedIndexChanged(Sender As Object, e As EventArgs) Handles CbSuc.SelectedIndexChanged, CbImp.SelectedIndexChanged
+    Private Sub CbImp_SelectedIndexChanged(Sender As Object, e As EventArgs) Handles CbSuc.SelectedIndexChanged, CbImp.SelectedIndexChanged, CbMon.SelectedIndexChanged
         If CanFocus Then
             Filtros =
             CStr(IIf(CbImp.SelectedIndex > 0, " and imputacion='" & Microsoft.VisualBasic.Left(CbImp.Text, 2) & "'", "")) &
@@ -28,7 +28,7 @@ Friend Class GastoDiferido
         Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Dgv As DataGridView = CType(ActiveControl, DataGridView)
+        Dim Dgv As DataGridView = Me.DGV ' the menu is the grid's: a focused filter combo is not a grid
         ManejarContextMenu(ContextMenuStrip1, Dgv)
     End Sub
     Private Sub GastoDiferido_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -221,7 +221,7 @@ Friend Class GastoDiferido
         Cursor.Current = Cursors.WaitCursor
         Dim Bd As Database = ConectarBD(MiRuta)
         Try : Bd.Execute("DROP table " & UID & "GastoDif", Missing.Value) : Catch : End Try
-        Bd.Execute("Select right(subdiario,2)+'/'+left(subdiario,4) as Origen, subdiario, dia, proveedor, tipo_compr, numero, imputacion, sucursal, difiere, dia+difiere-1 as vto, neto, iif(#" & AFechaServer(Controldi) & "# -dia<0,0,neto/difiere*(#" & AFechaServer(Controldi) & "#-dia)) as anterior, iif(vto>#" & AFechaServer(Controld) & "#,neto/difiere*(vto-#" & AFechaServer(Controld) & "#),0) as futuro, neto-anterior-futuro as actual, " & MNube & "CCompras.memo as [memo], CCuenta.nombre as nombreimp, FSucurs.nombre as nombresuc, cuit, bruto, moneda into " & UID & "GastoDif from " & MNube & "CCompras, CCuenta, FSucurs where imputacion=CCuenta.codigo and sucursal=FSucurs.codigo and dia<=#" & AFechaServer(Controld) & "# and dia+difiere-1>#" & AFechaServer(Controldi) & "#" & MiFiltroN.Resultado & Filtros & " and difiere<>0 and subdiario<=" & Controli)
+        Bd.Execute("Select right(subdiario,2)+'/'+left(subdiario,4) as Origen, subdiario, dia, proveedor, tipo_compr, numero, imputacion, sucursal, difiere, dia+difiere-1 as vto, neto, iif(#" & AFechaServer(Controldi) & "# -dia<0,0,neto/difiere*(#" & AFechaServer(Controldi) & "#-dia)) as anterior, iif(vto>#" & AFechaServer(Controld) & "#,neto/difiere*(vto-#" & AFechaServer(Controld) & "#),0) as futuro, neto-anterior-futuro as actual, " & MNube & "CCompras.memo as [memo], CCuenta.nombre as nombreimp, FSucurs.nombre as nombresuc, cuit, bruto, moneda into " & UID & "GastoDif from " & MNube & "CCompras, CCuenta, FSucurs where imputacion=CCuenta.codigo and sucursal=FSucurs.codigo and dia<=#" & AFechaServer(Controld) & "# and dia+difiere-1>#" & AFechaServer(Controldi) & "#" & " and difiere<>0 and subdiario<=" & Controli)
         Bd.Execute("Update " & UID & "GastoDif set actual=actual+anterior, anterior=0 where subdiario=" & Controli & " and dia<#" & AFechaServer(Controldi) & "#")
         Bd.Close()
         GetData()
