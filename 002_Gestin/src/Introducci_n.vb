@@ -29,12 +29,19 @@ Friend Class Introducción
                     DGV.Rows.Add()
                     DGV("DGVRuta", DGV.Rows.Count - 1).Value = MiRuta
                     Dim MiDB As Database = ConectarBD(MiRuta)
-                    Dim MiTabla As Recordset = MiDB.OpenRecordset("Select top 1 * from " & MNube & "FEmpres")
-                    DGV("DGVNombre", DGV.Rows.Count - 1).Value = (MiTabla.Fields("nro").Value & "-" & MiTabla.Fields("nombre").Value)
-                    DGV("DGVNombre", DGV.Rows.Count - 1).ToolTipText = MiRuta
-                    DGV.CurrentCell = DGV("DGVNombre", DGV.Rows.Count - 1)
-                    MiTabla.Close()
-                    MiDB.Close()
+                    Dim MiTabla As Recordset = Nothing
+                    Try
+                        MiTabla = MiDB.OpenRecordset("Select top 1 * from " & MNube & "FEmpres")
+                        DGV("DGVNombre", DGV.Rows.Count - 1).Value = (MiTabla.Fields("nro").Value & "-" & MiTabla.Fields("nombre").Value)
+                        DGV("DGVNombre", DGV.Rows.Count - 1).ToolTipText = MiRuta
+                        DGV.CurrentCell = DGV("DGVNombre", DGV.Rows.Count - 1)
+                    Catch
+                        DGV.Rows.RemoveAt(DGV.Rows.Count - 1)
+                        Throw
+                    Finally
+                        If MiTabla IsNot Nothing Then MiTabla.Close()
+                        MiDB.Close()
+                    End Try
                     SaveSetting("EC Gestión", "Settings", DGV("DGVNombre", DGV.Rows.Count - 1).Value, MiRuta)
                     cmdOK.Enabled = True
                     TextRango.Enabled = True
@@ -262,7 +269,7 @@ Friend Class Introducción
                             Principal.TlbPeríodo.TextAlign = ContentAlignment.MiddleCenter
                             Principal.StatusBar1_AE.Items.Item(1).Text = "PC: " & System.Environment.MachineName.ToString & "  -  Usuario: " & Encriptacion((MiTabla.Fields("Usuario").Value).ToString, "SISTEMAS INFORMACION")
                         End If
-                        Dim i As Byte = 0, NomUsu As String = MiTabla.Fields("Usuario").Value.ToString
+                        Dim i As Integer = 0, NomUsu As String = MiTabla.Fields("Usuario").Value.ToString
                         Do While Not MiTabla.EOF
                             If MiTabla.Fields("PUsuario").Value = NomUsu Then
                                 SeguridadT(i) = Encriptacion(MiTabla.Fields("PModulo").Value.ToString, "SISTEMAS INFORMACION")
@@ -270,9 +277,9 @@ Friend Class Introducción
                                 SeguridadR(i, 1) = Encriptacion(MiTabla.Fields("PTipo").Value.ToString, Strings.Right(SeguridadR(i, 0), 2) & SeguridadT(i))
                                 SeguridadR(i, 2) = Encriptacion(MiTabla.Fields("PObsNombre").Value.ToString, "SISTEMAS INFORMACION")
                                 SeguridadR(i, 3) = Encriptacion(MiTabla.Fields("PObsDetalle").Value.ToString, "SISTEMAS INFORMACION")
+                                i += 1
                             End If
                             MiTabla.MoveNext()
-                            i += 1
                         Loop
                         MiTabla.Close()
                     End If
