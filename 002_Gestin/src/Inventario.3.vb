@@ -39,12 +39,12 @@ Partial Friend Class Inventario
         ElseIf ActiveControl.Name = "DGV90" Then
             Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV90.Columns("dgv90vto").Index, DGV90.Columns("DGV90detalle").Index), DGV90, AscW(e.KeyChar))
         ElseIf ActiveControl.Name = "DGV88" Then
-            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV88.Columns("DGV88vto").Index, DGV88.Columns("DGV90detalle").Index), DGV88, AscW(e.KeyChar))
+            Posicionamiento(IIf(e.KeyChar > Chr(47) And e.KeyChar < Chr(58), DGV88.Columns("DGV88vto").Index, DGV88.Columns("DGV88detalle").Index), DGV88, AscW(e.KeyChar))
         End If
     End Sub
     Private Sub Inventario_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBValores.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBValores.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Herramientas, Me, ToolTip1, 0)
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
