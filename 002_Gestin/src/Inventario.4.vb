@@ -284,6 +284,7 @@ Partial Friend Class Inventario
             _Tlb_Busqueda.Enabled = False
             _Tlb_Impresion3.Enabled = False
         Else
+            _Tlb_Info.Enabled = Liberado
             _Tlb_Filtro.Enabled = True
             _Tlb_Busqueda.Enabled = True
             ' Print item 3 needs both rows and Liberado.
