@@ -88,7 +88,7 @@ Friend Class Ivacompras
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, ActiveControl)
+        ManejarContextMenu(ContextMenuStrip1, DGV) ' the menu is the grid's: a focused filter combo is not a grid
     End Sub
 
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
@@ -359,8 +359,8 @@ Friend Class Ivacompras
                 _Tlb_Info0.PerformClick()
             Case 7 ' Filtro de datos
                 If FiltradoN(DGV, StB.Items(0), 1, MiBusca, MiFiltroN) Then
-                    GetData()
                     If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV.Item(ColFiltro, 0)
+                    GetData()
                 End If
             Case 9 ' Búsquedas
                 If _Tlb_Busqueda.Tag = "Repite" Then
@@ -420,7 +420,7 @@ Friend Class Ivacompras
         ' Only the first two items search; the other items in this menu do nothing here.
         If Indice < 0 Or Indice > 1 Then Exit Sub
 
-        MiBusca = MiBusca = Buscado(DGV, IIf(m.Owner.Items.IndexOf(m) = 0, True, False), _Tlb_Busqueda, ToolTip1)
+        MiBusca = Buscado(DGV, IIf(m.Owner.Items.IndexOf(m) = 0, True, False), _Tlb_Busqueda, ToolTip1)
     End Sub
 
     Private Sub Tlb_Info(sender As Object, e As EventArgs) Handles _Tlb_Info0.Click, _Tlb_Info1.Click
@@ -536,15 +536,10 @@ Friend Class Ivacompras
         Try
             dta.Fill(ds, "table1")
         Catch
+            If Not Cancelled Then Throw
             ds.Clear()
             Cancelled = False
         End Try
-
-        If DGV.ColumnCount > 0 Then
-            DGV.AutoGenerateColumns = False
-        Else
-            DGV.AutoGenerateColumns = True
-        End If
 
         dta.Dispose()
         e.Result = ds
@@ -553,6 +548,18 @@ Friend Class Ivacompras
     Private Sub BGWData_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
         ' Skips binding if the form closed while the load was running.
         If Not CanFocus And Not Visible Then Exit Sub
+
+        If e.Error IsNot Nothing Then
+            PicLoading.Visible = False
+            MsgBox(e.Error.Message, vbCritical)
+            Exit Sub
+        End If
+
+        If DGV.ColumnCount > 0 Then
+            DGV.AutoGenerateColumns = False
+        Else
+            DGV.AutoGenerateColumns = True
+        End If
 
         DGV.DataSource = e.Result
 
