@@ -5,7 +5,7 @@ Partial Friend Class Conciliación
         Dim M As Double, Md As Double
         Dim Fecha As Long
         Dim BD As DAO.Database = ConectarBD(MiRuta)
-        Dim R As DAO.Recordset = BD.OpenRecordset("Select * from " & UID & "Bco where debe<>0 order by valor", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbConsistent)
+        Dim R As DAO.Recordset = BD.OpenRecordset("Select * from " & UID & "Bco where debe<>0 order by valor, fecha", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbConsistent)
 
         If R.RecordCount > 0 Then
             M = IIf(IsDBNull(R.Fields("valor").Value), 0, R.Fields("valor").Value)
