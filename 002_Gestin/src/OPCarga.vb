@@ -51,7 +51,7 @@ Friend Class OPCarga
         End If
         Cta1.Close()
         GetData()
-        DGV.CurrentCell = DGV("DGVPago", DGV.CurrentRow.Index)
+        If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV("DGVPago", DGV.CurrentRow.Index)
         DGV.Focus()
     End Sub
 
@@ -62,7 +62,14 @@ Friend Class OPCarga
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim ctl As DataGridView = DirectCast(Me.ActiveControl, DataGridView)
+        Dim ctl As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If ctl Is Nothing AndAlso TypeOf Me.ActiveControl Is IDataGridViewEditingControl Then
+            ctl = CType(Me.ActiveControl, IDataGridViewEditingControl).EditingControlDataGridView
+        End If
+        If ctl Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, ctl)
     End Sub
 
@@ -77,7 +84,7 @@ Friend Class OPCarga
     End Sub
 
     Private Sub DGV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
-        If DGV.Rows.Count > 0 Then
+        If DGV.Rows.Count > 0 AndAlso e.RowIndex >= 0 Then
             If e.ColumnIndex <> DGV.Columns("DGVPago").Index Then
                 If DGV("DGVPago", DGV.CurrentRow.Index).Value <> 0 Then
                     DGV("DGVPago", e.RowIndex).Value = 0
@@ -218,7 +225,7 @@ Friend Class OPCarga
 
     Private Sub OPCarga_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBOP.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBOP.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
             NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)
@@ -272,7 +279,7 @@ Friend Class OPCarga
         Cta.Execute("Drop table " & UID & "OP0")
         Cta.Execute("Drop table " & UID & "OP1")
         On Error GoTo 0
-        Cta.Execute("Update " & MNube & "VValore set op=Null where isnull(baja) and not isnull(OP)")
+        Cta.Execute("Update " & MNube & "VValore set op=Null where isnull(baja) and op='" & Mid(UID, 3, 6) & "'")
         Cta.Close()
         If OptionOP.Checked = True Then CbAnt.Text = CbProv.Text
         PunteProve = CbAnt.SelectedIndex + 1
