@@ -44,8 +44,8 @@ Partial Class OrdenPago
         If Mivar = vbYes Then
             'borra op
             Dim Tra As DAO.Database = ConectarBD(miruta)
-            Tra.Execute("Update " & MNube & "VValore set op=Null where isnull(baja) and not isnull(OP)")
-            Tra.Execute("Update " & MNube & "CValore2 set op=Null where isnull(baja) and not isnull(OP)")
+            Tra.Execute("Update " & MNube & "VValore set op=Null where isnull(baja) and op='" & Marcador & "'")
+            Tra.Execute("Update " & MNube & "CValore2 set op=Null where isnull(baja) and op='" & Marcador & "'")
             Tra.Close()
             'si es valores de pago, continua con otra OP
             If Not MaskFecha.Enabled And BtContinúa.Visible Then
@@ -74,14 +74,14 @@ Partial Class OrdenPago
                 End If
             Else
                 'ya paso algun valor a imputado, desmarca
-                Tra.Execute("Update " & MNube & "VValore set OP=Null where imputacion='" & Microsoft.VisualBasic.Left(Me.CbImppag.Text, 2) & "' and isnull(baja)")
+                Tra.Execute("Update " & MNube & "VValore set OP=Null where imputacion='" & Microsoft.VisualBasic.Left(Me.CbImppag.Text, 2) & "' and isnull(baja) and OP='" & Marcador & "'")
             End If
         Else
             'comprueba si hay ya algo marcado
             If LbTotal88.Text = 0 Then
                 Tra.Execute("Update " & MNube & "CValore2 set OP='" & Marcador & "' where imputacion='" & Microsoft.VisualBasic.Left(Me.CbImppag.Text, 2) & "' and isnull(baja)")
             Else
-                Tra.Execute("Update " & MNube & "CValore2 set OP=Null where imputacion='" & Microsoft.VisualBasic.Left(Me.CbImppag.Text, 2) & "' and isnull(baja)")
+                Tra.Execute("Update " & MNube & "CValore2 set OP=Null where imputacion='" & Microsoft.VisualBasic.Left(Me.CbImppag.Text, 2) & "' and isnull(baja) and OP='" & Marcador & "'")
             End If
         End If
         Tra.Close()
@@ -262,7 +262,14 @@ Partial Class OrdenPago
         Proveedoresaltas.ShowDialog()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Cucu As DataGridView = Me.ActiveControl
+        Dim Cucu As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If Cucu Is Nothing AndAlso TypeOf Me.ActiveControl Is IDataGridViewEditingControl Then
+            Cucu = CType(Me.ActiveControl, IDataGridViewEditingControl).EditingControlDataGridView
+        End If
+        If Cucu Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(Me.ContextMenuStrip1, Cucu)
     End Sub
 
