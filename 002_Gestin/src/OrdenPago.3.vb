@@ -34,11 +34,14 @@ Partial Class OrdenPago
             End If
             Cursor.Current = Cursors.WaitCursor
             With ConectarBD(MiRuta)
+                Try
                 ' The row is found by imputacion (first two characters of CbImppag, e.g. "05 Caja"
                 ' gives "05"), modulo, valor, ingreso, dia and vto. An empty mark writes Null, and
                 ' quotes are doubled, so a'b becomes a''b.
                 .Execute("Update " & MNube & "VValore set OP=" & IIf(DGV90("DGV90OP", e.RowIndex).Value.ToString = "", "Null", "'" & Replace(DGV90("DGV90OP", e.RowIndex).Value.ToString, "'", "''") & "'") & " where imputacion='" & Replace(Strings.Left(CbImppag.Text, 2), "'", "''") & "' and modulo='" & Replace(Convert.ToString(DGV90("DGV90Modulo", e.RowIndex).Value), "'", "''") & "' and valor=" & DGV90("DGV90Valor", e.RowIndex).FormattedValue & " and ingreso=" & Invierte(DGV90("DGV90ingreso", e.RowIndex).Value) & " and dia=#" & AFechaServer(DGV90("DGV90Dia", e.RowIndex).Value) & "# and vto=#" & AFechaServer(DGV90("dgv90vto", e.RowIndex).Value) & "#")
-                .Close()
+                Finally
+                    .Close()
+                End Try
             End With
             ' Totals are recalculated after every write so they match the marks just stored.
             TotalizaGrid90()
@@ -100,11 +103,14 @@ Partial Class OrdenPago
                 DGV88("DGV88OP", e.RowIndex).Value = DBNull.Value
             End If
             With ConectarBD(MiRuta)
+                Try
                 ' Unlike the VValore update, this WHERE has no vto and takes valor from Value
                 ' rather than FormattedValue, so a change to either grid's columns needs its own
                 ' check here.
                 .Execute("Update " & MNube & "CValore2 set OP=" & IIf(DGV88("DGV88OP", e.RowIndex).Value.ToString = "", "Null", "'" & Replace(DGV88("DGV88OP", e.RowIndex).Value.ToString, "'", "''") & "'") & " where imputacion='" & Replace(Strings.Left(CbImppag.Text, 2), "'", "''") & "' and modulo='" & Replace(Convert.ToString(DGV88("DGV88Modulo", e.RowIndex).Value), "'", "''") & "' and valor=" & DGV88("DGV88Valor", e.RowIndex).Value & " and ingreso=" & Invierte(DGV88("DGV88ingreso", e.RowIndex).Value) & " and dia=#" & AFechaServer(DGV88("DGV88Dia", e.RowIndex).Value) & "#")
-                .Close()
+                Finally
+                    .Close()
+                End Try
             End With
             TotalizaGrid88()
         End If
@@ -122,9 +128,9 @@ Partial Class OrdenPago
 
     Private Sub DGV88_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DGV88.CellValidating
         If sender.IsCurrentCellInEditMode Then
-            ' Checks run only on rows that already have a Vto, which skips the new-row
-            ' placeholder.
-            If NulltoNada(DGV88("DGV88Vto", e.RowIndex).Value) <> "" Then
+            ' Checks run on rows that already have a Vto, or while the Vto itself is being
+            ' edited, which otherwise skips the new-row placeholder.
+            If NulltoNada(DGV88("DGV88Vto", e.RowIndex).Value) <> "" Or DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88Vto").Index Then
                 If DGV88.CurrentCell.ColumnIndex = DGV88.Columns("DGV88Vto").Index And Not DGV88.Columns("DGV88Vto").ReadOnly Then
                     If e.FormattedValue.ToString <> "" Then
                         e.Cancel = ControlFecha(DGV88, ToolTip1, e.FormattedValue)
