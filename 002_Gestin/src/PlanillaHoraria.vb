@@ -64,27 +64,35 @@ Friend Class PlanillaHoraria
         ' The condition 1=2 matches no rows, so this only creates the empty per-user table with
         ' the column types of the select; it is dropped after the report.
         DbLocal.Execute("Select 0 as mihoja, '' as hoja, 0 as dia into " & UID & "PH from " & MNube & "FEmpres where 1=2")
-        For i = CDbl(Me.Text1.Text) To CDbl(Me.Text2.Text)
-            ' Pads to six digits, so sheet 42 becomes "000042".
-            Hoja = Format(i, "000000")
-            ' Every sheet always gets 31 day rows, whatever the month, each written twice (copy 1
-            ' and copy 2). Sheets 5 to 7 give 3 × 31 × 2 = 186 rows.
-            For j As Long = 1 To 31
-                DbLocal.Execute("Insert into " & UID & "PH (mihoja, hoja, dia) values (1, 'N° " & Hoja & "', " & j & ")")
-                DbLocal.Execute("Insert into " & UID & "PH (mihoja, hoja, dia) values (2, 'N° " & Hoja & "', " & j & ")")
-            Next j
-        Next i
-        DbLocal.Close()
+        Try
+            Try
+                For i = Val(Me.Text1.Text) To Val(Me.Text2.Text)
+                    ' Pads to six digits, so sheet 42 becomes "000042".
+                    Hoja = Format(i, "000000")
+                    ' Every sheet always gets 31 day rows, whatever the month, each written twice (copy 1
+                    ' and copy 2). Sheets 5 to 7 give 3 × 31 × 2 = 186 rows.
+                    For j As Long = 1 To 31
+                        DbLocal.Execute("Insert into " & UID & "PH (mihoja, hoja, dia) values (1, 'N° " & Hoja & "', " & j & ")")
+                        DbLocal.Execute("Insert into " & UID & "PH (mihoja, hoja, dia) values (2, 'N° " & Hoja & "', " & j & ")")
+                    Next j
+                Next i
+            Finally
+                DbLocal.Close()
+            End Try
 
-        Dim DSrep As New DataSet
-        ' Sorting by mihoja first prints every copy-1 sheet before any copy-2 sheet. Zero padding
-        ' keeps text order equal to numeric order.
-        Dim Dta As New OleDbDataAdapter("Select * from  " & UID & "PH order by mihoja, hoja", StrConexion)
-        Dta.Fill(DSrep, "Clientes")
-        Call ImprimeRep("Planillas horarias", "ReportPlanillaHoraria.rdlc", DSrep, False, False, Me.LbDomicilio.Text, Cuit, "mihoja", 0, GoPr, Me, "", "", "", "", Usuario, "", True, "")
+            Dim DSrep As New DataSet
+            ' Sorting by mihoja first prints every copy-1 sheet before any copy-2 sheet. Zero padding
+            ' keeps text order equal to numeric order.
+            Dim Dta As New OleDbDataAdapter("Select * from  " & UID & "PH order by mihoja, hoja", StrConexion)
+            Dta.Fill(DSrep, "Clientes")
+            Call ImprimeRep("Planillas horarias", "ReportPlanillaHoraria.rdlc", DSrep, False, False, Me.LbDomicilio.Text, Cuit, "mihoja", 0, GoPr, Me, "", "", "", "", Usuario, "", True, "")
+        Finally
+            DbLocal = ConectarBD(MiRuta)
+            DbLocal.Execute("Drop table " & UID & "PH")
+            DbLocal.Close()
+        End Try
 
         DbLocal = ConectarBD(MiRuta)
-        DbLocal.Execute("Drop table " & UID & "PH")
         Dim RsLocal As DAO.Recordset = DbLocal.OpenRecordset("Select top 1 PH from " & MNube & "FEmpres", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
         RsLocal.Edit()
         ' Stores the number after the last sheet printed: printing 5 to 7 stores 8.
