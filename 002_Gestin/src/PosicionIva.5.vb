@@ -55,6 +55,7 @@ Partial Friend Class PosicionIva
 
         MiBase = ConectarBD(MiRuta)
 
+        Try
         Using MyReader As New TextFieldParser(MiFile)
             MyReader.TextFieldType = FieldType.Delimited : MyReader.SetDelimiters(";")
 
@@ -80,6 +81,8 @@ Partial Friend Class PosicionIva
                     Aux6 = Strings.Left(currentRow(7), 2) & "-" & Mid(currentRow(7), 3, 8) & "-" & Strings.Right(currentRow(7), 1) : Aux7 = Replace(Strings.Left(currentRow(8), 60), Chr(34), "`")
                     ' Single quotes are doubled so the values can be embedded in SQL literals.
                     Dim SqlCuit As String = Replace(Aux6, "'", "''"), SqlTipo As String = Replace(Aux3, "'", "''"), SqlNum As String = Replace(Aux4, "'", "''")
+
+                    If currentRow(14) = "" Then currentRow(14) = "0"
 
                     ' For these types no VAT is split out. Net is total minus column 14, and Aux18
                     ' suppresses the rate detail line.
@@ -200,6 +203,9 @@ Partial Friend Class PosicionIva
                 End If
             Loop
         End Using
+        Catch
+            MiBase.Close() : Throw
+        End Try
 
         ' Rows neither imported nor already registered are reported as errors or rejections.
         MiBase.Close() : Aux26 = Mib & " comprobantes importados." & vbCrLf & IIf(YaEst > 0, YaEst & " comprobantes previamente registrados." & vbCrLf, "") & Rg - Mib - YaEst & " comprobantes con errores o rechazados."
