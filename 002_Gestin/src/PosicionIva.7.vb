@@ -265,7 +265,7 @@ Partial Friend Class PosicionIva
             If Not HayAutomatismo Then
                 ' DefaultButton2 makes Enter answer No. Under automation the prompt is skipped and
                 ' the import goes ahead.
-                If MsgBox("Esta opción NO IMPORTA el detalle de cada comprobante. Utilice preferentemente la opción 'Comprobantes en línea' (botón superior)." & vbCrLf & vbCrLf & "¿Desea realmente continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
+                If MsgBox("Esta opción NO IMPORTA el detalle de cada comprobante. Utilice preferentemente la opción 'Comprobantes en línea' (botón superior)." & vbCrLf & vbCrLf & "¿Desea realmente continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
             End If
             If Not Directory.Exists(MiEscPath & "\VEPs") Then
                 Directory.CreateDirectory(MiEscPath & "\VEPs")
@@ -308,6 +308,7 @@ Partial Friend Class PosicionIva
         Cursor.Current = Cursors.WaitCursor
         Dim base As Database
         base = ConectarBD(MiRuta)
+        Try
         If CbSuc.SelectedIndex = 0 Then
             ' One row per payment order and date. The rate is the total withheld over the total
             ' net, times 100, rounded to 2 decimals. The base is recovered as withheld / rate ×
@@ -333,9 +334,14 @@ Partial Friend Class PosicionIva
         ' The file name carries the hyphen-free CUIT and Controli.
         Exporta("Sircar_Ret_" & Replace(Cuit, "-", "") & "_" & Controli, RSP, "", True, False)
         RSP.Close()
-        ' SELECT INTO cannot create a table that already exists, so the UID table must be dropped
-        ' for the next run to work.
-        base.Execute("Drop table " & UID)
-        base.Close()
+        Finally
+            ' SELECT INTO cannot create a table that already exists, so the UID table must be dropped
+            ' for the next run to work.
+            Try
+                base.Execute("Drop table " & UID)
+            Catch
+            End Try
+            base.Close()
+        End Try
     End Sub
 End Class
