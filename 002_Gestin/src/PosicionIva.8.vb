@@ -46,30 +46,40 @@ Partial Friend Class PosicionIva
             ' MiBase is back-computed from the perception and its rounded rate: ib_perc 30 on neto
             ' 1000 gives MiAlicuota 3 and MiBase 30/3*100 = 1000. Because the rate is rounded to
             ' two decimals, MiBase can differ from neto.
-            db.Execute("Select cuit as MiCuit, cstr(dia) as MiFechaPer, numero as MiNumero, cstr(ib_perc) as MiPer, cstr(round(ib_perc/neto*100,2)) as MiAlicuota, cstr(MiPer/MiAlicuota*100) as MiBase, condicion into " & UID & " from " & MNube & "VVentas, VTipoco where tipo_compr=codigo and subdiario=" & Controli & " order by dia")
+            db.Execute("Select cuit as MiCuit, cstr(dia) as MiFechaPer, numero as MiNumero, cstr(ib_perc) as MiPer, cstr(round(ib_perc/neto*100,2)) as MiAlicuota, cstr(iif(round(ib_perc/neto*100,2)=0,neto,MiPer/MiAlicuota*100)) as MiBase, condicion into " & UID & " from " & MNube & "VVentas, VTipoco where tipo_compr=codigo and subdiario=" & Controli & " order by dia")
         Else
-            db.Execute("Select cuit as MiCuit, cstr(dia) as MiFechaPer, numero as MiNumero, cstr(ib_perc) as MiPer, cstr(round(ib_perc/neto*100,2)) as MiAlicuota, cstr(MiPer/MiAlicuota*100) as MiBase, condicion into " & UID & " from " & MNube & "VVentas, VTipoco where tipo_compr=codigo and subdiario=" & Controli & " and sucursal='" & Replace(Microsoft.VisualBasic.Left(CbSuc.Text, 2), "'", "''") & "' order by dia")
+            db.Execute("Select cuit as MiCuit, cstr(dia) as MiFechaPer, numero as MiNumero, cstr(ib_perc) as MiPer, cstr(round(ib_perc/neto*100,2)) as MiAlicuota, cstr(iif(round(ib_perc/neto*100,2)=0,neto,MiPer/MiAlicuota*100)) as MiBase, condicion into " & UID & " from " & MNube & "VVentas, VTipoco where tipo_compr=codigo and subdiario=" & Controli & " and sucursal='" & Replace(Microsoft.VisualBasic.Left(CbSuc.Text, 2), "'", "''") & "' order by dia")
         End If
+        Dim dbRst As Recordset = Nothing
+        Try
 
         ' The columns are text, so zero perceptions are filtered out by comparing against the
         ' string '0'.
-        Dim dbRst As Recordset = db.OpenRecordset("Select * from " & UID & " where MiPer<>'0'")
+        dbRst = db.OpenRecordset("Select * from " & UID & " where MiPer<>'0'")
         ArmaTXT(dbRst, "MiCuit", -1, "", "", "", False, 11, "")
         ArmaTXT(dbRst, "MiNumero", -1, "", "", "", True, 12, "")
         ArmaTXT(dbRst, "MiPer", 2, ".", "", "", False, 0, "")
         ArmaTXT(dbRst, "MiAlicuota", 2, ".", "", "", False, 0, "")
         ArmaTXT(dbRst, "MiBase", 2, ".", "", "", False, 0, "")
         dbRst.Close()
+        dbRst = Nothing
 
         ' A negative perception gets type code 102 instead of 1. Condicion 1 maps to A, 2 to B,
         ' and any other value to C.
         dbRst = db.OpenRecordset("Select '00001,'  +  iif(cdbl(MiPer)<0,'102','1')+','  +  iif(condicion=1,'A',iif(condicion=2,'B','C'))+','  +  MiNumero+','  +  MiCuit+','  +  MiFechaPer+','  +  MiBase+','  +  MiAlicuota+','  +  MiPer+','  +  '201,913'  as exporta, '' as exporta2 from " & UID & " where MiPer<>'0' order by MiFechaPer, MiNumero", RecordsetTypeEnum.dbOpenForwardOnly)
         Exporta("Sircar_Per_" & Replace(Cuit, "-", "") & "_" & Controli, dbRst, "", True, False)
         dbRst.Close()
+        dbRst = Nothing
+        Finally
+        If dbRst IsNot Nothing Then dbRst.Close()
         ' SELECT INTO cannot create a table that already exists, so this table must be dropped
         ' before the next export.
+        Try
         db.Execute("Drop table " & UID)
+        Finally
         db.Close()
+        End Try
+        End Try
     End Sub
 
 End Class
