@@ -19,7 +19,11 @@ Friend Class PresupuestoFin
         Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DGV As DataGridView = ActiveControl
+        Dim DGV As DataGridView = TryCast(ActiveControl, DataGridView)
+        If DGV Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, DGV)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
@@ -82,9 +86,12 @@ Friend Class PresupuestoFin
         AjustaFondo(Me, LetraGrande, True)
         DB = ConectarBD(MiRuta)
         Try
-            ' Either table may be left over from an earlier run. A missing table throws, and both
-            ' drops share one Try.
+            ' Either table may be left over from an earlier run. A missing table throws, and each
+            ' drop has its own Try.
             DB.Execute("Drop table " & Uid & "2") 'Borro tablas temporarias
+        Catch
+        End Try
+        Try
             DB.Execute("Drop table " & Uid)
         Catch
         End Try
