@@ -101,8 +101,10 @@ Partial Friend Class Principal
                 Case "Resumenproveedor"
                     If Resumenproveedor.ChTodos.Checked = True Then
                         ' The current column is kept, so CurrentCell must not be Nothing here.
-                        Ubicarse(Resumenproveedor.DGV.Columns("DGVResCDetalle").Index, Resumenproveedor.DGV.CurrentCell.ColumnIndex, True, Resumenproveedor.DGV, "______________ " & Controlt & " ______________", 0, "", 0, "", 0, "")
-                        Resumenproveedor.DGV.FirstDisplayedCell = Resumenproveedor.DGV.CurrentCell
+                        If Resumenproveedor.DGV.CurrentCell IsNot Nothing Then
+                            Ubicarse(Resumenproveedor.DGV.Columns("DGVResCDetalle").Index, Resumenproveedor.DGV.CurrentCell.ColumnIndex, True, Resumenproveedor.DGV, "______________ " & Controlt & " ______________", 0, "", 0, "", 0, "")
+                            Resumenproveedor.DGV.FirstDisplayedCell = Resumenproveedor.DGV.CurrentCell
+                        End If
                     Else
                         Resumenproveedor.CambioPeríodo()
                     End If
@@ -139,8 +141,10 @@ Partial Friend Class Principal
                     If ZSubdiarioCobros.ChTodos.Checked = False Then ZSubdiarioCobros.GetData()
                 Case "ZResumenCliente"
                     If ZResumenCliente.ChTodos.Checked = True Then
-                        Ubicarse(ZResumenCliente.DGV.Columns("DGVResCDetalle").Index, ZResumenCliente.DGV.CurrentCell.ColumnIndex, True, ZResumenCliente.DGV, "______________ " & Controlt & " ______________", 0, "", 0, "", 0, "")
-                        ZResumenCliente.DGV.FirstDisplayedCell = ZResumenCliente.DGV.CurrentCell
+                        If ZResumenCliente.DGV.CurrentCell IsNot Nothing Then
+                            Ubicarse(ZResumenCliente.DGV.Columns("DGVResCDetalle").Index, ZResumenCliente.DGV.CurrentCell.ColumnIndex, True, ZResumenCliente.DGV, "______________ " & Controlt & " ______________", 0, "", 0, "", 0, "")
+                            ZResumenCliente.DGV.FirstDisplayedCell = ZResumenCliente.DGV.CurrentCell
+                        End If
                     Else
                         ZResumenCliente.CambioPeríodo()
                     End If
@@ -157,7 +161,7 @@ Partial Friend Class Principal
                     PosicionIva.CambioPeríodo()
 
                 Case "StockCargaConsulta"
-                    If ZSubdiarioCobros.ChTodos.Checked = False Then StockCargaConsulta.GetData()
+                    If StockCargaConsulta.ChTodos.Checked = False Then StockCargaConsulta.GetData()
                 Case "SResumenArticulos"
                     If SResumenArticulos.ChTodos.CheckState = CheckState.Unchecked Then SResumenArticulos.CambioPeríodo()
                 Case "StockInventario"
