@@ -117,6 +117,8 @@ Friend Class Proveedoresaltas
                 Else
                     If RG2616 = 2 Then RG2616 = 0
                 End If
+            ElseIf Lbmotivo.Text = "modif x domicilio" Then
+                Fondo.Close()
             End If
             ' The form closes only after a successful save. When data is missing it stays open
             ' with the tooltip.
@@ -399,8 +401,8 @@ Friend Class Proveedoresaltas
                     ToolTip1.SetToolTip(TxMail, "Importante: Se han considerado datos que surgen del padrón de clientes del sistema EC-Estudios.")
                     Do While Rs.EOF = False
                         If InStr(TxMail.Text, Rs.Fields(0).Value) = 0 Then
-                            ' A "; " separator is added unless the text already ends in ";".
-                            If Microsoft.VisualBasic.Right(RTrim(TxMail.Text), 1) <> ";" Then TxMail.Text = TxMail.Text & "; "
+                            ' A "; " separator is added unless the text is empty or already ends in ";".
+                            If Trim(TxMail.Text) <> "" And Microsoft.VisualBasic.Right(RTrim(TxMail.Text), 1) <> ";" Then TxMail.Text = TxMail.Text & "; "
                             TxMail.Text = TxMail.Text & Rs.Fields(0).Value
                         End If
                         Rs.MoveNext()
