@@ -42,8 +42,13 @@ Partial Friend Class ResumenCompras
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ' DirectCast throws if the active control is not a DataGridView.
-        Dim dgv As DataGridView = DirectCast(Me.ActiveControl, DataGridView)
+        ' The active grid is used; otherwise the grid the menu was opened on. With neither, the menu does not open.
+        Dim dgv As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If dgv Is Nothing Then dgv = TryCast(ContextMenuStrip1.SourceControl, DataGridView)
+        If dgv Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, dgv)
     End Sub
 
