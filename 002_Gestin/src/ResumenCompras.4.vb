@@ -341,7 +341,7 @@ Partial Friend Class ResumenCompras
                     Db3 = ConectarBD(MiRuta)
                     Rs3 = Db3.OpenRecordset("Select codigo+'- '+nombre from FImppag where codigo='" & Replace(DGVP("DGVPImputacion", DGVP.CurrentRow.Index).Value & "", "'", "''") & "'",
                         DAO.RecordsetTypeEnum.dbOpenSnapshot)
-                    SubdiarioPagos.CbImp.Text = Rs3.Fields(0).Value
+                    If Rs3.EOF = False Then SubdiarioPagos.CbImp.Text = Rs3.Fields(0).Value
                     Rs3.Close() : Db3.Close()
                 End If
             Case Else
