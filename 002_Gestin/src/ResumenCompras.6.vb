@@ -208,7 +208,7 @@ Partial Class ResumenCompras
             End If
             '--------------------------------------
             Dim MiRs As DAO.Recordset
-            MiRs = MiCD.OpenRecordset("Select sum(neto), sum(iva_ri) from CCompras where val(left(cstr(subdiario),4))=" & Controla & IIf(ChAño.Checked = True, "", " and val(right(cstr(subdiario),2))=" & Controlm) &
+            MiRs = MiCD.OpenRecordset("Select sum(neto), sum(iva_ri) from " & MNube & "CCompras where val(left(cstr(subdiario),4))=" & Controla & IIf(ChAño.Checked = True, "", " and val(right(cstr(subdiario),2))=" & Controlm) &
                 " " & Filtros)
             Dim MiSDNCRI As Double = Nulo(MiRs.Fields(0).Value, 0)
             Dim MiSDIVARIC As Double = Nulo(MiRs.Fields(1).Value, 0)
