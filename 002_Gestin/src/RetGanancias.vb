@@ -113,11 +113,11 @@ Friend Class RetGanancias
     Private Sub Registra_Click(Sender As Object, e As EventArgs) Handles Registra.Click
         If RetGcias = 1 Or RG1575 = 1 Or RG1575 = 2 Or RG2616 = 1 Or RG2616 = 2 Then
             Cursor.Current = Cursors.WaitCursor
-            ' The retention is capped at what remains of the payment after Lbgcias. For example, a
-            ' total of 1000 with 1200 computed gives 1000. The gold button marks the unretained
-            ' remainder.
-            If TxRetencion.Text > OrdenPago.TxTotal.Text - OrdenPago.Lbgcias.Text Then
-                TxRetencion.Text = Format(OrdenPago.TxTotal.Text, "Fixed") - OrdenPago.Lbgcias.Text
+            ' The retention is capped at what remains of the payment after the other withholdings. For
+            ' example, a total of 1000 with 1200 computed gives 1000. The gold button marks the
+            ' unretained remainder.
+            If TxRetencion.Text > OrdenPago.TxTotal.Text - OrdenPago.LbIVA.Text - OrdenPago.LbIB.Text - OrdenPago.LbSUSS.Text Then
+                TxRetencion.Text = Format(OrdenPago.TxTotal.Text - OrdenPago.LbIVA.Text - OrdenPago.LbIB.Text - OrdenPago.LbSUSS.Text, "Fixed")
                 MsgBox("La retención supera el monto del pago a efectuar. " & vbCr &
                         "El remanente no retenido deberá ser agregado 'MANUALMENTE' en los próximos pagos a efectuar.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
                 OrdenPago.CmRetGc.BackColor = Color.Gold
@@ -126,7 +126,7 @@ Friend Class RetGanancias
             End If
             ' A negative amount is also written to the order. The certificate is printed only when
             ' the amount reaches the minimum.
-            If CDbl(TxRetencion.Text) > CDbl(Lbretminima.Text) Or TxRetencion.Text < 0 Then
+            If (CDbl(TxRetencion.Text) >= CDbl(Lbretminima.Text) And CDbl(TxRetencion.Text) <> 0) Or TxRetencion.Text < 0 Then
                 OrdenPago.Lbgcias.Text = TxRetencion.Text
                 OrdenPago.Lbvalor.Text = Format(CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.Lbgcias.Text) - CDbl(OrdenPago.LbIB.Text) - CDbl(OrdenPago.LbSUSS.Text) - CDbl(OrdenPago.LbIVA.Text), "Fixed")
 
@@ -141,6 +141,7 @@ Friend Class RetGanancias
                         Proveedoresaltas.Lbmotivo.Text = "modif x domicilio"
                         Proveedoresaltas.MaskCuit.Text = rsr.Fields("CUIT").Value
                         Proveedoresaltas.ShowDialog()
+                        rsr.Requery()
                         If rsr.Fields("domicilio").Value.ToString = "" Or rsr.Fields("ciudad").Value.ToString = "" Then
                             rsr.Close() : bd.Close()
                             MsgBox("Falta completar el domicilio del proveedor en el sistema. Registre en 'Configuración', 'Datos de proveedores'.", MsgBoxStyle.Exclamation)
@@ -397,9 +398,10 @@ Friend Class RetGanancias
             End If
         Else
             CheckTipo.CheckState = CheckState.Unchecked
-            Lbretminima.Text = Format(rs.Fields("retmin_i").Value, "Fixed")
+            Lbretminima.Text = Format(rs.Fields("retmin_ni").Value, "Fixed")
             Lbtasa.Text = Format(rs.Fields("tasas_ni").Value / 100, "###0.0000")
             LbMinimo.Text = Format(0, "Fixed")
+            LbFijo.Text = Format(0, "Fixed")
         End If
 
         ' Over the limit, the whole current operation is subject. For example, a limit of 100000
