@@ -94,10 +94,10 @@ Friend Class RetIVA
         ' Otherwise a tooltip is shown and the dialog stays open.
         If Ret_IVA = 1 Or RG1575 = 1 Or RG1575 = 2 Or RG2616 = 1 Or RG2616 = 2 Then
             Cursor.Current = Cursors.WaitCursor
-            ' The withholding is capped at the order total minus the VAT already on it. The gold
+            ' The withholding is capped at the order total minus the other withholdings on it. The gold
             ' button flags that the rest must be withheld later.
-            If CDbl(TxRetencion.Text) > OrdenPago.TxTotal.Text - OrdenPago.LbIVA.Text Then
-                TxRetencion.Text = Format(OrdenPago.TxTotal.Text - OrdenPago.LbIVA.Text, "Fixed")
+            If CDbl(TxRetencion.Text) > OrdenPago.TxTotal.Text - OrdenPago.Lbgcias.Text - OrdenPago.LbIB.Text - OrdenPago.LbSUSS.Text Then
+                TxRetencion.Text = Format(OrdenPago.TxTotal.Text - OrdenPago.Lbgcias.Text - OrdenPago.LbIB.Text - OrdenPago.LbSUSS.Text, "Fixed")
                 MsgBox("La retención supera el monto del pago a efectuar. " & Chr(13) & "El remanente no retenido deberá ser agregado 'MANUALMENTE' en los próximos pagos a efectuar.", MsgBoxStyle.Exclamation)
                 OrdenPago.CmRetIVA.BackColor = Color.Gold
             Else
@@ -118,6 +118,7 @@ Friend Class RetIVA
                     Proveedoresaltas.Lbmotivo.Text = "modif x domicilio"
                     Proveedoresaltas.MaskCuit.Text = cNube2.Fields("CUIT").Value
                     Proveedoresaltas.ShowDialog()
+                    cNube2.Requery()
                     If cNube2.Fields("domicilio").Value.ToString = "" Or cNube2.Fields("ciudad").Value.ToString = "" Then
                         cNube2.Close()
                         MDBN.Close()
@@ -159,9 +160,9 @@ Friend Class RetIVA
                     End If
                 ElseIf Principal.Tag = "x OPCarga" Then
                     If OPCarga.lbTipoPago.Text = "Facturas" Then
-                        ' Net is prorated to the part paid, neto/total × pago. Example: neto 1000,
-                        ' total 1210, pago 605 gives 500.
-                        MiSql = "Select dia, tipo_compr, numero, pago as bruto, neto/total * pago as neto1" + MiTabla + " from " & UID & "OP where pago<>0"
+                        ' Net is prorated to the part paid, neto/bruto × pago. Example: neto 1000,
+                        ' bruto 1210, pago 605 gives 500.
+                        MiSql = "Select dia, tipo_compr, numero, pago as bruto, neto/bruto * pago as neto1" + MiTabla + " from " & UID & "OP where pago<>0"
                     Else
                         ' An advance payment has no invoice, so one synthetic row is built. TOP 1
                         ' from CCompras only supplies the row, so an empty CCompras yields no
