@@ -141,10 +141,10 @@ Friend Class RetSUSS
         End If
         Cursor.Current = Cursors.WaitCursor
 
-        ' The retention is capped at the order total minus the S.U.S.S. amount already on the
+        ' The retention is capped at the order total minus the other withholdings on the
         ' order, and the order's button turns gold so the unretained remainder is noticed.
-        If CDbl(TxRetencion.Text) > CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.LbSUSS.Text) Then
-            TxRetencion.Text = Format(CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.LbSUSS.Text), "Fixed")
+        If CDbl(TxRetencion.Text) > CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.Lbgcias.Text) - CDbl(OrdenPago.LbIB.Text) - CDbl(OrdenPago.LbIVA.Text) Then
+            TxRetencion.Text = Format(CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.Lbgcias.Text) - CDbl(OrdenPago.LbIB.Text) - CDbl(OrdenPago.LbIVA.Text), "Fixed")
             MsgBox("La retención supera el monto del pago a efectuar. " & vbCr & "El remanente no retenido deberá ser agregado 'MANUALMENTE' en los próximos pagos a efectuar.", MsgBoxStyle.Exclamation)
             OrdenPago.CmRetSUSS.BackColor = Color.Gold
         Else
@@ -165,6 +165,7 @@ Friend Class RetSUSS
                 Proveedoresaltas.Lbmotivo.Text = "modif x domicilio"
                 Proveedoresaltas.MaskCuit.Text = docsprueba.Fields("CUIT").Value
                 Proveedoresaltas.ShowDialog()
+                docsprueba.Requery()
                 If docsprueba.Fields("domicilio").Value.ToString = "" Or docsprueba.Fields("ciudad").Value.ToString = "" Then ' encontrado en Octubre2019
                     docsprueba.Close()
                     dbsCuit.Close()
@@ -210,7 +211,7 @@ Friend Class RetSUSS
                 If OPCarga.lbTipoPago.Text = "Facturas" Then
                     ' Net is prorated by the share paid. Example: neto 1000, total 1210, pago 605
                     ' gives 500.
-                    ClS_ = "Select dia, tipo_compr, numero, pago as bruto, neto/total * pago as neto1" & StrSQLAux &
+                    ClS_ = "Select dia, tipo_compr, numero, pago as bruto, neto/bruto * pago as neto1" & StrSQLAux &
                            " from " & UID & "OP where pago<>0"
                 Else
                     ' An advance has no voucher row, so a single synthetic row is built; top 1
