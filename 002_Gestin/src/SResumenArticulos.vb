@@ -122,7 +122,7 @@ Friend Class SResumenArticulos
     End Sub
     Private Sub SResumenArticulos_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBRA.Image, Bitmap).GetHicon())
+        Icon = IconoDe(Principal.TSBRA.Image)
         Owner = Principal
         Declaraciones.AjustaFondo(Me, LetraGrande, True)
         CbTipo.SelectedIndex = 0
