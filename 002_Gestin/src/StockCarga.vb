@@ -105,7 +105,7 @@ Friend Class StockCarga
             Lb1_0.Visible = True
             ' Stops one short of Rows.Count to skip the trailing placeholder row.
             For i As Integer = 0 To DGV.Rows.Count - 2
-                DGV.Item("DGVValuación", i).Value = DGV.Item("DGVCantidad", i).Value * AveriguaCosto(DGV.Item("DGVCodigo", i).Value)
+                If NulltoNada(DGV.Item("DGVCodigo", i).Value) <> "9999999999" Then DGV.Item("DGVValuación", i).Value = DGV.Item("DGVCantidad", i).Value * AveriguaCosto(DGV.Item("DGVCodigo", i).Value)
             Next
             Lb1_2.Text = Strings.Format(TotalizaColumnaGrid(DGV, DGV.Columns.Item("DGVValuación").Index), "Fixed")
         ElseIf CbTipo.SelectedIndex = 1 Then
@@ -839,7 +839,7 @@ Friend Class StockCarga
             ' Checks that no other unlinked movement already uses the new CUIT and number before
             ' replacing the original rows.
             If Me.Tag = "Modifica" Then
-                Rs = Mdb.OpenRecordset("Select * from " & MNube & "SStock where cuit='" & SqlTexto(MaskCuit.Text) & "' and numero='" & SqlTexto(MaskNumero.Text) & "' and isnull(tipo_compr) and cuit<>'" & SqlTexto(StockCargaConsulta.DGV.Item("DGVCuit", StockCargaConsulta.DGV.CurrentRow.Index).Value) & "' and numero<>'" & SqlTexto(StockCargaConsulta.DGV.Item("DGVNumero", StockCargaConsulta.DGV.CurrentRow.Index).Value) & "'", dbOpenSnapshot)
+                Rs = Mdb.OpenRecordset("Select * from " & MNube & "SStock where cuit='" & SqlTexto(MaskCuit.Text) & "' and numero='" & SqlTexto(MaskNumero.Text) & "' and isnull(tipo_compr) and not (cuit='" & SqlTexto(StockCargaConsulta.DGV.Item("DGVCuit", StockCargaConsulta.DGV.CurrentRow.Index).Value) & "' and numero='" & SqlTexto(StockCargaConsulta.DGV.Item("DGVNumero", StockCargaConsulta.DGV.CurrentRow.Index).Value) & "')", dbOpenSnapshot)
                 If Rs.EOF Then
                     If LbFact.Text = "Si" Then
                         ' The old rows are deleted before LlenaTabla inserts the grid. Otherwise
@@ -1047,7 +1047,7 @@ Friend Class StockCarga
         Else
             Rs = Mdb.OpenRecordset("Select importe from " & MNube & "SStock, " & MNube & "CCompras where " & MNube & "sstock.codigo='" & Articulo & "' and " & MNube & "SStock.nrofact=" & MNube & "CCompras.numero and " & MNube & "SStock.fechafact=" & MNube & "CCompras.subdiario and " & MNube & "SStock.tipo_compr=" & MNube & "CCompras.tipo_compr and " & MNube & "CCompras.dia=#" & AFechaServer(FeS) & "#", dbOpenSnapshot)
         End If
-        If Not Rs.EOF Then Costo = Rs.Fields(0).Value
+        If Not Rs.EOF AndAlso Not IsDBNull(Rs.Fields(0).Value) Then Costo = Rs.Fields(0).Value
         Rs.Close()
         Rs = Mdb.OpenRecordset("Select costoporc, costoad from " & MNube & "VCodigo where grupo+codigo='" & Articulo & "'", dbOpenSnapshot)
         ' Unit cost plus percentage and fixed surcharge, with costoporc as a fraction: cost 100,
