@@ -121,7 +121,7 @@ Friend Class StockCargaConsulta
         Cursor.Current = Cursors.WaitCursor
 
         'Carga_Inicial_del_Formulario
-        Icon = Icon.FromHandle(CType(Principal.TSBStockC.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBStockC.Image)
         Owner = Principal
 
         AjustaFondo(Me, LetraGrande, True)
@@ -224,7 +224,7 @@ Friend Class StockCargaConsulta
 
                         ' Only lines with no tipo_compr are deleted. This matches
                         ' HabilitaControles, which disables delete when tipo_compr is set.
-                        Md.Execute("Delete from " & MNube & "SStock where cuit='" & TextoSql(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and numero='" & TextoSql(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value) & "' and isnull(tipo_compr)", DAO.RecordsetOptionEnum.dbSeeChanges)
+                        Md.Execute("Delete from " & MNube & "SStock where cuit='" & TextoSql(DGV.Item("DGVCuit", DGV.CurrentRow.Index).Value) & "' and numero='" & TextoSql(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value) & "' and tipo=" & CbTipo.SelectedIndex & " and isnull(tipo_compr)", DAO.RecordsetOptionEnum.dbSeeChanges)
                         ' The row is removed from the grid instead of requerying. If nothing stays
                         ' selected, the last row is selected.
                         DGV.Rows.Remove(DGV.CurrentRow)
@@ -534,12 +534,6 @@ Friend Class StockCargaConsulta
             Cancelled = False
         End Try
 
-        If DGV.ColumnCount > 0 Then
-            DGV.AutoGenerateColumns = False
-        Else
-            DGV.AutoGenerateColumns = True
-        End If
-
         da.Dispose()
 
         e.Result = ds
@@ -549,6 +543,12 @@ Friend Class StockCargaConsulta
         ' Once the form is closed and hidden, the result is discarded and nothing touches the
         ' disposed grid.
         If CanFocus Or Visible Then
+            If DGV.ColumnCount > 0 Then
+                DGV.AutoGenerateColumns = False
+            Else
+                DGV.AutoGenerateColumns = True
+            End If
+
             DGV.DataSource = e.Result
             DGV.DataMember = "table1"
 
