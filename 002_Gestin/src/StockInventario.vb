@@ -131,7 +131,7 @@ Friend Class StockInventario
 
     Private Sub StockInventario_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = Icon.FromHandle(CType(Principal.TSBInvStock.Image, Bitmap).GetHicon())
+        Me.Icon = IconoDe(Principal.TSBInvStock.Image)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         CbTipo.SelectedIndex = 0
@@ -298,13 +298,13 @@ Friend Class StockInventario
             DGV.Columns("DGVOT").HeaderCell.Tag = "o"
             MiBase.Execute("Update " & UID & "InS set final=i-ir+c-cr+o-v+vr, total=(i-ir+c-cr+o-v+vr)*(px*(1+costoporc)+costoad), totalad=(i-ir+c-cr+o-v+vr)*(costoad+px*costoporc), unitad=costoad+px*costoporc")
             If CbDepósito.SelectedIndex = 0 Then
-                MiSql = "Select codigo, nombre, sum(i-ir) as IT, sum(c-cr) as CT, sum(o) as OT, sum(v-vr) as VT, sum(final) as final, sum(px) as px, sum(unitad) as unitad, sum(total) as total, " &
+                MiSql = "Select codigo, nombre, sum(i-ir) as IT, sum(c-cr) as CT, sum(o) as OT, sum(v-vr) as VT, sum(final) as final, max(px) as px, max(unitad) as unitad, sum(total) as total, " &
                         "sum(CV) as CV, sum(RxT) as RxT, Grupo, nrogrupo, sum(totalad) as totalad, sum(CVAd) as CVAd, sum(ValAjMan) as ValAjMan, '' as depósito " &
                         "from " & UID & "InS where (i-ir<>0 or c-cr<>0 or o<>0 or v-vr<>0) " & MiFiltroN.Resultado & Filtros & " " &
                         "group by codigo, nombre, grupo, nrogrupo order by codigo, nombre"
             Else
                 MiSql = "Select codigo, nombre, i-ir as IT, c-cr as CT, o as OT, v-vr as VT, final, px, unitad, total, " &
-                        "CV, RxT, Grupo, nrogrupo, totalad, CVAd, ValAjMan " &
+                        "CV, RxT, Grupo, nrogrupo, totalad, CVAd, ValAjMan, depósito " &
                         "from " & UID & "InS where (i-ir<>0 or c-cr<>0 or o<>0 or v-vr<>0) " & MiFiltroN.Resultado & Filtros & " " &
                         "order by codigo, nombre"
             End If
@@ -315,13 +315,13 @@ Friend Class StockInventario
             DGV.Columns("DGVOT").HeaderCell.Tag = "0"
             MiBase.Execute("Update " & UID & "InS set final=ir+cr-vr, total=(ir+cr-vr)*(px*(1+costoporc)+costoad), totalad=(ir+cr-vr)*(costoad+px*costoporc), unitad=costoad+px*costoporc")
             If CbDepósito.SelectedIndex = 0 Then
-                MiSql = "Select codigo, nombre, sum(ir) as IT, sum(cr) as CT, sum(0) as OT, sum(vr) as VT, sum(final) as final, sum(px) as px, sum(unitad) as unitad, sum(total) as total, " &
+                MiSql = "Select codigo, nombre, sum(ir) as IT, sum(cr) as CT, sum(0) as OT, sum(vr) as VT, sum(final) as final, max(px) as px, max(unitad) as unitad, sum(total) as total, " &
                         "sum(CV) as CV, sum(RxT) as RxT, Grupo, nrogrupo, sum(totalad) as totalad, sum(CVAd) as CVAd, sum(ValAjMan) as ValAjMan, '' as depósito " &
                         "from " & UID & "InS where (ir<>0 or cr<>0 or vr<>0) " & MiFiltroN.Resultado & Filtros & " " &
                         "group by codigo, nombre, grupo, nrogrupo order by codigo, nombre"
             Else
                 MiSql = "Select codigo, nombre, ir as IT, cr as CT, 0 as OT, vr as VT, final, px, unitad, total, " &
-                        "CV, RxT, Grupo, nrogrupo, totalad, CVAd, ValAjMan " &
+                        "CV, RxT, Grupo, nrogrupo, totalad, CVAd, ValAjMan, depósito " &
                         "from " & UID & "InS where (ir<>0 or cr<>0 or vr<>0) " & MiFiltroN.Resultado & Filtros & " " &
                         "order by codigo, nombre"
             End If
@@ -414,7 +414,7 @@ Friend Class StockInventario
         MiBaseAd.Execute("Insert into " & UID & "InS " &
                          "Select codigo, cdbl(0) as i, sum(cantidad) as ir, cdbl(0) as c, cdbl(0) as cr, cdbl(0) as o, cdbl(0) as v, cdbl(0) as vr, depósito " &
                          "from " & MNube & "SStock " &
-                         "where fecha<#" & AFechaServer(Controldi) & "# and tipo=1 and FechaFact>=" & Controli & " and FechaFact<>null " &
+                         "where fecha<#" & AFechaServer(Controldi) & "# and tipo=1 and FechaFact>=" & Controli & " and not isnull(FechaFact) " &
                          "group by " & MNube & "sstock.codigo, depósito")
         MiPorcen = 8
         Barra(MiPorcen)
@@ -446,13 +446,13 @@ Friend Class StockInventario
         MiBaseAd.Execute("Insert into " & UID & "InS " &
                         "Select codigo, cdbl(0) as i, cdbl(0) as ir, cdbl(0) as c, sum(cantidad) as cr, cdbl(0) as o, cdbl(0) as v, cdbl(0) as vr, depósito " &
                         "from " & MNube & "SStock where tipo=1 and " &
-                        "month(fecha)=" & Controlm & " and year(fecha)=" & Controla & " and numero<>Null and fecha<>Null and (FechaFact>" & Controli & " or isnull(FechaFact)) " &
+                        "month(fecha)=" & Controlm & " and year(fecha)=" & Controla & " and not isnull(numero) and not isnull(fecha) and (FechaFact>" & Controli & " or isnull(FechaFact)) " &
                         "group by codigo, depósito")
         MiPorcen = 22
         Barra(MiPorcen)
         MiBaseAd.Execute("Insert into " & UID & "InS " &
                          "Select codigo, cdbl(0) as i, cdbl(0) as ir, cdbl(0) as c, sum(-cantidad) as cr,  cdbl(0) as o, cdbl(0) as v, cdbl(0) as vr, depósito " &
-                         "from " & MNube & "SStock where tipo=1 and fecha<#" & Format(Controldi) & "# and FechaFact=" & Controli & " " &
+                         "from " & MNube & "SStock where tipo=1 and fecha<#" & AFechaServer(Controldi) & "# and FechaFact=" & Controli & " " &
                          "group by codigo, depósito")
         MiPorcen = 25
         Barra(MiPorcen)
@@ -512,7 +512,7 @@ Friend Class StockInventario
         'Devoluciones: Sumatoria de movimientos del stock con remito antes del primer día del período. Sumtoria de movimientos del stock sin remito y no facturados antes del primer día del período
         MiBaseAd.Execute("Insert into " & UID & "InS " &
                         "Select codigo, cdbl(0) as i, cdbl(0) as ir, cdbl(0) as c, cdbl(0) as cr, cdbl(0) as o, cdbl(0) as v, sum(cantidad) as vr, depósito " &
-                        "from " & MNube & "SStock where tipo=2 and month(fecha)=" & Controlm & " and year(fecha)=" & Controla & " and numero<>Null and fecha<>Null " &
+                        "from " & MNube & "SStock where tipo=2 and month(fecha)=" & Controlm & " and year(fecha)=" & Controla & " and not isnull(numero) and not isnull(fecha) " &
                         "and  (FechaFact>" & Controli & " or isnull(FechaFact)) " &
                         "group by codigo, depósito")
         MiPorcen = 40
