@@ -205,7 +205,7 @@ Friend Class SubdiarioPagos
                     ContinúaOPImputaciones = ""
                 End If
             Case 2  'Eliminación
-                If VerificoPermiso("ComprasPago", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("ComprasPago", "B", "B", ToolTip1, DGV, "") Then
                     Dim Mi As Database = ConectarBD(MiRuta)
                     Dim Verifica As String = ""
                     Dim Asociada As Boolean = False
@@ -223,10 +223,9 @@ Friend Class SubdiarioPagos
                         Mivar = MsgBox(MiMsg, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation)
                     Else
                         Dim TOV As Integer = 0
-                        ' This lookup is limited to the active period's month and year, not to the
-                        ' date of the selected row.
+                        ' This lookup is limited to the date of the selected row.
                         Datos.Close() : Datos = Mi.OpenRecordset("Select dia, numero, pagos From " & MNube & "CPagos " & _
-                                                             "where month(fecha_pago)=" & Controlm & " and year(fecha_pago)=" & Controla & _
+                                                             "where fecha_pago=#" & AFechaServer(DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value) & "#" & _
                                                              " and num_op=" & DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value)
                         Dim OPabuscar As String = Datos.Fields(1).Value
                         Datos.MoveLast()
