@@ -125,10 +125,10 @@ Partial Friend Class SueldosNovedades
     End Sub
     Private Sub Command6_Click(Sender As Object, e As System.EventArgs) Handles Command6.Click
         ' The prompt warns that the current records will be fully replaced.
-        Mivar = MsgBox("Copie el archivo suministrado por " & NombreE & " en el escritorio de su PC." & ChrW(13) & "Los nuevos datos reemplazarán totalmente a los datos actuales." & ChrW(10) & ChrW(13) & "¿Desea realmente continuar?", vbCritical + vbYesNo + vbQuestion)
+        Mivar = MsgBox("Copie el archivo suministrado por " & NombreE & " en el escritorio de su PC." & ChrW(13) & "Los nuevos datos reemplazarán totalmente a los datos actuales." & ChrW(10) & ChrW(13) & "¿Desea realmente continuar?", vbYesNo + vbQuestion)
+        Dim Base As DAO.Database = Nothing, dbs As DAO.Database = Nothing, Rs As DAO.Recordset = Nothing
         If Mivar = vbYes Then
             Cursor.Current = Cursors.WaitCursor
-            Dim Base As DAO.Database, dbs As DAO.Database, Rs As DAO.Recordset
             On Error GoTo ERROR_Renamed
             Base = ConectarBD(MiEscPath & "\Legajos.mdb")
             dbs = ConectarBD(MiRuta)
@@ -148,9 +148,12 @@ Partial Friend Class SueldosNovedades
                 Base.Execute("Insert into " & MNube & "SLegajos IN '" & Replace(MiRuta, "'", "''") & "' Select * from Legajos")
             End If
             Rs.Close()
+            Rs = Nothing
             GetDataLegajos()
             dbs.Close()
+            dbs = Nothing
             Base.Close()
+            Base = Nothing
         End If
         DGV.Focus()
         ' Keeps the normal path from falling into the handler.
@@ -158,6 +161,9 @@ Partial Friend Class SueldosNovedades
 ERROR_Renamed:
         ' Covers any failure in connecting, opening Legajos or deleting.
         MuestraTooltip("No se encuentran los datos necesarios para efectuar la importación.", Sender, 1)
+        If Not Rs Is Nothing Then Rs.Close()
+        If Not dbs Is Nothing Then dbs.Close()
+        If Not Base Is Nothing Then Base.Close()
         DGV.Focus()
     End Sub
 End Class
