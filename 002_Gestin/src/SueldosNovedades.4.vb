@@ -15,6 +15,7 @@ Partial Friend Class SueldosNovedades
         Dim Bd As DAO.Database
         'BASE DE DATOS
         Bd = ConectarBD(MiRuta)
+        Try
         If SSTab1.SelectedIndex = 0 Then
             ' A field painted LightCoral counts as incomplete, and any one of them stops the send.
             If TextNombre.BackColor = Color.LightCoral Or MaskCuit.BackColor = Color.LightCoral Or MaskFecha.BackColor = Color.LightCoral Or TxDomicilio.BackColor = Color.LightCoral Or TextOS.BackColor = Color.LightCoral Or TxLT.BackColor = Color.LightCoral Or TxCategoria.BackColor = Color.LightCoral Or TxSueldo.BackColor = Color.LightCoral Then
@@ -66,6 +67,7 @@ Partial Friend Class SueldosNovedades
                     ' The condition 1=2 creates an empty table with the same three columns. Its
                     ' name carries the UID prefix, and it is dropped after the summary is built.
                     Bd.Execute("Select nombre, novedad, importe into " & UID & "Nov from " & MNube & "SNovedades where 1=2")
+                    Try
                     Do Until Rq.EOF
                         ' Rows with an amount are reported as amounts. Rows without one are day
                         ' ranges and are reported as a number of days.
@@ -84,8 +86,10 @@ Partial Friend Class SueldosNovedades
                             ' previous month to the 5th is 12 days, L0 = 7, so 5 days are counted.
                             ' The result is capped at 30.
                             If CDate(Rq.Fields("hasta").Value).ToOADate - CDate(Rq.Fields("desde").Value).ToOADate + 1 = Rq.Fields("días").Value Then
-                                If Rq.Fields("desde").Value < Controldi Then L0 = Controldi.ToOADate - Rq.Fields("desde").Value.tooadate
-                                If Rq.Fields("hasta").Value > Controld Then L1 = Rq.Fields("hasta").Value.ToOADate - Controld.ToOADate
+                                Dim IniP As Date = If(_Option5_1.Checked, DateTime.FromOADate(Controldi.ToOADate + 15), Controldi)
+                                If Rq.Fields("desde").Value < IniP Then L0 = IniP.ToOADate - Rq.Fields("desde").Value.tooadate
+                                Dim FinP As Date = If(_Option5_1.Checked OrElse _Option5_2.Checked, Controld, DateTime.FromOADate(Controldi.ToOADate + 14))
+                                If Rq.Fields("hasta").Value > FinP Then L1 = Rq.Fields("hasta").Value.ToOADate - FinP.ToOADate
                                 sLT = CDate(Rq.Fields("hasta").Value).ToOADate - CDate(Rq.Fields("desde").Value).ToOADate + 1 - L0 - L1
                                 If sLT > 30 Then sLT = 30
                             Else
@@ -112,7 +116,9 @@ Partial Friend Class SueldosNovedades
                         Rq.MoveNext()
                     Loop
                     Rq.Close()
+                    Finally
                     Bd.Execute("Drop table " & UID & "nov")
+                    End Try
                 Else
                     Rq.Close()
                 End If
@@ -132,8 +138,10 @@ Partial Friend Class SueldosNovedades
                 DGVN.Focus()
             End If
         End If
+        Finally
         'BASE DE DATOS
         Bd.Close()
+        End Try
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         ' CType throws if the active control is not a DataGridView.
