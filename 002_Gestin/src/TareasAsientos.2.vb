@@ -213,7 +213,11 @@ Partial Friend Class TareasAsientos
         If Me.Visible Then DGV.Focus()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim MyDGV As DataGridView = Me.ActiveControl
+        Dim MyDGV As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If MyDGV Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ManejarContextMenu(ContextMenuStrip1, MyDGV)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
