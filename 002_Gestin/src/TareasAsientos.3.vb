@@ -269,7 +269,7 @@ Partial Friend Class TareasAsientos
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         ElseIf e.KeyValue = 9 Then
-            If DGV.CurrentCell.ColumnIndex = 0 And DGV.CurrentCell.Value.ToString = "" Then
+            If DGV.CurrentCell.ColumnIndex = 0 AndAlso NulltoNada(DGV.CurrentCell.Value) = "" Then
                 DGV.BeginEdit(True)
                 DirectCast(DGV.EditingControl, ComboBox).DroppedDown = True
 
@@ -349,7 +349,7 @@ Partial Friend Class TareasAsientos
 
     Private Sub TareasAsientos_Load(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBAsientos.Image, Bitmap).GetHicon())
+        Icon = IconoDe(Principal.TSBAsientos.Image)
 
         If Not Liberado Then
             NoLiberado(ChTodos, Me, ToolTip1, 0)
