@@ -17,6 +17,7 @@ Partial Friend Class TareasAsientos
         Select Case Opcion
             Case 0
                 Dim Db As Database = Declaraciones.ConectarBD(MiRuta)
+                Try
                 ' The account is looked up by the first two characters of the current line's
                 ' DGVCuenta value, with single quotes doubled for the SQL literal. The name is
                 ' padded with spaces and cut to 50 or 100 characters so the code and name part has
@@ -24,6 +25,8 @@ Partial Friend Class TareasAsientos
                 ' format used by one target view's DbCuentas.
                 Dim Rs As Recordset = Db.OpenRecordset("Select codigo+'- '+left(nombre+'                                                                                                    ',50)+tipo, codigo+'- '+left(nombre+'                                                                                                                                                                                                        ',100)+tipo+cstr(ME), codigo+'- '+left(nombre+'                                                                                                                                                                                                        ',100)+tipo, tipo from FImppag where codigo='" & Replace(Microsoft.VisualBasic.Left(DGV.Item("DGVCuenta", DGV.CurrentRow.Index).Value, 2), "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
 
+                Try
+                If Rs.EOF Then Exit Sub
                 ' Field 3 is tipo. 0 and 1 open Caja, 3, 4, 7 and 8 open Conciliación, and 5, 6
                 ' and 9 open Inventario. Any other value opens nothing.
                 Select Case Rs.Fields.Item(3).Value
@@ -59,8 +62,12 @@ Partial Friend Class TareasAsientos
                         Inventario.BringToFront()
                 End Select
                 ' The recordset and database are only opened and closed in option 0.
+                Finally
                 Rs.Close()
+                End Try
+                Finally
                 Db.Close()
+                End Try
             Case 1
         End Select
     End Sub
