@@ -65,7 +65,7 @@ Friend Class TareasRechazados
                         LbCuitP.Text = miregistro.Fields(0).Value : LbNombreP.Text = miregistro.Fields(1).Value : LbNroP.Text = "    -" & Strings.Right("0" & Trim(Strings.Left(TimeOfDay,8)), 8) : LbNombreP.BackColor = LbDesc.BackColor 
                     End If
                     miregistro.Close()
-                    GroupBoxFondos.Visible=False : GroupBoxFondos.Visible=False : GroupBoxCompras.Visible=True
+                    GroupBoxFondos.Visible=False : GroupBoxFondosValores.Visible=False : GroupBoxCompras.Visible=True
                 Elseif Mid(LbOp.Text,12,2)="Rg" Then
                     '― Si existió una registración en fondos
                     CbFondos.Items.Clear() : Label4.Text= LbOp.Text
@@ -90,7 +90,7 @@ Friend Class TareasRechazados
 
     Private Sub TareasRechazados_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
         Cursor.Current=Cursors.WaitCursor
-        Icon = Icon.FromHandle(DirectCast(principal.TsmChRech.Image, Bitmap).GetHicon)
+        Icon = IconoDe(principal.TsmChRech.Image)
         Owner = principal
         AjustaFondo(Me, LetraGrande, True)
         
@@ -341,6 +341,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("baja").Value= Maskdia.Text & "/" & Controlt
                 miCursor.Fields("OP").Value= "Rg" & Strings.Right("    " & Str(Nro), 4)
             miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Close()
             miCursor = miBase.OpenRecordset("Select * from " & MNube & "FIngegr", DAO.RecordsetTypeEnum.dbOpenDynaset,DAO.RecordsetOptionEnum.dbSeeChanges)
             miCursor.AddNew()
                 miCursor.Fields("dia").Value = Maskdia.Text & "/" & Controlt
