@@ -73,6 +73,10 @@ Friend Class TareasSelect
                 MuestraTooltip("No se encuentra habilitado para efectuar esta operación.", Sender, 1)
             End If
         Else
+            If Not Habilita AndAlso Not EsConsulta(Text1.Text) Then
+                MuestraTooltip("No se encuentra habilitado para efectuar esta operación.", Sender, 1)
+                Exit Sub
+            End If
             DGV.ReadOnly = Not Habilita
             DGV.AllowUserToAddRows = Habilita
             DGV.AllowUserToDeleteRows = Habilita
@@ -87,6 +91,11 @@ Friend Class TareasSelect
             End Try
         End If
     End Sub
+
+    Private Function EsConsulta(Texto As String) As Boolean
+        Dim T As String = Texto.Trim.ToUpper.TrimEnd(";"c, " "c, ControlChars.Cr, ControlChars.Lf, ControlChars.Tab)
+        Return (T.StartsWith("SELECT") OrElse T.StartsWith("TRANSFORM")) AndAlso Not T.Contains(";")
+    End Function
 
     Private Sub TextRango_TextChanged(Sender As Object, e As EventArgs) Handles TextRango.TextChanged
         If Val(TextRango.Text) = Int(Today.ToOADate * (31 + Val(NroEmpresa)) / Calcula(NroEmpresa) / Val(Replace(CuitE, "-", "")) * Val(Replace(Cuit, "-", ""))) Or (TextRango.Text = MiContraAcceso And CuitE = "  -        - ") Then
