@@ -59,10 +59,12 @@ Friend Class UpdateSV
       Try
         Dim uri As New Uri(Servidor & "/UpdateFull.asp?IdRed=" + Mid(UID, 3) + "&IdPc=" + IdBloqueoPuro + "&Cuit=" + Cuit + "&CuitE=" + CuitE + "&Tipo=Actualización&Terminales=" + cuits)
         Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(uri)
-        Dim response As System.Net.WebResponse = request.GetResponse()
-        Dim reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
-        ArchivosTxt = reader.ReadToEnd()
-        response.Close()
+        Using response As System.Net.WebResponse = request.GetResponse()
+          Using reader As New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.ASCII)
+            ArchivosTxt = reader.ReadToEnd()
+          End Using
+          response.Close()
+        End Using
         request.Abort()
       Catch ex As Exception
         If i = 5 Then Cadena = ex.Message
@@ -80,7 +82,7 @@ Friend Class UpdateSV
       Label1.Text += ChrW(13) + ChrW(10) + "Sin conexión a Internet."
       MsgBox("Imposible actualizar. Informe este error a DataSur:" + ChrW(13) + ChrW(10) + Cadena, MsgBoxStyle.Critical)
     ElseIf Strings.Left(ArchivosTxt, 2) = "SI" Then
-      Label2.Text = "Versión " + My.Application.Info.Version.Major.ToString + "." + My.Application.Info.Version.Minor.ToString + "." + My.Application.Info.Version.Revision.ToString
+      Label2.Text = "Versión " + My.Application.Info.Version.Major.ToString + "." + My.Application.Info.Version.Minor.ToString + "." + My.Application.Info.Version.Build.ToString
       PictureBox2.Visible = True
       If InStr(ArchivosTxt, IdBloqueoPuro) <> 0 Then
         Label1.Text += "Licencia Full "
@@ -382,6 +384,7 @@ Friend Class UpdateSV
     Dim loopcounter As Integer = 0
 
 
+    Try
     While True
       If (BackgroundWorker1.CancellationPending Or CancelAll) Then
         Exit While
@@ -408,9 +411,15 @@ Friend Class UpdateSV
         loopcounter = 0
       End If
     End While
-
-    hwRes.GetResponseStream().Close()
-    fs.Close()
+    Catch ex As Exception
+      fs.Close()
+      File.Delete(WhereToSave)
+      Me.Invoke(New DownloadCompleteSafe(AddressOf DownloadComplete), True)
+      Exit Sub
+    Finally
+      hwRes.Close()
+      fs.Close()
+    End Try
     If BackgroundWorker1.CancellationPending Then
       File.Delete(WhereToSave)
       Dim d As New DownloadCompleteSafe(AddressOf DownloadComplete)
@@ -435,13 +444,19 @@ Friend Class UpdateSV
       Label1.SelectionStart = Len(Label1.Text)
       Label1.ScrollToCaret()
       If Strings.Right(WhereToSave, 4) = ".zip" Then
-        If Dir(FileToReplace) <> "" Then Kill(FileToReplace)
+        If File.Exists(FileToReplace + ".bak") Then File.Delete(FileToReplace + ".bak")
+        If Dir(FileToReplace) <> "" Then File.Move(FileToReplace, FileToReplace + ".bak")
         Try
           Dim Zipper As New FastZip()
           ZipStrings.CodePage = 850 'Para poder grabar caracteres especiales con tildes
           Zipper.ExtractZip(WhereToSave, Strings.Left(WhereToSave, InStrRev(WhereToSave, "\")), "")
           Zipper = Nothing
+          If File.Exists(FileToReplace + ".bak") Then File.Delete(FileToReplace + ".bak")
         Catch ex As Exception
+          If File.Exists(FileToReplace + ".bak") Then
+            If File.Exists(FileToReplace) Then File.Delete(FileToReplace)
+            File.Move(FileToReplace + ".bak", FileToReplace)
+          End If
           MsgBox("No se pudo descompactar el archivo '" + WhereToSave + "'. " + ex.Message, MsgBoxStyle.Critical)
         End Try
         If Dir(WhereToSave) <> "" Then Kill(WhereToSave)
@@ -499,7 +514,10 @@ Friend Class UpdateSV
         Loop
       End Using
       response.Close()
-    Catch
+    Catch ex As Exception
+      Label1.Text += ex.Message + ChrW(13) + ChrW(10)
+      Label1.SelectionStart = Len(Label1.Text)
+      Label1.ScrollToCaret()
     End Try
   End Sub
 
