@@ -129,7 +129,7 @@ Friend Class ZClientes
         ' This Tag value marks a call from the account statement. The 13 characters taken match
         ' the length of the "00-00000000-0" CUIT pattern.
         If Tag = " and 1 = 1 " Then Ubicarse(DGV.Columns("DGVCuit").Index, -1, True, DGV,
-                                             Mid(ZResumenCliente.CbProv.Text, 51, 13), 0, "", 0, "", 0, "")
+                                             Mid(ZResumenCliente.CbProv.Text, 101, 13), 0, "", 0, "", 0, "")
     End Sub
     Public Sub Tlb_ButtonClick(ByVal Sender As Object, ByVal e As EventArgs) Handles _Tlb_A.Click, _Tlb_M.Click, _Tlb_B.Click, _Tlb_Selecciona.Click,
         _Tlb_Busqueda.ButtonClick, _Tlb_Impresion.ButtonClick, _Tlb_Filtro.ButtonClick
@@ -158,12 +158,13 @@ Friend Class ZClientes
                 End If
 
             Case 2 '    Baja
-                If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                     If DGV("DGVCuit", DGV.CurrentRow.Index).Value.ToString = "00-00000000-0" Then
                         MsgBox("No se puede modificar este dato.")
                     Else
                         If MsgBox("¿Desea realmente eliminar este cliente?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
                             Dim MD As DAO.Database = ConectarBD(MiRuta)
+                            Try
 
                             ' The record is deleted in the database before the grid row is
                             ' removed, so a failed delete leaves the grid unchanged.
@@ -172,7 +173,9 @@ Friend Class ZClientes
                             ' any rows remain.
                             DGV.CurrentRow.DataBoundItem.Delete() : If DGV.SelectedCells.Count = 0 And DGV.Rows.Count > 0 Then DGV.Rows(DGV.Rows.Count - 1).Selected = True
                             StB.Items(2).Text = "Total: " & DGV.RowCount & " registros"
-                            MD.Close()
+                            Finally
+                                MD.Close()
+                            End Try
                         End If
                     End If
                 End If
