@@ -388,6 +388,7 @@ Friend Class ZCronogramaCobros
                         Saldo.Edit()
                         Saldo!saldocuota = Math.Round(Saldo!montocuota, 2) - ImpRest
                         Saldo.Update(1, False)
+                        ImpRest = 0
                     End If
                 End If
                 Saldo.MoveNext()
