@@ -102,7 +102,7 @@ Partial Friend Class ZCxC
     End Sub
     Public Sub ZCxC_Load(Sender As Object, e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBCxC.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBCxC.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
             NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)
@@ -261,6 +261,8 @@ Partial Friend Class ZCxC
         Dim CualBoton As ToolStripItem = CType(sender, ToolStripItem)
         Select Case CualBoton.Owner.Items.IndexOf(CualBoton)
             Case 0
+                ' Grouped rows carry no single voucher to show.
+                If ChAgrupa.Checked Then Exit Sub
                 If Strings.Left(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, 8) = "Anticipo" Or Strings.Left(DGV.Item("DGVNumero", DGV.CurrentRow.Index).Value, 8) = "Ajuste  " Then
                     ' Advances and adjustments are keyed by the number text after the first 9
                     ' characters, spaces removed, plus the date: "Anticipo 0001 234" gives
@@ -314,7 +316,7 @@ Partial Friend Class ZCxC
         ' Average days is the sum over the shown rows divided by the row count: 10, 20 and 45 days
         ' give 25. When grouped, each row already holds a customer's average, so this averages the
         ' averages.
-        Lb1_1.Text = Format(Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Días)", ""), 0) / DGV.RowCount, "0")
+        Lb1_1.Text = Format(If(DGV.RowCount = 0, 0, Nulo(DGV.DataSource.Tables("table1").Compute("Sum(Días)", ""), 0) / DGV.RowCount), "0")
         Lb1_3.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoME)", ""), 0)
         Lb1_5.Text = Nulo(DGV.DataSource.Tables("table1").Compute("Sum(SaldoMN)", ""), 0)
         AjustaTx() : HabilitaControles()
