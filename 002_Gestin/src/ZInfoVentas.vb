@@ -80,9 +80,9 @@ Partial Class ZInfoVentas
             ' counts as 0. Example: importe 121 with iva 21 gives importe 100, montoiva 21 and
             ' montototal 121.
             LlenaDGV(StrConexion, ("Select cantidad," & MNube & "VDetall.codigo as codigo, detalle," & MNube & "VDetall.unitario/(1+iif(isnull(iva),0,iva)/100) as unitario, iva, " +
-                                   "iif(condicion=1,importe,importe/(1+iif(isnull(iva),0,iva)/100)) as importe, " +
-                                   "iif(isnull(iva),0,iva)*iif(condicion=1,importe,importe/(1+iif(isnull(iva),0,iva)/100))/100 as montoiva, " +
-                                   "iif(condicion=1,importe,importe/(1+iif(isnull(iva),0,iva)/100))+montoiva as montototal from " & MNube & "VDetall, VTipoco where " & MNube) &
+                                   "iif(condicion=1," & MNube & "VDetall.importe," & MNube & "VDetall.importe/(1+iif(isnull(iva),0,iva)/100)) as importe, " +
+                                   "iif(isnull(iva),0,iva)*iif(condicion=1," & MNube & "VDetall.importe," & MNube & "VDetall.importe/(1+iif(isnull(iva),0,iva)/100))/100 as montoiva, " +
+                                   "iif(condicion=1," & MNube & "VDetall.importe," & MNube & "VDetall.importe/(1+iif(isnull(iva),0,iva)/100))+montoiva as montototal from " & MNube & "VDetall, VTipoco where " & MNube) &
                                   ("VDetall.tipo_compr=vtipoco.codigo and tipo_compr='" + TextoSql(DGVIva("DGVIvaTipoCompr", DGVIva.CurrentRow.Index).Value) + "' and numero='" + TextoSql(DGVIva("DGVIvaNumero", DGVIva.CurrentRow.Index).Value) + "' order by orden"), DGVC2, False)
             If Not IsDBNull(RsVt.Fields(0).Value) And RsVt.EOF = False Then
                 ' Here the rate uses net plus VAT, because the line amounts include VAT. Example:
@@ -104,11 +104,12 @@ Partial Class ZInfoVentas
         Dim MaDB As Database, RsPr As Recordset, Precio As Recordset
         SSResumen.TabPages(4).Enabled = False
         MaDB = ConectarBD(MiRuta)
+        Try
         ' max() reduces all VCuit rows for the CUIT to a single tipo_prove value.
         RsPr = MaDB.OpenRecordset(("Select max(tipo_prove) from " & MNube) & ("VCuit where cuit='" + TextoSql(DGVPr1("DGVPr1Cuit", DGVPr1.CurrentRow.Index).Value) + "'"), RecordsetTypeEnum.dbOpenSnapshot)
         ' For "RI" the amounts are shown as stored, with VAT added on top. Any other value divides
         ' VAT out of unitario and importe.
-        Select Case RsPr.Fields(0).Value
+        Select Case Convert.ToString(RsPr.Fields(0).Value)
             Case "RI"
                 LlenaDGV(StrConexion, ("Select cantidad, " & MNube & "VPresupDet.codigo as codigo, detalle, unitario, iva, importe, iif(isnull(iva),0,iva)*importe/100 as montoiva, importe*(1+iif(isnull(iva),0,iva)/100) as montototal from " & MNube) & ("VPresupDet where numero='" + TextoSql(DGVPr1("DGVPr1Numero", DGVPr1.CurrentRow.Index).Value) + "' order by orden"), DGVPr2, False)
             Case Else
@@ -121,14 +122,16 @@ Partial Class ZInfoVentas
         If Not IsDBNull(Precio.Fields(0).Value) And Precio.EOF = False Then
             ' Non-RI adds the quote's VAT to the net before dividing, matching the VAT-inclusive
             ' line amounts. Example: (1000 + 210) / 1 = 1210.0000.
-            Label9.Text = DGVPr1("DGVPr1Nombremoneda", DGVPr1.CurrentRow.Index).Value + " = $ " + Format((CDbl(DGVPr1("DGVPr1Neto", DGVPr1.CurrentRow.Index).Value) + IIf(RsPr.Fields(0).Value = "RI", 0, CDbl(DGVPr1("DGVPr1Iva", DGVPr1.CurrentRow.Index).Value))) / Precio.Fields(0).Value, "0.0000")
+            Label9.Text = DGVPr1("DGVPr1Nombremoneda", DGVPr1.CurrentRow.Index).Value + " = $ " + Format((CDbl(DGVPr1("DGVPr1Neto", DGVPr1.CurrentRow.Index).Value) + IIf(Convert.ToString(RsPr.Fields(0).Value) = "RI", 0, CDbl(DGVPr1("DGVPr1Iva", DGVPr1.CurrentRow.Index).Value))) / Precio.Fields(0).Value, "0.0000")
         Else
             ' Without detail lines only the currency name is shown.
             Label9.Text = DGVPr1("DGVPr1Nombremoneda", DGVPr1.CurrentRow.Index).Value
         End If
-        RsPr.Close()
-        Precio.Close()
-        MaDB.Close()
+        Finally
+            If Not RsPr Is Nothing Then RsPr.Close()
+            If Not Precio Is Nothing Then Precio.Close()
+            If Not MaDB Is Nothing Then MaDB.Close()
+        End Try
         SSResumen.Refresh()
     End Sub
 
@@ -389,7 +392,9 @@ Partial Class ZInfoVentas
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, CType(ActiveControl, DataGridView))
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
 
     ''' <summary>
