@@ -274,8 +274,9 @@ Partial Friend Class ZIvaventas
             DataAdapter.Fill(DSGrilla, "table1")
         Catch Ex As System.Exception
             'Sólo cuando se cancela la consulta
+            If Not Cancelled Then Throw
             DSGrilla.Clear()
-            ' Any Fill failure, not only a cancel, ends with an empty grid instead of an error.
+            ' A cancelled Fill ends with an empty grid. Other failures reach RunWorkerCompleted.
             ' The flag is cleared so the next load runs normally.
             Cancelled = False
         End Try
@@ -295,6 +296,11 @@ Partial Friend Class ZIvaventas
         End If
     End Sub
     Private Sub BGWData_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+        If e.Error IsNot Nothing Then
+            PicLoading.Visible = False
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         ' The form may be closing by the time the worker ends. In that case the results are not
         ' bound.
         If Me.CanFocus Or Me.Visible Then
