@@ -31,7 +31,8 @@ Partial Friend Class ZListas
                 If Me.ActiveControl.Name = "DGVG" And Me.Tag <> "" Then
                     ' In selection mode, group "99" is picked at once; any other group opens its
                     ' items on the third tab.
-                    If DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value = "99" Then
+                    If DGVG.CurrentRow Is Nothing Then
+                    ElseIf DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value = "99" Then
                         Tlb_ButtonClick(_Tlb_Selecciona, New System.EventArgs)
                     Else
                         GetDataArts(True)
@@ -58,7 +59,7 @@ Partial Friend Class ZListas
             End If
         End If
 
-        Return RET
+        Return RET OrElse MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub Command1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
