@@ -5,7 +5,7 @@ Partial Class ZListas
 
     Private Sub ZListas_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = Drawing.Icon.FromHandle(CType(Principal.TSBListas.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBListas.Image)
 
         If Not Liberado Then
             NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)
@@ -218,8 +218,9 @@ Partial Class ZListas
         ' Cancel returns an empty string, and nothing is changed.
         If seguir <> "" Then
             ' Only coefficients above 0 and up to 2 are applied.
-            If CType(seguir, Double) > 0 And CType(seguir, Double) <= 2 Then
+            If IsNumeric(seguir) AndAlso (CType(seguir, Double) > 0 And CType(seguir, Double) <= 2) Then
                 d = ConectarBD(MiRuta)
+                Try
                 ' The update uses the same group, filter and extra conditions as the grid, so only
                 ' the products shown are adjusted. Quotes in the group code are doubled.
                 r = d.OpenRecordset("Select costo, precio from " & MNube & "VCodigo where grupo='" + Replace(NulltoNada(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value), "'", "''") + "'" & MiFiltroN2.Resultado & Filtros)
@@ -228,14 +229,16 @@ Partial Class ZListas
                     r.Edit()
                     ' Cost and price are each rounded to 2 decimals. For example, with coefficient
                     ' 0.98, a price of 10.99 becomes 10.7702, stored as 10.77.
-                    r.Fields("Costo").Value = Math.Round(r.Fields("Costo").Value * seguir, 2)
-                    r.Fields("Precio").Value = Math.Round(r.Fields("Precio").Value * seguir, 2)
+                    If Not IsDBNull(r.Fields("Costo").Value) Then r.Fields("Costo").Value = Math.Round(r.Fields("Costo").Value * seguir, 2)
+                    If Not IsDBNull(r.Fields("Precio").Value) Then r.Fields("Precio").Value = Math.Round(r.Fields("Precio").Value * seguir, 2)
                     r.Update(, 0)
                     r.MoveNext()
                 Loop
 
-                r.Close()
-                d.Close()
+                Finally
+                    If r IsNot Nothing Then r.Close()
+                    d.Close()
+                End Try
                 ' The grid is reloaded so it shows the values just written.
                 GetDataArts(True)
                 DGVA.Focus()
