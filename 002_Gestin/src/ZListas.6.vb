@@ -97,8 +97,7 @@ Partial Friend Class ZListas
         Dim C1, C2 As Integer
         ' The list grid's position is saved and restored whichever tab is reloaded.
         If Not DGVL.CurrentCell Is Nothing Then
-            X1 = DGVL.FirstDisplayedCell.ColumnIndex
-            Y1 = DGVL.FirstDisplayedCell.RowIndex
+            If Not DGVL.FirstDisplayedCell Is Nothing Then X1 = DGVL.FirstDisplayedCell.ColumnIndex : Y1 = DGVL.FirstDisplayedCell.RowIndex
             C1 = DGVL.CurrentCell.ColumnIndex
             C2 = DGVL.CurrentCell.RowIndex
         End If
@@ -254,6 +253,7 @@ Partial Friend Class ZListas
                                                                       "VCodigo where ID=" & DGVA("DGVAID", DGVA.CurrentRow.Index).Value,
                                                                       DAO.RecordsetTypeEnum.dbDynaset,
                                                                       DAO.RecordsetOptionEnum.dbSeeChanges)
+            Try
             RSSUBDIAR.Edit()
             RSSUBDIAR.Fields("codigo").Value = DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value
             RSSUBDIAR.Fields("nombre").Value = DGVA("DGVANombre", DGVA.CurrentRow.Index).Value
@@ -269,9 +269,11 @@ Partial Friend Class ZListas
             RSSUBDIAR.Fields("usa").Value = DGVA("DGVAUsa", DGVA.CurrentRow.Index).Value
             RSSUBDIAR.Fields("obs").Value = DGVA("DGVAObs", DGVA.CurrentRow.Index).Value
             RSSUBDIAR.Update()
+            Finally
             ' The recordset is closed before the database it came from.
             RSSUBDIAR.Close()
             CONSUBDIAR.Close()
+            End Try
 
         End If
     End Sub
