@@ -9,7 +9,7 @@ Friend Class ZOCCarga
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
 
-        If m.WParam.ToInt32 = 513 Then
+        If m.Msg = &H210 Then
             If m.WParam.ToInt32 = 513 Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
         End If
     End Sub
@@ -59,12 +59,13 @@ Friend Class ZOCCarga
         ' written by Actualiza is replaced by the values just set.
         Base.Close()
         GetData()
-        DGV.CurrentCell = DGV.Item("DGVPago", DGV.CurrentRow.Index)
+        If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV.Item("DGVPago", DGV.CurrentRow.Index)
         DGV.Focus()
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim midgv As DataGridView = CType(Me.ActiveControl, DataGridView)
+        Dim midgv As DataGridView = TryCast(ActiveControl, DataGridView)
+        If midgv Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(Me.ContextMenuStrip1, midgv)
     End Sub
 
@@ -221,7 +222,7 @@ Friend Class ZOCCarga
 
     Private Sub ZOCCarga_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBOC.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBOC.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
             NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)
@@ -501,7 +502,7 @@ Friend Class ZOCCarga
                 _Tlb_Busqueda.Enabled = False
                 _Tlb_Impresion3.Enabled = False
                 _Tlb_Impresion21.Enabled = False
-                Pagar.Enabled = False
+                Pagar.Enabled = OptionAjuste.Checked
                 Check1.Enabled = False
             Else
                 _Tlb_Info.Enabled = Liberado
