@@ -60,7 +60,7 @@ Partial Friend Class ZOrdencobro
         If Principal.Tag = "x ZSubdiarioCobros" Then
             ' Type 6 is the cheque grid. Its stored payments dated after Limited are moved back to
             ' the date of the current row in ZSubdiarioCobros.
-            If Microsoft.VisualBasic.Right(CbImppag.Text, 1) = 6 Then
+            If Microsoft.VisualBasic.Right(CbImppag.Text, 1) = "6" Then
                 Dim DAnterior As DAO.Database = ConectarBD(MiRuta)
                 ' The module key is "OC" plus Str(Puntero) right-aligned in four characters. For
                 ' example, 12 gives "OC  12". Only the last four characters are kept.
@@ -208,7 +208,8 @@ Partial Friend Class ZOrdencobro
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Grilla As DataGridView = CType(Me.ActiveControl, DataGridView)
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
 
