@@ -44,6 +44,7 @@ Partial Friend Class ZOrdencobro
         Dim MiTabla90 As Recordset
         MiBase = ConectarBD(MiRuta)
         MiTabla90 = MiBase.OpenRecordset("Select * from " & MNube & "VValore", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges)
+        Try
         For Each r As DataGridViewRow In DGV90.Rows
             ' Rows whose Nulo-adjusted ingreso is zero are not saved.
             If Nulo(DGV90("DGV90ingreso", r.Index).Value, 1) <> 0 Then
@@ -64,8 +65,10 @@ Partial Friend Class ZOrdencobro
                 MiTabla90.Update()
             End If
         Next
+        Finally
         MiTabla90.Close()
         MiBase.Close()
+        End Try
     End Sub
 
 #End Region
@@ -88,7 +91,7 @@ Partial Friend Class ZOrdencobro
         ContinúaOC = True
         ContinúaOCFecha = MaskFecha.Text
         ContinúaOCRecibo = MaskRecibo.Text
-        ContinúaOCCobrador = CbCobrador.SelectedText
+        ContinúaOCCobrador = CbCobrador.Text
         Registra.PerformClick()
         ZOCCarga.CbProv.Enabled = False
         ZOCCarga.CbAnt.Enabled = False
