@@ -11,6 +11,8 @@ Friend Class ZPValtas
         If msg.Msg = &H100 Then
             If keyData = Keys.Escape Then
                 blnQuit = True
+            Else
+                blnQuit = False
             End If
         End If
         Return MyBase.ProcessCmdKey(msg, keyData)
@@ -112,7 +114,7 @@ Friend Class ZPValtas
             If ZPV.DGV.Item("DGVImputacion", ZPV.DGV.CurrentRow.Index).Value.ToString <> "" Then
                 Dim dbs As Database = ConectarBD(MiRuta)
                 Dim rs As Recordset = dbs.OpenRecordset("Select nombre from VCuenta where codigo='" & ZPV.DGV.Item("DGVImputacion", ZPV.DGV.CurrentRow.Index).Value.ToString & "'", RecordsetTypeEnum.dbOpenSnapshot)
-                CbImp.Text = ZPV.DGV.Item("DGVImputacion", ZPV.DGV.CurrentRow.Index).Value.ToString & "- " & rs.Fields(0).Value
+                If rs.EOF Then CbImp.Text = ZPV.DGV.Item("DGVImputacion", ZPV.DGV.CurrentRow.Index).Value.ToString Else CbImp.Text = ZPV.DGV.Item("DGVImputacion", ZPV.DGV.CurrentRow.Index).Value.ToString & "- " & rs.Fields(0).Value
                 rs.Close()
                 dbs.Close()
             End If
