@@ -8,8 +8,8 @@ Friend Class ZResumenCliente
 
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        If m.WParam.ToInt32 = &H201 Then 'WM_LBUTTONDOWN = &H201
-            If m.WParam.ToInt32 = &H201 Then
+        If m.Msg = &H210 Then 'WM_PARENTNOTIFY = &H210
+            If m.WParam.ToInt32 = &H201 Then 'WM_LBUTTONDOWN = &H201
                 Declaraciones.ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
             End If
         End If
@@ -93,7 +93,7 @@ Friend Class ZResumenCliente
     End Sub
     Private Sub ZResumenCliente_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Cursor.Current = Cursors.WaitCursor
-            Icon = Icon.FromHandle(DirectCast(Principal.TSBRC.Image, Bitmap).GetHicon)
+            Icon = IconoDe(Principal.TSBRC.Image)
             If Not Liberado Then
                 NoLiberado(_Tlb_Button12, Me, ToolTip1, 0)
                 NoLiberado(ChTodos, Me, ToolTip1, 0)
@@ -329,7 +329,7 @@ Friend Class ZResumenCliente
             ' fecha_pago. For a dd/mm/yyyy string, right 4 plus mid(4,2) gives a yyyymm number
             ' such as 202403. Orden 1 sorts receipts after sales (orden 0) on the same date.
             ' Positive payment totals go to haber and negative ones to debe as positive values.
-            NewBD.Execute("Insert into [" & UID & "ResC] Select val((right(cstr(fecha_pago),4)+ mid(cstr(fecha_pago),4,2))) as subdiario, fecha_pago as fecha, 'Orden de cobro '+cstr(num_op)+iif(recibo<>null,' - Recibo '+right('00000000'+cstr(recibo),8),'') as detalle, iif(sum(pagos)>0,sum(pagos),null) as haber, iif(sum(pagos)<0, -sum(pagos),null) as debe, cdbl(0) as saldo, 1 as orden from " & MNube & "VCobros where cuit='" & Replace(Mid(CbProv.Text, 101, 13), "'", "''") _
+            NewBD.Execute("Insert into [" & UID & "ResC] Select val((right(cstr(fecha_pago),4)+ mid(cstr(fecha_pago),4,2))) as subdiario, fecha_pago as fecha, 'Orden de cobro '+cstr(num_op)+iif(not isnull(recibo),' - Recibo '+right('00000000'+cstr(recibo),8),'') as detalle, iif(sum(pagos)>0,sum(pagos),null) as haber, iif(sum(pagos)<0, -sum(pagos),null) as debe, cdbl(0) as saldo, 1 as orden from " & MNube & "VCobros where cuit='" & Replace(Mid(CbProv.Text, 101, 13), "'", "''") _
                            & "'" & IIf(ChTodos.CheckState = CheckState.Unchecked, " and month(fecha_pago)=" & Controlm & " and year(fecha_pago)=" & Controla, "") & " Group by fecha_pago, num_op, recibo")
             X = 55 : Barra(X)
             ' With a single period, the opening balance is sales in earlier subdiarios minus
