@@ -57,7 +57,9 @@ Partial Friend Class ZResumenVentas
         Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, DirectCast(ActiveControl, DataGridView))
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGVP.CellFormatting, DGV.CellFormatting, DGVA.CellFormatting, DGVComp.CellFormatting, DGVPerc.CellFormatting
         PintaDGV(sender, e, True)
@@ -202,13 +204,13 @@ Partial Friend Class ZResumenVentas
             EsPresup = 0
             Text = "Resumen de presupuestos"
             Option7_0.Text = "Por presup."
-            Icon = Icon.FromHandle(My.Resources.Folder_White.GetHicon)
+            Icon = IconoDe(My.Resources.Folder_White)
             ' Pages are removed from the highest index down so the earlier indices do not shift.
             SSTab1.Controls.Remove(SSTab1.TabPages(4))
             SSTab1.Controls.Remove(SSTab1.TabPages(3))
             SSTab1.Controls.Remove(SSTab1.TabPages(2))
         Else
-            Icon = Icon.FromHandle(DirectCast(Principal.TSBResVentas.Image, Bitmap).GetHicon)
+            Icon = IconoDe(Principal.TSBResVentas.Image)
         End If
 
         ' Sign factor for detail lines: the listed voucher types count as -1 and all others as +1.
