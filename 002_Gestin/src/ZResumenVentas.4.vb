@@ -102,7 +102,7 @@ Partial Friend Class ZResumenVentas
                         Dim MiRs As Recordset
                         MiBase = Declaraciones.ConectarBD(Declaraciones.MiRuta)
                         MiRs = MiBase.OpenRecordset("Select codigo+'- '+nombre from FImppag where codigo='" & Replace(DGVP.Item("DGVPImputacion", DGVP.CurrentRow.Index).Value & "", "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
-                        ZSubdiarioCobros.CbImp.Text = MiRs.Fields(0).Value
+                        If Not MiRs.EOF Then ZSubdiarioCobros.CbImp.Text = MiRs.Fields(0).Value
                         MiRs.Close() : MiBase.Close()
                 End Select
         End Select
