@@ -195,7 +195,7 @@ Partial Friend Class ZVentascarga
         ZListas.Tag = " and 1 =1 " 'debe abrir la grilla de SubListas con todas las filas (sin Where) para que la ve el usuario
         ZListas._Tlb_Selecciona.Enabled = True 'Habilita la posibilidad de seleccionar el Px de Costos
         ZListas.ShowDialog()
-        If DGV.Item("DGVDetalle", DGV.CurrentRow.Index).Value.ToString <> "" Then
+        If NulltoNada(DGV.Item("DGVDetalle", DGV.CurrentRow.Index).Value) <> "" Then
             DGV.Item("DGVImporte", DGV.CurrentRow.Index).Value = Nulo(DGV.Item("DGVCantidad", DGV.CurrentRow.Index).Value, 1) * Nulo(DGV.Item("DGVUnitario", DGV.CurrentRow.Index).Value, 1)
             DGV.Item("DGVMontoIva", DGV.CurrentRow.Index).Value = Nulo(DGV.Item("DGVImporte", DGV.CurrentRow.Index).Value, 1) * Nulo(DGV.Item("DGVIva", DGV.CurrentRow.Index).Value, 1) / 100
             DGV.Item("DGVMontoTotal", DGV.CurrentRow.Index).Value = DGV.Item("DGVImporte", DGV.CurrentRow.Index).Value + DGV.Item("DGVMontoIva", DGV.CurrentRow.Index).Value
