@@ -9,7 +9,7 @@ Partial Friend Class ZVentascarga
         ' Afterwards the customer is validated again so the types are reloaded.
         If CbTC.Items.Count = 0 And MaskCuit.Text <> "  -        - " Then
             If MsgBox("Debe definir un 'Punto de venta' válido antes de continuar." & ChrW(13) & "Presione 'Aceptar' para definirlos ahora o 'Cancelar' para hacerlo luego.",
-                      vbOKCancel + vbCritical + vbQuestion) = vbOK Then
+                      vbOKCancel + vbCritical) = vbOK Then
                 ZPValtas.ShowDialog()
                 ZPV.Close()
                 LbTP.Text = ""
@@ -123,7 +123,7 @@ Partial Friend Class ZVentascarga
                 ' The selected remito text is read as dd/mm/yyyy and compared as yyyymm against
                 ' the last 6 characters of the period. "15/04/2024" becomes 202404, so any later
                 ' period is accepted.
-                If Val(Microsoft.VisualBasic.Mid(List1.Text, 7, 4) & Microsoft.VisualBasic.Mid(List1.Text, 4, 2)) > Val(Microsoft.VisualBasic.Right(ComboMes.Text, 6)) And List1.GetSelected(List1.SelectedIndex) Then e.Cancel = True
+                If Val(Microsoft.VisualBasic.Mid(List1.GetItemText(List1.Items(i)), 7, 4) & Microsoft.VisualBasic.Mid(List1.GetItemText(List1.Items(i)), 4, 2)) > Val(Microsoft.VisualBasic.Right(ComboMes.Text, 6)) And List1.GetSelected(i) Then e.Cancel = True
             End If
             i = i + 1
         Loop
@@ -143,13 +143,17 @@ Partial Friend Class ZVentascarga
         SSTab1.SelectedIndex = 1
     End Sub
     Private Sub Command2_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Command2.Click
+        If Val(MaskCuotas.Text) = 0 Then
+            MuestraTooltipUnico("Debe ingresar la cantidad de cuotas.", Sender, ToolTip1, 1)
+            Exit Sub
+        End If
         With TareasFinancieras
             .Option1.Checked = True
             .MaskCuotas.Text = MaskCuotas.Text
             .MaskGracia.Text = MaskGracia.Text
             .MaskLapso.Text = MaskLapso.Text
             .Text11_0.Text = TxTotal.Text
-            ' Zero or empty installments make this division fail. A total of 1000 over 3
+            ' Zero or empty installments are refused above. A total of 1000 over 3
             ' installments shows 333.33 here, while Text13 keeps the unrounded value.
             .Text8.Text = Format(CDbl(TxTotal.Text) / CDbl(MaskCuotas.Text), "Fixed")
             .Label25.Text = "Ventas"
@@ -253,7 +257,8 @@ Partial Friend Class ZVentascarga
     End Sub
 #Region "Menu Contextual"
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DGV As DataGridView = ActiveControl
+        Dim DGV As DataGridView = TryCast(ActiveControl, DataGridView)
+        If DGV Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, DGV)
     End Sub
 
