@@ -57,11 +57,12 @@ Partial Friend Class ZVentascarga
         ' note adds an "or numero='…'" term.
         Dim Where As String = "1=2"
         Cursor.Current = Cursors.WaitCursor
-        If List1.SelectedIndex <> -1 Then
-            If Val(Mid(List1.Text, 7, 4) & Mid(List1.Text, 4, 2)) > Val(Strings.Right(ComboMes.Text, 6)) And List1.GetSelected(List1.SelectedIndex) Then
+        Dim Idx As Integer = List1.IndexFromPoint(List1.PointToClient(MousePosition))
+        If Idx <> ListBox.NoMatches Then
+            If Val(Mid(CStr(List1.Items(Idx)), 7, 4) & Mid(CStr(List1.Items(Idx)), 4, 2)) > Val(Strings.Right(ComboMes.Text, 6)) And List1.GetSelected(Idx) Then
                 ' Only a newly selected item is rejected. Deselecting a later note is always
                 ' allowed.
-                List1.SetSelected(List1.SelectedIndex, False)
+                List1.SetSelected(Idx, False)
                 DGV.Focus()
                 MuestraTooltipUnico("Imposible imputar un remito de un período posterior al comprobante de la venta.", sender, ToolTip1, 1)
                 Exit Sub
@@ -268,7 +269,7 @@ Partial Friend Class ZVentascarga
         If Val(MaskCuotas.Text) = 0 Then MaskGracia.Text = "0  "
         ' With several installments there is no single due date, so the lapse between installments
         ' is enabled and defaults to 30.
-        If MaskCuotas.Text <> 1 And MaskCuotas.Text <> 0 Then
+        If Val(MaskCuotas.Text) <> 1 And Val(MaskCuotas.Text) <> 0 Then
             MaskVto.Text = "  /  /    "
             MaskVto.Enabled = False
             Label13.Enabled = False
