@@ -41,6 +41,7 @@ Friend Class ZVentasmasivasemision
         'Obtengo última numeración
         Dim DBConsul As Database = ConectarBD(MiRuta)
 
+        Try
         With ZVentasmasivas
             contregs = 0
             ' Option1 issues only the selected row, so the loop runs once from that index.
@@ -156,6 +157,12 @@ Friend Class ZVentasmasivasemision
             Loop
             Rs1.Close()
         End With
+        Catch
+            DBConsul.Close()
+            Frame3.Enabled = True
+            Acepta.Enabled = True
+            Throw
+        End Try
         DBConsul.Close()
 
 
@@ -199,7 +206,7 @@ Friend Class ZVentasmasivasemision
     End Sub
     Sub ZVentasmasivasemision_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-        Me.Icon = Icon.FromHandle(My.Resources.RunGreen.GetHicon)
+        Me.Icon = IconoDe(My.Resources.RunGreen)
 
         Me.Owner = Principal ' Me gusta hacer Hija de...Principal
 
