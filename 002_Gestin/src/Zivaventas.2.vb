@@ -107,7 +107,7 @@ Partial Friend Class ZIvaventas
         ' A DAO snapshot's RecordCount only counts records already visited, so MoveLast is needed
         ' before the check below. The depósito is preset only when exactly one branch is used as
         ' deposit.
-        Rs.MoveLast(0)
+        If Not Rs.EOF Then Rs.MoveLast(0)
         If Rs.RecordCount = 1 Then M.Execute("update " & UID & "St set depósito='" & Replace(NulltoNada(Rs.Fields("Codigo").Value), "'", "''") & "'")
         Rs.Close()
         M.Close()
@@ -122,7 +122,8 @@ Partial Friend Class ZIvaventas
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim mac As DataGridView = Me.ActiveControl
+        Dim mac As DataGridView = TryCast(ActiveControl, DataGridView)
+        If mac Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, mac)
     End Sub
 
