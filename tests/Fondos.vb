@@ -614,4 +614,19 @@ Public Class Fondos
                Assert.Equal("Comision|20.0|;Transferencia||300.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where detalle<>'Saldo inicial' order by detalle)"))
            End Sub)
     End Sub
+    ''' <summary>F-11: the flow opens although an earlier run left its main work table behind and not the other (the
+    ''' missing one's drop skipped the main one's: the form failed to load).</summary>
+    <Fact> Sub F11_FlujoConTablaTemporalSobrante()
+        Dim Abierto = False
+        UI(Sub()
+               Dim P = Ingresar()
+               Emp.Valor("Create table " & CStr(Glob("UID")) & " (x)")
+               Responder(Function(f) f.Name = "PresupuestoFin", Sub(f)
+                                                                  Abierto = True
+                                                                  f.Close()
+                                                              End Sub)
+               Pulsar(Campo(Of ToolStripItem)(P, "TsmFlujo"))
+           End Sub)
+        Assert.True(Abierto)
+    End Sub
 End Class
