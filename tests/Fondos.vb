@@ -629,4 +629,15 @@ Public Class Fondos
            End Sub)
         Assert.True(Abierto)
     End Sub
+    ''' <summary>F-02: the entries grid's context menu asked for while the entry number box has the focus opens nothing, and throws
+    ''' nothing (the active control was cast to a grid: an exception).</summary>
+    <Fact> Sub F02_MenuDeLaGrillaConOtroControlActivo()
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBAsientos"))
+               Dim F = Forma("TareasAsientos"), G = Ctl(Of DataGridView)(F, "DGV")
+               Ctl(Of Control)(F, "MaskRg").Focus()
+               G.ContextMenuStrip.Show(G, New Point(5, G.Height - 5))
+               Assert.False(G.ContextMenuStrip.Visible)
+           End Sub)
+    End Sub
 End Class
