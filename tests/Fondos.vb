@@ -614,6 +614,7 @@ Public Class Fondos
                Assert.Equal("Comision|20.0|;Transferencia||300.0", Emp.Valor("Select group_concat(detalle||'|'||ifnull(debe,'')||'|'||ifnull(haber,''), ';') from (Select * from FExtractos where detalle<>'Saldo inicial' order by detalle)"))
            End Sub)
     End Sub
+
     ''' <summary>F-11: the flow opens although an earlier run left its main work table behind and not the other (the
     ''' missing one's drop skipped the main one's: the form failed to load).</summary>
     <Fact> Sub F11_FlujoConTablaTemporalSobrante()
@@ -629,6 +630,7 @@ Public Class Fondos
            End Sub)
         Assert.True(Abierto)
     End Sub
+
     ''' <summary>F-02: the entries grid's context menu asked for while the entry number box has the focus opens nothing, and throws
     ''' nothing (the active control was cast to a grid: an exception).</summary>
     <Fact> Sub F02_MenuDeLaGrillaConOtroControlActivo()
@@ -638,6 +640,20 @@ Public Class Fondos
                Ctl(Of Control)(F, "MaskRg").Focus()
                G.ContextMenuStrip.Show(G, New Point(5, G.Height - 5))
                Assert.False(G.ContextMenuStrip.Visible)
+           End Sub)
+    End Sub
+
+    ''' <summary>F-10: a letter typed in the grid of a tipo '9' values account (DGV88) goes to the row whose detail starts with
+    ''' it (it looked up DGV90's detail column there: an exception on every key).</summary>
+    <Fact> Sub F10_TeclaEnLaGrillaDeDocumentos()
+        Emp.Valor("Insert into FImpPag (codigo, nombre, tipo) values ('40', 'Documentos', '9')")
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBValores"))
+               Dim I = Forma("Inventario"), Cb = Campo(Of ToolStripComboBox)(I, "DbCuentas"), G = Ctl(Of DataGridView)(I, "DGV88")
+               Cb.SelectedIndex = Cb.ComboBox.FindString("40")
+               Esperar(Function() G.Visible)
+               G.Focus()
+               GetType(Form).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(I, {New KeyPressEventArgs("d"c)})
            End Sub)
     End Sub
 End Class
