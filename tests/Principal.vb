@@ -204,6 +204,18 @@ Public Class Sistema
            End Sub)
     End Sub
 
+    ''' <summary>P-04: the period moves on while the supplier's statement is open on all periods with no row (no current cell).</summary>
+    <Fact> Sub P04_CambioDePeriodoConResumenVacio()
+        UI(Sub()
+               Dim P = Entrar()
+               Pulsar(Menu(P, "TSBRP"))
+               Assert.Null(Ctl(Of DataGridView)(Forma("Resumenproveedor"), "DGVResC").CurrentCell)
+               Dim Antes = CInt(Glob("Controli"))
+               Pulsar(Menu(P, "TsButtonMas"))
+               Assert.NotEqual(Antes, CInt(Glob("Controli")))
+           End Sub)
+    End Sub
+
     ''' <summary>A dialog centred on the short main window (Posición de IVA) opens where the program places it, below the
     ''' main window's bars inside the screen; neither opening nor closing it moves the main window.</summary>
     <Fact> Sub DialogoDentroDeLaPantalla()
