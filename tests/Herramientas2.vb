@@ -426,7 +426,7 @@ Public Class FiltroYBusqueda
 
     Sub New(e As Empresa)
         Emp = e
-        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion) values ('30-33333333-1', 'PEREZ HNOS', 1, 'S', 'RI', '02')")
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion) values ('30-33333333-1', 'PEREZ HNOS', 1, 'S', 'RI', '02')")
     End Sub
 
     ''' <summary>A search and a filter accepted in the suppliers' list find and filter its rows, and the list and the main window
@@ -449,6 +449,37 @@ Public Class FiltroYBusqueda
                CType(Menu(Pr, "_Tlb_Filtro"), ToolStripSplitButton).PerformButtonClick()
                Assert.Equal({"PEREZ HNOS"}, Columna(DGV, "DGVProveedor"))
                Assert.True(Pr.Enabled And P.Enabled, "disabled after the filter")
+           End Sub)
+    End Sub
+
+    ''' <summary>"Any column" is one group: any column holding HNOS and (y) the name holding GOMEZ keep GOMEZ HNOS alone, not PEREZ
+    ''' HNOS. A name with an apostrophe filters alike when the dialog is accepted again (its text was doubled each time).</summary>
+    <Fact> Sub FiltroCualquierColumnaYApostrofo()
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion) values ('30-44444444-1', 'GOMEZ HNOS', 1, 'S', 'RI', '02'), ('30-55555555-1', 'D''ANGELO SRL', 1, 'S', 'RI', '02')")
+        UI(Sub()
+               Dim P = Ingresar()
+               Pulsar(Item(P, "ModCompras", "ConfCompras", "Datosprove"))
+               Dim Pr = Forma("Proveedores"), DGV = Ctl(Of DataGridView)(Pr, "DGV")
+               Dim Filtrar = Sub(Col0 As String, Tex0 As String, Col1 As String, Tex1 As String)
+                                 Responder(Function(f) f.Name = "FormFiltro", Sub(f)
+                                                                                  If Col0 IsNot Nothing Then
+                                                                                      Boton(f, "Command3").PerformClick()
+                                                                                      Elegir(Ctl(Of ComboBox)(f, "CbCampo_0"), Col0) : Ctl(Of TextBox)(f, "Text1_0").Text = Tex0
+                                                                                  End If
+                                                                                  If Col1 IsNot Nothing Then
+                                                                                      Elegir(Ctl(Of ComboBox)(f, "CbCampo_1"), Col1) : Ctl(Of TextBox)(f, "Text1_1").Text = Tex1
+                                                                                      Ctl(Of RadioButton)(f, "Option1").Checked = True
+                                                                                  End If
+                                                                                  Boton(f, "Command1").PerformClick()
+                                                                              End Sub)
+                                 CType(Menu(Pr, "_Tlb_Filtro"), ToolStripSplitButton).PerformButtonClick()
+                             End Sub
+               Filtrar("Cualquier columna", "HNOS", "Nombre o razón social", "GOMEZ")
+               Assert.Equal({"GOMEZ HNOS"}, Columna(DGV, "DGVProveedor"))
+               Filtrar("Nombre o razón social", "D'ANGELO", Nothing, Nothing)
+               Assert.Equal({"D'ANGELO SRL"}, Columna(DGV, "DGVProveedor"))
+               Filtrar(Nothing, Nothing, Nothing, Nothing)
+               Assert.Equal({"D'ANGELO SRL"}, Columna(DGV, "DGVProveedor"))
            End Sub)
     End Sub
 End Class
