@@ -262,9 +262,9 @@ Public Class Compras2
 
     ''' <summary>The withholding the order offers when it is registered (Retencion: its form), accepted: what it offered, what
     ''' the order saved with it, and the type that its certificate prints.</summary>
-    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String) As Object()
+    Private Function Ofrecida(Agente As String, Numero As String, Retencion As String, Columna As String, Optional Neto As Double = 1000000) As Object()
         Dim Propuesta As Double, Tipo As String = Nothing
-        Dim Guardada = Retenido(Agente, Numero, 1000000, Retencion, Sub(r)
+        Dim Guardada = Retenido(Agente, Numero, Neto, Retencion, Sub(r)
                                                                         Propuesta = CDbl(Campo(Of TextBox)(r, "TxRetencion").Text)
                                                                         Responder(Function(f) f.Name = "FrmReport", Sub(f)
                                                                                                                        Tipo = CStr(CType(Campo(Of BindingSource)(f, "ClientesBindingSource").DataSource, DataSet).Tables(0).Rows(0)("PTipoRet"))
@@ -283,6 +283,20 @@ Public Class Compras2
         Dim R = Ofrecida("RetGcias", "0001-00000171", "RetGanancias", "gcias")
         Assert.Equal(Math.Round((Pagado + 1000000 - 224000) * 2 / 100, 2) - Retenido, CDbl(R(0)), 2)
         Assert.Equal(CDbl(R(0)), CDbl(R(1)), 2)
+    End Sub
+
+    ''' <summary>T-12: a withholding that comes to exactly the regime's minimum (240 for R.830 goods: a payment row of this month
+    ''' brings the month to where the order's 12,000 gives it) is offered and saved with the order (it was saved as 0).</summary>
+    <Fact> Sub T12_RetencionIgualAlMinimo()
+        Dim Pagado = CDbl(Emp.Valor("Select ifnull(sum(neto),0) from CPagos where cuit=@p0", Cuit)), Retenido = CDbl(Emp.Valor("Select ifnull(sum(gcias),0) from CPagos where cuit=@p0", Cuit))
+        Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, neto, fecha_pago, num_op, gcias, imputac) values (@p0, @p1, 'PROVEEDOR PRUEBA SA', '001', '0001-00000173', @p2, @p2, @p0, 9173, 0, '10')",
+                  Today.ToString("yyyy-MM-dd"), Cuit, 224000 - Pagado + Retenido * 50)
+        Try
+            Dim R = Ofrecida("RetGcias", "0001-00000172", "RetGanancias", "gcias", 12000)
+            Assert.Equal({240.0, 240.0}, {Math.Round(CDbl(R(0)), 2), Math.Round(CDbl(R(1)), 2)})
+        Finally
+            Emp.Valor("Delete from CPagos where num_op=9173")
+        End Try
     End Sub
 
     ''' <summary>T-13: with the company a gross-income (IIBB) withholding agent and no ATM padrón beside the program, the order
