@@ -381,6 +381,31 @@ Public Class Compras2
         Assert.Equal("701|100.0;703|200.0;704|50.0", Emp.Valor("Select group_concat(valor || '|' || ingreso, ';') from (Select * from CValore2 where modulo=(Select 'OP' || substr('    ' || num_op, -4) from CPagos where numero='0001-00000221') order by valor)").ToString())
     End Sub
 
+    ''' <summary>C-08: with every voucher of the supplier marked to pay, another supplier chosen shows its own vouchers (the marks
+    ''' were taken off before its vouchers were loaded, and the empty grid threw).</summary>
+    <Fact> Sub C08_OtroProveedorConTodoMarcado()
+        Dim Numeros As String() = Nothing
+        Compras.Compra(Emp, "0001-00000241", 100)
+        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values ('20-12345678-6', 'OTRO PROVEEDOR SA', '5', 'S', 'RI', '01', '')")
+        Emp.Valor("Insert into CCompras (subdiario, dia, cuit, proveedor, tipo_compr, numero, neto, bruto, imputacion, sucursal, cuotas, gracia, lapso, moneda, TC, difiere) " &
+                  "values (@p0, @p1, '20-12345678-6', 'OTRO PROVEEDOR SA', '001', '0001-00000242', 50, 50, '01', '01', 1, 0, 0, 0, 1, 0)", CInt(Today.ToString("yyyyMM")), Today.ToString("yyyy-MM-dd"))
+        Try
+            UI(Sub()
+                   Responder(Function(f) f.Name = "OPCarga", Sub(f)
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "PROVEEDOR PRUEBA SA")
+                                                                 Campo(Of CheckBox)(f, "Check1").Checked = True
+                                                                 Elegir(Campo(Of ComboBox)(f, "CbProv"), "OTRO PROVEEDOR SA")
+                                                                 Numeros = Columna(Campo(Of DataGridView)(f, "DGV"), "DGVNumero")
+                                                                 f.Close()
+                                                             End Sub)
+                   Pulsar(Menu(Ingresar(), "TSBOP"))
+               End Sub)
+        Finally
+            Emp.Valor("Delete from CCompras where cuit='20-12345678-6'") : Emp.Valor("Delete from CCuit where cuit='20-12345678-6'")
+        End Try
+        Assert.Equal({"0001-00000242"}, Numeros)
+    End Sub
+
     ''' <summary>C-08: with one supplier (and none that is also a customer) the advance's amount can be typed: the selection
     ''' took the lists locked for holding a single item as empty and locked the amount too.</summary>
     <Fact> Sub C08_AnticipoConUnSoloProveedor()
