@@ -215,6 +215,28 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-06: the financing button pressed with the instalments left empty (the field left first) refuses with its tip and
+    ''' opens no plan (the empty text's conversion threw).</summary>
+    <Fact> Sub V06_FinanciacionSinCuotas()
+        Dim Plan = False
+        UI(Sub()
+               Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
+                                                                  Responder(Function(x) x.Name = "TareasFinancieras", Sub(x)
+                                                                                                                    Plan = True : x.Close()
+                                                                                                                End Sub)
+                                                                  Cabecera(F) : Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Dim Cuotas = Campo(Of MaskedTextBox)(F, "MaskCuotas")
+                                                                  Cuotas.Text = ""
+                                                                  GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cuotas, {New ComponentModel.CancelEventArgs()})
+                                                                  Campo(Of Button)(F, "Command2").PerformClick()
+                                                                  F.DialogResult = DialogResult.Cancel
+                                                              End Sub)
+               Responder(DialogResult.Yes) ' leave the voucher
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+           End Sub)
+        Assert.False(Plan)
+    End Sub
+
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
     Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
