@@ -237,6 +237,24 @@ Public Class Ventas
         Assert.False(Plan)
     End Sub
 
+    ''' <summary>V-10: the Info of a Factura B, whose lines include VAT, shows a line of 121 at 21% as 100 + 21 = 121 (its alias
+    ''' importe was fed back into its own VAT and total: 17,36 and 100).</summary>
+    <Fact> Sub V10_InfoDeFacturaB()
+        Venta(Emp, "0009-00000070", 121)
+        For Each T In {"VVentas", "VDetall"} : Emp.Valor("Update " & T & " set tipo_compr='006' where numero='0009-00000070'") : Next
+        UI(Sub()
+               Dim DGV = Registro(Ingresar()), Linea As String = Nothing
+               Responder(Function(x) x.Name = "ZInfoVentas", Sub(I)
+                                                                 Dim C = Ctl(Of DataGridView)(I, "DGVC2")
+                                                                 Linea = String.Join("|", {"Importe", "Montoiva", "Montototal"}.Select(Function(n) Math.Round(CDbl(C("DGVC2" & n, 0).Value), 2)))
+                                                                 I.Close()
+                                                             End Sub)
+               DGV.CurrentCell = Fila(DGV, "DGVNumero", "0009-00000070").Cells("DGVNumero")
+               Pulsar(Campo(Of ToolStripItem)(Forma("ZIvaventas"), "_Tlb_Info0"))
+               Assert.Equal("100|21|121", Linea)
+           End Sub)
+    End Sub
+
     ''' <summary>A sale on account of this month, written as Registra saves it.</summary>
     Friend Shared Sub Venta(Emp As Empresa, Numero As String, Neto As Double, Optional Cuotas As Integer = 1)
         Emp.Valor("Insert into VVentas (subdiario, dia, tipo_compr, numero, cuit, proveedor, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, imputacion, sucursal, vende, cuotas, gracia, lapso, moneda) " &
