@@ -91,6 +91,25 @@ Public Class Sueldos2
            End Sub)
         Assert.Equal(2L, Emp.Valor("Select count(*) from SNovedades where nombre='0002- RUIZ ANA' and días=3"))
     End Sub
+
+    ''' <summary>N-04: the novelties sent for a fortnight count the days of a leave from the 10th to the 20th within it: 6 in
+    ''' the first, 5 in the second (both counted up to the month's end: 11).</summary>
+    <Fact> Sub N04_EnvioPorQuincena()
+        Dim Mes = New Date(Today.Year, Today.Month, 1), Avisos As New List(Of String)
+        Emp.Valor("Insert into SNovedades (nombre, novedad, desde, hasta, días) values ('0012- VEGA LUZ', 'Enfermedad (DIENF)', @p0, @p1, 11)", Mes.AddDays(9).ToString("yyyy-MM-dd"), Mes.AddDays(19).ToString("yyyy-MM-dd"))
+        UI(Sub()
+               Pulsar(Herramientas.Item(Ingresar(), "MenuNov"))
+               Dim F = Forma("SueldosNovedades")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               For Each Q In {"_Option5_0", "_Option5_1"}
+                   Ctl(Of RadioButton)(F, Q).Checked = True
+                   Boton(F, "CommandExporta_0").PerformClick()
+                   Avisos.Add(IO.File.ReadAllText(IO.Path.Combine(Emp.Carpeta, "EC-G.eml")))
+               Next
+               F.Close()
+           End Sub)
+        Assert.Matches("0012DIENF +6[,.]00", Avisos(0)) : Assert.Matches("0012DIENF +5[,.]00", Avisos(1))
+    End Sub
 End Class
 
 ' N-04 again, in a company of its own: novelties of the month already in the grid.
