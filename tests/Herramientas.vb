@@ -520,6 +520,25 @@ Public Class Stock
         Assert.Equal(5.0, CDbl(Finales(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000042")))))
     End Sub
 
+    ''' <summary>S-04: the invoiced movements' view shows an article kept in two warehouses at its unit price (the prices of the
+    ''' warehouses were added up: 200).</summary>
+    <Fact> Sub S04_PrecioEnDosDepositos()
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000047', 'LIMA', 150, 21, 0, 100, 50, 0, 0, 1)")
+        For Each D In {"01", "02"}
+            Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', @p0, @p1, '0100000047', 3, 100, 0, 'LIMA', @p2)", "0001-000001" & D, Today.ToString("yyyy-MM-dd"), D)
+        Next
+        Dim Codigos, Precios As String()
+        UI(Sub()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
+               Pulsar(Item(P, "MenuSt6"))
+               Dim F = Forma("StockInventario"), G = Ctl(Of DataGridView)(F, "DGV")
+               CType(Menu(F, "CbTipo"), ToolStripComboBox).SelectedIndex = 1 ' Movimientos facturados
+               Codigos = Columna(G, "DGVCodigo") : Precios = Columna(G, "DGVPx")
+               F.Close()
+           End Sub)
+        Assert.Equal(100.0, CDbl(Precios(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000047")))))
+    End Sub
+
     ''' <summary>S-05: the margins by product list an article of the catalogue with the stock its movements leave.</summary>
     <Fact> Sub S05_MargenesPorProducto()
         Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000043', 'PINZA', 150, 21, 0, 100, 50, 0, 0, 1)")
