@@ -539,6 +539,24 @@ Public Class Stock
         Assert.Equal(100.0, CDbl(Precios(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000047")))))
     End Sub
 
+    ''' <summary>S-02: deleting a manual adjustment leaves the internal transfer of the same number (it was deleted with it).</summary>
+    <Fact> Sub S02_BajaDejaOtroTipo()
+        For Each M In {({0, 4, "01"}), ({3, -4, "01"}), ({3, 4, "02"})}
+            Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', '0001-00000071', @p0, '9999999999', @p1, 10, @p2, 'CLAVOS', @p3)", Today.ToString("yyyy-MM-dd"), M(1), M(0), M(2))
+        Next
+        UI(Sub()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
+               Pulsar(Item(P, "Menust3"))
+               Dim C = Forma("StockCargaConsulta"), G = Ctl(Of DataGridView)(C, "DGV")
+               Esperar(Function() G.RowCount > 0) ' the query loads in the background
+               G.CurrentCell = G("DGVNumero", Array.IndexOf(Columna(G, "DGVNumero"), "0001-00000071"))
+               Responder(DialogResult.Yes) ' ¿Desea eliminar este movimiento de stock?
+               Pulsar(Menu(C, "_Tlb_B"))
+               C.Close()
+           End Sub)
+        Assert.Equal({0L, 2L}, {Emp.Valor("Select count(*) from SStock where numero='0001-00000071' and tipo=0"), Emp.Valor("Select count(*) from SStock where numero='0001-00000071' and tipo=3")})
+    End Sub
+
     ''' <summary>S-05: the margins by product list an article of the catalogue with the stock its movements leave.</summary>
     <Fact> Sub S05_MargenesPorProducto()
         Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000043', 'PINZA', 150, 21, 0, 100, 50, 0, 0, 1)")
