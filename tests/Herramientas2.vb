@@ -274,6 +274,33 @@ Public Class PosicionDeIva
            End Sub)
         Assert.Equal({"  -12345678- ", "  -12345678- "}, {CStr(Emp.Valor("Select cuit from VVentas where tipo_compr='006' and numero='0005-00000077'")), CStr(Emp.Valor("Select cuit from VCuit where proveedor='CLIENTE DNI'"))})
     End Sub
+
+    ''' <summary>T-08: a purchase of the "Mis Comprobantes Recibidos" zip whose "Otros Tributos" is empty is imported (the
+    ''' import stopped at it: Conversion from string "" to type 'Double' is not valid).</summary>
+    <Fact> Sub T08_ImportaZipSinOtrosTributos()
+        UI(Sub()
+               Dim P = Ingresar()
+               Dim Carpeta = IO.Path.Combine(Glob("MiEscPath"), "VEPs") : IO.Directory.CreateDirectory(Carpeta)
+               Dim Nombre = IO.Path.Combine(Carpeta, "comprobantes_consulta_csv_recibidos_" & Replace(Glob("Cuit"), "-", "") & "_1")
+               IO.File.WriteAllText(Nombre & " (montos expresados en pesos).csv",
+                   "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Emisor;Nro. Doc. Emisor;Denominación Emisor;Tipo Cambio;Moneda;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total" & vbLf &
+                   Today.AddYears(-1).ToString("yyyy-MM-dd") & ";1 - Factura A;4;88;88;74123456789014;80;30711111112;PROVEEDOR ZIP SA;1;$;1000,00;0;0;;210,00;1210,00" & vbLf)
+               Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Nombre & ".zip", Carpeta, False, "recibidos.*\.csv$")
+               IO.File.Delete(Nombre & " (montos expresados en pesos).csv")
+               Pulsar(Herramientas.Item(P, "TsmPosiciónIVA"))
+               Dim F = Forma("PosicionIva")
+               Ctl(Of TabControl)(F, "SSTab1").SelectedIndex = 2
+               Responder(Function(d) d.Text = "Seleccione un archivo 'Mis Comprobantes Recibidos' válido.",
+                         Sub(d)
+                             d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = Nombre & ".zip"
+                             d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                         End Sub)
+               Responder(DialogResult.Yes)
+               Boton(F, "Button5").PerformClick()
+               F.Close()
+           End Sub)
+        Assert.Equal(1210.0, Emp.Valor("Select bruto from CCompras where cuit='30-71111111-2' and numero='0004-00000088'"))
+    End Sub
 End Class
 
 ' T-05, T-06 exports of the VAT position's "Exportaciones" tab on a company of its own.
