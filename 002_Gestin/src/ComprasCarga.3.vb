@@ -11,7 +11,7 @@ Partial Class ComprasCarga
         Cursor.Current = Cursors.WaitCursor
 
         ' Permisos de Uso/Impresión
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBComprasCarga.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBComprasCarga.Image)
         If Not Liberado Then NoLiberado(Command1, Me, ToolTip1, 0)
 
         Me.Owner = Principal

@@ -76,7 +76,7 @@ Partial Friend Class Conciliación
     End Sub
     Private Sub Conciliación_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBBancos.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBBancos.Image)
         If Not Liberado Then
             NoLiberado(_Tlb_Info, Me, ToolTip1, 0)
             NoLiberado(ChTodos, Me, ToolTip1, 0)

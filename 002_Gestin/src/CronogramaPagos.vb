@@ -94,7 +94,7 @@ Friend Class CronogramaPagos
 
     Private Sub CronogramaPagos_Load(Sender As Object, e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(DirectCast(Principal.TSBCronPagos.Image, System.Drawing.Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBCronPagos.Image)
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         CbImp.Items.Add("Imputación: Todas")

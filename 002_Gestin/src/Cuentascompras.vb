@@ -109,35 +109,35 @@ Friend Class Cuentascompras
         Columna = 0
         Select Case Principal.Tag
             Case MNube & "CCuenta"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
             Case MNube & "VCuenta"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
                 Me.Text = "Cuentas de ventas o ingresos"
                 DGV.Columns("DGVCodAFIP").Visible = True
             Case MNube & "FImppag"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
                 Me.Text = "Cuentas de fondos"
                 DGV.Columns("DGVTipo").Visible = True
                 DGV.Columns("DGVME").Visible = True
             Case MNube & "FSucurs"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Sucursales.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Sucursales)
                 Me.Text = "Centros de costo (sucursales)"
                 DGV.Columns("DGVDepósito").Visible = True
             Case MNube & "VVende"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
                 Me.Text = "Vendedores"
             Case MNube & "VCobra"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
                 Me.Text = "Cobradores"
             Case "VTasiva"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.SignPercent.GetHicon)
+                Me.Icon = IconoDe(My.Resources.SignPercent)
                 Me.Text = "Tasas de I.V.A."
                 DGV.Columns("DGVCodigo").Visible = False
                 DGV.Columns("DGVTasa").Visible = True
                 ' The VAT list hides the code column, so it is sorted by rate, column 1.
                 Columna = 1
             Case MNube & "VMonedas"
-                Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Configurar.GetHicon)
+                Me.Icon = IconoDe(My.Resources.Configurar)
                 Me.Text = "Tipos de moneda"
                 DGV.Columns("DGVValor").Visible = True
         End Select

@@ -146,7 +146,7 @@ Partial Friend Class Datosempresa
         Dim Cont As Integer
 
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.Office.GetHicon)
+        Me.Icon = IconoDe(My.Resources.Office)
 
         If Liberado = False Then
             NoLiberado(Command4, Me, ToolTip1, 0)

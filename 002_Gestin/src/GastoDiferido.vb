@@ -56,7 +56,7 @@ Friend Class GastoDiferido
     End Sub
     Private Sub GastoDiferido_Load(Sender As Object, e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Drawing.Icon.FromHandle(My.Resources.Diferidos.GetHicon)
+        Icon = IconoDe(My.Resources.Diferidos)
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         CbImp.Items.Add("Imputación: Todas")

@@ -63,7 +63,7 @@ Friend Class ITC
     End Sub
     Private Sub ITC_Load(ByVal Sender As Object, ByVal e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(My.Resources.SignDollarRed.GetHicon)
+        Icon = IconoDe(My.Resources.SignDollarRed)
         Owner = Principal
         Dim db As Database
         Dim SQL As Recordset

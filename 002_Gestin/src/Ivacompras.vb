@@ -185,7 +185,7 @@ Friend Class Ivacompras
 
     Private Sub Ivacompras_Load(Sender As Object, e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBIvaC.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBIvaC.Image)
 
         If Not Liberado Then
             NoLiberado(CbSuc, Me, ToolTip1, 0)

@@ -334,7 +334,7 @@ Friend Class Mesactivo
     End Sub
 
     Private Sub Mesactivo_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Icon = System.Drawing.Icon.FromHandle(My.Resources.Resources.MesActivo.GetHicon)
+        Icon = IconoDe(My.Resources.Resources.MesActivo)
         If Not Liberado Then
             Call NoLiberado(Command2, Me, ToolTip1, 0)
             Call NoLiberado(CbTipo, Me, ToolTip1, 0)

@@ -24,7 +24,7 @@ Friend Class PlanillaHoraria
 
     Private Sub PlanillaHoraria_Load(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.VerGrillaGris.GetHicon)
+        Me.Icon = IconoDe(My.Resources.VerGrillaGris)
         Me.Owner = Principal
 
         Call AjustaFondo(Me, LetraGrande, True)

@@ -35,7 +35,7 @@ Partial Friend Class PosicionIva
 
     Public Sub PosicionIva_Load(ByVal [Sender] As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBPosicionIva.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBPosicionIva.Image)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         CbSuc.Items.Add("Sucursal: Todas")

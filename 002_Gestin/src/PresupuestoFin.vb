@@ -79,7 +79,7 @@ Friend Class PresupuestoFin
     End Sub
     Private Sub PresupuestoFin_Load(ByVal Sender As Object, e As EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBPresup.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBPresup.Image)
         Owner = Principal
         Dim Tbl As DAO.TableDef
         Dim DB As DAO.Database

@@ -98,7 +98,7 @@ Friend Class Proveedores
     Private Sub Proveedores_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
 
-        Icon = Icon.FromHandle(My.Resources.Proveedores.GetHicon())
+        Icon = IconoDe(My.Resources.Proveedores)
 
         If Liberado = False Then
             NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)

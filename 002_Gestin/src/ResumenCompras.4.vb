@@ -29,7 +29,7 @@ Partial Friend Class ResumenCompras
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         '
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBResCompras.Image, System.Drawing.Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBResCompras.Image)
         '
         If Me.Visible = False Then
             ' Sort column and direction are reset only while the form is not yet visible.

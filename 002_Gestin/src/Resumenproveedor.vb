@@ -20,7 +20,7 @@ Friend Class Resumenproveedor
     End Sub
     Private Sub Resumenproveedor_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(DirectCast(Principal.TSBRP.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBRP.Image)
         If Not Liberado Then NoLiberado(ChTodos, Me, ToolTip1, 0)
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)

@@ -483,7 +483,7 @@ Friend Class StockCarga
             Me.Owner = Principal
             AjustaFondo(Me, LetraGrande, True)
         End If
-        Me.Icon = Icon.FromHandle(DirectCast(Principal.TSBRemitosCarga.Image, Drawing.Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBRemitosCarga.Image)
         ' Offers the 100 most-used free-text descriptions.
         LlenaAutocomplete(AutoCompleteArticulo, "Select TOP 100 detalle from " & MNube & "VDetall where codigo='9999999999' and not isnull(detalle) group by detalle order by count(*) desc")
         DGVDepósito.Items.Clear()

@@ -118,7 +118,7 @@ Friend Class StockMargenes
     End Sub
     Private Sub StockMargenes_Load(ByVal Sender As Object, e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBMargStock.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBMargStock.Image)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         CbGrupo.Items.Add("Grupo: Todos")

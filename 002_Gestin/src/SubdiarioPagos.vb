@@ -132,7 +132,7 @@ Friend Class SubdiarioPagos
 
     Private Sub SubdiarioPagos_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBSubP.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBSubP.Image)
         ' These features stay unavailable unless Liberado is set.
         If Not Liberado Then
             NoLiberado(ChTodos, Me, ToolTip1, 0)

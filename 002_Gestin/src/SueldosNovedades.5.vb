@@ -262,7 +262,7 @@ Partial Friend Class SueldosNovedades
     End Sub
     Private Sub SueldosNovedades_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TlbSueldosNov.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TlbSueldosNov.Image)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         MaskFecha.Text = CStr(Today)

@@ -221,7 +221,7 @@ L0:
     End Sub
     Private Sub TareasFinancieras_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(DirectCast(Principal.TSBTareasFinancieras.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBTareasFinancieras.Image)
         Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         GetData()

@@ -36,7 +36,7 @@ Friend Class TareasSelect
     End Sub
 
     Private Sub TareasSelect_Load(Sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = Icon.FromHandle(My.Resources.Comandos.GetHicon)
+        Me.Icon = IconoDe(My.Resources.Comandos)
         Owner = Principal
         AjustaFondo(Me, Declaraciones.LetraGrande, True)
         TextRango_TextChanged(TextRango, New System.EventArgs())

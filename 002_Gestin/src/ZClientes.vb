@@ -76,7 +76,7 @@ Friend Class ZClientes
     End Sub
 
     Private Sub ZClientes_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Cursor.Current = Cursors.WaitCursor : Icon = Icon.FromHandle(My.Resources.Clientes1.GetHicon)
+        Cursor.Current = Cursors.WaitCursor : Icon = IconoDe(My.Resources.Clientes1)
 
         If Not Liberado Then
             ' Without Liberado, every print and export item except the preview goes through

@@ -90,7 +90,7 @@ Friend Class ZCronogramaCobros
     End Sub
     Private Sub ZCronogramaCobros_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(CType(Principal.TSBCronCobro.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBCronCobro.Image)
         Owner = Principal
         Declaraciones.AjustaFondo(Me, Declaraciones.LetraGrande, True)
 

@@ -126,7 +126,7 @@ Partial Friend Class ZIvaventas
         AjustaFondo(Me, LetraGrande, True)
 
         If EsPresup = 1 Then
-            Me.Icon = Icon.FromHandle(My.Resources.VerGrillaWhite.GetHicon())
+            Me.Icon = IconoDe(My.Resources.VerGrillaWhite)
 
             _Tlb_A.Image = My.Resources.AddWhite
             ' BorraComplementos uses this tag to choose quote deletion over invoice deletion.
@@ -153,7 +153,7 @@ Partial Friend Class ZIvaventas
             _Tlb_AfipFact.Visible = False
             Columna = 8
         Else
-            Me.Icon = Icon.FromHandle(CType(Principal.TSBIvaV.Image, Bitmap).GetHicon())
+            Me.Icon = IconoDe(Principal.TSBIvaV.Image)
 
             If RECE = 1 Then
                 DGV.Columns("DGVCAE").Visible = True

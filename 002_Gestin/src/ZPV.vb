@@ -72,7 +72,7 @@ Friend Class ZPV
 	End Sub
 	Private Sub ZPV_Load(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 		Cursor.Current = Cursors.WaitCursor
-        Icon = Icon.FromHandle(My.Resources.Configurar.GetHicon)
+        Icon = IconoDe(My.Resources.Configurar)
 		If Liberado = False Then
 			Call NoLiberado(_Tlb_Impresion1, Me, ToolTip1, 0)
 			Call NoLiberado(_Tlb_Impresion2, Me, ToolTip1, 0)

@@ -9,7 +9,7 @@ Friend Class ZSubdiarioCobros
 
     Private Sub ZSubdiarioCobros_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBSubC.Image, Bitmap).GetHicon)
+        Me.Icon = IconoDe(Principal.TSBSubC.Image)
         If Not Liberado Then NoLiberado(ChTodos, Me, ToolTip1, 0)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)

@@ -43,7 +43,7 @@ Partial Friend Class ZVentascarga
     ''' </summary>
     Private Sub ZVentascarga_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
-        Icon = System.Drawing.Icon.FromHandle(CType(Principal.TSBVentasCarga.Image, Bitmap).GetHicon)
+        Icon = IconoDe(Principal.TSBVentasCarga.Image)
         Me.Owner = Principal
         AjustaFondo(Me, LetraGrande, True)
         ' EsPresup is a one-shot flag set by the caller just before opening the form.

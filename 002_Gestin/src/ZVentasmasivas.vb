@@ -101,7 +101,7 @@ Friend Class ZVentasmasivas
     End Sub
     Private Sub ZVentasmasivas_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
-        Me.Owner = Principal : AjustaFondo(Me, LetraGrande, True) : Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.RunGreen.GetHicon)
+        Me.Owner = Principal : AjustaFondo(Me, LetraGrande, True) : Me.Icon = IconoDe(My.Resources.RunGreen)
         CbImp.Items.Add("Imputación: Todas") : LlenaCombo(StrConexion, "Select codigo+'- '+nombre from VCuenta where usa=1 order by codigo", CbImp, 1, False)
         CbSuc.Items.Add("Sucursal: Todas") : LlenaCombo(StrConexion, "Select codigo+'- '+nombre from FSucurs where usa=1 order by codigo", CbSuc, 1, False)
         CbVen.Items.Add("Vendedor: Todos") : LlenaCombo(StrConexion, "Select codigo+'- '+nombre from VVende where usa=1 order by codigo", CbVen, 1, False)
