@@ -22,7 +22,8 @@ Friend Class Comprascarga_Neto
         Me.Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim grilla As DataGridView = ActiveControl
+        Dim grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If grilla Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, grilla)
     End Sub
     Private Sub DGV_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles DGV.Leave

@@ -57,7 +57,8 @@ Friend Class CronogramaPagos
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DGV As DataGridView = ActiveControl
+        Dim DGV As DataGridView = TryCast(ActiveControl, DataGridView)
+        If DGV Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, DGV)
     End Sub
 

@@ -66,7 +66,8 @@ Friend Class CxP
         Me.Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Grilla As DataGridView = Me.ActiveControl
+        Dim Grilla As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
     Private Sub CxP_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

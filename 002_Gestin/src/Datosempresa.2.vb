@@ -15,8 +15,8 @@ Partial Friend Class Datosempresa
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
 
-        Dim dgv As DataGridView
-        dgv = CType(Me.ActiveControl, DataGridView)
+        Dim dgv As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If dgv Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, dgv)
 
     End Sub

@@ -18,7 +18,8 @@ Friend Class Estadísticas
   End Sub
 
   Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-    Dim ElDGV As DataGridView = Me.ActiveControl
+    Dim ElDGV As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+    If ElDGV Is Nothing Then e.Cancel = True : Exit Sub
     ManejarContextMenu(ContextMenuStrip1, ElDGV)
   End Sub
 

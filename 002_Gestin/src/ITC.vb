@@ -37,8 +37,8 @@ Friend Class ITC
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim mdg As DataGridView
-        mdg = ActiveControl
+        Dim mdg As DataGridView = TryCast(ActiveControl, DataGridView)
+        If mdg Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, mdg)
     End Sub
 

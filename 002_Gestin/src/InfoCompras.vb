@@ -142,7 +142,9 @@ Partial Class InfoCompras
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, CType(ActiveControl, DataGridView))
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
 
     Private Sub CopiarTSM_Click(sender As Object, e As EventArgs) Handles CopiarTSM.Click

@@ -36,7 +36,8 @@ Partial Class Inventario
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         ' The menu acts on the focused control. DGV_MouseUp focuses the grid under the mouse, so
         ' right-clicking a grid makes it ActiveControl here.
-        Dim Adg As DataGridView = ActiveControl
+        Dim Adg As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Adg Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, Adg)
     End Sub
 

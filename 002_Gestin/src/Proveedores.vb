@@ -24,7 +24,9 @@ Friend Class Proveedores
         Me.Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, DirectCast(ActiveControl, DataGridView))
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
     Private Sub CbCuentas_SelectedIndexChanged(Sender As Object, e As EventArgs) Handles CbCuentas.SelectedIndexChanged, CbGanancias.SelectedIndexChanged, CbIVA.SelectedIndexChanged
         ' The combos fire while Load fills them, before the form can take focus. This guard keeps

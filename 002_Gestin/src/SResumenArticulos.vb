@@ -35,7 +35,8 @@ Friend Class SResumenArticulos
         DGV.Focus()
     End Sub
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim x As DataGridView = CType(Me.ActiveControl, DataGridView)
+        Dim x As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If x Is Nothing Then e.Cancel = True : Exit Sub
         Declaraciones.ManejarContextMenu(ContextMenuStrip1, x)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting

@@ -169,7 +169,8 @@ Friend Class StockCarga
         PrintForm1.Print(Me)
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim NewControl = DirectCast(ActiveControl, DataGridView)
+        Dim NewControl As DataGridView = TryCast(ActiveControl, DataGridView)
+        If NewControl Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, NewControl)
     End Sub
     Private Sub DGV_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV.CellClick

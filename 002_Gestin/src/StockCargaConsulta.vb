@@ -47,8 +47,8 @@ Friend Class StockCargaConsulta
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         'Barra_Menu_Contextual
-        Dim TDGV As DataGridView
-        TDGV = ActiveControl
+        Dim TDGV As DataGridView = TryCast(ActiveControl, DataGridView)
+        If TDGV Is Nothing Then e.Cancel = True : Exit Sub
         Declaraciones.ManejarContextMenu(ContextMenuStrip1, TDGV)
     End Sub
 

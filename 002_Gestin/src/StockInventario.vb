@@ -41,7 +41,8 @@ Friend Class StockInventario
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Gr As DataGridView = ActiveControl
+        Dim Gr As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Gr Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, Gr)
     End Sub
 

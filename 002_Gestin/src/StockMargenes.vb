@@ -37,7 +37,9 @@ Friend Class StockMargenes
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, CType(Me.ActiveControl, DataGridView))
+        Dim Grilla As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
 
     ''' <summary>

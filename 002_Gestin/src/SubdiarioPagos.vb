@@ -53,7 +53,8 @@ Friend Class SubdiarioPagos
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim MiCtrl As DataGridView = CType(Me.ActiveControl, DataGridView)
+        Dim MiCtrl As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If MiCtrl Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, MiCtrl)
     End Sub
 

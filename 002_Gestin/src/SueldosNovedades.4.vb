@@ -144,8 +144,8 @@ Partial Friend Class SueldosNovedades
         End Try
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ' CType throws if the active control is not a DataGridView.
-        Dim Grilla = CType(Me.ActiveControl, DataGridView)
+        Dim Grilla As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
         Gestión.ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
     Private Sub DGVN_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting, DGVN.CellFormatting

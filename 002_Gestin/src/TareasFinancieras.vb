@@ -189,7 +189,8 @@ L0:
         CopiaPantalla(Me, ToolTip1, Nothing)
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim X As DataGridView = ActiveControl
+        Dim X As DataGridView = TryCast(ActiveControl, DataGridView)
+        If X Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, X)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting

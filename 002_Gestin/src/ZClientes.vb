@@ -38,7 +38,8 @@ Friend Class ZClientes
         GetData()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim d As DataGridView = CType(ActiveControl, DataGridView)
+        Dim d As DataGridView = TryCast(ActiveControl, DataGridView)
+        If d Is Nothing Then e.Cancel = True : Exit Sub
         Declaraciones.ManejarContextMenu(ContextMenuStrip1, d)
     End Sub
 

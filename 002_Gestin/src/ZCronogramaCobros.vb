@@ -54,7 +54,8 @@ Friend Class ZCronogramaCobros
         Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Tabla As DataGridView = Me.ActiveControl
+        Dim Tabla As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If Tabla Is Nothing Then e.Cancel = True : Exit Sub
         Declaraciones.ManejarContextMenu(ContextMenuStrip1, Tabla)
     End Sub
     ''' <summary>

@@ -63,7 +63,8 @@ Partial Friend Class ZCxC
     ''' The menu is attached to DGV, so the active control is expected to be the grid when it opens.
     ''' </summary>
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Gr As DataGridView = CType(ActiveControl, DataGridView)
+        Dim Gr As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Gr Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(ContextMenuStrip1, Gr)
     End Sub
     ''' <summary>

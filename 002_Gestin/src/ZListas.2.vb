@@ -67,8 +67,8 @@ Partial Friend Class ZListas
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DGV As DataGridView
-        DGV = Me.ActiveControl
+        Dim DGV As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+        If DGV Is Nothing Then e.Cancel = True : Exit Sub
         ManejarContextMenu(Me.ContextMenuStrip1, DGV)
     End Sub
 

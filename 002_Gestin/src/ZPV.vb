@@ -29,7 +29,8 @@ Friend Class ZPV
         Me.Close()
     End Sub
 	Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-		Dim mdgv As DataGridView = Me.ActiveControl
+		Dim mdgv As DataGridView = TryCast(Me.ActiveControl, DataGridView)
+		If mdgv Is Nothing Then e.Cancel = True : Exit Sub
 		Call ManejarContextMenu(ContextMenuStrip1, mdgv)
 	End Sub
 	Private Sub DGV_Sorted(sender As Object, e As EventArgs) Handles DGV.Sorted

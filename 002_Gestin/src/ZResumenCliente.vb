@@ -28,7 +28,8 @@ Friend Class ZResumenCliente
             If CanFocus Then CambioPeríodo()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim DG As DataGridView : DG = ActiveControl
+        Dim DG As DataGridView = TryCast(ActiveControl, DataGridView)
+        If DG Is Nothing Then e.Cancel = True : Exit Sub
         Declaraciones.ManejarContextMenu(ContextMenuStrip1, DG)
     End Sub
     Private Sub DGV_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting

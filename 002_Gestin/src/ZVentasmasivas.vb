@@ -50,7 +50,9 @@ Friend Class ZVentasmasivas
         Me.Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        ManejarContextMenu(ContextMenuStrip1, ActiveControl)
+        Dim Grilla As DataGridView = TryCast(ActiveControl, DataGridView)
+        If Grilla Is Nothing Then e.Cancel = True : Exit Sub
+        ManejarContextMenu(ContextMenuStrip1, Grilla)
     End Sub
     Private Sub DGV_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGV.CellFormatting
         PintaDGV(sender, e, True)
