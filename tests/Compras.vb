@@ -428,4 +428,24 @@ Public Class Compras
                Assert.Equal({-200.0, -800.0}, {CDbl(R.Cells("DGVNoG").Value), CDbl(R.Cells("DGVG").Value)})
            End Sub)
     End Sub
+
+    ''' <summary>C-18: the deferred expenses follow the currency chosen, and an account filter cleared after a change of period
+    ''' shows every account again (the currency combo filtered nothing; the period's table kept only the filtered account).</summary>
+    <Fact> Sub C18_GastosDiferidosFiltrados()
+        Compra(Emp, "0001-00000151", 300, Difiere:=30)
+        Compra(Emp, "0001-00000152", 600, Difiere:=30)
+        Emp.Valor("Update CCompras set moneda=1, imputacion='02' where numero='0001-00000152'")
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "TsmGastosDiferidos"))
+               Dim G = Forma("GastoDiferido"), DGV = Ctl(Of DataGridView)(G, "DGV")
+               Dim Numeros = Function() String.Join(",", Columna(DGV, "DGVNumero").Where(Function(n) n.StartsWith("0001-0000015")).OrderBy(Function(n) n))
+               Elegir(Campo(Of ToolStripComboBox)(G, "CbMon"), "1-")
+               Assert.Equal("0001-00000152", Numeros())
+               Campo(Of ToolStripComboBox)(G, "CbMon").SelectedIndex = 0
+               Elegir(Campo(Of ToolStripComboBox)(G, "CbImp"), "02")
+               G.GetType().GetMethod("CambioPeríodo").Invoke(G, Nothing) ' as a change of period does
+               Campo(Of ToolStripComboBox)(G, "CbImp").SelectedIndex = 0
+               Assert.Equal("0001-00000151,0001-00000152", Numeros())
+           End Sub)
+    End Sub
 End Class
