@@ -448,4 +448,18 @@ Public Class Compras
                Assert.Equal("0001-00000151,0001-00000152", Numeros())
            End Sub)
     End Sub
+
+    ''' <summary>C-17: the grid's context menu opens while the tabs have the focus, as after a click on a tab (the focused
+    ''' control was cast to a grid and threw).</summary>
+    <Fact> Sub C17_MenuDeLaGrillaConLasPestañasActivas()
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModCompras", "Procesacompras", "Resumenimputacionesc"))
+               Dim R = Forma("ResumenCompras"), Cm = Campo(Of ContextMenuStrip)(R, "ContextMenuStrip1")
+               R.ActiveControl = Ctl(Of TabControl)(R, "SSTab1")
+               Dim G = Ctl(Of DataGridView)(R, "DGV") ' a right-click's WM_CONTEXTMENU, as Mono handles it:
+               GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {Message.Create(G.Handle, &H7B, G.Handle, New IntPtr(-1))})
+               Assert.True(Cm.Visible)
+               Cm.Close()
+           End Sub)
+    End Sub
 End Class
