@@ -462,4 +462,30 @@ Public Class Compras
                Cm.Close()
            End Sub)
     End Sub
+
+    ''' <summary>C-05: a voucher with the stock lines of a delivery note, modified from the register with another number, moves
+    ''' those lines to the new number (they kept the old one, while the voucher's own lines took the new).</summary>
+    <Fact> Sub C05_StockDelComprobanteRenumerado()
+        Compra(Emp, "0001-00000161", 100)
+        Emp.Valor("Insert or ignore into VCodigo (grupo, codigo, nombre) values ('01', 'ART00001', 'ARTICULO')")
+        Emp.Valor("Insert into SStock (cuit, tipo_compr, numero, fecha, codigo, cantidad, importe, nrofact, fechafact, tipo, detalle, depósito) values (@p0, '001', '0001-00000009', @p1, '01ART00001', 2, 50, '0001-00000161', @p2, 1, 'ARTICULO', '01')",
+                  Cuit, Today.ToString("yyyy-MM-dd"), CInt(Today.ToString("yyyyMM")))
+        Emp.Valor("Update FEmpres set CatStock=1")
+        Try
+            UI(Sub()
+                   Pulsar(Menu(Ingresar(), "TSBIvaC"))
+                   Dim Iv = Forma("Ivacompras"), DGV = Ctl(Of DataGridView)(Iv, "DGV")
+                   Esperar(Function() Not Ctl(Of Control)(Iv, "PicLoading").Visible AndAlso DGV.Rows.Count > 0)
+                   DGV.CurrentCell = Fila(DGV, "DGVNumero", "0001-00000161").Cells("DGVNumero")
+                   Responder(Function(f) f.Name = "ComprasCarga", Sub(f)
+                                                                      Campo(Of MaskedTextBox)(f, "MaskNumero").Text = "0001-00000162"
+                                                                      Campo(Of Button)(f, "Registra").PerformClick()
+                                                                  End Sub)
+                   Pulsar(Menu(Iv, "_Tlb_M"))
+               End Sub)
+        Finally
+            Emp.Valor("Update FEmpres set CatStock=0")
+        End Try
+        Assert.Equal("0001-00000162", Emp.Valor("Select group_concat(nrofact) from SStock where numero='0001-00000009'"))
+    End Sub
 End Class
