@@ -183,7 +183,7 @@ Siguiente:
                 Next Comas
             End If
         Else
-            If Muestra Then If MsgBox("El sistema enviará un mail a través de SMTP." & vbCr & "¿Desea realmente continuar?", vbCritical + vbYesNo + vbQuestion) <> vbYes Then Exit Sub
+            If Muestra Then If MsgBox("El sistema enviará un mail a través de SMTP." & vbCr & "¿Desea realmente continuar?", vbYesNo + vbQuestion) <> vbYes Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
             Mensaje = New System.Net.Mail.MailMessage
             Mensaje.From = New System.Net.Mail.MailAddress(MailE, Usuario)

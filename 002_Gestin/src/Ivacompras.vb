@@ -315,7 +315,7 @@ Friend Class Ivacompras
 
                             Else
                                 If VerificoPermiso("ComprasPago", "M", "M", Nothing, Nothing, "") Then
-                                    If MsgBox("¿Desea eliminar este comprobante y la Orden de Pago " & LTrim(Str(rdo1.Fields("num_op").Value)) & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = vbYes Then
+                                    If MsgBox("¿Desea eliminar este comprobante y la Orden de Pago " & LTrim(Str(rdo1.Fields("num_op").Value)) & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
                                         ' Tipo "5" payments delete their CValore rows. Tipo "6"
                                         ' payments release the VValore rows that were given out
                                         ' with this order.

@@ -64,7 +64,7 @@ Friend Class Mesactivo
             ' CierreIVA and FechaIVA.
             If ChCerrar.Checked And ChCerrar.Enabled And CbCierre.SelectedIndex = 1 Then
                 'Advertencia previa
-                If MsgBox("Una vez efectuado un 'cierre parcial' de este período SÓLO SE PODRÁN EFECTUAR MODIFICACIONES sobre los datos que no estén declarados en I.V.A. ¿Desea realmente continuar?", MsgBoxStyle.Critical + MsgBoxStyle.Question + vbYesNo) = vbYes Then
+                If MsgBox("Una vez efectuado un 'cierre parcial' de este período SÓLO SE PODRÁN EFECTUAR MODIFICACIONES sobre los datos que no estén declarados en I.V.A. ¿Desea realmente continuar?", MsgBoxStyle.Question + vbYesNo) = vbYes Then
                     Label4.Text = Label4.Text & "Bloqueando período actual..." & Chr(13)
                     bd = ConectarBD(MiRuta)
                     TbH = bd.OpenRecordset("Select top 1 * from " & MNube & "FEmpres", RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges, System.Reflection.Missing.Value)
@@ -102,7 +102,7 @@ Friend Class Mesactivo
                         ' 6 is the value of vbYes; the confirmation is answered without asking.
                         Mivar = 6
                     Else
-                        Mivar = MsgBox("Efectuado un 'cierre total' del período NO SE PODRÁN EFECTUAR MODIFICACIONES sobre los datos registrados. ¿Desea realmente continuar?", MsgBoxStyle.Critical + MsgBoxStyle.Question + vbYesNo)
+                        Mivar = MsgBox("Efectuado un 'cierre total' del período NO SE PODRÁN EFECTUAR MODIFICACIONES sobre los datos registrados. ¿Desea realmente continuar?", MsgBoxStyle.Question + vbYesNo)
                     End If
                     If Mivar = vbYes Then
                         Label4.Text = Label4.Text & "Bloqueando período actual..." & Chr(13)

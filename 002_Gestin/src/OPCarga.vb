@@ -258,7 +258,7 @@ Friend Class OPCarga
 
     Private Sub OPCarga_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If ContinúaOP Then
-            If MsgBox("Ud. se encuentra efectuando una 'Orden de Pago' que incluye múltiples conceptos. Al cerrar esta pantalla, no será posible incorporar nuevos conceptos a la última Orden de Pago emitida." & vbCrLf & vbCrLf & "¿Desea realmente salir?", vbQuestion + vbCritical + MsgBoxStyle.YesNo) = vbNo Then
+            If MsgBox("Ud. se encuentra efectuando una 'Orden de Pago' que incluye múltiples conceptos. Al cerrar esta pantalla, no será posible incorporar nuevos conceptos a la última Orden de Pago emitida." & vbCrLf & vbCrLf & "¿Desea realmente salir?", vbQuestion + MsgBoxStyle.YesNo) = vbNo Then
                 e.Cancel = True
                 Exit Sub
             Else
@@ -424,7 +424,7 @@ Friend Class OPCarga
     Private Sub TextAnticipo_Validating(ByVal Sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextAnticipo.Validating
         Sender.text = Convierte(TextAnticipo.Text, 1)
         If TextAnticipo.Text < 0 Then
-            If MsgBox("La generación de un anticipo negativo implica una cobranza dentro del circuito de pagos." & Chr(13) & "¿Desea realmente continuar?", CType(vbQuestion + vbYesNo + vbCritical, MsgBoxStyle)) = vbYes Then
+            If MsgBox("La generación de un anticipo negativo implica una cobranza dentro del circuito de pagos." & Chr(13) & "¿Desea realmente continuar?", CType(vbQuestion + vbYesNo, MsgBoxStyle)) = vbYes Then
                 Pagar_Click(Pagar, New EventArgs)
             Else
                 e.Cancel = True

@@ -142,7 +142,7 @@ Partial Class OrdenPago
                                 If CDate(e.FormattedValue) <= CDate(MaskFecha.Text) Then
                                     MuestraTooltip("Imposible ingresar un vencimiento anterior a la fecha de pago.", sender, 1) : e.Cancel = True
                                 Else
-                                    If MsgBox("¿Está seguro que desea ingresar este vencimiento?", vbQuestion + vbCritical + vbYesNo) = MsgBoxResult.No Then e.Cancel = True
+                                    If MsgBox("¿Está seguro que desea ingresar este vencimiento?", vbQuestion + vbYesNo) = MsgBoxResult.No Then e.Cancel = True
                                 End If
                             End If
                         End If
@@ -278,7 +278,7 @@ Partial Class OrdenPago
                             If CDate(e.FormattedValue) <= CDate(MaskFecha.Text) Then
                                 MuestraTooltip("Imposible ingresar un vencimiento anterior a la fecha de la orden de pago.", sender, 1) : e.Cancel = True
                             Else
-                                If MsgBox("¿Está seguro que desea ingresar este vencimiento?", vbQuestion + vbCritical + vbYesNo) = MsgBoxResult.No Then e.Cancel = True
+                                If MsgBox("¿Está seguro que desea ingresar este vencimiento?", vbQuestion + vbYesNo) = MsgBoxResult.No Then e.Cancel = True
                             End If
                         End If
                     End If

@@ -110,7 +110,7 @@ Partial Friend Class ZIvaventas
                                             ' collections, on top of the sales permission already
                                             ' checked.
                                             If VerificoPermiso("VentasCobro", "M", "M", ToolTip1, DGV) Then
-                                                If MsgBox("¿Desea eliminar este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo + vbCritical) = vbYes Then
+                                                If MsgBox("¿Desea eliminar este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo) = vbYes Then
                                                     ' Values are removed only when tipo is "6". Their
                                                     ' key is "OC" plus num_op right-aligned to four
                                                     ' characters. For example, Str(12) gives " 12", so
@@ -193,7 +193,7 @@ Partial Friend Class ZIvaventas
                                 Else
                                     RsAuxi.Close()
                                     If VerificoPermiso("VentasCobro", "M", "M", ToolTip1, DGV) Then
-                                        If MsgBox("¿Desea anular este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo + vbCritical) = vbYes Then
+                                        If MsgBox("¿Desea anular este comprobante y la Orden de cobro " & LTrim(Str(RsCent.Fields("num_op").Value)) & "?", vbQuestion + vbYesNo) = vbYes Then
                                             If RsCent.Fields("tipo").Value = "6" Then
                                                 DbCent.Execute("Delete from " & MNube & "VValore where dia=#" & AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "'", RecordsetOptionEnum.dbSeeChanges)
                                             End If
