@@ -133,11 +133,11 @@ Partial Class RetIBrutos
                 MsgBox("El coeficiente atribuíble a Mendoza debe ser inferior a 1,0000. Solicite el formulario CM-05 al proveedor para validar este dato.", vbOKOnly + vbInformation)
                 TxCoef.Focus()
             Else
-                ' The withholding is capped at the order total less the amount already in LbIB,
+                ' The withholding is capped at the order total less the other withholdings on it,
                 ' e.g. total 1000.00 and withholding 1200.00 becomes 1000.00; the gold button
                 ' marks the remainder to add by hand later.
-                If TxRetencion.Text > OrdenPago.TxTotal.Text - OrdenPago.LbIB.Text Then
-                    TxRetencion.Text = Format(CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.LbIB.Text), "Fixed")
+                If TxRetencion.Text > OrdenPago.TxTotal.Text - OrdenPago.Lbgcias.Text - OrdenPago.LbIVA.Text - OrdenPago.LbSUSS.Text Then
+                    TxRetencion.Text = Format(CDbl(OrdenPago.TxTotal.Text) - CDbl(OrdenPago.Lbgcias.Text) - CDbl(OrdenPago.LbIVA.Text) - CDbl(OrdenPago.LbSUSS.Text), "Fixed")
                     MsgBox("La retención supera el monto del pago a efectuar. " & Chr(13) & "El remanente no retenido deberá ser agregado 'MANUALMENTE' en los próximos pagos a efectuar.", vbOKOnly + vbExclamation)
                     OrdenPago.CmRetIB.BackColor = Color.Gold
                 Else
