@@ -239,8 +239,8 @@ Friend Class StockCargaConsulta
                 _Tlb_Info0.PerformClick()
             Case 7 'Filtro
                 If FiltradoN(DGV, StB.Items.Item(0), 2, MiBusca, MiFiltroN) Then
-                    GetData()
                     If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV(ColFiltro, 0)
+                    GetData()
                 End If
             Case 8 'Búsqueda
                 ' When the split button's Tag is "Repite", its main part repeats the last search
@@ -528,8 +528,9 @@ Friend Class StockCargaConsulta
         Try
             da.Fill(ds, "table1")
         Catch
+            If Not Cancelled Then Throw
             ds.Clear()
-            ' Any Fill error, not only a cancellation, leaves an empty table bound to the grid.
+            ' A cancellation leaves an empty table bound to the grid.
             ' The flag is cleared so the next load is not aborted.
             Cancelled = False
         End Try
@@ -543,6 +544,11 @@ Friend Class StockCargaConsulta
         ' Once the form is closed and hidden, the result is discarded and nothing touches the
         ' disposed grid.
         If CanFocus Or Visible Then
+            If e.Error IsNot Nothing Then
+                PicLoading.Visible = False
+                MsgBox(e.Error.Message, vbCritical)
+                Exit Sub
+            End If
             If DGV.ColumnCount > 0 Then
                 DGV.AutoGenerateColumns = False
             Else

@@ -316,8 +316,8 @@ Friend Class SubdiarioPagos
                 _Tlb_Info0.PerformClick()
             Case 6 'Filtro
                 If FiltradoN(DGV, StB.Items(0), 1, MiBusca, MiFiltroN) Then
-                    GetData()
                     If Not IsNothing(DGV.CurrentRow) Then DGV.CurrentCell = DGV(CInt(ColFiltro), 0)
+                    GetData()
                 End If
             Case 8 'Búsquedas
                 If _Tlb_Busqueda.Tag = "Repite" Then
@@ -506,9 +506,13 @@ Friend Class SubdiarioPagos
         Dim Tds As New DataSet
         Dim AdapterT As New DAO.OleDb.OleDbDataAdapter(MiSql, StrConexion)
         Tds.Tables.Add("table1") : AddHandler Tds.Tables("table1").RowChanged, AddressOf Data_rowchanged
-        ' Any fill failure, cancellation included, produces an empty dataset and clears the flag.
-        Try : AdapterT.Fill(Tds, "table1") : Catch : Tds.Clear() : Cancelled = False : End Try
-        If DGV.ColumnCount > 0 Then DGV.AutoGenerateColumns = False Else DGV.AutoGenerateColumns = True
+        ' A cancelled fill produces an empty dataset and clears the flag; another failure reaches RunWorkerCompleted.
+        Try
+            AdapterT.Fill(Tds, "table1")
+        Catch
+            If Not Cancelled Then Throw
+            Tds.Clear() : Cancelled = False
+        End Try
         AdapterT.Dispose() : e.Result = Tds
     End Sub
 
@@ -516,6 +520,12 @@ Friend Class SubdiarioPagos
     Private Sub BGWData_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' A load that completes after the form has closed is discarded.
         If Me.CanFocus Or Me.Visible Then
+            If e.Error IsNot Nothing Then
+                PicLoading.Visible = False
+                MsgBox(e.Error.Message, vbCritical)
+                Exit Sub
+            End If
+            If DGV.ColumnCount > 0 Then DGV.AutoGenerateColumns = False Else DGV.AutoGenerateColumns = True
             DGV.DataSource = e.Result
             DGV.DataMember = "table1"
             ' This reapplies the sort the user last chose, which DGV_Sorted recorded.

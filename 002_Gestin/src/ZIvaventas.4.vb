@@ -233,10 +233,10 @@ Partial Friend Class ZIvaventas
             Case 8
                 'Buscar Numérico
                 If FiltradoN(DGV, StB.Items(0), 2, MiBusca, MiFiltroN) Then
-                    GetData()
                     If Not IsNothing(DGV.CurrentRow) Then
                         DGV.CurrentCell = DGV.Item(ColFiltro, 0)
                     End If
+                    GetData()
                 End If
             Case 10
                 'Buscar alfanumérico
