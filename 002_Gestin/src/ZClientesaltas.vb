@@ -493,9 +493,9 @@ Friend Class ZClientesaltas
                         ' An address is skipped when it already appears anywhere in the text, even
                         ' as part of a longer address.
                         If InStr(TxMail.Text, Mconsulta(0).Value) = 0 Then
-                            ' Addresses are joined with "; ", unless the text already ends in ";".
+                            ' Addresses are joined with "; ", unless the text is empty or already ends in ";".
                             ' For example, "a@x" plus "b@y" gives "a@x; b@y".
-                            If Strings.Right(RTrim(TxMail.Text), 1) <> ";" Then TxMail.Text += "; "
+                            If Trim(TxMail.Text) <> "" And Strings.Right(RTrim(TxMail.Text), 1) <> ";" Then TxMail.Text += "; "
                             TxMail.Text &= Mconsulta(0).Value
                         End If
                         Mconsulta.MoveNext()
