@@ -1071,7 +1071,7 @@ Friend Class StockCarga
         ZListas.Tag = " and 1=1 "
         ZListas._Tlb_Selecciona.Enabled = True
         ZListas.ShowDialog()
-        If DGV.Item("DGVNombre", DGV.CurrentRow.Index).Value.ToString <> "" Then
+        If NulltoNada(DGV.Item("DGVNombre", DGV.CurrentRow.Index).Value) <> "" Then
             MuestraListaPx = True
         Else
             MuestraListaPx = False
