@@ -436,4 +436,60 @@ Public Class Ventas2
            End Sub)
         Assert.Equal("50.0|30.0|30.0", Emp.Valor("Select sum(iva) || '|' || sum(ibrutos) || '|' || (Select sum(importe) from VRetIIBB where op=88) from VCobros where num_op=88"))
     End Sub
+
+    ''' <summary>V-28: a credit note in three instalments of -400 with -500 refunded shows its second instalment with -300 left and
+    ''' its third with -400 (the remnant was taken off the third too: -300).</summary>
+    <Fact> Sub V28_NotaDeCreditoEnCuotas()
+        Ventas.Venta(Emp, "0009-00002931", -1200 / 1.21, 3)
+        Emp.Valor("Update VVentas set tipo_compr='003' where numero='0009-00002931'")
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
+                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '003', '0009-00002931', -500, @p0, 89, 0, 0, 0, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit)
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "ModVentas", "Procesaventas", "Cronocobros"))
+               Dim DGV = Ctl(Of DataGridView)(Forma("ZCronogramaCobros"), "DGV")
+               Assert.Equal({"Cuota   2 de 3=-300", "Cuota   3 de 3=-400"}, DGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DGVNumero").Value) = "0009-00002931").
+                            Select(Function(r) CStr(r.Cells("DGVDetalle").Value) & "=" & Math.Round(CDbl(r.Cells("DGVSaldocuota").Value), 2)).OrderBy(Function(x) x).ToArray())
+           End Sub)
+    End Sub
+
+    ''' <summary>V-26: a receipt with its number shows it in the customer's statement ("Orden de cobro 90 - Recibo 00001234").</summary>
+    <Fact> Sub V26_ReciboEnElResumen()
+        Ventas.Venta(Emp, "0009-00002941", 100)
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra, recibo) " &
+                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', '0009-00002941', 121, @p0, 90, 0, 0, 0, 0, '10', '01', 1234)", Today.ToString("yyyy-MM-dd"), Cuit)
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBRC"))
+               Dim R = Forma("ZResumenCliente")
+               Elegir(Campo(Of Object)(R, "CbProv"), "CLIENTE PRUEBA SA")
+               Assert.Contains("Orden de cobro 90 - Recibo 00001234", Columna(Ctl(Of DataGridView)(R, "DGV"), "DGVResCDetalle"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-22: with a second customer owing a sale, "Marcar todo" then the other customer chosen shows its sale (the form
+    ''' threw on the grid left empty).</summary>
+    <Fact> Sub V22_MarcarTodoYOtroCliente()
+        Const Otro = "30-71111111-5"
+        Emp.Valor("Insert into VCuit (cuit, proveedor, tipo_prove, lista, vende, recargo, PercIB, domicilio, ciudad, email, telefonos, contacto, cmemo) values (@p0,'ZETA SA','RI','01','01',0,0,'','','','','','')", Otro)
+        Ventas.Venta(Emp, "0009-00002951", 100)
+        Emp.Valor("Update VVentas set cuit=@p0, proveedor='ZETA SA' where numero='0009-00002951'", Otro)
+        Dim Visto As String() = Nothing
+        Try
+            UI(Sub()
+                   Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                                 Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA")
+                                                                 Campo(Of CheckBox)(F, "Check1").Checked = True
+                                                                 Elegir(Campo(Of ComboBox)(F, "CbProv"), "ZETA SA")
+                                                                 Visto = Columna(Ctl(Of DataGridView)(F, "DGV"), "DGVNumero")
+                                                                 Elegir(Campo(Of ComboBox)(F, "CbProv"), "CLIENTE PRUEBA SA") ' the customer kept for the next forms
+                                                                 F.Close()
+                                                             End Sub)
+                   Pulsar(Menu(Ingresar(), "TSBOC"))
+               End Sub)
+        Finally
+            Emp.Valor("Delete from VCuit where cuit=@p0", Otro)
+            Emp.Valor("Delete from VVentas where cuit=@p0", Otro)
+            Emp.Valor("Delete from VDetall where numero='0009-00002951'")
+        End Try
+        Assert.Equal({"0009-00002951"}, Visto)
+    End Sub
 End Class
