@@ -135,7 +135,7 @@ Partial Friend Class ZOrdencobro
                 If ContinúaOC Then
                     ' Continuing a started order reuses its date, notes, receipt and collector.
                     ' The flag is cleared so the next opening starts fresh.
-                    MaskFecha.Enabled = False : Text1.Enabled = False : MaskFecha.Text = ContinúaOCFecha : Text1.Text = ContinúaOCObs : MaskRecibo.Enabled = False : MaskRecibo.Text = ContinúaOCRecibo : CbCobrador.SelectedText = ContinúaOCCobrador : Frame1.Enabled = False
+                    MaskFecha.Enabled = False : Text1.Enabled = False : MaskFecha.Text = ContinúaOCFecha : Text1.Text = ContinúaOCObs : MaskRecibo.Enabled = False : MaskRecibo.Text = ContinúaOCRecibo : CbCobrador.Text = ContinúaOCCobrador : Frame1.Enabled = False
                     ContinúaOC = False
                     ' 1=2 returns no rows, giving an empty grid that still has its columns.
                     LlenaDGV(StrConexion, "Select vto, valor, detalle, plaza, endosante, titular, endosable, ingreso, imputacion from " & MNube & "VValore where 1=2", DGV90)
