@@ -61,7 +61,7 @@ Partial Class OrdenPago
     Private Sub CmTodo_Click(ByVal Sender As Object,
               ByVal e As System.EventArgs) Handles CmTodo.Click
         Dim Tra As DAO.Database = ConectarBD(miruta)
-        If Microsoft.VisualBasic.Right(Me.CbImppag.Text, 1) = 6 Then
+        If Microsoft.VisualBasic.Right(Me.CbImppag.Text, 1) = "6" Then
             'si se trata de valores
             If Lb_90.Text = 0 Then
                 've si no hay nada abierto
