@@ -137,6 +137,18 @@ Public Class Configuracion
            End Sub)
     End Sub
 
+    ''' <summary>V-37: the notices (licensed copy) list every point of sale whose vouchers are overdue, not only the last.</summary>
+    <Fact> Sub V37_AvisoListaTodosLosVencidos()
+        Emp.Valor("Update VPVtas set vto='2020-01-31' where codigo='0001' and tipocomp in ('001','002')")
+        UI(Sub()
+               Dim Aviso = Menu(Ingresar(), "TlbAtención")
+               Licenciada() : Llamar("Error1")
+               Assert.Contains("- Factura A, Cº 0001", CStr(Aviso.Tag))
+               Assert.Contains("- Nota de débito A, Cº 0001", CStr(Aviso.Tag))
+           End Sub)
+        Emp.Valor("Update VPVtas set vto=null where codigo='0001'")
+    End Sub
+
     ''' <summary>Opens the price lists (toolbar), runs Pasos on ZListas, then closes it.</summary>
     Private Shared Sub Listas(Pasos As Action(Of Form))
         Dim P = Ingresar()
