@@ -149,6 +149,27 @@ Public Class Configuracion
         Emp.Valor("Update VPVtas set vto=null where codigo='0001'")
     End Sub
 
+    ''' <summary>V-37: searching the points of sale for a due date ("Igual a", column Vencimiento) passes over the empty ones.</summary>
+    <Fact> Sub V37_BusquedaConVencimientosVacios()
+        Emp.Valor("Update VPVtas set vto='2020-01-31' where codigo='0001' and tipocomp='002'")
+        UI(Sub()
+               Responder(Function(f) f.Name = "ZPV", Sub(f)
+                                                         Responder(Function(b) b.Name = "FormBusca", Sub(b)
+                                                                                                         Elegir(Campo(Of ComboBox)(b, "ComboC_0"), "Igual a")
+                                                                                                         Elegir(Campo(Of ComboBox)(b, "CbCampo_0"), "Vencimiento")
+                                                                                                         Campo(Of TextBox)(b, "Text1_0").Text = "31/01/2020"
+                                                                                                         Campo(Of Button)(b, "Command1").PerformClick()
+                                                                                                     End Sub)
+                                                         Pulsar(Campo(Of ToolStripItem)(f, "_Tlb_Busqueda0"))
+                                                         Dim DGV = Campo(Of DataGridView)(f, "DGV")
+                                                         Assert.Equal("DGVVto|002", DGV.CurrentCell.OwningColumn.Name & "|" & DGV.CurrentRow.Cells("DGVTipocomp").Value)
+                                                         f.Close()
+                                                     End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "MenuVtoComprobantes"))
+           End Sub)
+        Emp.Valor("Update VPVtas set vto=null where codigo='0001'")
+    End Sub
+
     ''' <summary>Opens the price lists (toolbar), runs Pasos on ZListas, then closes it.</summary>
     Private Shared Sub Listas(Pasos As Action(Of Form))
         Dim P = Ingresar()
