@@ -113,6 +113,28 @@ Public Class FacturaElectronica
            End Sub)
     End Sub
 
+    ''' <summary>V-32: the ATM button finds the customer on the last line of the padrón file ib.txt, which ends without a line feed.</summary>
+    <Fact> Sub V32_PadronAtmEnLaUltimaLinea()
+        Dim Ruta = Function(n As String) IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, n)
+        IO.File.WriteAllText(Ruta("mum.txt"), "30-11111111-1;" & vbLf)
+        IO.File.WriteAllText(Ruta("ib.txt"), "30-11111111-1;IB;XX;12345678901;B;N" & vbLf & "20-22222222-3;IB;XX;12345678901;A;S")
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(Emp.Externa), "RetIIBB.mdb"), Ruta("RetIIBB.mdb"), True)
+        Try
+            UI(Sub()
+                   Responder(Function(f) f.Name = "ZClientesaltas", Sub(f)
+                                                                        Ctl(Of MaskedTextBox)(f, "MaskCuit").Text = "20-22222222-3"
+                                                                        Responder(DialogResult.OK)
+                                                                        Boton(f, "CmATM").PerformClick()
+                                                                        f.DialogResult = DialogResult.Cancel
+                                                                    End Sub)
+                   AltaDeCliente()
+                   Assert.Contains("Inscripción: Contribuyente local" & vbCrLf & "Riesgo fiscal: Si", Mensajes.Last())
+               End Sub)
+        Finally
+            For Each n In {"mum.txt", "ib.txt", "RetIIBB.mdb"} : IO.File.Delete(Ruta(n)) : Next
+        End Try
+    End Sub
+
     ''' <summary>Logs in and presses "Alta" in the customers list (Ventas > Configuración > Clientes).</summary>
     Private Sub AltaDeCliente()
         Pulsar(Item(Entrar(), "ModVentas", "ConfVentas", "DatosClientes"))
