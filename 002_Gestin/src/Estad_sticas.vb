@@ -235,7 +235,7 @@ Friend Class Estadísticas
       ' The average per operation is the account total divided by its count of operations with a
       ' nonzero sum.
       rs.Fields(4).Value = rs.Fields(1).Value / rs.Fields(3).Value
-      rs.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+      rs.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
       rs.MoveNext() : rs1.Close()
     End While
 

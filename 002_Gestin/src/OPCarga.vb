@@ -607,7 +607,7 @@ Friend Class OPCarga
             PagosRS.Fields("memo").Value = DGV("DGVMemo", RowR.Index).Value
             PagosRS.Fields("nombre").Value = DGV("DGVNombre", RowR.Index).Value
             PagosRS.Fields("iva_ri").Value = DGV("DGVIva_RI", RowR.Index).Value
-            PagosRS.Update(DAO.UpdateCriteria.dbUpdateRegular, False)
+            PagosRS.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
         Next
         PagosRS.Close()
         Cta.Close()

@@ -215,7 +215,7 @@ Friend Class TareasRechazados
             miCursor.Fields("vende").Value= miRegis.Fields(0).Value
             miRegis.Close()
             miCursor.Fields("moneda").Value= 0
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
         miCursor.Close()
 
         miCursor = miBase.OpenRecordset("Select * from " & MNube & "VDetall", DAO.RecordsetTypeEnum.dbOpenDynaset,DAO.RecordsetOptionEnum.dbSeeChanges)
@@ -230,7 +230,7 @@ Friend Class TareasRechazados
             miCursor.Fields("codigo").Value = "9899999900"
             miCursor.Fields("orden").Value = 1
             miCursor.Fields("detalle").Value = "Rechazo valor " & LbDesc.Text
-        miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+        miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
         '2.Texto
         miCursor.AddNew()     
             miCursor.Fields("tipo_compr").Value = Mid(CbTC.Text,6,3)
@@ -242,7 +242,7 @@ Friend Class TareasRechazados
             miCursor.Fields("codigo").Value = "9999999999"
             miCursor.Fields("orden").Value = 2
             miCursor.Fields("detalle").Value = "Nº " & LbNro.Text & ", Vto: " & LbVto.Text
-        miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+        miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
         '3.Gasto
         If Convierte(TextNeto_0.Text, 0) <> 0 Then
             miCursor.AddNew()     
@@ -263,7 +263,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("codigo").Value = "9899999910"
                 miCursor.Fields("orden").Value = 3
                 miCursor.Fields("detalle").Value = "Gastos por rechazo de valor"
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
         End If
         miCursor.Close()
 
@@ -300,7 +300,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("tc").Value = 1
                 miCursor.Fields("difiere").Value = 0                  
                 miCursor.Fields("memo").Value = "Por rechazo del valor " & LbDesc.Text & " Nº " & LbNro.Text & ", Vto: " & LbVto.Text & Chr(13) & "Importe del valor: " & LbImporte.Text & Chr(13) & "Importe de los gastos: " & TextNeto_1.Text
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             miCursor.Close()
             
         '― Si usa el módulo de Fondos
@@ -320,7 +320,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("zona").Value = 4
                 miCursor.Fields("imputacion").Value = "49"
                 miCursor.Fields("ingreso").Value = LbImporte.Text
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             miCursor.AddNew()
                 miCursor.Fields("dia").Value = Maskdia.Text & "/" & Controlt
                 miCursor.Fields("modulo").Value = "Rg" & Strings.Right("    " & Str(Nro), 4)
@@ -329,7 +329,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("zona").Value = 2
                 miCursor.Fields("imputacion").Value = Strings.Left(CbFondos.Text, 2)
                 miCursor.Fields("ingreso").Value = LbImporte.Text
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             miCursor.Close()
 
         '― Baja el valor si está en cartera
@@ -340,7 +340,7 @@ Friend Class TareasRechazados
             miCursor.Edit()
                 miCursor.Fields("baja").Value= Maskdia.Text & "/" & Controlt
                 miCursor.Fields("OP").Value= "Rg" & Strings.Right("    " & Str(Nro), 4)
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             miCursor.Close()
             miCursor = miBase.OpenRecordset("Select * from " & MNube & "FIngegr", DAO.RecordsetTypeEnum.dbOpenDynaset,DAO.RecordsetOptionEnum.dbSeeChanges)
             miCursor.AddNew()
@@ -351,7 +351,7 @@ Friend Class TareasRechazados
                 miCursor.Fields("zona").Value = 4
                 miCursor.Fields("imputacion").Value = "49"
                 miCursor.Fields("ingreso").Value = LbImporte.Text
-            miCursor.Update(DAO.UpdateCriteriaEnum.dbUpdateRegular, False)
+            miCursor.Update(DAO.UpdateTypeEnum.dbUpdateRegular, False)
             miCursor.Close()
         End If
 

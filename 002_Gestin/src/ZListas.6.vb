@@ -251,7 +251,7 @@ Partial Friend Class ZListas
             ' error if another user changes the record during the edit.
             Dim RSSUBDIAR As DAO.Recordset = CONSUBDIAR.OpenRecordset("Select * from " & MNube &
                                                                       "VCodigo where ID=" & DGVA("DGVAID", DGVA.CurrentRow.Index).Value,
-                                                                      DAO.RecordsetTypeEnum.dbDynaset,
+                                                                      DAO.RecordsetTypeEnum.dbOpenDynaset,
                                                                       DAO.RecordsetOptionEnum.dbSeeChanges)
             Try
             RSSUBDIAR.Edit()

@@ -10,7 +10,6 @@ Namespace DAO
         Public Const dbOpenDynaset As Integer = 2
         Public Const dbOpenSnapshot As Integer = 4
         Public Const dbOpenForwardOnly As Integer = 8
-        Public Const dbDynaset As Integer = 2
     End Class
 
     ' A class of constants, not an Enum: files import it, and an Enum would bring Enum.Format with it.
@@ -36,11 +35,6 @@ Namespace DAO
 
     Public Enum UpdateCriteriaEnum
         dbCriteriaKey = 1
-        dbUpdateRegular = 1
-    End Enum
-
-    Public Enum UpdateCriteria
-        dbUpdateRegular = 1
     End Enum
 
     Public Module Constantes
