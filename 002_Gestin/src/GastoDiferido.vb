@@ -28,8 +28,7 @@ Friend Class GastoDiferido
         Close()
     End Sub
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-        Dim Dgv As DataGridView = Me.DGV ' the menu is the grid's: a focused filter combo is not a grid
-        ManejarContextMenu(ContextMenuStrip1, Dgv)
+        ManejarContextMenu(ContextMenuStrip1, DGV) ' the menu is the grid's: a focused filter combo is not a grid
     End Sub
     Private Sub GastoDiferido_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Cursor.Current = Cursors.WaitCursor

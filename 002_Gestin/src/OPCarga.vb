@@ -424,7 +424,7 @@ Friend Class OPCarga
     Private Sub TextAnticipo_Validating(ByVal Sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextAnticipo.Validating
         Sender.text = Convierte(TextAnticipo.Text, 1)
         If TextAnticipo.Text < 0 Then
-            If MsgBox("La generación de un anticipo negativo implica una cobranza dentro del circuito de pagos." & Chr(13) & "¿Desea realmente continuar?", CType(vbQuestion + vbYesNo, MsgBoxStyle)) = vbYes Then
+            If MsgBox("La generación de un anticipo negativo implica una cobranza dentro del circuito de pagos." & Chr(13) & "¿Desea realmente continuar?", vbQuestion + vbYesNo) = vbYes Then
                 Pagar_Click(Pagar, New EventArgs)
             Else
                 e.Cancel = True
