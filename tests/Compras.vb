@@ -1,4 +1,4 @@
-' Purchases and suppliers (jobs.md §3, issue 7): a purchase registered through its form shows in the purchase register,
+' Purchases and suppliers (jobs.md §3): a purchase registered through its form shows in the purchase register,
 ' the supplier's statement and debts; a payment order cancels it; suppliers and purchase accounts are kept.
 Imports System.Reflection
 

@@ -1,4 +1,4 @@
-' Purchases, second part (jobs.md §3, issue 7): vouchers changed from the purchase register, orders changed from the
+' Purchases, second part (jobs.md §3): vouchers changed from the purchase register, orders changed from the
 ' payments register, the PDF reports and an order's reprint, deferred expenses and ITC, the withholdings made from a
 ' payment order, and the supplier's taxpayer lookup against the tax office's stand-in.
 Imports System.Reflection

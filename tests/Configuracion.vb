@@ -1,4 +1,4 @@
-' Sales configuration (jobs.md §2 V-33..V-40, issue 6): sellers, collectors, VAT rates and sales accounts kept in the
+' Sales configuration (jobs.md §2 V-33..V-40): sellers, collectors, VAT rates and sales accounts kept in the
 ' shared code list (Cuentascompras / CuentasComprasAltas), points of sale, price lists, groups and articles, the mass
 ' price update and the price list's PDF.
 

@@ -1,4 +1,4 @@
-' Electronic invoices and the taxpayer lookup (issue 12): V-07, V-14, V-18, an export invoice, a refused request and
+' Electronic invoices and the taxpayer lookup: V-07, V-14, V-18, an export invoice, a refused request and
 ' the CUIT lookup, through the program's forms, against the local stand-in of the tax office (stubs/AfipServer).
 Imports System.Reflection
 

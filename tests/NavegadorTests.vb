@@ -1,4 +1,4 @@
-' Jobs that drive Chrome through Selenium (issue 13): Y-03 log in to the tax office with the fiscal key (full version), T-10
+' Jobs that drive Chrome through Selenium: Y-03 log in to the tax office with the fiscal key (full version), T-10
 ' open its online invoicing, T-07/T-08/T-09 download vouchers and import them, F-09 open a fund account's home banking. Debian's
 ' chromium and chromium-driver run headless against the stand-in sites (stubs/Sitios), as the README sets them up:
 ' chromedriver (and chromedriver.exe) beside the program and /etc/chromium.d/gestion-sitios, which reads GESTION_CHROMIUM_FLAGS.

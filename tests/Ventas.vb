@@ -1,4 +1,4 @@
-' Sales and customers (jobs.md §2, issue 6): a sale or quote typed in its form and registered shows in the register, the
+' Sales and customers (jobs.md §2): a sale or quote typed in its form and registered shows in the register, the
 ' customer's statement and debts; deleted, annulled, invoiced, collected; the collections register and schedule; mass
 ' emission; customers; reports' files.
 Imports System.Reflection

@@ -1,4 +1,4 @@
-' Sales, second part (jobs.md §2, issue 6): a quote sent as a delivery note, the quote and sales summaries, delivery
+' Sales, second part (jobs.md §2): a quote sent as a delivery note, the quote and sales summaries, delivery
 ' notes brought into an invoice, a sale copied and modified from the register, a sale printed to PDF, the mass-emission
 ' templates (add, modify, delete, adjustment, report).
 Imports System.Reflection
