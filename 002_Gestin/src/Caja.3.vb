@@ -19,8 +19,8 @@ Partial Friend Class Caja
         ' 0x210 is WM_PARENTNOTIFY, which is sent when a child control is clicked. 513 (0x201) is
         ' WM_LBUTTONDOWN, so only a left button press is forwarded. The base call runs first so
         ' normal message handling is kept.
-        If m.Msg = &H210 Then 'Click
-            If m.WParam.ToInt32() = 513 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then 'Click
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
     Private Sub CbDia_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles CbDia.SelectedIndexChanged

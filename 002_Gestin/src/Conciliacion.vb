@@ -18,8 +18,8 @@ Partial Friend Class Conciliación
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         MyBase.WndProc(m)
 
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, PointToClient(Cursor.Position))
             End If
         End If

@@ -16,8 +16,8 @@ Friend Class CronogramaPagos
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' The base handler runs first so normal message handling is kept.
         MyBase.WndProc(m)
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, PointToClient(Cursor.Position))
             End If
         End If

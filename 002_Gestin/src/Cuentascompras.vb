@@ -14,8 +14,8 @@ Friend Class Cuentascompras
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY, which the form receives when one of its child controls is
         ' clicked. 513 is WM_LBUTTONDOWN, so only left-button presses reach ClickLikeWeb.
-        If m.Msg = &H210 Then 'Se está clickeando
-            If m.WParam.ToInt32() = 513 Then 'Botón izquierdo presionado
+        If m.Msg = WM_PARENTNOTIFY Then 'Se está clickeando
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then 'Botón izquierdo presionado
                 ClickLikeWeb(Me, Me.PointToClient(System.Windows.Forms.Cursor.Position))
             End If
         End If

@@ -18,8 +18,8 @@ Friend Class CxP
         ' 528 and 513 are the Windows messages WM_PARENTNOTIFY and WM_LBUTTONDOWN, so a left click
         ' on any child control reaches ClickLikeWeb. The base WndProc runs first, so normal
         ' handling is not affected.
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, Me.PointToClient(MousePosition))
             End If
         End If

@@ -10,8 +10,8 @@ Friend Class GastoDiferido
     Private Columna As Integer = 4, Direccion As Byte = 0
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = &H201 Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
         End If
     End Sub
     Private Sub CbImp_SelectedIndexChanged(Sender As Object, e As EventArgs) Handles CbSuc.SelectedIndexChanged, CbImp.SelectedIndexChanged, CbMon.SelectedIndexChanged

@@ -10,8 +10,8 @@ Friend Class ITC
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY and &H201 is WM_LBUTTONDOWN, so a left click on any child
         ' control is passed to ClickLikeWeb with the cursor converted to form coordinates.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = &H201 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
 

@@ -8,7 +8,7 @@ Partial Class Inventario
         ' Runs after base handling. &H210 is WM_PARENTNOTIFY and &H201 is WM_LBUTTONDOWN, so this
         ' reacts to a left-button press in a child control, with the cursor converted to form
         ' coordinates.
-        If m.Msg = &H210 AndAlso m.WParam.ToInt32() = &H201 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY AndAlso m.WParam.ToInt32() = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
     End Sub
 
     '--- CHECK MENÚ VISTA

@@ -9,8 +9,8 @@ Friend Class OPCarga
 
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = &H201 Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
         End If
     End Sub
 

@@ -13,7 +13,7 @@ Friend Class PresupuestoFin
         ' &H210 is WM_PARENTNOTIFY and &H201 is WM_LBUTTONDOWN, so this runs when the left button
         ' goes down on a child control, after normal handling. The whole WParam is compared, so a
         ' non-zero high word does not match.
-        If m.Msg = &H210 AndAlso m.WParam.ToInt32 = &H201 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY AndAlso m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
     End Sub
     Private Sub Command1_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles Command1.Click
         Close()

@@ -48,11 +48,11 @@ Partial Class Principal
 		' WParam is nonzero only when the application is being activated, so GuardaCliente runs on
 		' activation and not on deactivation.
 		If m.Msg = &H1C And m.WParam.ToInt32() <> 0 Then GuardaCliente()
-		If m.Msg = &H210 Then
+		If m.Msg = WM_PARENTNOTIFY Then
 			Select Case m.WParam.ToInt32()
 				' The whole WParam is compared, so this case matches only when the high word is
 				' zero.
-				Case &H201 'WM_LBUTTONDOWN
+				Case WM_LBUTTONDOWN
 					' Cursor.Position is in screen coordinates and is converted to this form's
 					' client coordinates before the call.
 					ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))

@@ -14,8 +14,8 @@ Friend Class Proveedores
 
         ' 528 is WM_PARENTNOTIFY and 513 is WM_LBUTTONDOWN. Together they catch a left click on a
         ' child control, and the cursor is passed in client coordinates.
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, PointToClient(Cursor.Position))
             End If
         End If

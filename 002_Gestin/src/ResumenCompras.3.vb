@@ -7,8 +7,8 @@ Partial Friend Class ResumenCompras
 
         ' Base processing runs first. Only this message with this WParam value is forwarded, using
         ' the cursor converted from screen to form coordinates.
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, Me.PointToClient(System.Windows.Forms.Cursor.Position))
             End If
         End If

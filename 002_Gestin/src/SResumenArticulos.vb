@@ -14,8 +14,8 @@ Friend Class SResumenArticulos
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY; a wParam of 513 (WM_LBUTTONDOWN) means a child control was
         ' left-clicked. The base call runs first so normal processing is unchanged.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32() = 513 Then Declaraciones.ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then Declaraciones.ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
         End If
     End Sub
     Private Sub CbArt_SelectedIndexChanged(ByVal Sender As System.Object, ByVal e As EventArgs) _

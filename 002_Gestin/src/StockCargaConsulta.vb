@@ -22,8 +22,8 @@ Friend Class StockCargaConsulta
 
         ' 528 is WM_PARENTNOTIFY and 513 is WM_LBUTTONDOWN, so this catches left clicks on child
         ' controls. The base WndProc runs first.
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32() = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then
                 Declaraciones.ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
             End If
         End If

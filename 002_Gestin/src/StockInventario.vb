@@ -14,7 +14,7 @@ Friend Class StockInventario
         MyBase.WndProc(m)
         ' WM_PARENTNOTIFY with WM_LBUTTONDOWN arrives when a left click lands on a child control,
         ' which the form would not otherwise see. The base handler runs first.
-        If m.Msg = &H210 AndAlso m.WParam.ToInt32 = &H201 Then
+        If m.Msg = WM_PARENTNOTIFY AndAlso m.WParam.ToInt32 = WM_LBUTTONDOWN Then
             ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub

@@ -18,8 +18,6 @@ Friend Class StockMargenes
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        Const WM_PARENTNOTIFY As Integer = &H210
-        Const WM_LBUTTONDOWN As Integer = &H201
         If m.Msg = WM_PARENTNOTIFY Then
             If m.WParam.ToInt32() = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If

@@ -16,8 +16,8 @@ Partial Friend Class SueldosNovedades
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         MyBase.WndProc(m)
 
-        If m.Msg = 528 Then
-            If (m.WParam.ToInt32() = 513) AndAlso Me.Equals(Form.ActiveForm) = False Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If (m.WParam.ToInt32() = WM_LBUTTONDOWN) AndAlso Me.Equals(Form.ActiveForm) = False Then
                 ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
             End If
         End If

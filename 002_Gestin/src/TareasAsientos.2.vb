@@ -12,9 +12,9 @@ Partial Friend Class TareasAsientos
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        If m.Msg = 528 Then
+        If m.Msg = WM_PARENTNOTIFY Then
             Dim wp As Int32 = m.WParam.ToInt32
-            If wp = 513 Then
+            If wp = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, PointToClient(MousePosition))
             End If
         End If

@@ -3,8 +3,8 @@ Friend Class Verificaciones
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY and 513 is WM_LBUTTONDOWN, so clicks on child controls reach
         ' ClickLikeWeb after the base handling.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = 513 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
 

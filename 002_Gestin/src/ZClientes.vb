@@ -13,8 +13,8 @@ Friend Class ZClientes
         ' WM_PARENTNOTIFY (&H210) reaches the form when a child control is clicked. The base
         ' handler runs first, and only a left-button press (&H201) is passed on as a web-style
         ' click at the cursor position.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32() = &H201 Then Declaraciones.ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then Declaraciones.ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
     Private Sub Command1_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Command1.Click

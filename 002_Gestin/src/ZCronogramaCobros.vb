@@ -12,8 +12,8 @@ Friend Class ZCronogramaCobros
         MyBase.WndProc(m)
         'si el objeto no fue activado via línea de comandos:
         'Si quiero poner el Objeto en primer plano idem evento CLICK
-        If m.Msg = &H210 Then ' activación por cualquier método, llamo a Like Click
-            If m.WParam.ToInt32() = &H201 Then Declaraciones.ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then ' activación por cualquier método, llamo a Like Click
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then Declaraciones.ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
     ''' <summary>

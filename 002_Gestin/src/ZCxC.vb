@@ -20,8 +20,8 @@ Partial Friend Class ZCxC
         MyBase.WndProc(m)
         ' 528 is WM_PARENTNOTIFY and 513 is WM_LBUTTONDOWN: a mouse press on a child control,
         ' reported to the form.
-        If m.Msg = 528 Then
-            If m.WParam.ToInt32 = 513 Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then ClickLikeWeb(Me, PointToClient(Cursor.Position))
         End If
     End Sub
     Private Sub CbSuc_SelectedIndexChanged(Sender As Object, e As EventArgs) Handles CbSuc.SelectedIndexChanged, CbProv.SelectedIndexChanged, CbImp.SelectedIndexChanged, CbVen.SelectedIndexChanged, CbMon.SelectedIndexChanged

@@ -11,8 +11,8 @@ Partial Friend Class ZListas
 
         ' WM_PARENTNOTIFY whose whole WParam equals WM_LBUTTONDOWN, a left click reported by a
         ' child control.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
             End If
         End If

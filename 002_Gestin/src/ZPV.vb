@@ -7,8 +7,8 @@ Friend Class ZPV
     Dim Direccion As Byte = 0
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         MyBase.WndProc(m)
-        If m.Msg = &H210 Then ' &H210=WM_PARENTNOTIFY
-            If m.WParam.ToInt32 = &H201 Then ' &H201=513=WM_LBUTTONDOWN
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 Call ClickLikeWeb(Me, PointToClient(Cursor.Position))
             End If
         End If

@@ -8,8 +8,8 @@ Friend Class ZResumenCliente
 
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
-        If m.Msg = &H210 Then 'WM_PARENTNOTIFY = &H210
-            If m.WParam.ToInt32 = &H201 Then 'WM_LBUTTONDOWN = &H201
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 Declaraciones.ClickLikeWeb(Me, Me.PointToClient(Cursor.Position))
             End If
         End If

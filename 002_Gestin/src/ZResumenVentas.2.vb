@@ -9,8 +9,8 @@ Partial Friend Class ZResumenVentas
 
         ' 0x210 is WM_PARENTNOTIFY and 0x201 is WM_LBUTTONDOWN, so this catches a left click
         ' landing on any child control. The base call runs first so normal handling is untouched.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32 = &H201 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32 = WM_LBUTTONDOWN Then
                 ' The cursor position is in screen coordinates and is turned into form coordinates
                 ' for ClickLikeWeb.
                 ClickLikeWeb(Me, PointToClient(Cursor.Position))

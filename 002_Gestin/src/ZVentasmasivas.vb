@@ -11,8 +11,8 @@ Friend Class ZVentasmasivas
         MyBase.WndProc(m)
         ' &H210 is WM_PARENTNOTIFY and 513 is WM_LBUTTONDOWN, so this reacts to left clicks on
         ' child controls after normal processing.
-        If m.Msg = &H210 Then
-            If m.WParam.ToInt32() = 513 Then
+        If m.Msg = WM_PARENTNOTIFY Then
+            If m.WParam.ToInt32() = WM_LBUTTONDOWN Then
                 ClickLikeWeb(Me, PointToClient(Cursor.Position))
             End If
         End If

@@ -4,8 +4,6 @@ Partial Friend Class ZIvaventas
     Public WithEvents ToolStripSeparator6 As ToolStripSeparator
 
     Protected Overrides Sub WndProc(ByRef m As Message)
-        Const WM_PARENTNOTIFY = &H210
-        Const WM_LBUTTONDOWN = &H201
 
         ' The base handler runs first. A left click on any child control then arrives here as
         ' WM_PARENTNOTIFY.
