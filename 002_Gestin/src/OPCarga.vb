@@ -212,7 +212,7 @@ Friend Class OPCarga
             Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3020")
         ElseIf e.KeyCode = Keys.C And e.Control Then    'permite copiar selección
             If CopiaCeldasDGV(Me.ActiveControl) Then e.Handled = True : Exit Sub
-        ElseIf e.KeyValue = 86 And e.Control Then    'Ctrl+V (pegar)
+        ElseIf e.KeyValue = Keys.V And e.Control Then    'Ctrl+V (pegar)
             If PegaExcelaDGV(Me.ActiveControl) Then e.Handled = True : Exit Sub
         ElseIf e.KeyValue = Keys.Delete Then    'permite borrar
             If BorraCeldasDGV(Me.ActiveControl) Then e.Handled = True : Exit Sub

@@ -39,9 +39,8 @@ Partial Friend Class OrdenPago
                 MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             End Try
 
-        ElseIf e.KeyValue = 9 Or e.KeyValue = 40 Then
-            ' KeyValue 9 is Tab and 40 is Down. On an empty bank cell in column 1, this opens the
-            ' combo list.
+        ElseIf e.KeyValue = Keys.Tab Or e.KeyValue = Keys.Down Then
+            ' On an empty bank cell in column 1, this opens the combo list.
             If DGV89.CurrentCell.ColumnIndex = 1 And DGV89.CurrentCell.Value.ToString = "" Then        ' Macheamos automáticamente el primer item del cmbbanco al tabular la primera vez
                 DGV89.BeginEdit(True)
                 CType(DGV89.EditingControl, ComboBox).DroppedDown = True
@@ -100,9 +99,9 @@ Partial Friend Class OrdenPago
             ' e.Handled is set only when the helper returns True, so otherwise the key passes on
             ' normally.
             If CopiaCeldasDGV(ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 86 And e.Control = True Then
+        ElseIf e.KeyValue = Keys.V And e.Control = True Then
             If PegaExcelaDGV(ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 46 Then
+        ElseIf e.KeyValue = Keys.Delete Then
             If BorraCeldasDGV(ActiveControl) Then e.Handled = True
         End If
     End Sub

@@ -64,7 +64,7 @@ Friend Class Proveedores
     End Sub
     Private Sub DGV_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV.KeyDown
         ' Enter acts as the select button only while that button is enabled.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If _Tlb_Selecciona.Enabled = True Then Tlb_ButtonClick(_Tlb_Selecciona, New EventArgs)
         End If
     End Sub
@@ -79,8 +79,7 @@ Friend Class Proveedores
         SumaCeldas(sender, ToolTip1)
     End Sub
     Private Sub Proveedores_KeyDown(Sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' 115 is the F4 key.
-        If e.KeyCode = 115 Then Call Process.Start("Calc.exe") : Exit Sub
+        If e.KeyCode = Keys.F4 Then Call Process.Start("Calc.exe") : Exit Sub
         If e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3210")
 

@@ -252,9 +252,9 @@ Partial Friend Class SueldosNovedades
             Process.Start("Calc.exe")
         ElseIf e.KeyCode = Keys.C And e.Control Then
             If CopiaCeldasDGV(Me.ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 86 And e.Control Then
+        ElseIf e.KeyValue = Keys.V And e.Control Then
             If PegaExcelaDGV(Me.ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 46 Then
+        ElseIf e.KeyValue = Keys.Delete Then
             If BorraCeldasDGV(Me.ActiveControl) Then e.Handled = True
         ElseIf e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3410")

@@ -268,7 +268,7 @@ Partial Friend Class TareasAsientos
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
-        ElseIf e.KeyValue = 9 Then
+        ElseIf e.KeyValue = Keys.Tab Then
             If DGV.CurrentCell.ColumnIndex = 0 AndAlso NulltoNada(DGV.CurrentCell.Value) = "" Then
                 DGV.BeginEdit(True)
                 DirectCast(DGV.EditingControl, ComboBox).DroppedDown = True
@@ -330,11 +330,11 @@ Partial Friend Class TareasAsientos
             If CopiaCeldasDGV(ActiveControl) Then
                 e.Handled = True
             End If
-        ElseIf e.KeyValue = 86 And e.Control Then
+        ElseIf e.KeyValue = Keys.V And e.Control Then
             If PegaExcelaDGV(ActiveControl) Then
                 e.Handled = True
             End If
-        ElseIf e.KeyValue = 46 Then
+        ElseIf e.KeyValue = Keys.Delete Then
             If BorraCeldasDGV(ActiveControl) Then
                 e.Handled = True
             End If

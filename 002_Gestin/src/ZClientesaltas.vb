@@ -220,7 +220,7 @@ Friend Class ZClientesaltas
     Private Sub ZClientesaltas_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F4 Then
             Process.Start("Calc.exe")
-        ElseIf e.KeyCode = 112 Then
+        ElseIf e.KeyCode = Keys.F1 Then
             System.Windows.Forms.Help.ShowHelp(ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3230")
         End If
     End Sub

@@ -209,9 +209,9 @@ Friend Class ZOCCarga
             Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3475")
         ElseIf e.KeyCode = Keys.C And e.Control Then
             If CopiaCeldasDGV(Me.ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = Asc("V") And e.Control Then
+        ElseIf e.KeyValue = Keys.V And e.Control Then
             If PegaExcelaDGV(Me.ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 46 Then
+        ElseIf e.KeyValue = Keys.Delete Then
             If BorraCeldasDGV(Me.ActiveControl) Then e.Handled = True
         ElseIf e.KeyCode = Keys.F And e.Control Then
             If _Tlb_Busqueda.Enabled Then _Tlb_Busqueda0.PerformClick()

@@ -189,9 +189,9 @@ Partial Friend Class ZOrdencobro
             System.Diagnostics.Process.Start("Calc.exe")
         ElseIf e.KeyCode = Keys.C And e.Control Then
             If CopiaCeldasDGV(ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 86 And e.Control Then
+        ElseIf e.KeyValue = Keys.V And e.Control Then
             If PegaExcelaDGV(ActiveControl) Then e.Handled = True
-        ElseIf e.KeyValue = 46 Then
+        ElseIf e.KeyValue = Keys.Delete Then
             If BorraCeldasDGV(ActiveControl) Then e.Handled = True
         ElseIf e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3180")

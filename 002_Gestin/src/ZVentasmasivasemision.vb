@@ -199,9 +199,8 @@ Friend Class ZVentasmasivasemision
         SaleForm(Me, False)
     End Sub
     Private Sub ZVentasmasivasemision_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' 115 is F4 and 112 is F1.
-        If e.KeyCode = 115 Then Process.Start("Calc.exe") : Exit Sub 'Lanza la calculadora ante F4
-        If e.KeyCode = 112 Then Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3510")
+        If e.KeyCode = Keys.F4 Then Process.Start("Calc.exe") : Exit Sub 'Lanza la calculadora ante F4
+        If e.KeyCode = Keys.F1 Then Help.ShowHelp(Me.ParentForm, "HelpG.chm", HelpNavigator.TopicId, "3510")
 
     End Sub
     Sub ZVentasmasivasemision_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
