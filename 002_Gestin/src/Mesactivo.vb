@@ -99,8 +99,8 @@ Friend Class Mesactivo
                 If Principal.TlbPeríodo.Tag = "Sigue" Then
                     'Cierre definitivo del período, advertencia previa
                     If HayAutomatismo Then
-                        ' 6 is the value of vbYes; the confirmation is answered without asking.
-                        Mivar = 6
+                        ' The confirmation is answered without asking.
+                        Mivar = vbYes
                     Else
                         Mivar = MsgBox("Efectuado un 'cierre total' del período NO SE PODRÁN EFECTUAR MODIFICACIONES sobre los datos registrados. ¿Desea realmente continuar?", MsgBoxStyle.Question + vbYesNo)
                     End If
@@ -300,7 +300,7 @@ Friend Class Mesactivo
                 ' Without an InnerException the failure is not shown here. Callers detect it by
                 ' the missing zip.
                 If Not IsNothing(err.InnerException) Then
-                    MsgBox(err.Message, 16)
+                    MsgBox(err.Message, MsgBoxStyle.Critical)
                 End If
             End Try
             If CbTipo.SelectedIndex = 0 Or HayAutomatismo Then
@@ -312,7 +312,7 @@ Friend Class Mesactivo
                         If System.IO.File.Exists(Ret & "\EC-Datos.zip") Then Kill(Ret & "\EC-Datos.zip")
                         System.IO.File.Copy(MiRutaS & "\EC-Datos.zip", Ret & "\EC-Datos.zip", True)
                     Catch err As Exception
-                        MsgBox(err.Message, 16)
+                        MsgBox(err.Message, MsgBoxStyle.Critical)
                     End Try
                 End If
             End If
@@ -648,14 +648,14 @@ Friend Class Mesactivo
     ''' </summary>
     Public Function Controles(ByRef MiDir As String, ByRef Avisa As Boolean) As Boolean
         If MiDir = "" Then
-            If Avisa Then MsgBox("La carpeta de destino es inexistente.", 16)
+            If Avisa Then MsgBox("La carpeta de destino es inexistente.", MsgBoxStyle.Critical)
             Return False
         End If
         Dim di As New DirectoryInfo(MiDir)
         If di.Exists Then
             Return True
         Else
-            If Avisa Then MsgBox("La carpeta de destino es inexistente.", 16)
+            If Avisa Then MsgBox("La carpeta de destino es inexistente.", MsgBoxStyle.Critical)
             Return False
         End If
     End Function

@@ -147,8 +147,7 @@ Partial Friend Class PosicionIva
         MyFile.Dispose()
         If NoMuestra = False Then
             Mivar = MsgBox("Se han exportado " & Registros & " registros en el archivo '" & Directorio & "\" & Archivo & ".txt'." & Chr(13) & Chr(13) & "¿Desea editar el archivo generado?", vbYesNo + vbInformation)
-            ' 6 is vbYes.
-            If Mivar = 6 Then Process.Start("xdg-open", """" & IO.Path.Combine(Directorio, Archivo & ".txt") & """")
+            If Mivar = vbYes Then Process.Start("xdg-open", """" & IO.Path.Combine(Directorio, Archivo & ".txt") & """")
         End If
     End Sub
 

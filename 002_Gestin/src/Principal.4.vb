@@ -159,8 +159,8 @@ Partial Friend Class Principal
                 MsgBox("Base de datos restaurada.", 64)
             End If
         Else
-            ' 48 is the exclamation icon. Dir returning "" means Backup.mdb is not in MiRutaS.
-            MsgBox("No hay ninguna copia de seguridad de su sistema.", 48)
+            ' Dir returning "" means Backup.mdb is not in MiRutaS.
+            MsgBox("No hay ninguna copia de seguridad de su sistema.", MsgBoxStyle.Exclamation)
         End If
     End Sub
     Sub Resumenimputacionesc_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Resumenimputacionesc.Click, TSBResCompras.Click
