@@ -80,7 +80,7 @@ Namespace DAO
         End Property
 
         Public Sub Execute(ByVal Query As String, Optional ByVal Options As Object = Nothing)
-            Jet.Ejecutar(Conn, Query, Nothing, Not (TypeOf Options Is Integer OrElse TypeOf Options Is [Enum]) OrElse (CInt(Options) And 128) = 0)
+            Jet.Ejecutar(Conn, Query, Nothing, Not (TypeOf Options Is Integer OrElse TypeOf Options Is [Enum]) OrElse (CInt(Options) And RecordsetOptionEnum.dbFailOnError) = 0)
         End Sub
 
         Public Function OpenRecordset(ByVal Name As String, Optional ByVal Type As Object = Nothing, Optional ByVal Options As Object = Nothing, Optional ByVal LockEdit As Object = Nothing) As Recordset
@@ -440,7 +440,7 @@ Namespace DAO
         End Function
 
         Public Sub Execute(Optional ByVal Options As Object = Nothing)
-            Jet.Ejecutar(_conn, _sql, Valores(), Not (TypeOf Options Is Integer OrElse TypeOf Options Is [Enum]) OrElse (CInt(Options) And 128) = 0)
+            Jet.Ejecutar(_conn, _sql, Valores(), Not (TypeOf Options Is Integer OrElse TypeOf Options Is [Enum]) OrElse (CInt(Options) And RecordsetOptionEnum.dbFailOnError) = 0)
         End Sub
 
         Public Sub Close()
