@@ -7,7 +7,7 @@ Namespace AFIPWSClient
         Public ReadOnly Property ServerAFIPDisponible As Boolean
             Get
                 Try
-                    Dim r As WsConstancia.dummyReturn = New WsConstancia.PersonaServiceA5Client().dummy()
+                    Dim r As WsConstancia.dummyReturn = Util.Llamar(New WsConstancia.PersonaServiceA5Client(), Function(c) c.dummy())
                     Return r.appserver = "OK" And r.dbserver = "OK" And r.authserver = "OK"
                 Catch ex As Exception
                     Persistencia.EscribirLog("Error al Invocar el WsConstancia.dummy", ex.Message)
@@ -18,7 +18,7 @@ Namespace AFIPWSClient
 
         Public Function SolicitarConstancia(ByVal sign As String, ByVal token As String, ByVal cuitRepresentada As Long, ByVal idPersona As Long) As WsConstancia.personaReturn
             Try
-                Return New WsConstancia.PersonaServiceA5Client().getPersona_v2(token, sign, cuitRepresentada, idPersona)
+                Return Util.Llamar(New WsConstancia.PersonaServiceA5Client(), Function(c) c.getPersona_v2(token, sign, cuitRepresentada, idPersona))
             Catch ex As Exception
                 Persistencia.EscribirLog("Error al Invocar el WsConstancia.getPersona_v2", ex.Message)
                 Throw

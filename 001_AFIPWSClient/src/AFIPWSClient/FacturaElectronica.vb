@@ -29,7 +29,7 @@ Namespace AFIPWSClient
         Public ReadOnly Property ServerAFIPDisponible As Boolean
             Get
                 Try
-                    Dim r As Wsfev1.DummyResponse = New Wsfev1.ServiceSoapClient().FEDummy()
+                    Dim r As Wsfev1.DummyResponse = Util.Llamar(New Wsfev1.ServiceSoapClient(), Function(c) c.FEDummy())
                     Return r.AppServer = "OK" And r.DbServer = "OK" And r.AuthServer = "OK"
                 Catch ex As Exception
                     Persistencia.EscribirLog("Error al Invocar el Wsfev1.FEDummy", ex.Message)
@@ -43,7 +43,7 @@ Namespace AFIPWSClient
         ''' </summary>
         Public Function UltimoCbteAutorizado(ByVal sign As String, ByVal token As String, ByVal cuit As Long, ByVal ptoVta As Integer, ByVal cbteTipo As Integer) As Integer
             Try
-                Dim r As Wsfev1.FERecuperaLastCbteResponse = New Wsfev1.ServiceSoapClient().FECompUltimoAutorizado(Autorizacion(sign, token, cuit), ptoVta, cbteTipo)
+                Dim r As Wsfev1.FERecuperaLastCbteResponse = Util.Llamar(New Wsfev1.ServiceSoapClient(), Function(c) c.FECompUltimoAutorizado(Autorizacion(sign, token, cuit), ptoVta, cbteTipo))
                 If Not r.Errors Is Nothing Then
                     EscribirErrores("Error en Wsfev1.FECompUltimoAutorizado", r.Errors)
                     Return -1
@@ -64,7 +64,7 @@ Namespace AFIPWSClient
             Dim caResponse As New SolicitarCAEResponse
             Persistencia.RegistrarValoresSolicitudCAE(sign, token, cuit.ToString, ptoVta, cbteTipo, cbteDesde, cbteHasta, cbteFecha)
             Try
-                caResponse.SetSolicitarCAEResponse(New Wsfev1.ServiceSoapClient().FECAESolicitar(Autorizacion(sign, token, cuit), solicitud))
+                caResponse.SetSolicitarCAEResponse(Util.Llamar(New Wsfev1.ServiceSoapClient(), Function(c) c.FECAESolicitar(Autorizacion(sign, token, cuit), solicitud)))
             Catch ex As Exception
                 Persistencia.EscribirLog("Error al Invocar el Wsfev1.FECAESolicitar", ex.Message)
                 Throw
@@ -79,7 +79,7 @@ Namespace AFIPWSClient
         ''' </summary>
         Public Function FECAEAConsultar(ByVal sign As String, ByVal token As String, ByVal cuit As Long, ByVal cbteNro As Integer, ByVal ptoVta As Integer, ByVal cbteTipo As Integer) As Wsfev1.FECompConsultaResponse
             Try
-                Dim r As Wsfev1.FECompConsultaResponse = New Wsfev1.ServiceSoapClient().FECompConsultar(Autorizacion(sign, token, cuit), New Wsfev1.FECompConsultaReq With {.CbteTipo = cbteTipo, .CbteNro = cbteNro, .PtoVta = ptoVta})
+                Dim r As Wsfev1.FECompConsultaResponse = Util.Llamar(New Wsfev1.ServiceSoapClient(), Function(c) c.FECompConsultar(Autorizacion(sign, token, cuit), New Wsfev1.FECompConsultaReq With {.CbteTipo = cbteTipo, .CbteNro = cbteNro, .PtoVta = ptoVta}))
                 EscribirErrores("Error en Wsfev1.FECompConsultar", r.Errors)
                 If r.ResultGet Is Nothing Then r.ResultGet = New Wsfev1.FECompConsResponse
                 Return r

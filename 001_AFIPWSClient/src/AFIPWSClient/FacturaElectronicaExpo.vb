@@ -21,7 +21,7 @@ Namespace AFIPWSClient
         Public ReadOnly Property ServerAFIPDisponible As Boolean
             Get
                 Try
-                    Dim r As Wsfexv1.DummyResponse = New Wsfexv1.ServiceSoapClient().FEXDummy()
+                    Dim r As Wsfexv1.DummyResponse = Util.Llamar(New Wsfexv1.ServiceSoapClient(), Function(c) c.FEXDummy())
                     Return r.AppServer = "OK" And r.DbServer = "OK" And r.AuthServer = "OK"
                 Catch ex As Exception
                     Persistencia.EscribirLog("Error al Invocar el Wsfexv1.FEXDummy", ex.Message)
@@ -35,7 +35,7 @@ Namespace AFIPWSClient
         ''' </summary>
         Public Function UltimoCbteExpoAutorizado(ByVal sign As String, ByVal token As String, ByVal cuit As Long, ByVal ptoVta As Integer, ByVal cbteTipo As Integer) As Integer
             Try
-                Dim r As Wsfexv1.FEXResponseLast_CMP = New Wsfexv1.ServiceSoapClient().FEXGetLast_CMP(New Wsfexv1.ClsFEX_LastCMP With {.Sign = sign, .Token = token, .Cuit = cuit, .Pto_venta = ptoVta, .Cbte_Tipo = cbteTipo})
+                Dim r As Wsfexv1.FEXResponseLast_CMP = Util.Llamar(New Wsfexv1.ServiceSoapClient(), Function(c) c.FEXGetLast_CMP(New Wsfexv1.ClsFEX_LastCMP With {.Sign = sign, .Token = token, .Cuit = cuit, .Pto_venta = ptoVta, .Cbte_Tipo = cbteTipo}))
                 If Not r.FEXErr Is Nothing AndAlso r.FEXErr.ErrCode <> 0 Then
                     Persistencia.EscribirLog("Error en Wsfexv1.FEXGetLast_CMP", r.FEXErr.ErrCode & " - " & r.FEXErr.ErrMsg)
                     Return -1
@@ -55,7 +55,7 @@ Namespace AFIPWSClient
             Dim caResponse As New SolicitarCAEExpResponse
             Persistencia.RegistrarValoresSolicitudCAE(sign, token, cuit.ToString, ptoVta, cbteTipo, cbteDesde, cbteDesde, cbteFecha)
             Try
-                caResponse.SetSolicitarCAEResponse(New Wsfexv1.ServiceSoapClient().FEXAuthorize(Autorizacion(sign, token, cuit), comprobante))
+                caResponse.SetSolicitarCAEResponse(Util.Llamar(New Wsfexv1.ServiceSoapClient(), Function(c) c.FEXAuthorize(Autorizacion(sign, token, cuit), comprobante)))
             Catch ex As Exception
                 Persistencia.EscribirLog("Error al Invocar el Wsfexv1.FEXAuthorize", ex.Message)
                 Throw
@@ -70,7 +70,7 @@ Namespace AFIPWSClient
         ''' </summary>
         Public Function FECAEExpAConsultar(ByVal sign As String, ByVal token As String, ByVal cuit As Long, ByVal cbteNro As Integer, ByVal ptoVta As Integer, ByVal cbteTipo As Integer) As Wsfexv1.FEXGetCMPResponse
             Try
-                Dim r As Wsfexv1.FEXGetCMPResponse = New Wsfexv1.ServiceSoapClient().FEXGetCMP(Autorizacion(sign, token, cuit), New Wsfexv1.ClsFEXGetCMP With {.Cbte_tipo = cbteTipo, .Punto_vta = ptoVta, .Cbte_nro = cbteNro})
+                Dim r As Wsfexv1.FEXGetCMPResponse = Util.Llamar(New Wsfexv1.ServiceSoapClient(), Function(c) c.FEXGetCMP(Autorizacion(sign, token, cuit), New Wsfexv1.ClsFEXGetCMP With {.Cbte_tipo = cbteTipo, .Punto_vta = ptoVta, .Cbte_nro = cbteNro}))
                 If Not r.FEXErr Is Nothing AndAlso r.FEXErr.ErrCode <> 0 Then Persistencia.EscribirLog("Error en Wsfexv1.FEXGetCMP", r.FEXErr.ErrCode & " - " & r.FEXErr.ErrMsg)
                 If r.FEXResultGet Is Nothing Then r.FEXResultGet = New Wsfexv1.ClsFEXGetCMPR
                 Return r

@@ -167,6 +167,20 @@ Namespace AFIPWSClient
             Return File.ReadAllText(path, Encoding.UTF8)
         End Function
 
+        ''' <summary>
+        ''' Makes one call through the service's client and closes the client after its answer, or aborts it after a
+        ''' failure, as the access ticket's call does.
+        ''' </summary>
+        Public Shared Function Llamar(Of TCliente As ICommunicationObject, TRespuesta)(ByVal cliente As TCliente, ByVal llamada As Func(Of TCliente, TRespuesta)) As TRespuesta
+            Try
+                Llamar = llamada(cliente)
+                cliente.Close()
+            Catch
+                cliente.Abort()
+                Throw
+            End Try
+        End Function
+
     End Class
 
 #End Region
