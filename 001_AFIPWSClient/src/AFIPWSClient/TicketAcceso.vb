@@ -158,13 +158,7 @@ Namespace AFIPWSClient
             Try
                 ' Invocar al WSAA para obtener el Login Ticket Response
                 Dim servicioWsaa As New LoginCMSClient
-                Try
-                    loginTicketResponse = servicioWsaa.loginCms(cmsFirmadoBase64)
-                    servicioWsaa.Close()
-                Catch
-                    servicioWsaa.Abort()
-                    Throw
-                End Try
+                loginTicketResponse = Util.Llamar(servicioWsaa, Function(c) c.loginCms(cmsFirmadoBase64))
                 ' The raw response is recorded before parsing, so it is kept even if parsing
                 ' fails.
                 Persistencia.RegistrarTicketAcceso(loginTicketResponse)

@@ -169,7 +169,7 @@ Namespace AFIPWSClient
 
         ''' <summary>
         ''' Makes one call through the service's client and closes the client after its answer, or aborts it after a
-        ''' failure, as the access ticket's call does.
+        ''' failure.
         ''' </summary>
         Public Shared Function Llamar(Of TCliente As ICommunicationObject, TRespuesta)(ByVal cliente As TCliente, ByVal llamada As Func(Of TCliente, TRespuesta)) As TRespuesta
             Try
