@@ -367,7 +367,7 @@ Friend Class UpdateSV
                         HttpWebRequest)
       hwRes = DirectCast(hwRq.GetResponse(), HttpWebResponse)
     Catch ex As Exception
-      MsgBox("Ha ocurrido un error al intentar bajar el archivo:" + ChrW(13) + ChrW(10) + ex.Message, MsgBoxStyle.Exclamation)
+      Me.Invoke(New MethodInvoker(Sub() MsgBox("Ha ocurrido un error al intentar bajar el archivo:" + ChrW(13) + ChrW(10) + ex.Message, MsgBoxStyle.Exclamation))) ' on the form's thread: Mono's X11 layer crashes when this worker shows a form
       Dim d As New DownloadCompleteSafe(AddressOf DownloadComplete)
       Me.Invoke(d, True)
       Exit Sub
