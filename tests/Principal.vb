@@ -66,6 +66,24 @@ Public Class Sistema
         Assert.True(IO.File.Exists(IO.Path.Combine(Emp.Carpeta, "Reorganización al " & Today.ToString("dd-MM-yyyy") & ".mdb")))
     End Sub
 
+    ''' <summary>Y-08: the purge up to 01/2020 of a sale collected in full before it turns its line (2 of P1) into the opening
+    ''' stock and deletes the line (the marked lines stayed, to be counted again by the next purge).</summary>
+    <Fact> Sub Y08_VentaSaldadaPasaAlStockInicial()
+        Emp.Valor("Insert into VVentas (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (201905, '2019-05-10', '20-22222222-3', 'PAGA SA', '001', '0001-00000009', 242)")
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-05-10', '20-22222222-3', 'PAGA SA', '001', '0001-00000009', 242, '2019-05-20', 0, 0, 0, 0, '10')")
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo) values ('001', '0001-00000009', 1, 2, 'P1')")
+        UI(Sub()
+               Dim P = Entrar()
+               Escribir("Eliminar datos históricos", "secreta")
+               Escribir("Eliminar datos históricos", "01/2020")
+               Responder(DialogResult.OK)
+               Pulsar(Item(P, "MeliminaDatos"))
+           End Sub)
+        Emp.Valor("Delete from FIngegr where dia<'2020-01-01'") ' the cash's carried difference, which Y08 does not count
+        Assert.Equal(-2.0, Emp.Valor("Select cantidad from SStock where numero='Elim-historic' and codigo='P1'"))
+        Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where codigo='P1'"))
+    End Sub
+
     ''' <summary>Y-09: Salir saves the active period (moved one month ahead) and, the newer backup being 7 days old,
     ''' copies the database over the older one; the next start opens on the saved period.</summary>
     <Fact> Sub Y09_CopiaDeSeguridadAlSalir()
