@@ -243,7 +243,7 @@ Partial Friend Class Principal
                     ' One opening row per product built from the sale lines whose numero was
                     ' nulled above.
                     BEmpresa.Execute("Insert into " & MNube & "SStock Select '00-00000000-0' as cuit, 'Elim-historic' as numero, #" & AFechaServer(vta.AddDays(-1)) & "# as fecha, 0 as importe, 0 as tipo, 'Eliminación datos históricos' as detalle, sum(iif(tipo_compr IN ('003','008','013','021','053','077','095','110','112','113','114','119','197','203','208')," & MNube & "VDetall.cantidad,-vdetall.cantidad)) as cantidad, " + MNube + "VDetall.codigo as codigo from " & MNube & "VDetall where isnull(numero) group by " + MNube + "VDetall.codigo")
-                    BEmpresa.Execute("Delete from " & MNube + "VDetall where isnull(tipo_compr)", DAO.RecordsetOptionEnum.dbSeeChanges)
+                    BEmpresa.Execute("Delete from " & MNube + "VDetall where isnull(numero)", DAO.RecordsetOptionEnum.dbSeeChanges)
                     ttb = BEmpresa.OpenRecordset("Select * from " & MNube & "VCobros where fecha_pago<#" & AFechaServer(vta) & "# and (left(numero,8)='Anticipo' or left(numero,8)='Ajuste  ') and pagos>0 order by fecha_pago desc", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
                     If Not ttb.EOF Then
                         Do While Not ttb.EOF
