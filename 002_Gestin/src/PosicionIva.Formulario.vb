@@ -117,10 +117,10 @@ Partial Friend Class PosicionIva
 
         If Ruta <> "" Then
             On Error Resume Next
-            ' Only a raised error counts as a missing folder. Any other result uses Ruta exactly
-            ' as given.
+            ' A raised error or a folder that does not exist counts as a missing folder. Any other
+            ' result uses Ruta exactly as given.
             Directorio = Dir(Ruta, FileAttribute.Normal)
-            If Err.Number Then
+            If Err.Number <> 0 OrElse Not System.IO.Directory.Exists(Ruta) Then
                 MsgBox("La carpeta de destino especificada no existe.", MsgBoxStyle.Critical)
                 Exit Sub
             Else
