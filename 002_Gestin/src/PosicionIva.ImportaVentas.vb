@@ -60,8 +60,11 @@ Partial Friend Class PosicionIva
 
         db = ConectarBD(MiRuta)
         ' With more than one active seller, the first by code becomes the default. Detallado later
-        ' reports how many receipts fell back to it.
+        ' reports how many receipts fell back to it. A snapshot only counts the records it has
+        ' visited, so it goes to its end and back before the count.
         rs = db.OpenRecordset("Select * from VVende where usa=1 order by codigo", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+        rs.MoveLast()
+        rs.MoveFirst()
         If rs.RecordCount > 1 Then
             Errores = " - al vendedor indicado en 'Datos de clientes'." & vbCrLf
             Detallado = True
