@@ -276,8 +276,12 @@ Public Class Ventas2
         Emp.Valor("Update FEmpres set RECE=0")
     End Sub
 
-    ''' <summary>V-17: a mass-emission template added through ZVentascarga, modified (its line's price) and deleted.</summary>
+    ''' <summary>V-17: a mass-emission template added through ZVentascarga, modified (its line's price) and deleted; the customer's
+    ''' template of another type with the same cycle keeps its amounts (the modification was written over it too).</summary>
     <Fact> Sub V17_PlantillasAltaModificacionYBaja()
+        Emp.Valor("Insert or ignore into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', '006', '0001', '01', '01', '01', 100, 21, 0, 0, 0, 0, 121, 1, 0, 0, 0, 1)", Cuit)
+        Dim Otra = Emp.Valor("Select bruto from VMasiva where cuit=@p0 and tipo_compr='006' and ciclo=1", Cuit)
         UI(Sub()
                Dim P As Object = Ingresar()
                Pulsar(P.Menumasiva)
@@ -292,6 +296,7 @@ Public Class Ventas2
                Responder(Function(x) x.Name = "ZVentascarga", Sub(V) Reprecia(V, "2000", "Agrega"))
                Pulsar(Menu(F, "_Tlb_M"))
                Assert.Equal("2420.0|1|2000.0", Emp.Valor("Select bruto || '|' || (Select count(*) || '|' || max(importe) from VMasivaDet where cuit=@p0 and tipo_compr='001') from VMasiva where cuit=@p0 and tipo_compr='001'", Cuit))
+               Assert.Equal(Otra, Emp.Valor("Select bruto from VMasiva where cuit=@p0 and tipo_compr='006' and ciclo=1", Cuit))
                DGV.CurrentCell = DGV("DGVCuit", Array.IndexOf(Columna(DGV, "DGVTipoCompr"), "001"))
                Responder(DialogResult.Yes)
                Pulsar(Menu(F, "_Tlb_B"))
