@@ -233,6 +233,24 @@ Public Class Ventas2
         Assert.Equal("Pala", Visto)
     End Sub
 
+    ''' <summary>S-06, V-38: a code typed without its zeros ("45") into another article of a group that has 00000045 is refused as
+    ''' used, and that article's sales lines keep its code (the check looked for "45": they were moved onto 00000045's key).</summary>
+    <Fact> Sub V38_CodigoUsadoSinCeros()
+        Emp.Valor("Insert into VGrupos (codigo, nombre) values ('12', 'Dos')")
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costoad, costoporc, usa) values ('12', '00000045', 'Tornillo', 0, 0, 0, 0, 0, 1), ('12', '00000046', 'Tuerca', 0, 0, 0, 0, 0, 1)")
+        Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo, detalle) values ('001', '0001-00004600', 1, 1, '1200000046', 'Tuerca')")
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZListas", Sub(L)
+                                                            Dim A = Configuracion.Articulos(L, "12")
+                                                            Tipear(A, "DGVACodigo", Array.IndexOf(Columna(A, "DGVACodigo"), "00000046"), "45")
+                                                            L.Close()
+                                                        End Sub)
+               Pulsar(Item(Ingresar(), "ModVentas", "ConfVentas", "Listasprecios"))
+               Assert.Contains(Mensajes, Function(m) m.EndsWith(": El código ingresado ya se encuentra utilizado."))
+           End Sub)
+        Assert.Equal("1200000046", Emp.Valor("Select codigo from VDetall where numero='0001-00004600'"))
+    End Sub
+
     ''' <summary>V-02: from the quotes' list, a quote copied is saved with the next number and its line; modified, it keeps its number
     ''' with the new amount; deleted, it leaves the list and VPresup with its lines (a licensed copy).</summary>
     <Fact> Sub V02_CopiaModificacionYBajaDePresupuesto()
