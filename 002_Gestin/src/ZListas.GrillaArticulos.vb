@@ -19,11 +19,11 @@ Partial Friend Class ZListas
         If NulltoNada(DGVA("DGVACodigo", e.RowIndex).Value) = "" Then Exit Sub
         If DGVA.CurrentCell.ColumnIndex = DGVA.Columns("DGVACodigo").Index Then
             If DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value.ToString <> "" Then
-                If e.FormattedValue <> DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value Then
+                If Strings.Right(Replace("          " & Strings.Left(Val(e.FormattedValue), 8), " ", "0"), 8) <> DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value Then
                     Dim CN As Database = ConectarBD(MiRuta)
-                    ' Checks whether the typed code already exists in the group selected in DGVG.
-                    ' Codes are unique only within a group.
-                    Dim [REM] As Recordset = CN.OpenRecordset("Select codigo from " & MNube & "VCodigo where grupo='" & SqlTexto(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value) & "' and codigo='" & SqlTexto(e.FormattedValue) & "'", RecordsetTypeEnum.dbOpenSnapshot)
+                    ' Checks whether the typed code, in the zero-padded form it is stored in, already
+                    ' exists in the group selected in DGVG. Codes are unique only within a group.
+                    Dim [REM] As Recordset = CN.OpenRecordset("Select codigo from " & MNube & "VCodigo where grupo='" & SqlTexto(DGVG("DGVGCodigo", DGVG.CurrentRow.Index).Value) & "' and codigo='" & Strings.Right(Replace("          " & Strings.Left(Val(e.FormattedValue), 8), " ", "0"), 8) & "'", RecordsetTypeEnum.dbOpenSnapshot)
                     If [REM].EOF Then
                         [REM].Close()
                         If DGVA("DGVACodigo", DGVA.CurrentRow.Index).Value.ToString <> "" Then
