@@ -298,8 +298,10 @@ Partial Friend Class SueldosNovedades
     Private Sub MaskBaja_Validating(Sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MaskBaja.Validating
         If MaskBaja.Text <> "  /  /    " Then
             e.Cancel = ControlFecha(MaskBaja, ToolTip1, "")
-            Resaltar(MaskBaja)
-            MaskBaja.Focus()
+            If e.Cancel = True Then
+                Resaltar(MaskBaja)
+                MaskBaja.Focus()
+            End If
         End If
     End Sub
     Private Sub MaskCuit_TextChanged(Sender As Object, e As EventArgs) Handles MaskCuit.TextChanged
