@@ -218,7 +218,7 @@ Partial Module Declaraciones
                         Next
                         GetWebElement(driver, OpenQA.Selenium.By.XPath("//*[contains(@onclick, '" & imax & "')]"), 25).Click()
                         If Rol = 10 Then
-                            GetWebElement(driver, OpenQA.Selenium.By.Id(""), 25).Click()
+                            GetWebElement(driver, OpenQA.Selenium.By.Id("btn_gen_cmp"), 25).Click()
                             GetWebElement(driver, OpenQA.Selenium.By.Id("puntodeventa"), 25).Click()
                             GetWebElement(driver, OpenQA.Selenium.By.Id("puntodeventa"), 25).SendKeys(Left(PosicionIva.CbPV.Text, 4))
                             GetWebElement(driver, OpenQA.Selenium.By.Id("puntodeventa"), 25).Click()
