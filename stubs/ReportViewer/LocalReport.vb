@@ -179,8 +179,11 @@ Namespace Microsoft.Reporting.WinForms
         Private Shared Function Medida(deviceInfo As String, Nombre As String, Defecto As Integer) As Integer
             Dim v As String = Dato(deviceInfo, Nombre).ToLower()
             If v = "" Then Return Defecto
-            Dim n As Double = Val(v.Replace(",", "."))
-            Return CInt(n * 100 / If(v.EndsWith("cm"), 2.54, If(v.EndsWith("mm"), 25.4, 1)))
+            ' A size is an invariant number (a point, never a comma) and its unit.
+            Dim m = RegularExpressions.Regex.Match(v, "^(\d*\.?\d+)(cm|mm|in)$")
+            If Not m.Success Then Throw New ArgumentException("The value of the " & Nombre & " DeviceInfo parameter is not valid.")
+            Dim n As Double = Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+            Return CInt(n * 100 / If(m.Groups(2).Value = "cm", 2.54, If(m.Groups(2).Value = "mm", 25.4, 1)))
         End Function
 
         Public Sub Render(format As String, deviceInfo As String, createStream As CreateStreamCallback, ByRef warnings As Warning())
