@@ -83,8 +83,16 @@ Module Paginas
                 Return Html("Comprobantes en línea", "<h1>Empresa a representar</h1>" & E)
             Case "/rcel/menu"
                 Console.WriteLine("RCEL empresa " & Datos.Where(Function(x) x(0) = "EMPRESA")(CInt(Val(P, "e")))(1))
-                Return Html("Comprobantes en línea", "<h1>Menú principal</h1><p><button id=""btn_generar_cbte"">Generar comprobantes</button>" &
+                Return Html("Comprobantes en línea", "<h1>Menú principal</h1><p><button id=""btn_gen_cmp"" onclick=""location='generar'"">Generar comprobantes</button>" &
                             "<button id=""btn_consultas"" onclick=""location='consultas'"">Consultas</button></p>")
+            Case "/rcel/generar"
+                ' The list offers the points of sale of the issued vouchers; the point chosen comes back in the address.
+                If Val(P, "puntodeventa") <> "" Then Console.WriteLine("RCEL punto de venta " & Val(P, "puntodeventa"))
+                Dim O = "<option value="""">Seleccionar...</option>"
+                For Each Punto In Datos.Where(Function(x) x(0) = "COMPROBANTE" AndAlso x(1) = "E").Select(Function(x) N(x(4), 4)).Distinct()
+                    O &= "<option value=""" & Punto & """" & If(Punto = Val(P, "puntodeventa"), " selected", "") & ">" & Punto & "</option>"
+                Next
+                Return Html("Comprobantes en línea", "<h1>Generar comprobantes</h1><p>Punto de venta <select id=""puntodeventa"" onchange=""location='generar?puntodeventa='+this.value"">" & O & "</select></p>")
             Case "/rcel/consultas"
                 Return Html("Comprobantes en línea", "<form id=""f"" action=""resultado""><p>Desde <input id=""fed"" name=""fed""> Hasta <input id=""feh"" name=""feh""></p>" &
                             "<p>Punto de venta <input id=""puntodeventa"" name=""puntodeventa""></p><input type=""button"" value=""Buscar"" onclick=""validarCampos();""></form>" &
