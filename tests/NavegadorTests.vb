@@ -127,12 +127,14 @@ Public Class Navegador
     End Sub
 
     <Fact> Sub T10_AbreFacturadorEnLinea()
+        Sitios.Escribir("COMPROBANTE;E;2026-01-15;1;3;125;30712345678;CLIENTE SA;PES;1;1000;0;0;0;210;1210;71234567890123;2026-01-25;Servicios de enero") ' the site offers point 0003, of an issued voucher
         UI(Sub()
                Dim F = PosicionIva(Ingresar())
                Boton(F, "BtnFacturar").PerformClick()
            End Sub)
         Assert.Contains("AFIP ingreso 20123456789 rcel", Sitios.Registro)
         Assert.Contains("RCEL empresa SU EMPRESA", Sitios.Registro)
+        Assert.Contains("RCEL punto de venta 0003", Sitios.Registro)
     End Sub
 
     <Fact> Sub T07_ImportaComprobantesEnLinea()
