@@ -117,7 +117,7 @@ Friend Class ZPV
                     ZPValtas.ShowDialog()
                 End If
             Case 2 ' _Tlb_B
-                If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                     If MsgBox("¿Desea realmente eliminar este punto de venta?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Dim DB As Database = ConectarBD(MiRuta)
                         ' A point of sale has one row per invoice type, so the delete is keyed by
