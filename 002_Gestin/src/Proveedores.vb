@@ -189,7 +189,7 @@ Friend Class Proveedores
                 End If
 
             Case 2
-                If VerificoPermiso("ComprasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("ComprasConfigura", "B", "B", ToolTip1, DGV, "") Then
                     If DGV("DGVCuit", DGV.CurrentRow.Index).Value.ToString = "00-00000000-0" Then
                         MsgBox("No se puede modificar este dato.", vbExclamation + vbOKOnly)
                     Else
