@@ -153,7 +153,7 @@ Friend Class Proveedores
         MueveForms(Me, 1)
     End Sub
     Private Sub Proveedores_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If Me.Tag = " and 1 = 1 " Then Ubicarse(DGV.Columns("DGVCuit").Index, -1, True, DGV, Mid$(Resumenproveedor.CbProv.Text, 51, 13), 0, "", 0, "", 0, "")
+        If Me.Tag = " and 1 = 1 " Then Ubicarse(DGV.Columns("DGVCuit").Index, -1, True, DGV, Mid$(Resumenproveedor.CbProv.Text, 101, 13), 0, "", 0, "", 0, "")
     End Sub
 
     Public Sub Tlb_ButtonClick(Sender As Object, e As EventArgs) Handles _Tlb_A.Click, _Tlb_M.Click, _Tlb_B.Click, _Tlb_Selecciona.Click, _Tlb_Busqueda.ButtonClick, _Tlb_Impresion.ButtonClick, _Tlb_Filtro.ButtonClick
