@@ -287,6 +287,29 @@ Public Class Compras
            End Sub)
     End Sub
 
+    ''' <summary>C-14, C-20: the suppliers' list opened for the supplier chosen in the statement (its Tag " and 1 = 1 ", as the
+    ''' customers' statement opens theirs) stands on that supplier: the statement's item holds the name in 100 characters, then the CUIT.</summary>
+    <Fact> Sub C14_C20_ListaEnElProveedorDelResumen()
+        Emp.Valor("Insert into CCuit (cuit, proveedor, tipo_prove, inscripto, iva, imputacion, cmemo) values ('20-12345678-6', 'ZETA PROVEEDOR SA', '5', 'S', 'RI', '01', '')")
+        Dim Actual As String = Nothing
+        Try
+            UI(Sub()
+                   Dim P = Ingresar()
+                   Pulsar(Menu(P, "TSBRP"))
+                   Dim Prov = Campo(Of ComboBox)(Forma("Resumenproveedor"), "CbProv")
+                   Elegir(Prov, "ZETA PROVEEDOR SA")
+                   Forma("Proveedores").Tag = " and 1 = 1 "
+                   Pulsar(Item(P, "ModCompras", "ConfCompras", "Datosprove"))
+                   Application.DoEvents()
+                   Actual = CStr(Ctl(Of DataGridView)(Forma("Proveedores"), "DGV").CurrentRow.Cells("DGVCuit").Value)
+                   Elegir(Prov, "PROVEEDOR PRUEBA SA") ' the statement keeps its supplier's place for its next opening
+               End Sub)
+        Finally
+            Emp.Valor("Delete from CCuit where cuit='20-12345678-6'")
+        End Try
+        Assert.Equal("20-12345678-6", Actual)
+    End Sub
+
     ''' <summary>C-23: a purchase account added through the code table, and a used code refused; one that a supplier uses is not
     ''' deleted, a free one is, and the list then shows the table's codes.</summary>
     <Fact> Sub C23_CuentasDeCompras()
@@ -487,5 +510,49 @@ Public Class Compras
             Emp.Valor("Update FEmpres set CatStock=0")
         End Try
         Assert.Equal("0001-00000162", Emp.Valor("Select group_concat(nrofact) from SStock where numero='0001-00000009'"))
+    End Sub
+End Class
+
+' Deletes in the lists behind the users' permissions (Datos de la empresa, Seguridad), whose 'B' is the right to delete.
+Public Class BajaSinPermiso
+    Inherits EmpresaConNombre
+    Implements IClassFixture(Of Empresa)
+    Sub New(e As Empresa)
+        MyBase.New(e)
+        Compras.Proveedor(Emp)
+    End Sub
+
+    ''' <summary>C-21, V-37: a user who may add and modify suppliers and points of sale (CAM) but not delete them deletes
+    ''' neither. Users and permissions are a full-version function (NoLiberado): the test begins behind the licence check.</summary>
+    <Fact> Sub C21_V37_BajaSinPermisoDeBaja()
+        Dim Solo = Programa.GetType("Gestión.Declaraciones").GetField("SoloUnUser")
+        Try
+            UI(Sub()
+                   Usuario(Entrar(), "CmAgrega", "clave3", "Pedro", Sub(f)
+                                                                        Dim G = Ctl(Of DataGridView)(f, "DGVPermisos")
+                                                                        For Each M In {"ComprasConfigura", "VentasConfigura"}
+                                                                            G("DGVPermisosPTipo", Array.IndexOf(Columna(G, "DGVPermisosPModulo"), M)).Value = "CAM"
+                                                                        Next
+                                                                    End Sub)
+                   Solo.SetValue(Nothing, False) ' as a start has it: this run logged in while the company had one user
+                   Dim P = Entrar("clave3")
+                   Pulsar(Item(P, "ModCompras", "ConfCompras", "Datosprove"))
+                   Dim DGV = Ctl(Of DataGridView)(Forma("Proveedores"), "DGV")
+                   DGV.CurrentCell = Fila(DGV, "DGVCuit", Compras.Cuit).Cells("DGVProveedor")
+                   Responder(DialogResult.Yes)
+                   Pulsar(Menu(Forma("Proveedores"), "_Tlb_B"))
+                   Responder(Function(f) f.Name = "ZPV", Sub(f)
+                                                             Dim G = Campo(Of DataGridView)(f, "DGV")
+                                                             G.CurrentCell = Fila(G, "DGVTipocomp", "006").Cells("DGVNombre")
+                                                             Responder(DialogResult.Yes)
+                                                             Pulsar(Menu(f, "_Tlb_B"))
+                                                             f.Close()
+                                                         End Sub)
+                   Pulsar(Item(P, "ModVentas", "ConfVentas", "MenuVtoComprobantes"))
+               End Sub)
+        Finally
+            Solo.SetValue(Nothing, True)
+        End Try
+        Assert.Equal("1|1", Emp.Valor("Select (Select count(*) from CCuit where cuit=@p0) || '|' || (Select count(*) from VPVtas where codigo='0001' and tipocomp='006')", Compras.Cuit))
     End Sub
 End Class
