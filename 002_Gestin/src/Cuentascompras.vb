@@ -249,7 +249,7 @@ Friend Class Cuentascompras
                             ' The account is deleted only if no supplier default and no purchase
                             ' document refers to it. The first reference found stops the deletion
                             ' and reports that table.
-                            If VerificoPermiso("ComprasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("ComprasConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Proveedores, Comprobantes
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "CCuit where imputacion='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -283,7 +283,7 @@ Friend Class Cuentascompras
                         Case MNube & "VCuenta"
                             ' The account is deleted only if no sale and no bulk invoice refers to
                             ' it.
-                            If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Comprobantes, Facturas masivas
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "VVentas where imputacion='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -315,7 +315,7 @@ Friend Class Cuentascompras
                             ' Every payment, collection, fund entry, deferred-cheque,
                             ' bank-statement and securities table is checked in turn. Any
                             ' reference blocks the deletion, and each case shows its own message.
-                            If VerificoPermiso("FondosConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("FondosConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Pagos, Cobranzas, Asientos de fondos, Ch. Diferidos, Conciliaciones, Valores a pagar, Valores a cobrar
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "CPagos where imputac='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -392,7 +392,7 @@ Friend Class Cuentascompras
                         Case MNube & "FSucurs"
                             ' A branch is deleted only if no purchase, sale or point of sale
                             ' refers to it.
-                            If VerificoPermiso("FondosConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("FondosConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Comprobantes emitidos y recibidos, puntos de venta.
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "CCompras where sucursal='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -431,7 +431,7 @@ Friend Class Cuentascompras
                                 Acceso.Close()
                             End If
                         Case MNube & "VCobra"
-                            If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Cobranzas
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "VCobros where cobra='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -451,7 +451,7 @@ Friend Class Cuentascompras
                                 Acceso.Close()
                             End If
                         Case MNube & "VVende"
-                            If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: Ventas
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "VVentas where vende='" &
                                                              MiCodigo & "'", DAO.RecordsetTypeEnum.dbOpenSnapshot)
@@ -471,7 +471,7 @@ Friend Class Cuentascompras
                                 Acceso.Close()
                             End If
                         Case "VTasiva"
-                            If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 'Verificaciones: No requiere
                                 If DGV("DGVTasa", DGV.CurrentRow.Index).Value.ToString = "" Then
                                     Acceso.Execute("Delete from " & Principal.Tag & " where isnull(tasa)", DAO.RecordsetOptionEnum.dbSeeChanges)
@@ -486,7 +486,7 @@ Friend Class Cuentascompras
                                 Acceso.Close()
                             End If
                         Case MNube & "VMonedas"
-                            If VerificoPermiso("FondosConfigura", "M", "B", ToolTip1, DGV, "") Then
+                            If VerificoPermiso("FondosConfigura", "B", "B", ToolTip1, DGV, "") Then
                                 ' moneda is compared as a number, so the cell value is placed in
                                 ' the SQL without quotes.
                                 MiCta = Acceso.OpenRecordset("Select * from " & MNube & "VVentas where moneda=" &

@@ -279,7 +279,7 @@ Friend Class Ivacompras
                     ComprasCarga.ShowDialog()
                 End If
             Case 3 ' Borro registros
-                If VerificoPermiso("ComprasCompra", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("ComprasCompra", "B", "B", ToolTip1, DGV, "") Then
                     Dim db = ConectarBD(MiRuta)
                     Dim rdo1 = db.OpenRecordset("Select * from " & MNube & "CPagos, FImppag where codigo=imputac and dia=#" &
                                                 AFechaServer(DGV("DGVDia", DGV.CurrentRow.Index).Value) &

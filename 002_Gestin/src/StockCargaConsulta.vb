@@ -215,7 +215,7 @@ Friend Class StockCargaConsulta
                     CalculaTotales()
                 End If
             Case 3 'Suprimir
-                If VerificoPermiso("StockCarga", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("StockCarga", "B", "B", ToolTip1, DGV, "") Then
                     If MsgBox("¿Desea eliminar este movimiento de stock?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Dim Md As DAO.Database = ConectarBD(MiRuta)
 

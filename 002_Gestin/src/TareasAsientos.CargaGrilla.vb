@@ -436,7 +436,7 @@ Partial Friend Class TareasAsientos
                     DGV.Focus()
                 End If
             Case 3 'Elimina
-                If VerificoPermiso("FondosCarga", "M", "B", ToolTip1, DGV, "") Then
+                If VerificoPermiso("FondosCarga", "B", "B", ToolTip1, DGV, "") Then
                     If MsgBox("¿Desea eliminar el registro " & MaskRg.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Dim MBase As Database = ConectarBD(MiRuta)
                         ' The values go as parameters: p0 the register, p1 and p2 its month and year.

@@ -35,7 +35,7 @@ Partial Friend Class ZListas
                     ZListasaltas.ShowDialog()
                 End If
             Case 2 'Borra
-                If VerificoPermiso("VentasConfigura", "M", "B", ToolTip1, SSTab1, "") Then
+                If VerificoPermiso("VentasConfigura", "B", "B", ToolTip1, SSTab1, "") Then
                     Select Case SSTab1.SelectedIndex
                         Case 0
                             db = Declaraciones.ConectarBD(Declaraciones.MiRuta)

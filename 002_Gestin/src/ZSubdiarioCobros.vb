@@ -96,7 +96,7 @@ Friend Class ZSubdiarioCobros
                 ContinúaOCImputaciones = ""
             End If
         ElseIf Sender Is _Tlb_B Then
-            If VerificoPermiso("VentasCobro", "M", "B", ToolTip1, DGV, "") Then
+            If VerificoPermiso("VentasCobro", "B", "B", ToolTip1, DGV, "") Then
                 If MsgBox("¿Desea eliminar la Orden de cobro " & DGV.Item("DGVNum_op", DGV.CurrentRow.Index).Value & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Dim Mi As Database = ConectarBD(MiRuta)
                     Dim Fecha As String = Format(CDate(DGV.Item("DGVFecha_pago", DGV.CurrentRow.Index).Value), "dd/MM/yyyy")

@@ -168,7 +168,7 @@ Friend Class ZVentasmasivas
                         CalculaTotales()
                     End If
                 Case 3   'Borrar
-                    If VerificoPermiso("VentasVenta", "M", "B", ToolTip1, DGV, "") Then
+                    If VerificoPermiso("VentasVenta", "B", "B", ToolTip1, DGV, "") Then
                         If MsgBox("¿Desea eliminar este cliente de la emisión masiva?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                             Dim ConjuntoMD As Database
                             ConjuntoMD = ConectarBD(MiRuta)
