@@ -290,6 +290,38 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-13: a sale whose receipt also settles another sale is not annulled: the receipt stays whole.</summary>
+    <Fact> Sub V13_ReciboDeVariasVentasNoSeAnula()
+        Venta(Emp, "0009-00000081", 100)
+        Venta(Emp, "0009-00000082", 200)
+        Cobro("0009-00000081", 121, 81)
+        Cobro("0009-00000082", 242, 81)
+        UI(Sub()
+               Dim DGV = Registro(Ingresar())
+               Responder(DialogResult.Yes)
+               PulsarEn(Forma("ZIvaventas"), DGV, "0009-00000081", "_Tlb_Anula")
+               Assert.Contains("agrupa otros comprobantes", Mensajes.Last())
+               Assert.Equal(2L, Emp.Valor("Select count(*) from VCobros where num_op=81"))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-12, V-13: a sale collected with a cheque since handed over in a payment order is neither deleted nor annulled:
+    ''' the refusal names the payment order and the cheque stays.</summary>
+    <Fact> Sub V12_V13_ChequeEntregadoNoSeBorra()
+        Venta(Emp, "0009-00000083", 100)
+        Cobro("0009-00000083", 121, 83, "30")
+        Emp.Valor("Insert into VValore (dia, modulo, vto, valor, detalle, ingreso, imputacion, baja, op) values (@p0, 'OC  83', @p0, 4711, 'Banco Nación', 121, '30', @p0, 'OP   7')", Today.ToString("yyyy-MM-dd"))
+        UI(Sub()
+               Dim DGV = Registro(Ingresar())
+               For Each Cual In {"_Tlb_B", "_Tlb_Anula"}
+                   Responder(DialogResult.Yes)
+                   PulsarEn(Forma("ZIvaventas"), DGV, "0009-00000083", Cual)
+                   Assert.Contains("OP   7", Mensajes.Last())
+               Next
+               Assert.Equal(1L, Emp.Valor("Select count(*) from VValore where modulo='OC  83'"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-15: in the free version a sale's print dialog, opened from the register, offers no PDF and no e-mail.</summary>
     <Fact> Sub V15_SinPdfNiMailEnVersionFree()
         Venta(Emp, "0009-00000015", 100)
@@ -550,15 +582,38 @@ Public Class Ventas
         Assert.Equal(46.8, CDbl(Remanente), 2) ' 96,80 owed, 50 collected
     End Sub
 
+    ''' <summary>V-22: an adjustment between customer and supplier opens its receipt with the adjustment's total, nothing to
+    ''' receive and the account fixed.</summary>
+    <Fact> Sub V22_AjusteSinValores()
+        Emp.Valor("Insert or ignore into CCuit (cuit, proveedor) values (@p0, 'CLIENTE PRUEBA SA')", Cuit)
+        Dim Importes As String = Nothing
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Campo(Of RadioButton)(F, "OptionAjuste").Checked = True
+                                                             Elegir(Campo(Of ComboBox)(F, "CbAj"), "CLIENTE PRUEBA SA")
+                                                             Campo(Of TextBox)(F, "TextAnticipo").Text = "50"
+                                                             Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                              Importes = CDbl(Campo(Of TextBox)(O, "TxTotal").Text) & "|" & CDbl(Campo(Of TextBox)(O, "LbValor").Text) & "|" & Campo(Of ComboBox)(O, "CbImppag").Enabled
+                                                                                                              Responder(DialogResult.Yes)
+                                                                                                              Campo(Of Button)(O, "Cancela").PerformClick()
+                                                                                                          End Sub)
+                                                             Boton(F, "Pagar").PerformClick()
+                                                             F.Close()
+                                                         End Sub)
+               Pulsar(Menu(Ingresar(), "TSBOC"))
+           End Sub)
+        Assert.Equal("50|0|False", Importes)
+    End Sub
+
     ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
     Friend Shared Function Renglon(Pdf As String, Texto As String) As String
         Return Assert.Single(IO.File.ReadAllLines(Pdf, Text.Encoding.GetEncoding(28591)), Function(l) l.Contains(Texto))
     End Function
 
-    ''' <summary>A receipt of this month for part of a sale, written as ZOrdencobro saves it (cash).</summary>
-    Private Sub Cobro(Numero As String, Pagos As Double, NumOp As Integer)
+    ''' <summary>A receipt of this month for part of a sale, written as ZOrdencobro saves it (cash, or this account).</summary>
+    Private Sub Cobro(Numero As String, Pagos As Double, NumOp As Integer, Optional Imputac As String = "10")
         Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, num_op, iva, gcias, ibrutos, sijp, imputac, cobra) " &
-                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, @p3, @p0, @p4, 0, 0, 0, 0, '10', '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero, Pagos, NumOp)
+                  "values (@p0, @p1, 'CLIENTE PRUEBA SA', '001', @p2, @p3, @p0, @p4, 0, 0, 0, 0, @p5, '01')", Today.ToString("yyyy-MM-dd"), Cuit, Numero, Pagos, NumOp, Imputac)
     End Sub
 
     ''' <summary>V-25, V-27: a receipt shows in the collections register; modified there (its receipt number) and deleted, which
