@@ -172,7 +172,7 @@ Partial Friend Class ZIvaventas
                             "Verifique las Ordenes de cobro antes de proceder.", vbCritical)
                         Else
                             Dim RsAuxi As Recordset = DbCent.OpenRecordset("Select num_op from " & MNube & "VCobros where dia=#" &
-                                            AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and num_op=" & RsCent.Fields("num_op").Value & " group by num_op")
+                                            AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and num_op=" & RsCent.Fields("num_op").Value)
                             RsAuxi.MoveLast()
                             If RsAuxi.RecordCount > 1 Then
                                 RsAuxi.Close()
