@@ -97,9 +97,9 @@ Partial Friend Class ZIvaventas
                                                "Verifique las Ordenes de cobro antes de proceder.", vbCritical)
                                     Else
                                         RsAuxi.Close()
-                                        RsAuxi = DbCent.OpenRecordset("Select num_op from " & MNube & "VCobros where dia=#" &
-                                                AFechaServer(DGV.Item("DGVDia", DGV.CurrentRow.Index).Value) & "# and num_op=" & RsCent.Fields("num_op").Value)
-                                        If RsAuxi.RecordCount > 1 Then
+                                        RsAuxi = DbCent.OpenRecordset("Select op from " & MNube & "VValore where dia=#" &
+                                                AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and not isnull(op)")
+                                        If RsAuxi.RecordCount > 0 Then
                                             RsAuxi.Close()
                                             DbCent.Close()
                                             MsgBox("El sistema no puede eliminar un comprobante que ha sido cancelado" & Chr(13) &
@@ -184,8 +184,8 @@ Partial Friend Class ZIvaventas
                                 ' Looks for values of this order that carry a payment order (op).
                                 ' It uses the same OC key and the payment date.
                                 RsAuxi = DbCent.OpenRecordset("Select op from " & MNube & "VValore where dia=#" &
-                                                   AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and op<>Null")
-                                If RsAuxi.RecordCount > 1 Then
+                                                   AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and not isnull(op)")
+                                If RsAuxi.RecordCount > 0 Then
                                     RsCent.Close()
                                     RsAuxi.Close()
                                     DbCent.Close()
