@@ -120,7 +120,6 @@ Partial Friend Class ZOrdencobro
                     MaskValor.Text = Puntero
                     Label12.Text = "TOTAL DEL AJUSTE:"
                 End If
-                LbValor.Text = TxTotal.Text
                 LbCliente.Text = Trim(Strings.Left(ZOCCarga.LbProveedor.Text, 60))
                 ' The provider label holds the name in its first 60 chars and the CUIT in its last
                 ' 13.
