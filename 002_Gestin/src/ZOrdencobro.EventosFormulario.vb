@@ -115,7 +115,7 @@ Partial Friend Class ZOrdencobro
                     TxTotal.Text = ZOCCarga.TextAnticipo.Text
                     LbValor.Text = TxTotal.Text
                 Else 'es por RETIVA
-                    TxTotal.Text = OPCarga.TextAnticipo.Text
+                    TxTotal.Text = ZOCCarga.TextAnticipo.Text
                     LbValor.Text = Format(0, "Fixed") : BtContinúa.Enabled = False : LbValor.Enabled = False : TxRetIva_0.Enabled = False : TxRetIva_1.Enabled = False : CmDetalleIIBB.Enabled = False : TxRetIva_3.Enabled = False : MaskValor.Enabled = False : MaskRecibo.Enabled = False
                     MaskValor.Text = Puntero
                     Label12.Text = "TOTAL DEL AJUSTE:"
