@@ -605,6 +605,36 @@ Public Class Ventas
         Assert.Equal("50|0|False", Importes)
     End Sub
 
+    ''' <summary>V-23: the due date of a cheque already typed in the receipt's grid can be changed (under Mono the grid hands its
+    ''' check the date as a date, which the check compared with text and failed on, keeping the cell).</summary>
+    <Fact> Sub V23_VencimientoDelChequeCorregido()
+        Dim Vto As Object = Nothing, Fallo As Exception = Nothing
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
+                                                             Campo(Of RadioButton)(F, "OptionAnticipo").Checked = True
+                                                             Elegir(Campo(Of ComboBox)(F, "CbAnt"), "CLIENTE PRUEBA SA")
+                                                             Campo(Of TextBox)(F, "TextAnticipo").Text = "100"
+                                                             Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
+                                                                                                              Dim G = Campo(Of DataGridView)(O, "DGV90")
+                                                                                                              For Each C In {"dgv90vto=" & Today.AddDays(9).ToString("dd/MM/yyyy"), "DGV90valor=4713", "DGV90detalle=Banco Nación", "DGV90plaza=Rosario", "DGV90ingreso=100"}
+                                                                                                                  Tipear(G, C.Split("="c)(0), 0, C.Split("="c)(1))
+                                                                                                              Next
+                                                                                                              Fallo = Record.Exception(Sub() Tipear(G, "dgv90vto", 0, Today.AddDays(40).ToString("dd/MM/yyyy")))
+                                                                                                              Vto = G("dgv90vto", 0).Value
+                                                                                                              G.CancelEdit()
+                                                                                                              Responder(DialogResult.Yes)
+                                                                                                              Campo(Of Button)(O, "Cancela").PerformClick()
+                                                                                                          End Sub)
+                                                             Boton(F, "Pagar").PerformClick()
+                                                             F.Close()
+                                                         End Sub)
+               Pulsar(Menu(Ingresar(), "TSBOC"))
+           End Sub)
+        Assert.Null(Fallo)
+        Assert.Equal(Today.AddDays(40), Vto)
+    End Sub
+
     ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
     Friend Shared Function Renglon(Pdf As String, Texto As String) As String
         Return Assert.Single(IO.File.ReadAllLines(Pdf, Text.Encoding.GetEncoding(28591)), Function(l) l.Contains(Texto))
