@@ -27,7 +27,7 @@ Partial Friend Class ZOrdencobro
         If sender.IsCurrentCellInEditMode Then
             If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Then
                 If DGV90.CurrentCell.ColumnIndex = DGV90.Columns("dgv90vto").Index Then
-                    If e.FormattedValue <> "" Then
+                    If NulltoNada(e.FormattedValue) <> "" Then
                         ' An empty date is not checked, so the cell can still be cleared. A failed
                         ' check keeps the focus in the cell.
                         e.Cancel = ControlFecha(DGV90, ToolTip1, e.FormattedValue)
