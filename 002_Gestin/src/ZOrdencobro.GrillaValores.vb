@@ -25,7 +25,9 @@ Partial Friend Class ZOrdencobro
 
     Private Sub DGV90_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGV90.CellValidating
         If sender.IsCurrentCellInEditMode Then
-            If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Then
+            ' Checks run on rows that already have a Vto, or while the Vto itself is being edited,
+            ' whose stored value is still empty in a new row.
+            If NulltoNada(DGV90("dgv90vto", e.RowIndex).Value) <> "" Or DGV90.CurrentCell.ColumnIndex = DGV90.Columns("dgv90vto").Index Then
                 If DGV90.CurrentCell.ColumnIndex = DGV90.Columns("dgv90vto").Index Then
                     If NulltoNada(e.FormattedValue) <> "" Then
                         ' An empty date is not checked, so the cell can still be cleared. A failed
