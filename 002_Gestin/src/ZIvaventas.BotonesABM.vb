@@ -61,7 +61,7 @@ Partial Friend Class ZIvaventas
                 End If
             Case 3
                 'Eliminar
-                If VerificoPermiso("VentasVenta", "M", "B", ToolTip1, DGV) Then
+                If VerificoPermiso("VentasVenta", "B", "B", ToolTip1, DGV) Then
                     If Tag = "Presup" Then
                         If MsgBox("¿Desea eliminar este presupuesto?", vbExclamation + vbYesNo) = vbYes Then
                             BorraComplementos(0)
