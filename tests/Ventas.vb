@@ -587,21 +587,7 @@ Public Class Ventas
     <Fact> Sub V22_AjusteSinValores()
         Emp.Valor("Insert or ignore into CCuit (cuit, proveedor) values (@p0, 'CLIENTE PRUEBA SA')", Cuit)
         Dim Importes As String = Nothing
-        UI(Sub()
-               Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
-                                                             Campo(Of RadioButton)(F, "OptionAjuste").Checked = True
-                                                             Elegir(Campo(Of ComboBox)(F, "CbAj"), "CLIENTE PRUEBA SA")
-                                                             Campo(Of TextBox)(F, "TextAnticipo").Text = "50"
-                                                             Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
-                                                                                                              Importes = CDbl(Campo(Of TextBox)(O, "TxTotal").Text) & "|" & CDbl(Campo(Of TextBox)(O, "LbValor").Text) & "|" & Campo(Of ComboBox)(O, "CbImppag").Enabled
-                                                                                                              Responder(DialogResult.Yes)
-                                                                                                              Campo(Of Button)(O, "Cancela").PerformClick()
-                                                                                                          End Sub)
-                                                             Boton(F, "Pagar").PerformClick()
-                                                             F.Close()
-                                                         End Sub)
-               Pulsar(Menu(Ingresar(), "TSBOC"))
-           End Sub)
+        Recibo("OptionAjuste", "CbAj", "50", Sub(O) Importes = CDbl(Campo(Of TextBox)(O, "TxTotal").Text) & "|" & CDbl(Campo(Of TextBox)(O, "LbValor").Text) & "|" & Campo(Of ComboBox)(O, "CbImppag").Enabled)
         Assert.Equal("50|0|False", Importes)
     End Sub
 
@@ -609,20 +595,30 @@ Public Class Ventas
     ''' check the date as a date, which the check compared with text and failed on, keeping the cell).</summary>
     <Fact> Sub V23_VencimientoDelChequeCorregido()
         Dim Vto As Object = Nothing, Fallo As Exception = Nothing
+        Recibo("OptionAnticipo", "CbAnt", "100", Sub(O)
+                                                      Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
+                                                      Dim G = Campo(Of DataGridView)(O, "DGV90")
+                                                      For Each C In {"dgv90vto=" & Today.AddDays(9).ToString("dd/MM/yyyy"), "DGV90valor=4713", "DGV90detalle=Banco Nación", "DGV90plaza=Rosario", "DGV90ingreso=100"}
+                                                          Tipear(G, C.Split("="c)(0), 0, C.Split("="c)(1))
+                                                      Next
+                                                      Fallo = Record.Exception(Sub() Tipear(G, "dgv90vto", 0, Today.AddDays(40).ToString("dd/MM/yyyy")))
+                                                      Vto = G("dgv90vto", 0).Value
+                                                      G.CancelEdit()
+                                                  End Sub)
+        Assert.Null(Fallo)
+        Assert.Equal(Today.AddDays(40), Vto)
+    End Sub
+
+    ''' <summary>A receipt of this kind (its option in ZOCCarga, and the list of customers it offers) for CLIENTE PRUEBA SA and
+    ''' this amount, opened from ZOCCarga as the user does; EnElRecibo looks into ZOrdencobro, which is then left unsaved.</summary>
+    Private Sub Recibo(Opcion As String, Lista As String, Importe As String, EnElRecibo As Action(Of Form))
         UI(Sub()
                Responder(Function(x) x.Name = "ZOCCarga", Sub(F)
-                                                             Campo(Of RadioButton)(F, "OptionAnticipo").Checked = True
-                                                             Elegir(Campo(Of ComboBox)(F, "CbAnt"), "CLIENTE PRUEBA SA")
-                                                             Campo(Of TextBox)(F, "TextAnticipo").Text = "100"
+                                                             Campo(Of RadioButton)(F, Opcion).Checked = True
+                                                             Elegir(Campo(Of ComboBox)(F, Lista), "CLIENTE PRUEBA SA")
+                                                             Campo(Of TextBox)(F, "TextAnticipo").Text = Importe
                                                              Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
-                                                                                                              Elegir(Campo(Of ComboBox)(O, "CbImppag"), "30")
-                                                                                                              Dim G = Campo(Of DataGridView)(O, "DGV90")
-                                                                                                              For Each C In {"dgv90vto=" & Today.AddDays(9).ToString("dd/MM/yyyy"), "DGV90valor=4713", "DGV90detalle=Banco Nación", "DGV90plaza=Rosario", "DGV90ingreso=100"}
-                                                                                                                  Tipear(G, C.Split("="c)(0), 0, C.Split("="c)(1))
-                                                                                                              Next
-                                                                                                              Fallo = Record.Exception(Sub() Tipear(G, "dgv90vto", 0, Today.AddDays(40).ToString("dd/MM/yyyy")))
-                                                                                                              Vto = G("dgv90vto", 0).Value
-                                                                                                              G.CancelEdit()
+                                                                                                              EnElRecibo(O)
                                                                                                               Responder(DialogResult.Yes)
                                                                                                               Campo(Of Button)(O, "Cancela").PerformClick()
                                                                                                           End Sub)
@@ -631,8 +627,6 @@ Public Class Ventas
                                                          End Sub)
                Pulsar(Menu(Ingresar(), "TSBOC"))
            End Sub)
-        Assert.Null(Fallo)
-        Assert.Equal(Today.AddDays(40), Vto)
     End Sub
 
     ''' <summary>The line of a PDF of the report stand-in that holds this text (its lines are written as Latin-1 text).</summary>
