@@ -40,6 +40,22 @@ Public Class Herramientas
            End Sub)
     End Sub
 
+    ''' <summary>E-02: the capital button with the rate left empty shows the missing-data balloon on the button, as the loan's
+    ''' other buttons do, and keeps the loan (it threw a conversion error).</summary>
+    <Fact> Sub E02_CapitalSinTasa()
+        Dim Globos = 0, Capital As String = Nothing
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "MCalculosFinancieros"))
+               Dim F = Forma("TareasFinancieras"), B = Boton(F, "Command13")
+               AddHandler B.ControlAdded, Sub() Globos += 1 ' MuestraTooltip hangs its balloon on a label in the button
+               Ctl(Of TextBox)(F, "Text16").Text = "" : Ctl(Of TextBox)(F, "Text12").Text = "12" : Ctl(Of TextBox)(F, "Text13").Text = "100" : Ctl(Of TextBox)(F, "Text14").Text = "500"
+               B.PerformClick()
+               Capital = Ctl(Of TextBox)(F, "Text14").Text
+               F.Close()
+           End Sub)
+        Assert.Equal(1, Globos) : Assert.Equal("500", Capital)
+    End Sub
+
     ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box as incorrect, as 0 is (its
     ''' check threw on an empty box), and only that box, as .NET's close checks only it.</summary>
     <Fact> Sub E02_CierreConCuotasVacias()
