@@ -64,10 +64,15 @@ L0:
         Text12.Focus()
     End Sub
     Private Sub Command13_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command13.Click
+        On Error GoTo L0
         ' PV is negative for a positive payment, so it is negated to show the loan as positive.
         Text14.Text = Format(-PV(CDbl(Text16.Text) / 100, CDbl(Text12.Text), CDbl(Text13.Text), 0, DueDate.EndOfPeriod), "Fixed")
         GetData()
         Text14.Focus()
+        Exit Sub
+
+L0:
+        MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command2_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         ' Days are divided by 30 because the rate is monthly. For example, 90 days are 3 periods.
