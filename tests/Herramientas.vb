@@ -56,6 +56,24 @@ Public Class Herramientas
         Assert.Equal(1, Globos) : Assert.Equal("500", Capital)
     End Sub
 
+    ''' <summary>E-02: the future and present value buttons with the rate left empty, and the flow's button with the grace days
+    ''' left empty (a masked box that no check fills), show the missing-data balloon on the button (each threw a conversion error).</summary>
+    <Fact> Sub E02_ValoresConCampoVacio()
+        Dim Globos As New List(Of String)
+        UI(Sub()
+               Pulsar(Item(Ingresar(), "MCalculosFinancieros"))
+               Dim F = Forma("TareasFinancieras")
+               For Each N In {"Command4|Text1", "Command2|Text1", "Command7|MaskGracia"}
+                   Dim B = Boton(F, N.Split("|"c)(0))
+                   AddHandler B.ControlAdded, Sub() Globos.Add(B.Name) ' MuestraTooltip hangs its balloon on a label in the button
+                   Ctl(Of Control)(F, N.Split("|"c)(1)).Text = ""
+                   B.PerformClick()
+               Next
+               F.Close()
+           End Sub)
+        Assert.Equal({"Command4", "Command2", "Command7"}, Globos)
+    End Sub
+
     ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box as incorrect, as 0 is (its
     ''' check threw on an empty box), and only that box, as .NET's close checks only it.</summary>
     <Fact> Sub E02_CierreConCuotasVacias()
