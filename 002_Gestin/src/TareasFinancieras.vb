@@ -75,9 +75,14 @@ L0:
         MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command2_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
+        On Error GoTo L0
         ' Days are divided by 30 because the rate is monthly. For example, 90 days are 3 periods.
         Text3.Text = Format(-PV(CDbl(Text1.Text) / 100, CDbl(Text4.Text) / 30, -CDbl(Text5.Text), CDbl(Text2.Text), DueDate.EndOfPeriod), "Fixed")
         Text3.Focus()
+        Exit Sub
+
+L0:
+        MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command3_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
         On Error GoTo L0
@@ -92,8 +97,13 @@ L0:
         Text4.Focus()
     End Sub
     Private Sub Command4_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
+        On Error GoTo L0
         Text2.Text = Format(-FV(CDbl(Text1.Text) / 100, CDbl(Text4.Text) / 30, CDbl(Text5.Text), CDbl(Text3.Text), DueDate.EndOfPeriod), "Fixed")
         Text2.Focus()
+        Exit Sub
+
+L0:
+        MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command5_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
         On Error GoTo L0
@@ -127,6 +137,7 @@ L0:
         MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command7_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command7.Click
+        On Error GoTo L0
         Dim x As Integer
         ' Flows are placed in the array by day number. This sum is checked instead of the last
         ' installment day, so the limit is reached slightly early. For example, 0 days of grace,
@@ -186,6 +197,10 @@ L0:
         If Label19.Text <> "?.??" Then
             Text10_Validating(Text10, New CancelEventArgs(True))
         End If
+        Exit Sub
+
+L0:
+        MuestraTooltip("Faltan datos para completar este cálculo.", Sender, 1)
     End Sub
     Private Sub Command8_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
         ImprimePantalla(Me, False, True)
