@@ -573,6 +573,27 @@ Public Class Stock
         Assert.Equal(100.0, CDbl(Precios(Array.FindIndex(Codigos, Function(c) c.EndsWith("00000047")))))
     End Sub
 
+    ''' <summary>S-04: an article whose stock before the period came without a price has no earlier price, so no holding result
+    ''' (RxT) beside its price of the period (100); it took the highest price of any of its movements, a later one's: 5*(100-300).</summary>
+    <Fact> Sub S04_SinPrecioAnterior()
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000049', 'TENAZA', 150, 21, 0, 100, 50, 0, 0, 1)")
+        Dim Inicio = New Date(Today.Year, Today.Month, 1), Movs = {({Inicio.AddDays(-10), 5, 0}), ({Today, 1, 100}), ({Inicio.AddMonths(1).AddDays(4), 1, 300})}
+        For i = 0 To 2
+            Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values ('00-00000000-0', @p0, @p1, '0100000049', @p2, @p3, 0, 'TENAZA', '01')", "0001-0000012" & i, CDate(Movs(i)(0)).ToString("yyyy-MM-dd"), Movs(i)(1), Movs(i)(2))
+        Next
+        Dim Codigos, Precios, RxT As String()
+        UI(Sub()
+               Dim P = Ingresar() : Licenciada() ' Stock is a function of the full version
+               Pulsar(Item(P, "MenuSt6"))
+               Dim F = Forma("StockInventario"), G = Ctl(Of DataGridView)(F, "DGV")
+               Codigos = Columna(G, "DGVCodigo") : Precios = Columna(G, "DGVPx") : RxT = Columna(G, "DGVRxT")
+               F.Close()
+           End Sub)
+        Dim Fila = Array.FindIndex(Codigos, Function(c) c.EndsWith("00000049"))
+        Assert.Equal(100.0, CDbl(Precios(Fila)))
+        Assert.Equal("", RxT(Fila))
+    End Sub
+
     ''' <summary>S-02: deleting a manual adjustment leaves the internal transfer of the same number (it was deleted with it).</summary>
     <Fact> Sub S02_BajaDejaOtroTipo()
         For Each M In {({0, 4, "01"}), ({3, -4, "01"}), ({3, 4, "02"})}
