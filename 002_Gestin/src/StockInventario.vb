@@ -567,8 +567,9 @@ Friend Class StockInventario
         MiBaseAd.Execute("Select " & MNube & "sstock.codigo, MiRemito, MiRemitoAnt, importe as ImporteR into " & UID & "InS6 from " &
                             UID & "InS5, " & MNube & "SStock where " & MNube & "sstock.codigo=" & UID & "Ins5.codigo and " & MNube & "SStock.fecha=miremito and tipo<>2")
         MiBaseAd.Execute("Drop table " & UID & "InS5")
-        ' The isnull test keeps articles that have no earlier remito.
-        MiBaseAd.Execute("Select " & MNube & "sstock.codigo, MiRemito, MiRemitoAnt, ImporteR," & MNube & "sstock.importe as ImporteRAnt into " & UID & "InS7 from " & _
+        ' The isnull test keeps articles that have no earlier remito, with no earlier price: their
+        ' rows join every stock row of the article, so ImporteRAnt is left null for them.
+        MiBaseAd.Execute("Select " & MNube & "sstock.codigo, MiRemito, MiRemitoAnt, ImporteR, iif(isnull(miremitoant), null, " & MNube & "sstock.importe) as ImporteRAnt into " & UID & "InS7 from " & _
                          UID & "InS6, " & MNube & "SStock where " & MNube & "sstock.codigo=" & UID & "Ins6.codigo and (" & MNube & "sstock.fecha=miremitoant or isnull(miremitoant)) and tipo<>2")
         MiBaseAd.Execute("Drop table " & UID & "InS6")
 
@@ -594,7 +595,7 @@ Friend Class StockInventario
                           MNube & "sstock.codigo=" & UID & "Ins5.codigo and " & MNube & "SStock.nrofact=" & MNube & "CCompras.numero and " & MNube & "SStock.fechafact=" & MNube & "CCompras.subdiario and " & _
                           MNube & "SStock.tipo_compr=" & MNube & "CCompras.tipo_compr and " & MNube & "CCompras.dia=mifactura")
         MiBaseAd.Execute("Drop table " & UID & "InS5")
-        MiBaseAd.Execute("Select " & MNube & "sstock.codigo, MiFactura, MiFacturaAnt, ImporteF," & MNube & "sstock.importe as ImporteFAnt into " & UID & "InS8 from " & _
+        MiBaseAd.Execute("Select " & MNube & "sstock.codigo, MiFactura, MiFacturaAnt, ImporteF, iif(isnull(mifacturaant), null, " & MNube & "sstock.importe) as ImporteFAnt into " & UID & "InS8 from " & _
                           UID & "InS6, " & MNube & "SStock, " & MNube & "CCompras where " & MNube & "sstock.codigo=" & UID & "Ins6.codigo and " & MNube & "SStock.nrofact=" & MNube & "CCompras.numero and " & _
                           MNube & "SStock.fechafact=" & MNube & "CCompras.subdiario and " & MNube & "SStock.tipo_compr=" & MNube & "CCompras.tipo_compr and " & _
                           "(" & MNube & "CCompras.dia=mifacturaant or isnull(mifacturaant))")
