@@ -84,6 +84,22 @@ Public Class Sistema
         Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where codigo='P1'"))
     End Sub
 
+    ''' <summary>Y-08: an advance paid to a supplier and one received from a customer before 01/2020, neither applied yet
+    ''' (the sum of their applications is Null), are kept, and the purge goes on to its end.</summary>
+    <Fact> Sub Y08_AnticipoSinAplicarSeConserva()
+        Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPADO SA', '', 'Anticipo    1', 500, '2019-03-01', 0, 0, 0, 0, '10')")
+        Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPA SA', '', 'Anticipo    1', 400, '2019-03-01', 0, 0, 0, 0, '10')")
+        UI(Sub()
+               Dim P = Entrar()
+               Escribir("Eliminar datos históricos", "secreta")
+               Escribir("Eliminar datos históricos", "01/2020")
+               Responder(DialogResult.OK)
+               Pulsar(Item(P, "MeliminaDatos"))
+               Assert.True(P.Enabled)
+           End Sub)
+        Assert.Equal(2L, Emp.Valor("Select (Select count(*) from CPagos where numero='Anticipo    1') + (Select count(*) from VCobros where numero='Anticipo    1')"))
+    End Sub
+
     ''' <summary>Y-09: Salir saves the active period (moved one month ahead) and, the newer backup being 7 days old,
     ''' copies the database over the older one; the next start opens on the saved period.</summary>
     <Fact> Sub Y09_CopiaDeSeguridadAlSalir()
