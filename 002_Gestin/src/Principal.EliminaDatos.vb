@@ -177,7 +177,7 @@ Partial Friend Class Principal
                     If Not ttb.EOF Then
                         Do While Not ttb.EOF
                             tbc = BEmpresa.OpenRecordset("Select -sum(pagos) from " & MNube & "CPagos where numero='" + TextoSql(ttb.Fields("numero").Value) + "' and pagos<0", DAO.RecordsetTypeEnum.dbOpenSnapshot)
-                            If Not tbc.EOF Then
+                            If Not tbc.EOF AndAlso Not IsDBNull(tbc.Fields(0).Value) Then
                                 ' The advance counts as used up when its applications add up
                                 ' to it exactly. For example, 500 against -300 and -200 gives
                                 ' -sum = 500, so all three rows go.
@@ -248,7 +248,7 @@ Partial Friend Class Principal
                     If Not ttb.EOF Then
                         Do While Not ttb.EOF
                             tbc = BEmpresa.OpenRecordset("Select -sum(pagos) from " & MNube & "VCobros where numero='" + TextoSql(ttb.Fields("numero").Value) + "' and pagos<0", DAO.RecordsetTypeEnum.dbOpenSnapshot)
-                            If Not tbc.EOF Then
+                            If Not tbc.EOF AndAlso Not IsDBNull(tbc.Fields(0).Value) Then
                                 If Math.Round(ttb.Fields("pagos").Value, 2) = Math.Round(tbc.Fields(0).Value, 2) Then
                                     tbc.Close()
                                     tbc = BEmpresa.OpenRecordset("Select fecha_pago, imputac, pagos, pagos-iva-gcias-ibrutos-sijp as T1 from " & MNube & "VCobros where numero='" + TextoSql(ttb.Fields("numero").Value) + "' order by fecha_pago", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges)
