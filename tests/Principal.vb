@@ -100,6 +100,21 @@ Public Class Sistema
         Assert.Equal(2L, Emp.Valor("Select (Select count(*) from CPagos where numero='Anticipo    1') + (Select count(*) from VCobros where numero='Anticipo    1')"))
     End Sub
 
+    ''' <summary>Y-08: the purge up to 01/2020 deletes a customer's cheque received and passed on (baja) before it; one still
+    ''' in the portfolio (no baja) stays.</summary>
+    <Fact> Sub Y08_ChequeDeTerceroDadoDeBajaSeElimina()
+        Emp.Valor("Insert into VValore (dia, modulo, valor, detalle, ingreso, imputacion, baja) values ('2019-02-01', 'Rc0001', 1, 'Cheque entregado', 300, '30', '2019-04-01'), ('2019-02-05', 'Rc0002', 2, 'Cheque en cartera', 200, '30', Null)")
+        UI(Sub()
+               Dim P = Entrar()
+               Escribir("Eliminar datos históricos", "secreta")
+               Escribir("Eliminar datos históricos", "01/2020")
+               Responder(DialogResult.OK)
+               Pulsar(Item(P, "MeliminaDatos"))
+           End Sub)
+        Assert.Equal(0L, Emp.Valor("Select count(*) from VValore where detalle='Cheque entregado'"))
+        Assert.Equal(1L, Emp.Valor("Select count(*) from VValore where detalle='Cheque en cartera'"))
+    End Sub
+
     ''' <summary>Y-09: Salir saves the active period (moved one month ahead) and, the newer backup being 7 days old,
     ''' copies the database over the older one; the next start opens on the saved period.</summary>
     <Fact> Sub Y09_CopiaDeSeguridadAlSalir()
