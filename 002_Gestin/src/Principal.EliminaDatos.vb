@@ -95,7 +95,7 @@ Partial Friend Class Principal
                     BEmpresa.Execute("Delete from " & MNube & "VVentas where bruto=0 and subdiario<" & PAnoCpra, DAO.RecordsetOptionEnum.dbSeeChanges)
                     BEmpresa.Execute("Delete from " & MNube & "CValore where baja<#" & AFechaServer(vta) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
                     BEmpresa.Execute("Delete from " & MNube & "CValore2 where baja<#" & AFechaServer(vta) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
-                    BEmpresa.Execute("Delete from " & MNube & "VValore where baja<#" & AFechaServer(vta) & "# and baja<>Null", DAO.RecordsetOptionEnum.dbSeeChanges)
+                    BEmpresa.Execute("Delete from " & MNube & "VValore where baja<#" & AFechaServer(vta) & "# and not isnull(baja)", DAO.RecordsetOptionEnum.dbSeeChanges)
                     BEmpresa.Execute("Delete from " & MNube & "FExtractos where fecha<#" & AFechaServer(vta) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
                     BEmpresa.Execute("Delete from " & MNube & "FPendientes where dia<#" & AFechaServer(vta) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
                     BEmpresa.Execute("Delete from " & MNube & "SNovedades where hasta<#" & AFechaServer(vta) & "#", DAO.RecordsetOptionEnum.dbSeeChanges)
