@@ -23,7 +23,7 @@ Partial Friend Class Principal
     ''' </summary>
     Public Sub MeliminaDatos_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MeliminaDatos.Click
         If VerificoPermiso("Otros", "M", "B", ToolTip1, Me, "") Then
-            Dim nromes As Integer, mimer As Double, Valor As String, n As Integer, acumulado As Double
+            Dim nromes As Integer, mimer As Double, Valor As String, n As Integer, acumulado As Double, BEmpresa As DAO.Database
             Valor = InputBox("Ingrese la clave de autorización para continuar con el proceso de eliminación de datos históricos:", "Eliminar datos históricos")
             ' The expected code depends on today's date and on the company number and CUITs,
             ' so a code only matches on the day it was computed for.
@@ -39,10 +39,10 @@ Partial Friend Class Principal
                     ' Disabling the form keeps the DoEvents calls in the loops from letting
                     ' the user start other actions mid-purge.
                     Me.Enabled = False
-                    Dim BEmpresa As DAO.Database, tbc As DAO.Recordset, ttb As DAO.Recordset
+                    Dim tbc As DAO.Recordset, ttb As DAO.Recordset
 
-                    ' Only the date parsing is routed to errores. On Error GoTo 0 below turns
-                    ' the handler off, so later failures do not reach it.
+                    ' Every failure up to the commit is routed to errores. On Error GoTo 0
+                    ' after it turns the handler off, so later failures do not reach it.
                     On Error GoTo errores
                     ' "01/" plus the mm/aaaa input gives the first day of that month, parsed
                     ' with the current culture. Everything dated before it is in the purged
@@ -52,7 +52,6 @@ Partial Friend Class Principal
                     ' "202003". It is compared numerically against subdiario and against
                     ' fecha_pago formatted as yyyyMM.
                     Dim PAnoCpra = Year(CDate("01/" & Valor)) & Microsoft.VisualBasic.Right("00" & Month(CDate("01/" & Valor)), 2)
-                    On Error GoTo 0
 
                     ' Hago un Backup 
                     File.Copy(MiRuta, MiRutaS & "\Reorganización al " & Replace(Today, "/", "-") & ".mdb", True)
@@ -322,6 +321,7 @@ Partial Friend Class Principal
                     End If
                     BEmpresa.CommitTrans(0)
                     BEmpresa.Close()
+                    On Error GoTo 0
                     Me.Enabled = True
                     Barra(100)
                     ' Called only after commit and Close, so it runs with the database file no
@@ -333,10 +333,12 @@ Partial Friend Class Principal
             End If
             ' This keeps normal completion from falling into the error block.
             Exit Sub
-' This is reached only when the cut-off text fails to parse. The form was already disabled by
+' This is reached when the cut-off text fails to parse or a later step fails before the commit.
+' An open transaction is rolled back and the database closed. The form was already disabled by
 ' then, so it is re-enabled here.
 errores:
             MsgBox(Err.Description, MsgBoxStyle.OkOnly)
+            If BEmpresa IsNot Nothing Then BEmpresa.Rollback() : BEmpresa.Close()
             Me.Enabled = True
         End If
     End Sub

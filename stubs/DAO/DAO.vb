@@ -105,6 +105,11 @@ Namespace DAO
             Pendientes.Remove(Real)
         End Sub
 
+        Public Sub Rollback()
+            Jet.Bruto(Conn, "ROLLBACK", Nothing)
+            Pendientes.Remove(Real)
+        End Sub
+
         Public Sub Close()
             If Conn IsNot Nothing AndAlso Not Prestada Then Conn.Dispose()
             Conn = Nothing
