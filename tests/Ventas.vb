@@ -666,6 +666,26 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-25: a receipt on an account no longer in use opens from the collections register on its account (the account
+    ''' added to the list lacked the currency digit that the receipt's text has, so no item matched and the account stayed empty).</summary>
+    <Fact> Sub V25_ReciboEnCuentaQueYaNoSeUsa()
+        Emp.Valor("Insert or replace into FImpPag (codigo, nombre, tipo, usa, ME) values ('48', 'Banco viejo', '3', 0, 0)")
+        Venta(Emp, "0009-00000084", 100)
+        Cobro("0009-00000084", 121, 84, "48")
+        Dim Cuenta As String = Nothing
+        UI(Sub()
+               Pulsar(Menu(Ingresar(), "TSBSubC"))
+               Dim S = Forma("ZSubdiarioCobros"), DGV = Ctl(Of DataGridView)(S, "DGV")
+               DGV.CurrentCell = DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DGVNum_op").Value) = 84).Cells("DGVNum_op")
+               Responder(Function(x) x.Name = "ZOrdencobro", Sub(O)
+                                                                Cuenta = Campo(Of ComboBox)(O, "CbImppag").Text
+                                                                Campo(Of Button)(O, "Cancela").PerformClick()
+                                                            End Sub)
+               Pulsar(Menu(S, "_Tlb_M"))
+           End Sub)
+        Assert.StartsWith("48- Banco viejo", Cuenta)
+    End Sub
+
     ''' <summary>V-28: a sale in three monthly instalments of 400 of which 500 is collected shows in the collections schedule
     ''' its second instalment with 300 left and its third with 400; the first, paid, is gone. Each shows the sale's total, 1200.</summary>
     <Fact> Sub V28_CronogramaDeCobranzas()
