@@ -336,6 +336,31 @@ Public Class Ventas
            End Sub)
     End Sub
 
+    ''' <summary>V-15: two sales selected in the register and printed together each print their own currency: the sale in pesos
+    ''' printed after one in dollars kept the dollars and their rate.</summary>
+    <Fact> Sub V15_DosComprobantesCadaUnoConSuMoneda()
+        Venta(Emp, "0009-00000085", 100)
+        Venta(Emp, "0009-00000086", 100)
+        Emp.Valor("Update VVentas set moneda=1 where numero='0009-00000086'") : Emp.Valor("Update VDetall set importe=10 where numero='0009-00000086'")
+        Dim Cabeceras As New List(Of String)
+        UI(Sub()
+               Dim DGV = Registro(Ingresar())
+               DGV.ClearSelection()
+               For Each N In {"0009-00000086", "0009-00000085"} : Fila(DGV, "DGVNumero", N).Cells("DGVNumero").Selected = True : Next
+               For k = 1 To 2
+                   Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                                   Cabeceras.Add(Text.Encoding.Unicode.GetString(CObj(d).ReportViewer1.LocalReport.Render("Excel", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)).Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0))
+                                                                   d.Close()
+                                                               End Sub)
+               Next
+               Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmVista").PerformClick())
+               Pulsar(Menu(Forma("ZIvaventas"), "_Tlb_SendFact"))
+           End Sub)
+        Assert.Equal(2, Cabeceras.Count)
+        Assert.Contains("Dólares", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000086")))
+        Assert.DoesNotContain("Dólares", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000085")))
+    End Sub
+
     ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
