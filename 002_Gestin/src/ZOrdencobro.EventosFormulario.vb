@@ -48,7 +48,7 @@ Partial Friend Class ZOrdencobro
             Reg = Base.OpenRecordset("Select * from FImppag where codigo='" & Replace(Convert.ToString(ZSubdiarioCobros.DGV.Item("DGVImputac", ZSubdiarioCobros.DGV.CurrentRow.Index).Value), "'", "''") & "'", RecordsetTypeEnum.dbOpenSnapshot)
             ' Accounts with usa=0 are not in the list loaded above, so the one this collection
             ' used is added to let it still be shown.
-            If Reg.Fields("usa").Value = 0 Then CbImppag.Items.Add(Reg.Fields("codigo").Value + "- " + Reg.Fields("nombre").Value + "                                                                                                    " + Reg.Fields("tipo").Value)
+            If Reg.Fields("usa").Value = 0 Then CbImppag.Items.Add(Reg.Fields("codigo").Value + "- " + Reg.Fields("nombre").Value + "                                                                                                    " + CStr(Reg.Fields("ME").Value) + Reg.Fields("tipo").Value)
             If Reg.Fields("tipo").Value = "6" Then CbImppag.Enabled = False : DGV90.Columns("DGV90ingreso").ReadOnly = True : DGV90.AllowUserToAddRows = False : DGV90.RowHeadersVisible = False 'Es definitivo -no se pueden ingresar valores
             ' From here to On Error GoTo 0, any failing statement is skipped, so CbImppag or
             ' TxCambio can stay unset without stopping the load.
