@@ -315,6 +315,7 @@ Partial Friend Class ZIvaventas
                                     End If
                                 End If
                                 RsCent.Close()
+                                ZImprimeFact.LbDatos_7.Text = "" : ZImprimeFact.LbDatos_8.Text = ""
                                 If DGV.Item("DGVMoneda", DGV.SelectedCells(i).RowIndex).Value <> 0 Then
                                     RsCent = DbCent.OpenRecordset("Select * from " & MNube & "VMonedas where codigo=" & DGV.Item("DGVMoneda", DGV.SelectedCells(i).RowIndex).Value, RecordsetTypeEnum.dbOpenSnapshot)
                                     ZImprimeFact.LbDatos_7.Text = RsCent.Fields("nombre").Value
