@@ -361,6 +361,31 @@ Public Class Ventas
         Assert.DoesNotContain("Dólares", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000085")))
     End Sub
 
+    ''' <summary>V-15: of two sales printed together, the one whose customer is no longer in the customers' list prints no VAT
+    ''' condition: it printed the one of the customer printed before it (RI).</summary>
+    <Fact> Sub V15_DosComprobantesCadaUnoConSuCliente()
+        Venta(Emp, "0009-00000087", 100)
+        Venta(Emp, "0009-00000088", 100)
+        Emp.Valor("Update VVentas set cuit='20-33333333-4', proveedor='CLIENTE DADO DE BAJA' where numero='0009-00000087'")
+        Dim Cabeceras As New List(Of String)
+        UI(Sub()
+               Dim DGV = Registro(Ingresar())
+               DGV.ClearSelection()
+               For Each N In {"0009-00000088", "0009-00000087"} : Fila(DGV, "DGVNumero", N).Cells("DGVNumero").Selected = True : Next
+               For k = 1 To 2
+                   Responder(Function(d) d.Name = "FrmReport", Sub(d)
+                                                                   Cabeceras.Add(Text.Encoding.Unicode.GetString(CObj(d).ReportViewer1.LocalReport.Render("Excel", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)).Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0))
+                                                                   d.Close()
+                                                               End Sub)
+               Next
+               Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmVista").PerformClick())
+               Pulsar(Menu(Forma("ZIvaventas"), "_Tlb_SendFact"))
+           End Sub)
+        Assert.Equal(2, Cabeceras.Count)
+        Assert.Contains("RI", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000088")).Split({vbCrLf}, StringSplitOptions.None))
+        Assert.DoesNotContain("RI", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000087")).Split({vbCrLf}, StringSplitOptions.None))
+    End Sub
+
     ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
     <Fact> Sub V31_AltaDeCliente()
         Const Otro = "27-33333333-9"
