@@ -322,6 +322,7 @@ Partial Friend Class ZIvaventas
                                     ZImprimeFact.LbDatos_8.Text = DGV.Item("DGVC1", DGV.SelectedCells(i).RowIndex).Value
                                     RsCent.Close()
                                 End If
+                                ZImprimeFact.LbDatos_9.Text = ""
                                 RsCent = ConsultaConParametros(DbCent, "PARAMETERS pCuit Text ( 255 ); Select tipo_prove from " & MNube & "VCuit where cuit=pCuit", DGV.Item("DGVCuit", DGV.SelectedCells(i).RowIndex).Value).OpenRecordset(RecordsetTypeEnum.dbOpenSnapshot)
                                 If Not RsCent.EOF Then
                                     ZImprimeFact.LbDatos_9.Text = RsCent.Fields(0).Value
