@@ -100,10 +100,10 @@ Partial Friend Class ZIvaventas
                                         RsAuxi = DbCent.OpenRecordset("Select op from " & MNube & "VValore where dia=#" &
                                                 AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and not isnull(op)")
                                         If RsAuxi.RecordCount > 0 Then
-                                            RsAuxi.Close()
-                                            DbCent.Close()
                                             MsgBox("El sistema no puede eliminar un comprobante que ha sido cancelado" & Chr(13) &
                                                    "con una Orden de cobro que contiene valores que ya han sido entregados." & Chr(13) & Chr(13) & "Verifique " & RsAuxi.Fields("op").Value & " antes de proceder.", vbCritical)
+                                            RsAuxi.Close()
+                                            DbCent.Close()
                                         Else
                                             RsAuxi.Close()
                                             ' Removing the order also needs modify permission on
@@ -186,10 +186,10 @@ Partial Friend Class ZIvaventas
                                 RsAuxi = DbCent.OpenRecordset("Select op from " & MNube & "VValore where dia=#" &
                                                    AFechaServer(RsCent.Fields("fecha_pago").Value) & "# and modulo='OC" & Strings.Right("    " & Str(RsCent.Fields("num_op").Value), 4) & "' and not isnull(op)")
                                 If RsAuxi.RecordCount > 0 Then
+                                    MsgBox("El sistema no puede anular un comprobante que ha sido cancelado" & Chr(13) & "con una Orden de cobro que contiene valores entregados" & Chr(13) & "en ordenes de pago." & Chr(13) & Chr(13) & "Verifique la Orden de pago " & RsAuxi.Fields("op").Value & " antes de proceder.", vbCritical)
                                     RsCent.Close()
                                     RsAuxi.Close()
                                     DbCent.Close()
-                                    MsgBox("El sistema no puede anular un comprobante que ha sido cancelado" & Chr(13) & "con una Orden de cobro que contiene valores entregados" & Chr(13) & "en ordenes de pago." & Chr(13) & Chr(13) & "Verifique la Orden de pago " & RsAuxi.Fields("op").Value & " antes de proceder.", vbCritical)
                                 Else
                                     RsAuxi.Close()
                                     If VerificoPermiso("VentasCobro", "M", "M", ToolTip1, DGV) Then
