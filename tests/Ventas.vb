@@ -336,12 +336,14 @@ Public Class Ventas
            End Sub)
     End Sub
 
-    ''' <summary>V-15: two sales selected in the register and printed together each print their own currency: the sale in pesos
-    ''' printed after one in dollars kept the dollars and their rate.</summary>
-    <Fact> Sub V15_DosComprobantesCadaUnoConSuMoneda()
+    ''' <summary>V-15: two sales selected in the register and printed together each print their own currency and customer's
+    ''' condition: the sale in pesos of a customer no longer in the customers' list, printed after one in dollars to an RI
+    ''' customer, kept the dollars, their rate and the RI condition.</summary>
+    <Fact> Sub V15_DosComprobantesCadaUnoConSuMonedaYSuCliente()
         Venta(Emp, "0009-00000085", 100)
         Venta(Emp, "0009-00000086", 100)
         Emp.Valor("Update VVentas set moneda=1 where numero='0009-00000086'") : Emp.Valor("Update VDetall set importe=10 where numero='0009-00000086'")
+        Emp.Valor("Update VVentas set cuit='20-33333333-4', proveedor='CLIENTE DADO DE BAJA' where numero='0009-00000085'")
         Dim Cabeceras As New List(Of String)
         UI(Sub()
                Dim DGV = Registro(Ingresar())
@@ -357,33 +359,9 @@ Public Class Ventas
                Pulsar(Menu(Forma("ZIvaventas"), "_Tlb_SendFact"))
            End Sub)
         Assert.Equal(2, Cabeceras.Count)
-        Assert.Contains("Dólares", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000086")))
-        Assert.DoesNotContain("Dólares", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000085")))
-    End Sub
-
-    ''' <summary>V-15: of two sales printed together, the one whose customer is no longer in the customers' list prints no VAT
-    ''' condition: it printed the one of the customer printed before it (RI).</summary>
-    <Fact> Sub V15_DosComprobantesCadaUnoConSuCliente()
-        Venta(Emp, "0009-00000087", 100)
-        Venta(Emp, "0009-00000088", 100)
-        Emp.Valor("Update VVentas set cuit='20-33333333-4', proveedor='CLIENTE DADO DE BAJA' where numero='0009-00000087'")
-        Dim Cabeceras As New List(Of String)
-        UI(Sub()
-               Dim DGV = Registro(Ingresar())
-               DGV.ClearSelection()
-               For Each N In {"0009-00000088", "0009-00000087"} : Fila(DGV, "DGVNumero", N).Cells("DGVNumero").Selected = True : Next
-               For k = 1 To 2
-                   Responder(Function(d) d.Name = "FrmReport", Sub(d)
-                                                                   Cabeceras.Add(Text.Encoding.Unicode.GetString(CObj(d).ReportViewer1.LocalReport.Render("Excel", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)).Split({vbCrLf & vbCrLf}, StringSplitOptions.None)(0))
-                                                                   d.Close()
-                                                               End Sub)
-               Next
-               Responder(Function(x) x.Name = "ZImprimeFact", Sub(I) Campo(Of Button)(I, "CmVista").PerformClick())
-               Pulsar(Menu(Forma("ZIvaventas"), "_Tlb_SendFact"))
-           End Sub)
-        Assert.Equal(2, Cabeceras.Count)
-        Assert.Contains("RI", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000088")).Split({vbCrLf}, StringSplitOptions.None))
-        Assert.DoesNotContain("RI", Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000087")).Split({vbCrLf}, StringSplitOptions.None))
+        Dim Dolares = Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000086")), Pesos = Assert.Single(Cabeceras, Function(c) c.Contains("0009-00000085"))
+        Assert.Contains("Dólares", Dolares) : Assert.Contains("RI", Dolares.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.DoesNotContain("Dólares", Pesos) : Assert.DoesNotContain("RI", Pesos.Split({vbCrLf}, StringSplitOptions.None))
     End Sub
 
     ''' <summary>V-30, V-31: a customer added, renamed (the name follows into its sales) and deleted through the customer list.</summary>
