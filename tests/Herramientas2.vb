@@ -245,15 +245,35 @@ Public Class PosicionDeIva
     ''' <summary>T-07: a sale of the "Comprobantes en línea" zip in the longer (291-character) layout to a buyer with a DNI is
     ''' stored under the customer's "  -12345678- " (its cuit was read one place to the left: "  -01234567- ").</summary>
     <Fact> Sub T07_ImportaZipVentaADni()
-        Dim Dia = Today.AddYears(-1).ToString("yyyyMMdd") ' another period than T01's
-        Emp.Valor("Update FEmpres set cuit='20-33333333-4', RECE=1")
         Emp.Valor("Insert or replace into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0005','006','01','RCEL','01',1)")
+        Assert.Contains(ImportaZip("0005", "00000077"), Function(m) m.Contains("1 comprobantes importados."))
+        Assert.Equal({"  -12345678- ", "  -12345678- "}, {CStr(Emp.Valor("Select cuit from VVentas where tipo_compr='006' and numero='0005-00000077'")), CStr(Emp.Valor("Select cuit from VCuit where proveedor='CLIENTE DNI'"))})
+    End Sub
+
+    ''' <summary>T-07: a sale of a point of sale with no branch, while two branches are active, is refused, not stored under the
+    ''' first branch (the active branches were counted before they were visited: 1).</summary>
+    <Fact> Sub T07_PuntoDeVentaSinSucursal()
+        Emp.Valor("Insert or replace into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0006','006','','RCEL','01',1)")
+        Emp.Valor("Insert into FSucurs (codigo, nombre, usa) values ('02', 'Sucursal 2', 1)")
+        Try
+            Assert.Contains(ImportaZip("0006", "00000078"), Function(m) m.Contains("1 comprobantes rechazados."))
+        Finally
+            Emp.Valor("Delete from FSucurs where codigo='02'")
+        End Try
+        Assert.Equal(0L, Emp.Valor("Select count(*) from VVentas where numero='0006-00000078'"))
+    End Sub
+
+    ''' <summary>Imports with "Comprobantes en línea" (Button1) a zip of one sale of type 006 dated a year ago (another period than
+    ''' T01's), of that point of sale and number, to CLIENTE DNI (DNI 12345678), and returns the dialogs seen.</summary>
+    Private Function ImportaZip(Punto As String, Numero As String) As String()
+        Dim Dia = Today.AddYears(-1).ToString("yyyyMMdd")
+        Emp.Valor("Update FEmpres set cuit='20-33333333-4', RECE=1")
         UI(Sub()
                Dim P = Ingresar() : Licenciada() ' the AFIP tab's settings are boxes of the full version
                SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "CUIT", "20333333334")
                SaveSetting("EC Gestión" & Glob("NroEmpresa"), "Settings", "ClaveF", "x")
                Dim Carpeta = IO.Path.Combine(Emp.Carpeta, "zip") : IO.Directory.CreateDirectory(Carpeta)
-               IO.File.WriteAllText(IO.Path.Combine(Carpeta, "CABECERA.txt"), "1" & Dia & "006 000500000077" & "00000077000" & "9600012345678" & "CLIENTE DNI".PadRight(30) &
+               IO.File.WriteAllText(IO.Path.Combine(Carpeta, "CABECERA.txt"), "1" & Dia & "006 " & Punto & Numero & Numero & "000" & "9600012345678" & "CLIENTE DNI".PadRight(30) &
                    String.Concat({12100, 0, 10000, 2100, 0, 0, 0, 0, 0}.Select(Function(n) n.ToString("D15"))) & New String("0"c, 32) & "PES0001000000" & "1 71234567890123" & Dia & "00000000" & vbCrLf &
                    "2" & Dia.Substring(0, 6) & Space(13) & "00000001" & Space(17) & "20333333334" & vbCrLf)
                IO.File.WriteAllText(IO.Path.Combine(Carpeta, "DETALLE.txt"), "")
@@ -269,11 +289,10 @@ Public Class PosicionDeIva
                          End Sub)
                Responder(DialogResult.Yes)
                Boton(F, "Button1").PerformClick()
-               Assert.Contains(Mensajes, Function(m) m.Contains("1 comprobantes importados."))
                F.Close()
            End Sub)
-        Assert.Equal({"  -12345678- ", "  -12345678- "}, {CStr(Emp.Valor("Select cuit from VVentas where tipo_compr='006' and numero='0005-00000077'")), CStr(Emp.Valor("Select cuit from VCuit where proveedor='CLIENTE DNI'"))})
-    End Sub
+        Return Mensajes.ToArray()
+    End Function
 
     ''' <summary>T-08: a purchase of the "Mis Comprobantes Recibidos" zip whose "Otros Tributos" is empty is imported (the
     ''' import stopped at it: Conversion from string "" to type 'Double' is not valid).</summary>
