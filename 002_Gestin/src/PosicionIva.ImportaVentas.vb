@@ -239,6 +239,7 @@ Partial Friend Class PosicionIva
                     GoTo CerrarVenta
                 ElseIf rs2!sucursal = "" Then
                     rs3 = db.OpenRecordset("Select * from FSucurs where usa=1", DAO.RecordsetTypeEnum.dbOpenSnapshot)
+                    If Not rs3.EOF Then rs3.MoveLast() : rs3.MoveFirst()
                     If rs3.RecordCount = 1 Then
                         Sucur = rs3!codigo
                         rs3.Close()
