@@ -148,7 +148,7 @@ Partial Module Declaraciones
                     Dim encoding As String
                     Dim filenameExtension As String
                     Dim streams As String()
-                    bytes = Gestión.FrmReport.ReportViewer1.LocalReport.Render("Image", Nothing, mimeType, encoding, filenameExtension, streams, Aviso)
+                    bytes = Gestión.FrmReport.ReportViewer1.LocalReport.Render("Image", "<DeviceInfo>" + "<OutputFormat>JPEG</OutputFormat>" + "</DeviceInfo>", mimeType, encoding, filenameExtension, streams, Aviso)
                     If MiPDF = "" Then
                         Dim fs As New FileStream(MiEscPath & "\" & RemoveInvalidFileNameChars(Titulo) & ".jpg", FileMode.Create)
                         fs.Write(bytes, 0, bytes.Length)
