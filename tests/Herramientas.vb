@@ -174,9 +174,13 @@ Public Class Herramientas
     End Sub
 
     ''' <summary>T-09: the 'Mis Comprobantes Emitidos' zip picked by the user adds its invoice to sales (client added too);
-    ''' a voucher of a point of sale not set up is refused and reported.</summary>
+    ''' a voucher of a point of sale not set up is refused and reported, and so is one of a point of sale with no branch while
+    ''' two branches are active (the active branches were counted before they were visited: 1, and the first was taken).</summary>
     <Fact> Sub T09_ImportaEmitidosDesdeZip()
         Emp.Valor("Update FEmpres set RECE=1")
+        Emp.Valor("Update VPVtas set sucursal='01' where codigo='0001' and tipocomp='001'")
+        Emp.Valor("Insert or replace into VPVtas (codigo, tipocomp, sucursal, detalle, imputacion, usa) values ('0002','001','','','01',1)")
+        Emp.Valor("Insert into FSucurs (codigo, nombre, usa) values ('02', 'Sucursal 2', 1)")
         UI(Sub()
                Dim P = Ingresar()
                Dim Carpeta = IO.Path.Combine(Glob("MiEscPath"), "VEPs") : IO.Directory.CreateDirectory(Carpeta)
@@ -184,7 +188,8 @@ Public Class Herramientas
                IO.File.WriteAllText(Nombre & " (montos expresados en pesos).csv",
                    "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Receptor;Nro. Doc. Receptor;Denominación Receptor;Tipo Cambio;Moneda;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total" & vbLf &
                    Today.ToString("yyyy-MM-dd") & ";1 - Factura A;1;201;201;74123456789012;80;20222222223;CLIENTE ZIP SA;1;$;1000,00;0;0;0;210,00;1210,00" & vbLf &
-                   Today.ToString("yyyy-MM-dd") & ";1 - Factura A;9;5;5;74123456789013;80;20222222223;CLIENTE ZIP SA;1;$;100,00;0;0;0;21,00;121,00" & vbLf)
+                   Today.ToString("yyyy-MM-dd") & ";1 - Factura A;9;5;5;74123456789013;80;20222222223;CLIENTE ZIP SA;1;$;100,00;0;0;0;21,00;121,00" & vbLf &
+                   Today.ToString("yyyy-MM-dd") & ";1 - Factura A;2;6;6;74123456789014;80;20222222223;CLIENTE ZIP SA;1;$;100,00;0;0;0;21,00;121,00" & vbLf)
                Call New ICSharpCode.SharpZipLib.Zip.FastZip().CreateZip(Nombre & ".zip", Carpeta, False, "\.csv$")
                IO.File.Delete(Nombre & " (montos expresados en pesos).csv")
                ClaveFiscal()
@@ -199,10 +204,12 @@ Public Class Herramientas
                Responder(DialogResult.Yes)
                Responder(DialogResult.No)
                Boton(F, "Button3").PerformClick()
-               Assert.Contains(Mensajes, Function(m) m.Contains("1 comprobantes importados.") AndAlso m.Contains("1 comprobantes con errores o rechazados."))
+               Assert.Contains(Mensajes, Function(m) m.Contains("1 comprobantes importados.") AndAlso m.Contains("2 comprobantes con errores o rechazados."))
                Assert.Contains("Debe definir el punto de venta '0009'", Ctl(Of TextBox)(F, "Label57").Text)
+               Assert.Contains("El punto de venta '0002' no tiene asignada una 'Sucursal'", Ctl(Of TextBox)(F, "Label57").Text)
                F.Close()
            End Sub)
+        Emp.Valor("Delete from FSucurs where codigo='02'") : Emp.Valor("Update VPVtas set sucursal='' where codigo='0001' and tipocomp='001'")
         Assert.Equal(1L, Emp.Valor("Select count(*) from VVentas where cae like '7412345678901_'"))
         Assert.Equal(1000.0, Emp.Valor("Select neto from VVentas where tipo_compr='001' and numero='0001-00000201' and cuit='20-22222222-3' and cae='74123456789012'"))
         Assert.Equal("CLIENTE ZIP SA", Emp.Valor("Select proveedor from VCuit where cuit='20-22222222-3'"))
