@@ -67,6 +67,7 @@ Partial Friend Class PosicionIva
                 Imput = Rs2.Fields("imputacion").Value : Sucur = NulltoNada(Rs2.Fields("sucursal").Value) : Rs2.Close()
                 If Sucur = "" Then
                     Rs2 = MiBase.OpenRecordset("Select * from FSucurs where usa=1", 4)
+                    If Not Rs2.EOF Then Rs2.MoveLast() : Rs2.MoveFirst()
                     If Rs2.RecordCount = 1 Then Sucur = Rs2.Fields("codigo").Value
                     Rs2.Close()
                     If Sucur = "" Then Errores &= "Error: El punto de venta '" & Strings.Left(Numer, 4) & "' no tiene asignada una 'Sucursal'. No se pudo registrar el comprobante '" & TipoC & "' Nº " & Numer & "." & vbCrLf : Rs.Close() : Continue Do
