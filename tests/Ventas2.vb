@@ -341,6 +341,16 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>V-17: the information button of the templates' list with no template shown does nothing (it threw on the missing
+    ''' current row).</summary>
+    <Fact> Sub V17_InformacionSinPlantillas()
+        Emp.Valor("Delete from VMasiva")
+        UI(Sub()
+               Pulsar(CObj(Ingresar()).Menumasiva)
+               Campo(Of ToolStripSplitButton)(Forma("ZVentasmasivas"), "_Tlb_Info").PerformButtonClick()
+           End Sub)
+    End Sub
+
     ''' <summary>V-20: the adjustment coefficient applies to the template's amounts and to each of its lines.</summary>
     <Fact> Sub V20_AjusteDePlantillas()
         Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
@@ -356,6 +366,19 @@ Public Class Ventas2
                Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "Tlb_AjustaValores"))
                Assert.Equal("550.0|115.5|665.5", Emp.Valor("Select neto || '|' || iva_ri || '|' || bruto from VMasiva where cuit=@p0 and tipo_compr='002'", Cuit))
                Assert.Equal("330.0|220.0", Emp.Valor("Select group_concat(importe, '|') from (Select importe from VMasivaDet where cuit=@p0 and tipo_compr='002' order by orden)", Cuit))
+           End Sub)
+    End Sub
+
+    ''' <summary>V-20: a coefficient that is not a number is refused with the adjustment's message (it threw a conversion error).</summary>
+    <Fact> Sub V20_CoeficienteNoNumerico()
+        UI(Sub()
+               Pulsar(CObj(Ingresar()).Menumasiva)
+               Responder(Function(x) x.GetType().Name <> "MessageBoxForm", Sub(x)
+                                                                               Todos(x).OfType(Of TextBox).First().Text = "abc"
+                                                                               x.DialogResult = DialogResult.OK
+                                                                           End Sub)
+               Pulsar(Campo(Of ToolStripItem)(Forma("ZVentasmasivas"), "Tlb_AjustaValores"))
+               Assert.Contains(Mensajes, Function(m) m.Contains("el coeficiente no puede ser inferior a cero ni superior a dos"))
            End Sub)
     End Sub
 
@@ -393,6 +416,24 @@ Public Class Ventas2
                Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
            End Sub)
         Assert.Equal("2.0|0100000047|LIJA|30.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario from VDetall where tipo_compr='001' and numero=@p0", Numero))
+    End Sub
+
+    ''' <summary>V-06: an article's 10-character code read into the barcode box adds a line of one unit at its price (the box looked
+    ''' up its first 3 characters, found no article and added nothing).</summary>
+    <Fact> Sub V06_CodigoDeBarrasLlenaLaLinea()
+        Emp.Valor("Insert or ignore into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000027', 'CINTA', 40, 21, 0, 40, 0, 0, 0, 1)")
+        Dim Numero As String = Nothing
+        UI(Sub()
+               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
+                                                                  Ventas.Cabecera(F)
+                                                                  Campo(Of TextBox)(F, "TextBarras").Text = "0100000027"
+                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
+                                                                  Campo(Of Button)(F, "Registra").PerformClick()
+                                                              End Sub)
+               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+           End Sub)
+        Assert.Equal("1.0|0100000027|CINTA|40.0|40.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario || '|' || importe from VDetall where tipo_compr='001' and numero=@p0", Numero))
     End Sub
 
     ''' <summary>V-23: the IIBB withholdings typed in their detail lower the receipt's net received as the other withholdings do.</summary>
