@@ -93,30 +93,31 @@ Partial Friend Class ZVentascarga
         PreviousTab = SSTab1.SelectedIndex
     End Sub
     Private Sub TextBarras_TextChanged(ByVal Sender As System.Object, ByVal e As EventArgs) Handles TextBarras.TextChanged
-        Dim Cantidad$, Barras$, Importe$ : Dim Base As DAO.Database, Rs As DAO.Recordset
+        Dim Cantidad$, Barras$, Importe# : Dim Base As DAO.Database, Rs As DAO.Recordset
         ' Only a full 10-character entry is processed. Clearing the box at the end raises this
-        ' event again, and it exits here.
+        ' event again, and it exits here. The entry is the article's whole code, its group (2
+        ' characters) and its code (8), so each read adds one unit at the article's price.
         If Len(Trim$(TextBarras.Text)) <> 10 Then Exit Sub
-        Barras$ = Mid$(TextBarras.Text, 1, 3) : Cantidad$ = Mid$(TextBarras.Text, 1, 3) : Importe$ = Mid$(TextBarras.Text, 1, 3)
+        Barras$ = Trim$(TextBarras.Text) : Cantidad$ = "1"
         Base = ConectarBD(MiRuta)
         Rs = Base.OpenRecordset("Select * from " & MNube & "VCodigo where codigo='" & Replace(Strings.Right(Barras$, 8), "'", "''") & "' and grupo='" & Replace(Strings.Left(Barras$, 2), "'", "''") & "'", 4)
         If Rs.EOF = True Then
             Rs.Close() : Base.Close()
             MuestraTooltipUnico("El código de artículo ingresado no se encuentra definido en la lista de precios del sistema.", Sender, ToolTip1, 1)
         Else
-            Orden += 1
+            Orden += 1 : Importe# = Nulo(Rs.Fields("precio").Value, 1)
             Dim RsVentas As DAO.Recordset
             RsVentas = Base.OpenRecordset("Select * from " & UID, 2, 512)
             RsVentas.AddNew()
             RsVentas.Fields("Orden").Value = Orden
             RsVentas.Fields("Cantidad").Value = Cantidad$
             RsVentas.Fields("Codigo").Value = Barras$
-            RsVentas.Fields("MontoTotal").Value = Importe$
+            RsVentas.Fields("MontoTotal").Value = Importe# * (1 + Nulo(Rs.Fields("IVA").Value, 1) / 100)
             RsVentas.Fields("Detalle").Value = Rs.Fields("nombre").Value
-            RsVentas.Fields("Unitario").Value = Importe$
+            RsVentas.Fields("Unitario").Value = Importe#
             RsVentas.Fields("IVA").Value = Rs.Fields("IVA").Value
-            RsVentas.Fields("Importe").Value = Mid$(TextBarras.Text, 1, 3)
-            RsVentas.Fields("MontoIVA").Value = Mid$(TextBarras.Text, 1, 3)
+            RsVentas.Fields("Importe").Value = Importe#
+            RsVentas.Fields("MontoIVA").Value = Importe# * Nulo(Rs.Fields("IVA").Value, 1) / 100
             RsVentas.Update(1, False)
             RsVentas.Close() : Rs.Close() : Base.Close()
             LlenaDGV(StrConexion, "Select cantidad, codigo, detalle, unitario, format(" & UID & ".iva,'Fixed') as iva, remito, importe, montoiva, montototal, orden, depósito from " & UID & " order by orden, remito", DGV, True)
