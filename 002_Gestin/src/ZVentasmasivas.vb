@@ -215,12 +215,14 @@ Friend Class ZVentasmasivas
                         If Dato <> "" Then
                             Dim Rs As Recordset, Rg As Recordset
                             Barra(0)
-                            ' From here any runtime error, not only a bad date, jumps to label 1
-                            ' and shows the "day is incorrect" message.
+                            ' Only the date parsing jumps to label 1 and shows the "day is
+                            ' incorrect" message. On Error GoTo 0 below turns the handler off, so
+                            ' later failures do not reach it.
                             On Error GoTo 1
                             ' The entered day is joined to Controlt with a slash, so Controlt must
                             ' supply the rest of a date that CDate can parse.
                             Dato = CDate(Dato + "/" + Controlt)
+                            On Error GoTo 0
                             Dim ConjuntoMD = ConectarBD(MiRuta)
                             ' The loop walks MiSql, the query behind the current grid, so only
                             ' entries passing the active filters have their invoices deleted.
