@@ -387,8 +387,8 @@ Friend Class ZVentasmasivas
         ' String-by-number multiplications below. Example: "1.50" becomes 1,5.
         Coef = Replace(Coef, ".", ",")
         If Coef <> "" Then
-            ' Only coefficients above 0 and up to 2 are applied.
-            If CDbl(Coef) > 0 And CDbl(Coef) <= 2 Then
+            ' Only numeric coefficients above 0 and up to 2 are applied.
+            If IsNumeric(Coef) AndAlso CDbl(Coef) > 0 AndAlso CDbl(Coef) <= 2 Then
                 Dim RegistrosMD As Database = ConectarBD(MiRuta)
                 Dim RgMaster As Recordset = RegistrosMD.OpenRecordset(MiSql)
                 Do While Not RgMaster.EOF
