@@ -299,7 +299,7 @@ Friend Class ZVentasmasivas
         With CType(sender, ToolStripItem)
             Select Case .Owner.Items.IndexOf(CType(sender, ToolStripItem))
                 Case 0
-                    LlamaInfoProv("OC", DGV("DGVCuit", DGV.CurrentRow.Index).Value, "", "", 0)
+                    If Not IsNothing(DGV.CurrentRow) Then LlamaInfoProv("OC", DGV("DGVCuit", DGV.CurrentRow.Index).Value, "", "", 0)
                 Case 1
             End Select
         End With
