@@ -421,19 +421,20 @@ Public Class Ventas2
     ''' <summary>V-06: an article's 10-character code read into the barcode box adds a line of one unit at its price (the box looked
     ''' up its first 3 characters, found no article and added nothing).</summary>
     <Fact> Sub V06_CodigoDeBarrasLlenaLaLinea()
-        Emp.Valor("Insert or ignore into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000027', 'CINTA', 40, 21, 0, 40, 0, 0, 0, 1)")
+        Emp.Valor("Insert into VGrupos (codigo, nombre) values ('13', 'Tres')")
+        Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('13', '00000027', 'CINTA', 40, 21, 0, 40, 0, 0, 0, 1)")
         Dim Numero As String = Nothing
         UI(Sub()
                Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
                                                                   Ventas.Cabecera(F)
-                                                                  Campo(Of TextBox)(F, "TextBarras").Text = "0100000027"
+                                                                  Campo(Of TextBox)(F, "TextBarras").Text = "1300000027"
                                                                   Campo(Of Button)(F, "CmVuelve").PerformClick()
                                                                   Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
                                                                   Campo(Of Button)(F, "Registra").PerformClick()
                                                               End Sub)
                Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
            End Sub)
-        Assert.Equal("1.0|0100000027|CINTA|40.0|40.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario || '|' || importe from VDetall where tipo_compr='001' and numero=@p0", Numero))
+        Assert.Equal("1.0|1300000027|CINTA|40.0|40.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario || '|' || importe from VDetall where tipo_compr='001' and numero=@p0", Numero))
     End Sub
 
     ''' <summary>V-23: the IIBB withholdings typed in their detail lower the receipt's net received as the other withholdings do.</summary>
