@@ -351,6 +351,20 @@ Public Class Ventas2
            End Sub)
     End Sub
 
+    ''' <summary>V-17: a currency chosen in the templates' list filter leaves the templates in that currency (the filter's combos
+    ''' had no handler, so the list stayed whole).</summary>
+    <Fact> Sub V17_FiltroDePlantillasPorMoneda()
+        Emp.Valor("Delete from VMasiva")
+        Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
+                  "values (@p0, 'CLIENTE PRUEBA SA', '002', '0001', '01', '01', '01', 500, 105, 0, 0, 0, 0, 605, 1, 0, 0, 0, 1), (@p0, 'CLIENTE PRUEBA SA', '003', '0001', '01', '01', '01', 500, 105, 0, 0, 0, 0, 605, 1, 0, 0, 1, 1)", Cuit)
+        UI(Sub()
+               Pulsar(CObj(Ingresar()).Menumasiva)
+               Dim F = Forma("ZVentasmasivas")
+               Elegir(Campo(Of ToolStripComboBox)(F, "CbMon"), "1-")
+               Assert.Equal({"003"}, Columna(Ctl(Of DataGridView)(F, "DGV"), "DGVTipoCompr"))
+           End Sub)
+    End Sub
+
     ''' <summary>V-20: the adjustment coefficient applies to the template's amounts and to each of its lines.</summary>
     <Fact> Sub V20_AjusteDePlantillas()
         Emp.Valor("Insert into VMasiva (cuit, proveedor, tipo_compr, numero, imputacion, sucursal, vende, neto, iva_ri, iva_perc, ib_perc, gcia_perc, otros_perc, bruto, cuotas, gracia, lapso, moneda, ciclo) " &
