@@ -17,7 +17,7 @@ Friend Class ZVentasmasivas
             End If
         End If
     End Sub
-    Private Sub CbImp_SelectedIndexChanged(ByVal Sender As Object, ByVal e As EventArgs)
+    Private Sub CbImp_SelectedIndexChanged(ByVal Sender As Object, ByVal e As EventArgs) Handles CbImp.SelectedIndexChanged, CbMon.SelectedIndexChanged, CbPV.SelectedIndexChanged, CbSuc.SelectedIndexChanged, CbVen.SelectedIndexChanged
         ' CanFocus is false until the form is shown, so filling the combos during Load does not
         ' trigger queries.
         If Me.CanFocus Then
