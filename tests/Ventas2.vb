@@ -363,6 +363,7 @@ Public Class Ventas2
                Elegir(Campo(Of ToolStripComboBox)(F, "CbMon"), "1-")
                Assert.Equal({"003"}, Columna(Ctl(Of DataGridView)(F, "DGV"), "DGVTipoCompr"))
            End Sub)
+        Emp.Valor("Delete from VMasiva")
     End Sub
 
     ''' <summary>V-20: the adjustment coefficient applies to the template's amounts and to each of its lines.</summary>
