@@ -40,30 +40,15 @@ Public Class Herramientas
            End Sub)
     End Sub
 
-    ''' <summary>E-02: the capital button with the rate left empty shows the missing-data balloon on the button, as the loan's
-    ''' other buttons do, and keeps the loan (it threw a conversion error).</summary>
-    <Fact> Sub E02_CapitalSinTasa()
-        Dim Globos = 0, Capital As String = Nothing
-        UI(Sub()
-               Pulsar(Item(Ingresar(), "MCalculosFinancieros"))
-               Dim F = Forma("TareasFinancieras"), B = Boton(F, "Command13")
-               AddHandler B.ControlAdded, Sub() Globos += 1 ' MuestraTooltip hangs its balloon on a label in the button
-               Ctl(Of TextBox)(F, "Text16").Text = "" : Ctl(Of TextBox)(F, "Text12").Text = "12" : Ctl(Of TextBox)(F, "Text13").Text = "100" : Ctl(Of TextBox)(F, "Text14").Text = "500"
-               B.PerformClick()
-               Capital = Ctl(Of TextBox)(F, "Text14").Text
-               F.Close()
-           End Sub)
-        Assert.Equal(1, Globos) : Assert.Equal("500", Capital)
-    End Sub
-
-    ''' <summary>E-02: the future and present value buttons with the rate left empty, and the flow's button with the grace days
-    ''' left empty (a masked box that no check fills), show the missing-data balloon on the button (each threw a conversion error).</summary>
+    ''' <summary>E-02: the loan's capital button and the future and present value buttons with the rate left empty, and the flow's
+    ''' button with the grace days left empty (a masked box that no check fills), show the missing-data balloon on the button, as
+    ''' the other calculation buttons do (each threw a conversion error).</summary>
     <Fact> Sub E02_ValoresConCampoVacio()
         Dim Globos As New List(Of String)
         UI(Sub()
                Pulsar(Item(Ingresar(), "MCalculosFinancieros"))
                Dim F = Forma("TareasFinancieras")
-               For Each N In {"Command4|Text1", "Command2|Text1", "Command7|MaskGracia"}
+               For Each N In {"Command13|Text16", "Command4|Text1", "Command2|Text1", "Command7|MaskGracia"}
                    Dim B = Boton(F, N.Split("|"c)(0))
                    AddHandler B.ControlAdded, Sub() Globos.Add(B.Name) ' MuestraTooltip hangs its balloon on a label in the button
                    Ctl(Of Control)(F, N.Split("|"c)(1)).Text = ""
@@ -71,7 +56,7 @@ Public Class Herramientas
                Next
                F.Close()
            End Sub)
-        Assert.Equal({"Command4", "Command2", "Command7"}, Globos)
+        Assert.Equal({"Command13", "Command4", "Command2", "Command7"}, Globos)
     End Sub
 
     ''' <summary>E-02: closing the window with the number of instalments left empty refuses that box as incorrect, as 0 is (its

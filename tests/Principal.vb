@@ -84,11 +84,13 @@ Public Class Sistema
         Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where codigo='P1'"))
     End Sub
 
-    ''' <summary>Y-08: an advance paid to a supplier and one received from a customer before 01/2020, neither applied yet
-    ''' (the sum of their applications is Null), are kept, and the purge goes on to its end.</summary>
-    <Fact> Sub Y08_AnticipoSinAplicarSeConserva()
+    ''' <summary>Y-08: the purge up to 01/2020 keeps an advance paid to a supplier and one received from a customer before it,
+    ''' neither applied yet (the sum of their applications is Null), and goes on to its end; it deletes a customer's cheque
+    ''' received and passed on (baja) before it, and keeps one still in the portfolio (no baja).</summary>
+    <Fact> Sub Y08_AnticipoSinAplicarYChequeDadoDeBaja()
         Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPADO SA', '', 'Anticipo    1', 500, '2019-03-01', 0, 0, 0, 0, '10')")
         Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPA SA', '', 'Anticipo    1', 400, '2019-03-01', 0, 0, 0, 0, '10')")
+        Emp.Valor("Insert into VValore (dia, modulo, valor, detalle, ingreso, imputacion, baja) values ('2019-02-01', 'Rc0001', 1, 'Cheque entregado', 300, '30', '2019-04-01'), ('2019-02-05', 'Rc0002', 2, 'Cheque en cartera', 200, '30', Null)")
         UI(Sub()
                Dim P = Entrar()
                Escribir("Eliminar datos históricos", "secreta")
@@ -98,19 +100,6 @@ Public Class Sistema
                Assert.True(P.Enabled)
            End Sub)
         Assert.Equal(2L, Emp.Valor("Select (Select count(*) from CPagos where numero='Anticipo    1') + (Select count(*) from VCobros where numero='Anticipo    1')"))
-    End Sub
-
-    ''' <summary>Y-08: the purge up to 01/2020 deletes a customer's cheque received and passed on (baja) before it; one still
-    ''' in the portfolio (no baja) stays.</summary>
-    <Fact> Sub Y08_ChequeDeTerceroDadoDeBajaSeElimina()
-        Emp.Valor("Insert into VValore (dia, modulo, valor, detalle, ingreso, imputacion, baja) values ('2019-02-01', 'Rc0001', 1, 'Cheque entregado', 300, '30', '2019-04-01'), ('2019-02-05', 'Rc0002', 2, 'Cheque en cartera', 200, '30', Null)")
-        UI(Sub()
-               Dim P = Entrar()
-               Escribir("Eliminar datos históricos", "secreta")
-               Escribir("Eliminar datos históricos", "01/2020")
-               Responder(DialogResult.OK)
-               Pulsar(Item(P, "MeliminaDatos"))
-           End Sub)
         Assert.Equal(0L, Emp.Valor("Select count(*) from VValore where detalle='Cheque entregado'"))
         Assert.Equal(1L, Emp.Valor("Select count(*) from VValore where detalle='Cheque en cartera'"))
     End Sub
