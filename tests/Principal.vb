@@ -67,27 +67,14 @@ Public Class Sistema
     End Sub
 
     ''' <summary>Y-08: the purge up to 01/2020 of a sale collected in full before it turns its line (2 of P1) into the opening
-    ''' stock and deletes the line (the marked lines stayed, to be counted again by the next purge).</summary>
+    ''' stock and deletes the line (the marked lines stayed, to be counted again by the next purge). It keeps an advance paid to
+    ''' a supplier and one received from a customer before it, neither applied yet (the sum of their applications is Null), and
+    ''' goes on to its end; it deletes a customer's cheque received and passed on (baja) before it, and keeps one still in the
+    ''' portfolio (no baja).</summary>
     <Fact> Sub Y08_VentaSaldadaPasaAlStockInicial()
         Emp.Valor("Insert into VVentas (subdiario, dia, cuit, proveedor, tipo_compr, numero, bruto) values (201905, '2019-05-10', '20-22222222-3', 'PAGA SA', '001', '0001-00000009', 242)")
         Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-05-10', '20-22222222-3', 'PAGA SA', '001', '0001-00000009', 242, '2019-05-20', 0, 0, 0, 0, '10')")
         Emp.Valor("Insert into VDetall (tipo_compr, numero, orden, cantidad, codigo) values ('001', '0001-00000009', 1, 2, 'P1')")
-        UI(Sub()
-               Dim P = Entrar()
-               Escribir("Eliminar datos históricos", "secreta")
-               Escribir("Eliminar datos históricos", "01/2020")
-               Responder(DialogResult.OK)
-               Pulsar(Item(P, "MeliminaDatos"))
-           End Sub)
-        Emp.Valor("Delete from FIngegr where dia<'2020-01-01'") ' the cash's carried difference, which Y08 does not count
-        Assert.Equal(-2.0, Emp.Valor("Select cantidad from SStock where numero='Elim-historic' and codigo='P1'"))
-        Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where codigo='P1'"))
-    End Sub
-
-    ''' <summary>Y-08: the purge up to 01/2020 keeps an advance paid to a supplier and one received from a customer before it,
-    ''' neither applied yet (the sum of their applications is Null), and goes on to its end; it deletes a customer's cheque
-    ''' received and passed on (baja) before it, and keeps one still in the portfolio (no baja).</summary>
-    <Fact> Sub Y08_AnticipoSinAplicarYChequeDadoDeBaja()
         Emp.Valor("Insert into CPagos (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPADO SA', '', 'Anticipo    1', 500, '2019-03-01', 0, 0, 0, 0, '10')")
         Emp.Valor("Insert into VCobros (dia, cuit, proveedor, tipo_compr, numero, pagos, fecha_pago, iva, gcias, ibrutos, sijp, imputac) values ('2019-03-01', '20-22222222-3', 'ANTICIPA SA', '', 'Anticipo    1', 400, '2019-03-01', 0, 0, 0, 0, '10')")
         Emp.Valor("Insert into VValore (dia, modulo, valor, detalle, ingreso, imputacion, baja) values ('2019-02-01', 'Rc0001', 1, 'Cheque entregado', 300, '30', '2019-04-01'), ('2019-02-05', 'Rc0002', 2, 'Cheque en cartera', 200, '30', Null)")
@@ -99,9 +86,13 @@ Public Class Sistema
                Pulsar(Item(P, "MeliminaDatos"))
                Assert.True(P.Enabled)
            End Sub)
+        Emp.Valor("Delete from FIngegr where dia<'2020-01-01'") ' the cash's carried difference, which Y08 does not count
+        Assert.Equal(-2.0, Emp.Valor("Select cantidad from SStock where numero='Elim-historic' and codigo='P1'"))
+        Assert.Equal(0L, Emp.Valor("Select count(*) from VDetall where codigo='P1'"))
         Assert.Equal(2L, Emp.Valor("Select (Select count(*) from CPagos where numero='Anticipo    1') + (Select count(*) from VCobros where numero='Anticipo    1')"))
         Assert.Equal(0L, Emp.Valor("Select count(*) from VValore where detalle='Cheque entregado'"))
         Assert.Equal(1L, Emp.Valor("Select count(*) from VValore where detalle='Cheque en cartera'"))
+        Emp.Valor("Delete from CPagos where numero='Anticipo    1'") : Emp.Valor("Delete from VCobros where numero='Anticipo    1'") : Emp.Valor("Delete from VValore") ' not left for the period closing's checks (P01)
     End Sub
 
     ''' <summary>Y-09: Salir saves the active period (moved one month ahead) and, the newer backup being 7 days old,
