@@ -50,7 +50,7 @@ Public Class Ventas
     End Sub
 
     ''' <summary>Opens Ventas > Carga from the toolbar, fills it (Llena) and presses Registrar; returns the number given.</summary>
-    Private Function Vender(P As Form, Llena As Action(Of Form)) As String
+    Friend Shared Function Vender(P As Form, Llena As Action(Of Form)) As String
         Dim Numero As String = Nothing
         Responder(Function(f) f.Name = "ZVentascarga", Sub(F)
                                                            Llena(F)

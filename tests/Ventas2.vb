@@ -121,18 +121,14 @@ Public Class Ventas2
     <Fact> Sub V09_RemitoEnLaFactura()
         Emp.Valor("Insert into SStock (cuit, numero, fecha, codigo, cantidad, importe, tipo, detalle, depósito) values (@p0, '0002-00000009', @p1, '9999999999', 3, 50, 2, 'Caja', '01')", Cuit, Today.ToString("yyyy-MM-dd"))
         UI(Sub()
-               Dim P = Ingresar(), Numero As String = Nothing
-               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
-                                                                  Ventas.Cabecera(F)
-                                                                  Dim L = Campo(Of ListBox)(F, "List1")
-                                                                  L.SetSelected(0, True) : Application.DoEvents()
-                                                                  GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L, {EventArgs.Empty})
-                                                                  Assert.Equal("150", Columna(Campo(Of DataGridView)(F, "DGV"), "DGVImporte")(0).Split(","c)(0))
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(P, "TSBVentasCarga"))
+               Dim Numero = Ventas.Vender(Ingresar(), Sub(F)
+                                                          Ventas.Cabecera(F)
+                                                          Dim L = Campo(Of ListBox)(F, "List1")
+                                                          L.SetSelected(0, True) : Application.DoEvents()
+                                                          GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L, {EventArgs.Empty})
+                                                          Assert.Equal("150", Columna(Campo(Of DataGridView)(F, "DGV"), "DGVImporte")(0).Split(","c)(0))
+                                                          Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                      End Sub)
                Assert.Equal("1|Caja|150.0", Emp.Valor("Select count(*) || '|' || max(detalle) || '|' || max(importe) from VDetall where tipo_compr='001' and numero=@p0", Numero))
                Assert.Equal("001|" & Numero, Emp.Valor("Select tipo_compr || '|' || nrofact from SStock where numero='0002-00000009'"))
            End Sub)
@@ -417,18 +413,15 @@ Public Class Ventas2
         Emp.Valor("Insert or ignore into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('01', '00000047', 'LIJA', 30, 21, 0, 20, 50, 0, 0, 1)")
         Dim Numero As String = Nothing
         UI(Sub()
-               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
-                                                                  Ventas.Cabecera(F)
-                                                                  Dim G = Campo(Of DataGridView)(F, "DGV"), Fila = G.CurrentCell.RowIndex
-                                                                  Tipear(G, "DGVCantidad", Fila, "2")
-                                                                  G.CurrentCell = G("DGVCodigo", Fila) : Application.DoEvents() : G.BeginEdit(True) : G.EditingControl.Text = "0100000047"
-                                                                  G.EditingControl.PreProcessMessage(Message.Create(G.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)) ' Tab's WM_KEYDOWN
-                                                                  Application.DoEvents()
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Numero = Ventas.Vender(Ingresar(), Sub(F)
+                                                      Ventas.Cabecera(F)
+                                                      Dim G = Campo(Of DataGridView)(F, "DGV"), Fila = G.CurrentCell.RowIndex
+                                                      Tipear(G, "DGVCantidad", Fila, "2")
+                                                      G.CurrentCell = G("DGVCodigo", Fila) : Application.DoEvents() : G.BeginEdit(True) : G.EditingControl.Text = "0100000047"
+                                                      G.EditingControl.PreProcessMessage(Message.Create(G.EditingControl.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)) ' Tab's WM_KEYDOWN
+                                                      Application.DoEvents()
+                                                      Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                  End Sub)
            End Sub)
         Assert.Equal("2.0|0100000047|LIJA|30.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario from VDetall where tipo_compr='001' and numero=@p0", Numero))
     End Sub
@@ -440,14 +433,11 @@ Public Class Ventas2
         Emp.Valor("Insert into VCodigo (grupo, codigo, nombre, precio, iva, iibb, costo, margen, costoad, costoporc, usa) values ('13', '00000027', 'CINTA', 40, 21, 0, 40, 0, 0, 0, 1)")
         Dim Numero As String = Nothing
         UI(Sub()
-               Responder(Function(x) x.Name = "ZVentascarga", Sub(F)
-                                                                  Ventas.Cabecera(F)
-                                                                  Campo(Of TextBox)(F, "TextBarras").Text = "1300000027"
-                                                                  Campo(Of Button)(F, "CmVuelve").PerformClick()
-                                                                  Numero = "0001-" & Campo(Of MaskedTextBox)(F, "MaskNumero").Text
-                                                                  Campo(Of Button)(F, "Registra").PerformClick()
-                                                              End Sub)
-               Pulsar(Menu(Ingresar(), "TSBVentasCarga"))
+               Numero = Ventas.Vender(Ingresar(), Sub(F)
+                                                      Ventas.Cabecera(F)
+                                                      Campo(Of TextBox)(F, "TextBarras").Text = "1300000027"
+                                                      Campo(Of Button)(F, "CmVuelve").PerformClick()
+                                                  End Sub)
            End Sub)
         Assert.Equal("1.0|1300000027|CINTA|40.0|40.0", Emp.Valor("Select cantidad || '|' || codigo || '|' || detalle || '|' || unitario || '|' || importe from VDetall where tipo_compr='001' and numero=@p0", Numero))
     End Sub
